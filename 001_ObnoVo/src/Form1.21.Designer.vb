@@ -1,0 +1,55 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Button74 As System.Windows.Forms.Button
+    Friend WithEvents Button75 As System.Windows.Forms.Button
+    Friend WithEvents Button76 As System.Windows.Forms.Button
+    Friend WithEvents DataGridView3 As System.Windows.Forms.DataGridView
+    Friend WithEvents codigoew2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Email2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NombreEurowin As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Nombre2Eurowin As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents NombreComercial As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Cif As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents FechaAlta2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Vendedor2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TarifaEW2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents TarifaWeb2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents IdWeb2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Sel2 As System.Windows.Forms.DataGridViewCheckBoxColumn
+    Friend WithEvents miniToolStrip As System.Windows.Forms.StatusStrip
+    Friend WithEvents Panel16 As System.Windows.Forms.Panel
+    Friend WithEvents Panel18 As System.Windows.Forms.Panel
+    Friend WithEvents Panel17 As System.Windows.Forms.Panel
+    Friend WithEvents Panel19 As System.Windows.Forms.Panel
+    Friend WithEvents Panel20 As System.Windows.Forms.Panel
+    Friend WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents DataGridView5 As System.Windows.Forms.DataGridView
+    Friend WithEvents Panel24 As System.Windows.Forms.Panel
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents Panel25 As System.Windows.Forms.Panel
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents CategoriasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ComprobarFamiliasERPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportarFamiliasERPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FamiliasDesasignadasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RecuperarBackupCategoriasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HacerBackupCategoriasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MoverNodosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ArribaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AbajoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents IntendarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DesintendarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditarNodosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AñadirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BorrarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ActivarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BackupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BackupServidorMysqlToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BackupArchivosServidorFTPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BackupERPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BackupConfiguracionYCategoriasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RecuperarConfiguracionTiendaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DescargarStockEnCsvToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImportarTiendaAERPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class
