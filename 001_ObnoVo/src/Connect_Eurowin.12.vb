@@ -49,9 +49,6 @@ Partial Public Class Connect_Eurowin
                    "',1," & Precio & "," & Precio & "," & Dto1 & "," & Importe & "," & Importe & ",'" & textoSql(tipo_iva) & "'," & PrecioIva & "," & PrecioIva & "," & ImporteIva & "," & ImporteIva & ",'" & textoSql(clientePedido) & "','" & textoSql(cuenta) & "','" & textoSql(familia) & "',0,'" & textoSql(fechaPedidoSinHora) & "')", 4)
     End Sub
 
-    Private Shared Function textoSql(ByVal valor As Object) As String
-        Return Convert.ToString(valor).Replace("'", "''")
-    End Function
     Public Function existePedido(NombreTablaPedidos, NumeroPedido, SeriePedidos, EmpresaPedidos) As Boolean
         Dim Pedido As String = ""
         Pedido = getERPSingleValue("select numero from [" & gestionPedido & "].dbo." & NombreTablaPedidos & " where empresa='" & textoSql(EmpresaPedidos) & "' and letra='" & textoSql(SeriePedidos) & "' and numero='" & textoSql(NumeroPedido) & "' ")

@@ -7,11 +7,8 @@ Public Module Module_CommonFunctions
     Public conexionEW As SqlConnection
     Public Instancia As String
     Public Comunes As String
-    Public UsuarioSQL, PwdSQL As String
+    Public UsuarioSQL As String
     Public TipoMultiAsignacion As String
-    Public modoConsola As Boolean
-    Public DtCategoriasMultAsign As DataTable
-    Public DtCategoriasArticulos As DataTable
 
     Public Sub GuardarMultiAsignaciones()
         Dim IdCatSeleccionado As Integer = CType(Form1.TreeView_Categorias.SelectedNode.Name, Integer)

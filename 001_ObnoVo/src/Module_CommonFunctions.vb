@@ -216,7 +216,7 @@ Partial Public Module Module_CommonFunctions
             End Try
         End If
     End Sub
-    Public Function myLog_msgBox(message As String, myButton) As Object
+    Public Function myLog_msgBox(message As String, myButton As Object) As Object
         Dim Answer As MsgBoxResult
         myLog("MsgBox=" & message, False)
         If Not modoConsola Then
