@@ -52,7 +52,7 @@ Partial Public Class Connect_Eurowin
             progreso = y + 1
             ' The label is only touched outside console mode.
             If Module_CommonFunctions.modoConsola = False Then
-                Form1.Label127.Text = progreso & " de " & total & ": " & Trim(ds(y).Item("articulo").ToString()) & "-" & CodigoNuevo
+                Form1.Label127.Text = progreso & " de " & total & ": " & Trim(ds.Rows(y).Item("articulo").ToString()) & "-" & CodigoNuevo
             End If
 
             ' Lets the form repaint and handle input during the long loop.
@@ -60,16 +60,16 @@ Partial Public Class Connect_Eurowin
 
             ' A quote in the article code becomes '+char(39)+' so SQL rebuilds it. For example,
             ' O'K turns into 'O'+char(39)+'K'.
-            Tablasql = getERPdata("select * from [" & Module_CommonFunctions.Comunes & "].dbo.ART_colo where articulo='" & Replace(ds(y).Item("articulo"), "'", "'+char(39)+'") & "' and color='" & CodigoNuevo & "'", 0)
+            Tablasql = getERPdata("select * from [" & Module_CommonFunctions.Comunes & "].dbo.ART_colo where articulo='" & Replace(ds.Rows(y).Item("articulo"), "'", "'+char(39)+'") & "' and color='" & CodigoNuevo & "'", 0)
             ' The article already has the new colour, so the old pairing is dropped instead of
             ' becoming a duplicate.
             If Tablasql.Read = True Then
                 Tablasql.Close()
                 'tras la gestion ya no existe el codigo viejo.Lo elimino
-                execERP("delete from [" & Module_CommonFunctions.Comunes & "].dbo.ART_colo where articulo='" & Replace(ds(y).Item("articulo"), "'", "'+char(39)+'") & "' and color='" & CodigoViejo & "'", 4)
+                execERP("delete from [" & Module_CommonFunctions.Comunes & "].dbo.ART_colo where articulo='" & Replace(ds.Rows(y).Item("articulo"), "'", "'+char(39)+'") & "' and color='" & CodigoViejo & "'", 4)
             Else
                 Tablasql.Close()
-                execERP("update [" & Module_CommonFunctions.Comunes & "].dbo.ART_colo set color='" & CodigoNuevo & "' where articulo='" & Replace(ds(y).Item("articulo"), "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
+                execERP("update [" & Module_CommonFunctions.Comunes & "].dbo.ART_colo set color='" & CodigoNuevo & "' where articulo='" & Replace(ds.Rows(y).Item("articulo"), "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
             End If
         Next
 
@@ -85,21 +85,21 @@ Partial Public Class Connect_Eurowin
         For y = 0 To ds.Rows.Count - 1
             progreso = y + 1
             If Module_CommonFunctions.modoConsola = False Then
-                Form1.Label127.Text = progreso & " de " & total & ": " & Trim(ds(y).Item("tarifa").ToString()) & "-" & Trim(ds(y).Item("articulo").ToString()) & "-" & Trim(ds(y).Item("talla").ToString()) & "-" & CodigoNuevo
+                Form1.Label127.Text = progreso & " de " & total & ": " & Trim(ds.Rows(y).Item("tarifa").ToString()) & "-" & Trim(ds.Rows(y).Item("articulo").ToString()) & "-" & Trim(ds.Rows(y).Item("talla").ToString()) & "-" & CodigoNuevo
             End If
 
             Application.DoEvents()
 
             ' Prices are keyed by tarifa, articulo and talla. An existing new-colour price wins,
             ' and the old-colour price is deleted.
-            Tablasql = getERPdata("select * from [" & Module_CommonFunctions.Gestion & "].dbo.pvpcol where tarifa='" & Replace(ds(y).Item("tarifa").ToString(), "'", "''") & "' and articulo='" & Replace(ds(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoNuevo & "'", 0)
+            Tablasql = getERPdata("select * from [" & Module_CommonFunctions.Gestion & "].dbo.pvpcol where tarifa='" & Replace(ds.Rows(y).Item("tarifa").ToString(), "'", "''") & "' and articulo='" & Replace(ds.Rows(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds.Rows(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoNuevo & "'", 0)
             If Tablasql.Read = True Then
                 Tablasql.Close()
                 'tras la gestion ya no existe el codigo viejo.Lo elimino
-                execERP("delete from [" & Module_CommonFunctions.Gestion & "].dbo.pvpcol where tarifa='" & Replace(ds(y).Item("tarifa").ToString(), "'", "''") & "' and articulo='" & Replace(ds(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoViejo & "'", 4)
+                execERP("delete from [" & Module_CommonFunctions.Gestion & "].dbo.pvpcol where tarifa='" & Replace(ds.Rows(y).Item("tarifa").ToString(), "'", "''") & "' and articulo='" & Replace(ds.Rows(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds.Rows(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoViejo & "'", 4)
             Else
                 Tablasql.Close()
-                execERP("update [" & Module_CommonFunctions.Gestion & "].dbo.pvpcol set color='" & CodigoNuevo & "' where tarifa='" & Replace(ds(y).Item("tarifa").ToString(), "'", "''") & "' and articulo='" & Replace(ds(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
+                execERP("update [" & Module_CommonFunctions.Gestion & "].dbo.pvpcol set color='" & CodigoNuevo & "' where tarifa='" & Replace(ds.Rows(y).Item("tarifa").ToString(), "'", "''") & "' and articulo='" & Replace(ds.Rows(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds.Rows(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
             End If
         Next
 
@@ -116,21 +116,21 @@ Partial Public Class Connect_Eurowin
             For y = 0 To ds.Rows.Count - 1
                 progreso = y + 1
                 If Module_CommonFunctions.modoConsola = False Then
-                    Form1.Label127.Text = progreso & " de " & total & ": " & Trim(ds(y).Item("proveedor").ToString()) & "-" & Trim(ds(y).Item("articulo").ToString()) & "-" & Trim(ds(y).Item("talla").ToString()) & "-" & CodigoNuevo
+                    Form1.Label127.Text = progreso & " de " & total & ": " & Trim(ds.Rows(y).Item("proveedor").ToString()) & "-" & Trim(ds.Rows(y).Item("articulo").ToString()) & "-" & Trim(ds.Rows(y).Item("talla").ToString()) & "-" & CodigoNuevo
                 End If
 
                 Application.DoEvents()
 
                 ' Same rule per proveedor, articulo and talla: keep an existing new-colour
                 ' reference and drop the old one.
-                Tablasql = getERPdata("select * from [" & Module_CommonFunctions.Gestion & "].dbo.referpro where proveedor='" & Replace(ds(y).Item("proveedor").ToString(), "'", "''") & "' and articulo='" & Replace(ds(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoNuevo & "'", 0)
+                Tablasql = getERPdata("select * from [" & Module_CommonFunctions.Gestion & "].dbo.referpro where proveedor='" & Replace(ds.Rows(y).Item("proveedor").ToString(), "'", "''") & "' and articulo='" & Replace(ds.Rows(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds.Rows(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoNuevo & "'", 0)
                 If Tablasql.Read = True Then
                     Tablasql.Close()
                     'tras la gestion ya no existe el codigo viejo.Lo elimino
-                    execERP("delete from [" & Module_CommonFunctions.Gestion & "].dbo.referpro where proveedor='" & Replace(ds(y).Item("proveedor").ToString(), "'", "''") & "' and articulo='" & Replace(ds(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoViejo & "'", 4)
+                    execERP("delete from [" & Module_CommonFunctions.Gestion & "].dbo.referpro where proveedor='" & Replace(ds.Rows(y).Item("proveedor").ToString(), "'", "''") & "' and articulo='" & Replace(ds.Rows(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds.Rows(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoViejo & "'", 4)
                 Else
                     Tablasql.Close()
-                    execERP("update [" & Module_CommonFunctions.Gestion & "].dbo.referpro set color='" & CodigoNuevo & "' where proveedor='" & Replace(ds(y).Item("proveedor").ToString(), "'", "''") & "' and articulo='" & Replace(ds(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
+                    execERP("update [" & Module_CommonFunctions.Gestion & "].dbo.referpro set color='" & CodigoNuevo & "' where proveedor='" & Replace(ds.Rows(y).Item("proveedor").ToString(), "'", "''") & "' and articulo='" & Replace(ds.Rows(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds.Rows(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
                 End If
             Next
         End If
@@ -145,21 +145,21 @@ Partial Public Class Connect_Eurowin
         For y = 0 To ds.Rows.Count - 1
             progreso = y + 1
             If Module_CommonFunctions.modoConsola = False Then
-                Form1.Label127.Text = progreso & " de " & total & ": " & Trim(ds(y).Item("almacen").ToString()) & "-" & Trim(ds(y).Item("articulo").ToString()) & "-" & Trim(ds(y).Item("talla").ToString()) & "-" & CodigoNuevo
+                Form1.Label127.Text = progreso & " de " & total & ": " & Trim(ds.Rows(y).Item("almacen").ToString()) & "-" & Trim(ds.Rows(y).Item("articulo").ToString()) & "-" & Trim(ds.Rows(y).Item("talla").ToString()) & "-" & CodigoNuevo
             End If
 
             Application.DoEvents()
 
             ' Stock per almacen, articulo and talla: if the new colour already has a row, the old
             ' row is deleted, not added into it.
-            Tablasql = getERPdata("select * from [" & Module_CommonFunctions.Gestion & "].dbo.stoalmmm where almacen='" & Replace(ds(y).Item("almacen").ToString(), "'", "''") & "' and articulo='" & Replace(ds(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoNuevo & "'", 0)
+            Tablasql = getERPdata("select * from [" & Module_CommonFunctions.Gestion & "].dbo.stoalmmm where almacen='" & Replace(ds.Rows(y).Item("almacen").ToString(), "'", "''") & "' and articulo='" & Replace(ds.Rows(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds.Rows(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoNuevo & "'", 0)
             If Tablasql.Read = True Then
                 Tablasql.Close()
                 'tras la gestion ya no existe el codigo viejo.Lo elimino
-                execERP("delete from [" & Module_CommonFunctions.Gestion & "].dbo.stoalmmm where almacen='" & Replace(ds(y).Item("almacen").ToString(), "'", "''") & "' and articulo='" & Replace(ds(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoViejo & "'", 4)
+                execERP("delete from [" & Module_CommonFunctions.Gestion & "].dbo.stoalmmm where almacen='" & Replace(ds.Rows(y).Item("almacen").ToString(), "'", "''") & "' and articulo='" & Replace(ds.Rows(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds.Rows(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoViejo & "'", 4)
             Else
                 Tablasql.Close()
-                execERP("update [" & Module_CommonFunctions.Gestion & "].dbo.stoalmmm set color='" & CodigoNuevo & "' where almacen='" & Replace(ds(y).Item("almacen").ToString(), "'", "''") & "' and articulo='" & Replace(ds(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
+                execERP("update [" & Module_CommonFunctions.Gestion & "].dbo.stoalmmm set color='" & CodigoNuevo & "' where almacen='" & Replace(ds.Rows(y).Item("almacen").ToString(), "'", "''") & "' and articulo='" & Replace(ds.Rows(y).Item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(ds.Rows(y).Item("talla").ToString(), "'", "''") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
 
             End If
         Next

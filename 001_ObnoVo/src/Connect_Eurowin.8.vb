@@ -84,11 +84,11 @@ Partial Public Class Connect_Eurowin
             j = i + 1
             ' The label is only updated when running with the form, not in console mode.
             If Not modoConsola Then
-                Form1.Label127.Text = j & " de " & c & ": " & Trim(dt(i).Item("articulo").ToString) & "-" & CodigoNuevo
+                Form1.Label127.Text = j & " de " & c & ": " & Trim(dt.Rows(i).Item("articulo").ToString) & "-" & CodigoNuevo
             End If
             ' This lets the form repaint the progress label during long loops.
             Application.DoEvents()
-            asignarParametroTalla(cmd, "@articulo", dt(i).Item("articulo") & "")
+            asignarParametroTalla(cmd, "@articulo", dt.Rows(i).Item("articulo") & "")
             cmd.CommandText = "select * from [" & Comunes & "].dbo.ART_TALL where articulo=@articulo and TALLA=@nuevo"
             dr = cmd.ExecuteReader
             If dr.Read Then
@@ -112,12 +112,12 @@ Partial Public Class Connect_Eurowin
         For i = 0 To dt.Rows.Count - 1
             j = i + 1
             If Not modoConsola Then
-                Form1.Label127.Text = j & " de " & c & ": " & Trim(dt(i).Item("tarifa").ToString) & "-" & Trim(dt(i).Item("articulo").ToString) & "-" & Trim(dt(i).Item("color").ToString) & "-" & CodigoNuevo
+                Form1.Label127.Text = j & " de " & c & ": " & Trim(dt.Rows(i).Item("tarifa").ToString) & "-" & Trim(dt.Rows(i).Item("articulo").ToString) & "-" & Trim(dt.Rows(i).Item("color").ToString) & "-" & CodigoNuevo
             End If
             Application.DoEvents()
-            asignarParametroTalla(cmd, "@tarifa", dt(i).Item("tarifa") & "")
-            asignarParametroTalla(cmd, "@articulo", dt(i).Item("articulo") & "")
-            asignarParametroTalla(cmd, "@color", dt(i).Item("color") & "")
+            asignarParametroTalla(cmd, "@tarifa", dt.Rows(i).Item("tarifa") & "")
+            asignarParametroTalla(cmd, "@articulo", dt.Rows(i).Item("articulo") & "")
+            asignarParametroTalla(cmd, "@color", dt.Rows(i).Item("color") & "")
             cmd.CommandText = "select * from [" & Gestion & "].dbo.pvpcol where tarifa=@tarifa and articulo=@articulo and color=@color and TALLA=@nuevo"
             dr = cmd.ExecuteReader
             If dr.Read Then
@@ -141,12 +141,12 @@ Partial Public Class Connect_Eurowin
             For i = 0 To dt.Rows.Count - 1
                 j = i + 1
                 If Not modoConsola Then
-                    Form1.Label127.Text = j & " de " & c & ": " & Trim(dt(i).Item("proveedor").ToString) & "-" & Trim(dt(i).Item("articulo").ToString) & "-" & Trim(dt(i).Item("color").ToString) & "-" & CodigoNuevo
+                    Form1.Label127.Text = j & " de " & c & ": " & Trim(dt.Rows(i).Item("proveedor").ToString) & "-" & Trim(dt.Rows(i).Item("articulo").ToString) & "-" & Trim(dt.Rows(i).Item("color").ToString) & "-" & CodigoNuevo
                 End If
                 Application.DoEvents()
-                asignarParametroTalla(cmd, "@proveedor", dt(i).Item("proveedor") & "")
-                asignarParametroTalla(cmd, "@articulo", dt(i).Item("articulo") & "")
-                asignarParametroTalla(cmd, "@color", dt(i).Item("color") & "")
+                asignarParametroTalla(cmd, "@proveedor", dt.Rows(i).Item("proveedor") & "")
+                asignarParametroTalla(cmd, "@articulo", dt.Rows(i).Item("articulo") & "")
+                asignarParametroTalla(cmd, "@color", dt.Rows(i).Item("color") & "")
                 cmd.CommandText = "select * from [" & Gestion & "].dbo.referpro where proveedor=@proveedor and articulo=@articulo and color=@color and TALLA=@nuevo"
                 dr = cmd.ExecuteReader
                 If dr.Read Then
@@ -170,12 +170,12 @@ Partial Public Class Connect_Eurowin
         For i = 0 To dt.Rows.Count - 1
             j = i + 1
             If Not modoConsola Then
-                Form1.Label127.Text = j & " de " & c & ": " & Trim(dt(i).Item("almacen").ToString) & "-" & Trim(dt(i).Item("articulo").ToString) & "-" & Trim(dt(i).Item("color").ToString) & "-" & CodigoNuevo
+                Form1.Label127.Text = j & " de " & c & ": " & Trim(dt.Rows(i).Item("almacen").ToString) & "-" & Trim(dt.Rows(i).Item("articulo").ToString) & "-" & Trim(dt.Rows(i).Item("color").ToString) & "-" & CodigoNuevo
             End If
             Application.DoEvents()
-            asignarParametroTalla(cmd, "@almacen", dt(i).Item("almacen") & "")
-            asignarParametroTalla(cmd, "@articulo", dt(i).Item("articulo") & "")
-            asignarParametroTalla(cmd, "@color", dt(i).Item("color") & "")
+            asignarParametroTalla(cmd, "@almacen", dt.Rows(i).Item("almacen") & "")
+            asignarParametroTalla(cmd, "@articulo", dt.Rows(i).Item("articulo") & "")
+            asignarParametroTalla(cmd, "@color", dt.Rows(i).Item("color") & "")
             cmd.CommandText = "select * from [" & Gestion & "].dbo.stoalmmm where almacen=@almacen and articulo=@articulo and color=@color and TALLA=@nuevo"
             dr = cmd.ExecuteReader
             If dr.Read Then

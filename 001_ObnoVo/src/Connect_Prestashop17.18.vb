@@ -151,12 +151,12 @@ Partial Public Class Connect_Prestashop17
 
     Public Sub ImportarTodosProductosDropship(Optional ByVal filter As String = "", Optional myDropShip As connect_Dropship = Nothing)
         If IsNothing(myDropShip) Then
-            Dim S50_ServerSQL As String = TablaGrupos(GrupoActual).Item("S50_ServerSQL")
-            Dim S50_catalog As String = TablaGrupos(GrupoActual).Item("S50_catalog")
-            Dim S50_userSQL As String = TablaGrupos(GrupoActual).Item("S50_userSQL")
-            Dim S50_pwdSQL As String = TablaGrupos(GrupoActual).Item("S50_pwdSQL")
+            Dim S50_ServerSQL As String = TablaGrupos.Rows(GrupoActual).Item("S50_ServerSQL")
+            Dim S50_catalog As String = TablaGrupos.Rows(GrupoActual).Item("S50_catalog")
+            Dim S50_userSQL As String = TablaGrupos.Rows(GrupoActual).Item("S50_userSQL")
+            Dim S50_pwdSQL As String = TablaGrupos.Rows(GrupoActual).Item("S50_pwdSQL")
             ' Windows authentication is used only when the stored value is exactly "True".
-            Dim S50_userwindows As Boolean = IIf(TablaGrupos(GrupoActual).Item("S50_userwindows") = "True", True, False)
+            Dim S50_userwindows As Boolean = IIf(TablaGrupos.Rows(GrupoActual).Item("S50_userwindows") = "True", True, False)
             myDropShip = New connect_Dropship(S50_ServerSQL, S50_catalog, S50_userSQL, S50_pwdSQL, S50_userwindows)
         End If
         ImportarUnProductoDropship("8435099523208", myDropShip)

@@ -49,7 +49,7 @@ Partial Public Class Connect_Prestashop17
 
         ' With no connection passed in, one is built from the current group's S50 settings.
         If IsNothing(myDropShip) Then
-            myDropShip = New connect_Dropship(CStr(TablaGrupos(GrupoActual).Item("S50_ServerSQL")), CStr(TablaGrupos(GrupoActual).Item("S50_catalog")), CStr(TablaGrupos(GrupoActual).Item("S50_userSQL")), CStr(TablaGrupos(GrupoActual).Item("S50_pwdSQL")), CBool(IIf(TablaGrupos(GrupoActual).Item("S50_userwindows") = "True", True, False)))
+            myDropShip = New connect_Dropship(CStr(TablaGrupos.Rows(GrupoActual).Item("S50_ServerSQL")), CStr(TablaGrupos.Rows(GrupoActual).Item("S50_catalog")), CStr(TablaGrupos.Rows(GrupoActual).Item("S50_userSQL")), CStr(TablaGrupos.Rows(GrupoActual).Item("S50_pwdSQL")), CBool(IIf(TablaGrupos.Rows(GrupoActual).Item("S50_userwindows") = "True", True, False)))
         End If
 
         id_product = 0
@@ -419,7 +419,7 @@ Partial Public Class Connect_Prestashop17
                 'Borramos imagenes antiguas
                 For l = 0 To image_tipos.Rows.Count - 1
 
-                    N_multimedia = cadenadimagen & id_image & "-" & Trim(image_tipos(l).Item("Name")) & ".jpg"
+                    N_multimedia = cadenadimagen & id_image & "-" & Trim(image_tipos.Rows(l).Item("Name")) & ".jpg"
                     ' Delete failures are ignored, so a file that is already missing does not stop
                     ' the import.
                     Try
@@ -503,7 +503,7 @@ Partial Public Class Connect_Prestashop17
             myDataReader.Close()
 
             For fila As Integer = 0 To Tabla_img.Rows.Count - 1
-                imagen = Trim(Tabla_img(fila).Item("imagen").ToString)
+                imagen = Trim(Tabla_img.Rows(fila).Item("imagen").ToString)
                 cadenadimagen = Right(imagen, Len(imagen) - imagen.LastIndexOf("\") - 1)
                 cadenadimagen = Nombre_Producto & " - " & Left(cadenadimagen, Len(cadenadimagen) - 4)
 
@@ -521,7 +521,7 @@ Partial Public Class Connect_Prestashop17
                         ' zero-padded to two digits.
                         sFichero = Year(fecha1) & Right("0" & Month(fecha1), 2) & Right("0" & Day(fecha1), 2) & Right("0" & Hour(fecha1), 2) & Right("0" & Minute(fecha1), 2) & Right("0" & Second(fecha1), 2)
 
-                        id_image = myeShop.insertImage(cadenadimagen, Tabla_img(fila).Item("cover").ToString, id_product, Tabla_img(fila).Item("position").ToString, sFichero)
+                        id_image = myeShop.insertImage(cadenadimagen, Tabla_img.Rows(fila).Item("cover").ToString, id_product, Tabla_img.Rows(fila).Item("position").ToString, sFichero)
 
                         cadenadimagen = "/"
                         For i = 0 To id_image.ToString.Length - 1
@@ -562,7 +562,7 @@ Partial Public Class Connect_Prestashop17
 
                         For l = 0 To image_tipos.Rows.Count - 1
 
-                            N_multimedia = cadenadimagen & id_image & "-" & Trim(image_tipos(l).Item("Name")) & ".jpg"
+                            N_multimedia = cadenadimagen & id_image & "-" & Trim(image_tipos.Rows(l).Item("Name")) & ".jpg"
 
                             '  Inicio proceso de redimensionado de imagen
                             myLog("Subiendo imagen por ftp:" & N_multimedia, True, True)
@@ -575,8 +575,8 @@ Partial Public Class Connect_Prestashop17
                             ' wDest = 250. For a 600x800 source, hDest is capped at 250 and wDest
                             ' = 188.
                             ratio = CSng(bm2.Width / bm2.Height)
-                            wOrig = image_tipos(l).Item("width")
-                            hOrig = image_tipos(l).Item("height")
+                            wOrig = image_tipos.Rows(l).Item("width")
+                            hOrig = image_tipos.Rows(l).Item("height")
                             hDest = CInt(wOrig / ratio)
 
                             If hDest > hOrig Then

@@ -48,18 +48,18 @@ Partial Public Class Connect_s50
             If modoConsola = False Then
                 ' Progress text, e.g. "3 de 12: ART1-NEW". It is skipped in console mode, where
                 ' Form1 is not touched.
-                Form1.Label127.Text = CStr(contador) + " de " + CStr(Total) + ": " + Trim(mydata_table(n).item("articulo").ToString()) + "-" & CodigoNuevo
+                Form1.Label127.Text = CStr(contador) + " de " + CStr(Total) + ": " + Trim(mydata_table.Rows(n).item("articulo").ToString()) + "-" & CodigoNuevo
             End If
             Application.DoEvents()
-            mydata_reader = getERPdata("select * from [" & Comunes & "].dbo.ART_colo where articulo='" & Replace(mydata_table(n).item("articulo"), "'", "'+char(39)+'") & "' and color='" & CodigoNuevo & "'", 0)
+            mydata_reader = getERPdata("select * from [" & Comunes & "].dbo.ART_colo where articulo='" & Replace(mydata_table.Rows(n).item("articulo"), "'", "'+char(39)+'") & "' and color='" & CodigoNuevo & "'", 0)
             ' A row with the same article already carries the new colour, so the old row is
             ' deleted. Its column values are not added to the surviving row.
             If mydata_reader.Read() = True Then
                 mydata_reader.Close()
-                execERP("delete from [" & Comunes & "].dbo.ART_colo where articulo='" & Replace(mydata_table(n).item("articulo"), "'", "'+char(39)+'") & "' and color='" & CodigoViejo & "'", 4)
+                execERP("delete from [" & Comunes & "].dbo.ART_colo where articulo='" & Replace(mydata_table.Rows(n).item("articulo"), "'", "'+char(39)+'") & "' and color='" & CodigoViejo & "'", 4)
             Else
                 mydata_reader.Close()
-                execERP("update [" & Comunes & "].dbo.ART_colo set color='" & CodigoNuevo & "' where articulo='" & Replace(mydata_table(n).item("articulo"), "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
+                execERP("update [" & Comunes & "].dbo.ART_colo set color='" & CodigoNuevo & "' where articulo='" & Replace(mydata_table.Rows(n).item("articulo"), "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
             End If
         Next
 
@@ -73,19 +73,19 @@ Partial Public Class Connect_s50
         For n As Integer = 0 To mydata_table.Rows.Count - 1
             contador = n + 1
             If modoConsola = False Then
-                Form1.Label127.Text = CStr(contador) + " de " + CStr(Total) + ": " + Trim(mydata_table(n).item("tarifa").ToString()) + "-" + Trim(mydata_table(n).item("articulo").ToString()) + "-" + Trim(mydata_table(n).item("talla").ToString()) + "-" & CodigoNuevo
+                Form1.Label127.Text = CStr(contador) + " de " + CStr(Total) + ": " + Trim(mydata_table.Rows(n).item("tarifa").ToString()) + "-" + Trim(mydata_table.Rows(n).item("articulo").ToString()) + "-" + Trim(mydata_table.Rows(n).item("talla").ToString()) + "-" & CodigoNuevo
             End If
 
             Application.DoEvents()
-            mydata_reader = getERPdata("select * from [" & Gestion & "].dbo.pvpcol where tarifa='" & Replace(mydata_table(n).item("tarifa") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoNuevo & "'", 0)
+            mydata_reader = getERPdata("select * from [" & Gestion & "].dbo.pvpcol where tarifa='" & Replace(mydata_table.Rows(n).item("tarifa") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table.Rows(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table.Rows(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoNuevo & "'", 0)
             ' Same merge rule on the key tarifa+articulo+talla: when the target exists, the old
             ' price row is dropped, not combined.
             If mydata_reader.Read() = True Then
                 mydata_reader.Close()
-                execERP("delete from [" & Gestion & "].dbo.pvpcol where tarifa='" & Replace(mydata_table(n).item("tarifa") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "'", 4)
+                execERP("delete from [" & Gestion & "].dbo.pvpcol where tarifa='" & Replace(mydata_table.Rows(n).item("tarifa") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table.Rows(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table.Rows(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "'", 4)
             Else
                 mydata_reader.Close()
-                execERP("update [" & Gestion & "].dbo.pvpcol set color='" & CodigoNuevo & "' where tarifa='" & Replace(mydata_table(n).item("tarifa") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
+                execERP("update [" & Gestion & "].dbo.pvpcol set color='" & CodigoNuevo & "' where tarifa='" & Replace(mydata_table.Rows(n).item("tarifa") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table.Rows(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table.Rows(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
             End If
         Next
 
@@ -98,17 +98,17 @@ Partial Public Class Connect_s50
             For n As Integer = 0 To mydata_table.Rows.Count - 1
                 contador = n + 1
                 If modoConsola = False Then
-                    Form1.Label127.Text = CStr(contador) + " de " + CStr(Total) + ": " + Trim(mydata_table(n).item("proveedor").ToString()) + "-" + Trim(mydata_table(n).item("articulo").ToString()) + "-" + Trim(mydata_table(n).item("talla").ToString()) + "-" & CodigoNuevo
+                    Form1.Label127.Text = CStr(contador) + " de " + CStr(Total) + ": " + Trim(mydata_table.Rows(n).item("proveedor").ToString()) + "-" + Trim(mydata_table.Rows(n).item("articulo").ToString()) + "-" + Trim(mydata_table.Rows(n).item("talla").ToString()) + "-" & CodigoNuevo
                 End If
 
                 Application.DoEvents()
-                mydata_reader = getERPdata("select * from [" & Gestion & "].dbo.referpro where proveedor='" & Replace(mydata_table(n).item("proveedor") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoNuevo & "'", 0)
+                mydata_reader = getERPdata("select * from [" & Gestion & "].dbo.referpro where proveedor='" & Replace(mydata_table.Rows(n).item("proveedor") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table.Rows(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table.Rows(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoNuevo & "'", 0)
                 If mydata_reader.Read() = True Then
                     mydata_reader.Close()
-                    execERP("delete from [" & Gestion & "].dbo.referpro where proveedor='" & Replace(mydata_table(n).item("proveedor") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "'", 4)
+                    execERP("delete from [" & Gestion & "].dbo.referpro where proveedor='" & Replace(mydata_table.Rows(n).item("proveedor") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table.Rows(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table.Rows(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "'", 4)
                 Else
                     mydata_reader.Close()
-                    execERP("update [" & Gestion & "].dbo.referpro set color='" & CodigoNuevo & "' where proveedor='" & Replace(mydata_table(n).item("proveedor") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
+                    execERP("update [" & Gestion & "].dbo.referpro set color='" & CodigoNuevo & "' where proveedor='" & Replace(mydata_table.Rows(n).item("proveedor") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table.Rows(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table.Rows(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
                 End If
             Next
         End If
@@ -121,18 +121,18 @@ Partial Public Class Connect_s50
         For n As Integer = 0 To mydata_table.Rows.Count - 1
             contador = n + 1
             If modoConsola = False Then
-                Form1.Label127.Text = CStr(contador) + " de " + CStr(Total) + ": " + Trim(mydata_table(n).item("almacen").ToString()) + "-" + Trim(mydata_table(n).item("articulo").ToString()) + "-" + Trim(mydata_table(n).item("talla").ToString()) + "-" & CodigoNuevo
+                Form1.Label127.Text = CStr(contador) + " de " + CStr(Total) + ": " + Trim(mydata_table.Rows(n).item("almacen").ToString()) + "-" + Trim(mydata_table.Rows(n).item("articulo").ToString()) + "-" + Trim(mydata_table.Rows(n).item("talla").ToString()) + "-" & CodigoNuevo
             End If
             Application.DoEvents()
-            mydata_reader = getERPdata("select * from [" & Gestion & "].dbo.stoalmmm where almacen='" & Replace(mydata_table(n).item("almacen") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoNuevo & "'", 0)
+            mydata_reader = getERPdata("select * from [" & Gestion & "].dbo.stoalmmm where almacen='" & Replace(mydata_table.Rows(n).item("almacen") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table.Rows(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table.Rows(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoNuevo & "'", 0)
             ' Same merge rule on almacen+articulo+talla: when the target row exists, the old row's
             ' values are deleted with it, not summed into it.
             If mydata_reader.Read() = True Then
                 mydata_reader.Close()
-                execERP("delete from [" & Gestion & "].dbo.stoalmmm where almacen='" & Replace(mydata_table(n).item("almacen") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "'", 4)
+                execERP("delete from [" & Gestion & "].dbo.stoalmmm where almacen='" & Replace(mydata_table.Rows(n).item("almacen") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table.Rows(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table.Rows(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "'", 4)
             Else
                 mydata_reader.Close()
-                execERP("update [" & Gestion & "].dbo.stoalmmm set color='" & CodigoNuevo & "' where almacen='" & Replace(mydata_table(n).item("almacen") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
+                execERP("update [" & Gestion & "].dbo.stoalmmm set color='" & CodigoNuevo & "' where almacen='" & Replace(mydata_table.Rows(n).item("almacen") & "", "'", "'+char(39)+'") & "' and articulo='" & Replace(mydata_table.Rows(n).item("articulo"), "'", "'+char(39)+'") & "' and talla='" & Replace(mydata_table.Rows(n).item("talla") & "", "'", "'+char(39)+'") & "' and rtrim(color)='" & CodigoViejo & "' ", 4)
             End If
         Next
 

@@ -105,11 +105,11 @@ Partial Public Class Connect_s50
             If modoConsola = False Then
                 ' Progress text, for example "3 de 10: ART1-XL" for the third of ten article rows,
                 ' with new code XL.
-                Form1.Label127.Text = CStr(contador_registros) & " de " & CStr(num_total_registros) & ": " & Trim(sqldatatable(i)("articulo").ToString) & "-" & CodigoNuevo
+                Form1.Label127.Text = CStr(contador_registros) & " de " & CStr(num_total_registros) & ": " & Trim(sqldatatable.Rows(i)("articulo").ToString) & "-" & CodigoNuevo
             End If
             Application.DoEvents()
 
-            sqlcomand1.Parameters("@articulo").Value = CStr(sqldatatable(i)("articulo"))
+            sqlcomand1.Parameters("@articulo").Value = CStr(sqldatatable.Rows(i)("articulo"))
             sqlcomand1.CommandText = "select * from [" & Comunes & "].dbo.ART_TALL where articulo=@articulo and TALLA=@CodigoNuevo"
             sqlcomand1reader = sqlcomand1.ExecuteReader
             If sqlcomand1reader.Read = True Then
@@ -135,15 +135,15 @@ Partial Public Class Connect_s50
         For i = 0 To sqldatatable.Rows.Count - 1
             contador_registros = i + 1
             If modoConsola = False Then
-                Form1.Label127.Text = CStr(contador_registros) & " de " & CStr(num_total_registros) & ": " & Trim(sqldatatable(i)("tarifa").ToString) & "-" & Trim(sqldatatable(i)("articulo").ToString) & "-" & Trim(sqldatatable(i)("color").ToString) & "-" & CodigoNuevo
+                Form1.Label127.Text = CStr(contador_registros) & " de " & CStr(num_total_registros) & ": " & Trim(sqldatatable.Rows(i)("tarifa").ToString) & "-" & Trim(sqldatatable.Rows(i)("articulo").ToString) & "-" & Trim(sqldatatable.Rows(i)("color").ToString) & "-" & CodigoNuevo
             End If
             Application.DoEvents()
 
             ' The match key is tarifa, articulo, color and size. Appending "" stores a null tarifa
             ' or color as an empty string.
-            sqlcomand1.Parameters("@tarifa").Value = sqldatatable(i)("tarifa") & ""
-            sqlcomand1.Parameters("@articulo").Value = CStr(sqldatatable(i)("articulo"))
-            sqlcomand1.Parameters("@color").Value = sqldatatable(i)("color") & ""
+            sqlcomand1.Parameters("@tarifa").Value = sqldatatable.Rows(i)("tarifa") & ""
+            sqlcomand1.Parameters("@articulo").Value = CStr(sqldatatable.Rows(i)("articulo"))
+            sqlcomand1.Parameters("@color").Value = sqldatatable.Rows(i)("color") & ""
             sqlcomand1.CommandText = "select * from [" & Gestion & "].dbo.pvpcol where tarifa=@tarifa and articulo=@articulo and color=@color and TALLA=@CodigoNuevo"
             sqlcomand1reader = sqlcomand1.ExecuteReader
             If sqlcomand1reader.Read = True Then
@@ -170,13 +170,13 @@ Partial Public Class Connect_s50
             For i = 0 To sqldatatable.Rows.Count - 1
                 contador_registros = i + 1
                 If modoConsola = False Then
-                    Form1.Label127.Text = CStr(contador_registros) & " de " & CStr(num_total_registros) & ": " & Trim(sqldatatable(i)("proveedor").ToString) & "-" & Trim(sqldatatable(i)("articulo").ToString) & "-" & Trim(sqldatatable(i)("color").ToString) & "-" & CodigoNuevo
+                    Form1.Label127.Text = CStr(contador_registros) & " de " & CStr(num_total_registros) & ": " & Trim(sqldatatable.Rows(i)("proveedor").ToString) & "-" & Trim(sqldatatable.Rows(i)("articulo").ToString) & "-" & Trim(sqldatatable.Rows(i)("color").ToString) & "-" & CodigoNuevo
                 End If
                 Application.DoEvents()
 
-                sqlcomand1.Parameters("@proveedor").Value = sqldatatable(i)("proveedor") & ""
-                sqlcomand1.Parameters("@articulo").Value = CStr(sqldatatable(i)("articulo"))
-                sqlcomand1.Parameters("@color").Value = sqldatatable(i)("color") & ""
+                sqlcomand1.Parameters("@proveedor").Value = sqldatatable.Rows(i)("proveedor") & ""
+                sqlcomand1.Parameters("@articulo").Value = CStr(sqldatatable.Rows(i)("articulo"))
+                sqlcomand1.Parameters("@color").Value = sqldatatable.Rows(i)("color") & ""
                 sqlcomand1.CommandText = "select * from [" & Gestion & "].dbo.referpro where proveedor=@proveedor and articulo=@articulo and color=@color and TALLA=@CodigoNuevo"
                 sqlcomand1reader = sqlcomand1.ExecuteReader
                 If sqlcomand1reader.Read = True Then
@@ -203,13 +203,13 @@ Partial Public Class Connect_s50
         For i = 0 To sqldatatable.Rows.Count - 1
             contador_registros = i + 1
             If modoConsola = False Then
-                Form1.Label127.Text = CStr(contador_registros) & " de " & CStr(num_total_registros) & ": " & Trim(sqldatatable(i)("almacen").ToString) & "-" & Trim(sqldatatable(i)("articulo").ToString) & "-" & Trim(sqldatatable(i)("color").ToString) & "-" & CodigoNuevo
+                Form1.Label127.Text = CStr(contador_registros) & " de " & CStr(num_total_registros) & ": " & Trim(sqldatatable.Rows(i)("almacen").ToString) & "-" & Trim(sqldatatable.Rows(i)("articulo").ToString) & "-" & Trim(sqldatatable.Rows(i)("color").ToString) & "-" & CodigoNuevo
             End If
             Application.DoEvents()
 
-            sqlcomand1.Parameters("@almacen").Value = sqldatatable(i)("almacen") & ""
-            sqlcomand1.Parameters("@articulo").Value = CStr(sqldatatable(i)("articulo"))
-            sqlcomand1.Parameters("@color").Value = sqldatatable(i)("color") & ""
+            sqlcomand1.Parameters("@almacen").Value = sqldatatable.Rows(i)("almacen") & ""
+            sqlcomand1.Parameters("@articulo").Value = CStr(sqldatatable.Rows(i)("articulo"))
+            sqlcomand1.Parameters("@color").Value = sqldatatable.Rows(i)("color") & ""
             sqlcomand1.CommandText = "select * from [" & Gestion & "].dbo.stoalmmm where almacen=@almacen and articulo=@articulo and color=@color and TALLA=@CodigoNuevo"
             sqlcomand1reader = sqlcomand1.ExecuteReader
             If sqlcomand1reader.Read = True Then

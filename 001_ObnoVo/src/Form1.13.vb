@@ -43,10 +43,10 @@ Partial Public Class Form1
                         Try
                             ' Searching backwards from the first cell wraps to the last used cell,
                             ' e.g. last row 10 here.
-                            myLastRow = .Cells.Find("*", .Cells(1), .xlFormulas,
-                                               .xlWhole, .xlByRows, .xlPrevious).Row
-                            myLastCol = .Cells.Find("*", .Cells(1), .xlFormulas,
-                                               .xlWhole, .xlByColumns, .xlPrevious).Column
+                            myLastRow = .Cells.Find("*", .Cells(1), Excel.XlFindLookIn.xlFormulas,
+                                               Excel.XlLookAt.xlWhole, Excel.XlSearchOrder.xlByRows, Excel.XlSearchDirection.xlPrevious).Row
+                            myLastCol = .Cells.Find("*", .Cells(1), Excel.XlFindLookIn.xlFormulas,
+                                               Excel.XlLookAt.xlWhole, Excel.XlSearchOrder.xlByColumns, Excel.XlSearchDirection.xlPrevious).Column
                         Catch ex As Exception
                             myLog("INFO err1 in Button90_Click" & ex.ToString, True, True)
                         End Try

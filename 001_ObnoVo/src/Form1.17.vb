@@ -21,8 +21,8 @@ Partial Public Class Form1
                 myLastRow = 0
                 myLastCol = 0
                 On Error Resume Next
-                myLastRow = .Cells.Find(What:="*", After:=.Cells(1), LookIn:=.xlFormulas, LookAt:=.xlWhole, SearchOrder:=.xlByRows, SearchDirection:=.xlPrevious).Row
-                myLastCol = .Cells.Find(What:="*", After:=.Cells(1), LookIn:=.xlFormulas, LookAt:=.xlWhole, SearchOrder:=.xlByColumns, SearchDirection:=.xlPrevious).Column
+                myLastRow = .Cells.Find(What:="*", After:=.Cells(1), LookIn:=Excel.XlFindLookIn.xlFormulas, LookAt:=Excel.XlLookAt.xlWhole, SearchOrder:=Excel.XlSearchOrder.xlByRows, SearchDirection:=Excel.XlSearchDirection.xlPrevious).Row
+                myLastCol = .Cells.Find(What:="*", After:=.Cells(1), LookIn:=Excel.XlFindLookIn.xlFormulas, LookAt:=Excel.XlLookAt.xlWhole, SearchOrder:=Excel.XlSearchOrder.xlByColumns, SearchDirection:=Excel.XlSearchDirection.xlPrevious).Column
                 On Error GoTo 0
 
                 If (myLastRow * myLastCol) = 0 Then

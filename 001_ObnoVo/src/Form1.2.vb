@@ -1,7 +1,6 @@
 Imports MySql.Data.MySqlClient
 Imports System.Data
 Imports System.Data.SqlClient
-Imports System.Deployment
 
 Imports System.Xml
 Imports System.IO

@@ -18,7 +18,7 @@ Partial Public Class Form1
             ' Reset for every row, so a value whose image file is missing gets index 0 and not the
             ' previous row's image.
             iIndice = 0
-            sImagen = Trim(dt_restrictedValueIceCat(iTemp).Item("Imagen").ToString)
+            sImagen = Trim(dt_restrictedValueIceCat.Rows(iTemp).Item("Imagen").ToString)
             If IO.File.Exists(sImagen) Then
                 Dim MyImage As Image = Image.FromFile(sImagen)
                 myImageList.Images.Add(MyImage)
@@ -26,7 +26,7 @@ Partial Public Class Form1
             End If
             ' The node key is the value Id and the text is the trimmed RestrictedValue.
             ' Button33_Click finds nodes again by this trimmed text.
-            TreeView8.Nodes.Add(dt_restrictedValueIceCat(iTemp).Item("Id").ToString, Trim(dt_restrictedValueIceCat(iTemp).Item("RestrictedValue").ToString), iIndice)
+            TreeView8.Nodes.Add(dt_restrictedValueIceCat.Rows(iTemp).Item("Id").ToString, Trim(dt_restrictedValueIceCat.Rows(iTemp).Item("RestrictedValue").ToString), iIndice)
 
         Next
 

@@ -3,13 +3,13 @@ Partial Public Class Form_Eurowin_Amazon
 
     Private Sub Button3_Click(sender As Object, e As EventArgs)
         Me.Close()
-        Form_Inicio.Close()
+        Form_inicio2.Close()
 
         End
 
     End Sub
     Private Sub Button2_Click(sender As Object, e As EventArgs)
-        Form_Inicio.Show()
+        Form_inicio2.Show()
         Me.Close()
 
     End Sub
@@ -103,7 +103,7 @@ Partial Public Class Form_Eurowin_Amazon
         ' The flag is set before the start form is shown again.
         ErpToAmazon.paraAccioEnCurs = True
 
-        Form_Inicio.Show()
+        Form_inicio2.Show()
 
     End Sub
 
@@ -254,7 +254,7 @@ Partial Public Class Form_Eurowin_Amazon
                 Try
                     While reader.Read
                         ' Every warehouse from the ERP reader is added checked by default.
-                        CheckedListBox1.Items.Add(Form_Inicio.SyncFrom.SelectedText & "  " & reader("codigo") & "- SI", True)
+                        CheckedListBox1.Items.Add(Form_inicio2.SyncFrom.SelectedText & "  " & reader("codigo") & "- SI", True)
                     End While
 
                 Catch ex As Exception
@@ -302,9 +302,9 @@ Partial Public Class Form_Eurowin_Amazon
             ListBox2.Items.Clear()
 
             If My.Settings.Amazon_Activo_ERP = "Activo" Then
-                ListBox2.Items.Add(Form_Inicio.SyncFrom.Text & " - SI")
+                ListBox2.Items.Add(Form_inicio2.SyncFrom.Text & " - SI")
             Else
-                ListBox2.Items.Add(Form_Inicio.SyncFrom.Text & " - NO")
+                ListBox2.Items.Add(Form_inicio2.SyncFrom.Text & " - NO")
             End If
 
             If My.Settings.Amazon_Activo_Infortisa = "Activo" Then

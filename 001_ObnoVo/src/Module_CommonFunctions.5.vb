@@ -258,11 +258,11 @@ Partial Public Module Module_CommonFunctions
         Try
             ' Fields are read from the row at index GrupoActual. If reading fails, the failure is
             ' logged and the connection is still tried with the values already held.
-            PwdSQL = TablaGrupos(GrupoActual)("S50_pwdSQL").Trim
-            UsuarioSQL = TablaGrupos(GrupoActual)("S50_userSQL").Trim
-            Comunes = TablaGrupos(GrupoActual)("S50_catalog").Trim
-            Instancia = TablaGrupos(GrupoActual)("S50_ServerSQL").Trim
-            Dim TipoAutenticacion As Boolean = IIf(TablaGrupos(GrupoActual)("S50_userwindows") = "True", True, False)
+            PwdSQL = TablaGrupos.Rows(GrupoActual)("S50_pwdSQL").Trim
+            UsuarioSQL = TablaGrupos.Rows(GrupoActual)("S50_userSQL").Trim
+            Comunes = TablaGrupos.Rows(GrupoActual)("S50_catalog").Trim
+            Instancia = TablaGrupos.Rows(GrupoActual)("S50_ServerSQL").Trim
+            Dim TipoAutenticacion As Boolean = IIf(TablaGrupos.Rows(GrupoActual)("S50_userwindows") = "True", True, False)
             ' And binds tighter than Or. The unchanged Conexion is returned when all SQL-login
             ' fields are empty, or when Windows authentication is set and both server and catalog
             ' are empty. TipoAutenticacion is used only here, because the connection string below
@@ -289,9 +289,9 @@ Partial Public Module Module_CommonFunctions
         Try
             ' "s50" takes credentials from TablaGrupos, and "eurowin" detects them from
             ' config.ini. Any other value, or an exception, falls through to connect2ERP_database.
-            If TablaGrupos(GrupoActual)("syncFrom").ToLower = "s50" Then
+            If TablaGrupos.Rows(GrupoActual)("syncFrom").ToLower = "s50" Then
                 Return connect2ERP_database()
-            ElseIf TablaGrupos(GrupoActual)("syncFrom").ToLower = "eurowin" Then
+            ElseIf TablaGrupos.Rows(GrupoActual)("syncFrom").ToLower = "eurowin" Then
                 Return getEurowinPwd2()
             End If
         Catch ex As Exception
@@ -346,14 +346,14 @@ Partial Public Module Module_CommonFunctions
                         Instancia = Trim(dr("ip"))
                         UsuarioSQL = Trim(dr("user"))
                         ' A password typed on Form_Inicio overrides the automatic choice.
-                        If Form_Inicio.TextBox3.Text.Trim = "" Then
+                        If Form_inicio2.TextBox3.Text.Trim = "" Then
                             If Left(dr("password"), 3) = "wUY" Then
                                 PwdSQL = "SQL_PASSWORD_PLACEHOLDER_1"
                             Else
                                 PwdSQL = "SQL_PASSWORD_PLACEHOLDER_2"
                             End If
                         Else
-                            PwdSQL = Form_Inicio.TextBox3.Text.Trim
+                            PwdSQL = Form_inicio2.TextBox3.Text.Trim
                         End If
                     End If 'If dr.read
                     dr.Close()
@@ -390,8 +390,8 @@ Partial Public Module Module_CommonFunctions
             ' throws to the outer catch and ends the loop. The counter is the module-level X.
             For X = 0 To Math.Max(miComboBox.Items.Count - 1, 9)
                 textoComboBox = "Tienda " & X & ": "
-                If Not TablaGrupos(GrupoActual)("NombreTienda" & X) = "" Then
-                    textoComboBox = textoComboBox & Replace(LCase(Trim(TablaGrupos(GrupoActual)("NombreTienda" & X).ToString)), "http://", "")
+                If Not TablaGrupos.Rows(GrupoActual)("NombreTienda" & X) = "" Then
+                    textoComboBox = textoComboBox & Replace(LCase(Trim(TablaGrupos.Rows(GrupoActual)("NombreTienda" & X).ToString)), "http://", "")
                 Else
                     textoComboBox = textoComboBox & "no configurada"
                 End If

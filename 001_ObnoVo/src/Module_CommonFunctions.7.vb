@@ -192,13 +192,13 @@ Partial Public Module Module_CommonFunctions
                         End If
 
                         If modoConsola = False Then
-                            Form1.SyncStatusLabel.Text = "Precios de producto(" & i & " de " & tablaArticulos.Rows.Count & ") : Quedan " & totalSecondsProcess.ToString("F1") & " min (" & angle.ToString("F1") & "art/s) :: " & tablaArticulos(i)("codigo") & " "
+                            Form1.SyncStatusLabel.Text = "Precios de producto(" & i & " de " & tablaArticulos.Rows.Count & ") : Quedan " & totalSecondsProcess.ToString("F1") & " min (" & angle.ToString("F1") & "art/s) :: " & tablaArticulos.Rows(i)("codigo") & " "
                         End If
                         ' Kept outside the inner Try so the product-level Catch can log which
                         ' product failed.
-                        idArticulo = tablaArticulos(i)("IdArticulo")
+                        idArticulo = tablaArticulos.Rows(i)("IdArticulo")
 
-                        DisplayAndLog_listbox3("Tarifas del producto:[" & idArticulo & "] " & tablaArticulos(i)("codigo"))
+                        DisplayAndLog_listbox3("Tarifas del producto:[" & idArticulo & "] " & tablaArticulos.Rows(i)("codigo"))
                         Application.DoEvents()
                     Catch ex As Exception
                         myLog("Error A - " & i & " - " & ex.ToString, True, True)
@@ -283,17 +283,17 @@ Partial Public Module Module_CommonFunctions
                         ActualizarPrecioPrincipal = False
                         ' Web and ERP values are compared numerically after implicit conversion.
                         ' Either difference triggers one update that writes both Pvp and pvpr.
-                        If Not tablaArticulos(i)("price").ToString = Pvp Then
+                        If Not tablaArticulos.Rows(i)("price").ToString = Pvp Then
                             ActualizarPrecioPrincipal = True
-                            DisplayAndLog_listbox3(String.Format("->Modificado precio principal del producto {0} ", idArticulo) & tablaArticulos(i)("codigo"))
+                            DisplayAndLog_listbox3(String.Format("->Modificado precio principal del producto {0} ", idArticulo) & tablaArticulos.Rows(i)("codigo"))
                         End If
                         'Comparamos si el pvpr de Euro coincide con el rrp del eshop y si es diferente se cambia
-                        If Not tablaArticulos(i)("pvpr").ToString = pvpr Then
+                        If Not tablaArticulos.Rows(i)("pvpr").ToString = pvpr Then
                             ActualizarPrecioPrincipal = True
-                            DisplayAndLog_listbox3(String.Format("->Modificado precio recomendado del producto {0} ", idArticulo) & tablaArticulos(i)("codigo"))
+                            DisplayAndLog_listbox3(String.Format("->Modificado precio recomendado del producto {0} ", idArticulo) & tablaArticulos.Rows(i)("codigo"))
                         End If
                         If ActualizarPrecioPrincipal = False Then
-                            DisplayAndLog_listbox3(String.Format(" No se detectan modificaciones en el pvp p pvpr del producto {0} ", idArticulo) & tablaArticulos(i)("codigo"))
+                            DisplayAndLog_listbox3(String.Format(" No se detectan modificaciones en el pvp p pvpr del producto {0} ", idArticulo) & tablaArticulos.Rows(i)("codigo"))
                         Else
                             myeShop.updateProductPrice(idArticulo, Pvp, pvpr)
                         End If
@@ -386,14 +386,14 @@ Partial Public Module Module_CommonFunctions
                                 ' only uses HasRows, and is read in the loop after it.
                                 myReader = myERP.getERP_tieneDescuentos(tablaArticulos.Rows(i)("codigo"), TablaTarifasERP.Rows(TarifaWebId)("codigo").ToString)
 
-                                If myReader.HasRows Then myLog("Descuentos encontrados para " & tablaArticulos(i)("codigo"), True, True)
+                                If myReader.HasRows Then myLog("Descuentos encontrados para " & tablaArticulos.Rows(i)("codigo"), True, True)
 
                                 'si el pvpr es mayor que la tarifa simulamos la oferta entre pvpr y la tarifa
                                 If pvpr > Precio Then
                                     If RecuperarValoresConfiguracion("NoSimularOferta", False).ToString = "True" Then
                                         myLog("Detectado PVPR > PVP_Tarifa para " & idArticulo & " pero no se inserta por estar NoSimularOferta activado", True, True)
                                     Else
-                                        DisplayAndLog_listbox3(Now & " Tarifa PVPR del producto " & tablaArticulos(i)("codigo") & ": PvpR= " & pvpr & " ,Pvp tarifa=" & PvpOferta_tarifa)
+                                        DisplayAndLog_listbox3(Now & " Tarifa PVPR del producto " & tablaArticulos.Rows(i)("codigo") & ": PvpR= " & pvpr & " ,Pvp tarifa=" & PvpOferta_tarifa)
                                         'calculamos el descuento
                                         Try
                                             Descuento = (pvpr - Precio) / pvpr
@@ -642,8 +642,8 @@ Partial Public Module Module_CommonFunctions
                 ' Variants that no pass flagged and that still carry an impact are reset to 0, so
                 ' they sell at the product price. This needs getSubirPrecioTallasColores2 to
                 ' return an existe column starting at 0.
-                If tablaPrecioAtributos(x)("existe") = 0 And tablaPrecioAtributos(x)("price") <> 0 Then
-                    myeShop.updateProductAtribute(tablaPrecioAtributos(x)("id_product_attribute").ToString, 0)
+                If tablaPrecioAtributos.Rows(x)("existe") = 0 And tablaPrecioAtributos.Rows(x)("price") <> 0 Then
+                    myeShop.updateProductAtribute(tablaPrecioAtributos.Rows(x)("id_product_attribute").ToString, 0)
                 End If
             Next
 
@@ -695,7 +695,7 @@ Partial Public Module Module_CommonFunctions
                     Form1.SyncProgressBar.Value = x
                 End If
                 If modoConsola = False Then
-                    Form1.SyncStatusLabel.Text = "Comprobando precio especifico: " & tablaSpecificPrices(x)("id_specific_price").ToString
+                    Form1.SyncStatusLabel.Text = "Comprobando precio especifico: " & tablaSpecificPrices.Rows(x)("id_specific_price").ToString
                 End If
 
                 'Description: Si el precio no se ha marcado como actualizado (valor 1) en la primera pasada se borra
@@ -705,10 +705,10 @@ Partial Public Module Module_CommonFunctions
                         'Description: Borramos los precios de oferta que no tenga actualización en la primera pasada, es decir, aquellos que ya no esten vigentes en EURO
                         If tablaSpecificPrices.Rows(x)("id_product_attribute") = 0 Then 'solo borramos los precios específicos que al ser 0 (creados en la sincro) no están vigentes
 
-                            myeShop.deleteProductSpecificPrice(tablaSpecificPrices(x)("id_specific_price").ToString)
+                            myeShop.deleteProductSpecificPrice(tablaSpecificPrices.Rows(x)("id_specific_price").ToString)
                         End If
                     Else 'si el precio ya no está vigente sea ésta una tarifa o una oferta de la tarifa prestashop se marca para ser borrado
-                        myeShop.deleteProductSpecificPrice(tablaSpecificPrices(x)("id_specific_price").ToString)
+                        myeShop.deleteProductSpecificPrice(tablaSpecificPrices.Rows(x)("id_specific_price").ToString)
                     End If
                 End If
             Next
@@ -887,12 +887,12 @@ Partial Public Module Module_CommonFunctions
 
                 For i = 0 To ProductosTable.Rows.Count - 1
                     If modoConsola = False Then
-                        Form1.SyncStatusLabel.Text = "Listando Producto: " & Trim(ProductosTable(i)("reference").ToString)
+                        Form1.SyncStatusLabel.Text = "Listando Producto: " & Trim(ProductosTable.Rows(i)("reference").ToString)
                     End If
                     If Not Filtroreferences = "" Then
                         Filtroreferences += ","
                     End If
-                    Filtroreferences += "'" & Replace(Trim(ProductosTable(i)("reference").ToString), "'", "'+char(39)+'") & "'"
+                    Filtroreferences += "'" & Replace(Trim(ProductosTable.Rows(i)("reference").ToString), "'", "'+char(39)+'") & "'"
                     Application.DoEvents()
                 Next
 
@@ -1367,16 +1367,16 @@ Partial Public Module Module_CommonFunctions
                             For i = 0 To dtoArticulosWeb.Rows.Count - 1
                                 Try
                                     If modoConsola = False Then
-                                        Form1.SyncStatusLabel.Text = String.Format("Descuentos general de cliente para Producto[{0} de {1}]: ", i, dtoArticulosWeb.Rows.Count) & Trim(dtoArticulosWeb(i)("id_product").ToString)
+                                        Form1.SyncStatusLabel.Text = String.Format("Descuentos general de cliente para Producto[{0} de {1}]: ", i, dtoArticulosWeb.Rows.Count) & Trim(dtoArticulosWeb.Rows(i)("id_product").ToString)
                                     End If
                                     If modoConsola = False Then
                                         Form1.SyncProgressBar.Value = i
                                     End If
 
-                                    myLog(String.Format("Entrando {0} descuentos generales de cliente para Producto: ", cuentaclientegeneral) & Trim(dtoArticulosWeb(i)("id_product").ToString) & "::" & Trim(dtoArticulosWeb(i)("reference").ToString), True, True)
+                                    myLog(String.Format("Entrando {0} descuentos generales de cliente para Producto: ", cuentaclientegeneral) & Trim(dtoArticulosWeb.Rows(i)("id_product").ToString) & "::" & Trim(dtoArticulosWeb.Rows(i)("reference").ToString), True, True)
                                     For Each rowcliente As DataRow In dtoClienteGeneral.Rows
                                         If modoConsola = False Then
-                                            Form1.SyncStatusLabel.Text = String.Format("Entrando descuentos generales de cliente para Producto [{0} de {1}]: ", i, dtoArticulosWeb.Rows.Count) & Trim(dtoArticulosWeb(i)("reference").ToString) & "::" & rowcliente("id_cliente")
+                                            Form1.SyncStatusLabel.Text = String.Format("Entrando descuentos generales de cliente para Producto [{0} de {1}]: ", i, dtoArticulosWeb.Rows.Count) & Trim(dtoArticulosWeb.Rows(i)("reference").ToString) & "::" & rowcliente("id_cliente")
                                         End If
                                         If PararProcesoPrecios = True Then
                                             Exit Sub
@@ -1385,7 +1385,7 @@ Partial Public Module Module_CommonFunctions
                                         ' One percentage price per product and client at product
                                         ' level over a fixed long window, so each run makes
                                         ' clients × products insert calls.
-                                        myeShop.insertarProductSpecificPrice(0, 0, 0, Trim(dtoArticulosWeb(i)("id_product").ToString), 0, 0, 0, 0, "01/01/2021", "01/01/2099", rowcliente("dto"), "percentage", rowcliente("id_cliente"), 0)
+                                        myeShop.insertarProductSpecificPrice(0, 0, 0, Trim(dtoArticulosWeb.Rows(i)("id_product").ToString), 0, 0, 0, 0, "01/01/2021", "01/01/2099", rowcliente("dto"), "percentage", rowcliente("id_cliente"), 0)
                                     Next
                                 Catch ex As Exception
                                     myLog("Error descuentos cliente general." & ex.ToString, True, True)
@@ -1481,22 +1481,22 @@ Partial Public Module Module_CommonFunctions
                                     If modoConsola = False Then
                                         Form1.SyncProgressBar.Value = i
                                     End If
-                                    Dim rowbusquedaArticulo() As DataRow = dtoArticulosWeb.Select(String.Format("reference = '{0}'", Trim(dtoClienteLineaFinal(i)("articulo"))))
+                                    Dim rowbusquedaArticulo() As DataRow = dtoArticulosWeb.Select(String.Format("reference = '{0}'", Trim(dtoClienteLineaFinal.Rows(i)("articulo"))))
                                     If rowbusquedaArticulo.Length > 0 Then
                                         Dim rowbusquedaLinDes As DataRow = rowbusquedaArticulo(0)
-                                        idClientePs = dtoClienteLineaFinal(i)("id_cliente")
+                                        idClientePs = dtoClienteLineaFinal.Rows(i)("id_cliente")
 
                                         If Not idClientePs = "" Then
                                             myLog(String.Format("Entrando descuentos lin_desc cliente {0} para Producto: ", idClientePs) & Trim(rowbusquedaLinDes("id_product").ToString) & "::" & Trim(rowbusquedaLinDes("reference").ToString), True, True)
                                             If modoConsola = False Then
                                                 Form1.SyncStatusLabel.Text = String.Format("Entrando descuentos lin_desc [{0} de {1}]. Cliente {2} para Producto: ", i, cuentaclientegeneral, idClientePs) & Trim(rowbusquedaLinDes("id_product").ToString) & "::" & Trim(rowbusquedaLinDes("reference").ToString)
                                             End If
-                                            myeShop.insertarProductSpecificPrice(0, dtoClienteLineaFinal(i)("pvp"), 0, Trim(rowbusquedaLinDes("id_product").ToString), 0, 0, 0, dtoClienteLineaFinal(i)("uni_ini"), dtoClienteLineaFinal(i)("fecha_in"), dtoClienteLineaFinal(i)("fecha_fin"), dtoClienteLineaFinal(i)("dto"), "percentage", idClientePs, 0)
+                                            myeShop.insertarProductSpecificPrice(0, dtoClienteLineaFinal.Rows(i)("pvp"), 0, Trim(rowbusquedaLinDes("id_product").ToString), 0, 0, 0, dtoClienteLineaFinal.Rows(i)("uni_ini"), dtoClienteLineaFinal.Rows(i)("fecha_in"), dtoClienteLineaFinal.Rows(i)("fecha_fin"), dtoClienteLineaFinal.Rows(i)("dto"), "percentage", idClientePs, 0)
                                         Else
                                             myLog(String.Format("Cliente {0} no encontrado en eShop. se ignorara esta linea de descuento", idClientePs), True, True)
                                         End If
                                     Else
-                                        myLog(String.Format("Articulo {0} no encontrado en eShop. se ignorara esta linea de descuento", Trim(dtoClienteLineaFinal(i)("articulo"))), True, True)
+                                        myLog(String.Format("Articulo {0} no encontrado en eShop. se ignorara esta linea de descuento", Trim(dtoClienteLineaFinal.Rows(i)("articulo"))), True, True)
                                     End If
 
                                 Catch ex As Exception

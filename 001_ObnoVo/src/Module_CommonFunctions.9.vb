@@ -126,7 +126,7 @@ Partial Public Module Module_CommonFunctions
                             ' The ERP object is only created when its path or server and catalogue
                             ' are configured. Otherwise myERP stays Nothing and the check below
                             ' ends the process.
-                            If Not TablaGrupos(GrupoActual)("Rutaterminal") = "" Then
+                            If Not TablaGrupos.Rows(GrupoActual)("Rutaterminal") = "" Then
                                 getEurowinPwd()
                                 ' necesario para obtener configurar
                                 myERP = New Connect_Eurowin(Instancia, Comunes, UsuarioSQL, PwdSQL, False)
@@ -135,14 +135,14 @@ Partial Public Module Module_CommonFunctions
 
                         Case "s50"
 
-                            If Not TablaGrupos(GrupoActual)("S50_ServerSQL") = "" And Not TablaGrupos(GrupoActual)("S50_catalog") = "" Then ' sino hay configurado un Servidor y BbDD no hay ERP
-                                myERP = New Connect_s50(TablaGrupos(GrupoActual)("S50_ServerSQL"), TablaGrupos(GrupoActual)("S50_catalog"), TablaGrupos(GrupoActual)("S50_userSQL"), TablaGrupos(GrupoActual)("S50_pwdSQL"), IIf(TablaGrupos(GrupoActual)("S50_userwindows") = "True", True, False))
+                            If Not TablaGrupos.Rows(GrupoActual)("S50_ServerSQL") = "" And Not TablaGrupos.Rows(GrupoActual)("S50_catalog") = "" Then ' sino hay configurado un Servidor y BbDD no hay ERP
+                                myERP = New Connect_s50(TablaGrupos.Rows(GrupoActual)("S50_ServerSQL"), TablaGrupos.Rows(GrupoActual)("S50_catalog"), TablaGrupos.Rows(GrupoActual)("S50_userSQL"), TablaGrupos.Rows(GrupoActual)("S50_pwdSQL"), IIf(TablaGrupos.Rows(GrupoActual)("S50_userwindows") = "True", True, False))
                                 myEU.RecuperarTiendas()
                             End If
                         Case "obnovo_middledb"
 
-                            If Not TablaGrupos(GrupoActual)("S50_ServerSQL") = "" And Not TablaGrupos(GrupoActual)("S50_catalog") = "" Then ' sino hay configurado un Servidor y BbDD no hay ERP
-                                myERP = New connect_Obnovo_middleDB(TablaGrupos(GrupoActual)("S50_ServerSQL"), TablaGrupos(GrupoActual)("S50_catalog"), TablaGrupos(GrupoActual)("S50_userSQL"), TablaGrupos(GrupoActual)("S50_pwdSQL"), IIf(TablaGrupos(GrupoActual)("S50_userwindows") = "True", True, False))
+                            If Not TablaGrupos.Rows(GrupoActual)("S50_ServerSQL") = "" And Not TablaGrupos.Rows(GrupoActual)("S50_catalog") = "" Then ' sino hay configurado un Servidor y BbDD no hay ERP
+                                myERP = New connect_Obnovo_middleDB(TablaGrupos.Rows(GrupoActual)("S50_ServerSQL"), TablaGrupos.Rows(GrupoActual)("S50_catalog"), TablaGrupos.Rows(GrupoActual)("S50_userSQL"), TablaGrupos.Rows(GrupoActual)("S50_pwdSQL"), IIf(TablaGrupos.Rows(GrupoActual)("S50_userwindows") = "True", True, False))
                                 myEU.RecuperarTiendas()
                             End If
                     End Select
@@ -186,7 +186,7 @@ Partial Public Module Module_CommonFunctions
                                 ' timerSlow can refer to it once enabled.
                                 theAmazonFeedID = ErpToAmazon.PujaFitxerCapAmazon("")
                                 myLog("habilito timer per theAmazonFeedID:" & theAmazonFeedID, True, True)
-                                Form_Inicio.timerSlow.Enabled = True
+                                Form_inicio2.timerSlow.Enabled = True
                                 myLog("Fi tasques automatiques", True, True)
 
                             Case "todo"
@@ -242,7 +242,7 @@ Partial Public Module Module_CommonFunctions
             ' syncFrom builds nothing but still runs the query below.
             Select Case LCase(TablaGrupos.Rows(GrupoActual)("syncFrom"))
                 Case "eurowin"
-                    If Not TablaGrupos(GrupoActual)("Rutaterminal") = "" Then
+                    If Not TablaGrupos.Rows(GrupoActual)("Rutaterminal") = "" Then
                         getEurowinPwd()
                         ' necesario para obtener configurar
                         myERP = New Connect_Eurowin(Instancia, Comunes, UsuarioSQL, PwdSQL, False)
@@ -251,14 +251,14 @@ Partial Public Module Module_CommonFunctions
 
                 Case "s50"
 
-                    If Not TablaGrupos(GrupoActual)("S50_ServerSQL") = "" And Not TablaGrupos(GrupoActual)("S50_catalog") = "" Then ' sino hay configurado un Servidor y BbDD no hay ERP
-                        myERP = New Connect_s50(TablaGrupos(GrupoActual)("S50_ServerSQL"), TablaGrupos(GrupoActual)("S50_catalog"), TablaGrupos(GrupoActual)("S50_userSQL"), TablaGrupos(GrupoActual)("S50_pwdSQL"), IIf(TablaGrupos(GrupoActual)("S50_userwindows") = "True", True, False))
+                    If Not TablaGrupos.Rows(GrupoActual)("S50_ServerSQL") = "" And Not TablaGrupos.Rows(GrupoActual)("S50_catalog") = "" Then ' sino hay configurado un Servidor y BbDD no hay ERP
+                        myERP = New Connect_s50(TablaGrupos.Rows(GrupoActual)("S50_ServerSQL"), TablaGrupos.Rows(GrupoActual)("S50_catalog"), TablaGrupos.Rows(GrupoActual)("S50_userSQL"), TablaGrupos.Rows(GrupoActual)("S50_pwdSQL"), IIf(TablaGrupos.Rows(GrupoActual)("S50_userwindows") = "True", True, False))
                         RecuperarTodosValoresConfiguracionEurowin(False)
                     End If
                 Case "obnovo_middledb"
 
-                    If Not TablaGrupos(GrupoActual)("S50_ServerSQL") = "" And Not TablaGrupos(GrupoActual)("S50_catalog") = "" Then ' sino hay configurado un Servidor y BbDD no hay ERP
-                        myERP = New connect_Obnovo_middleDB(TablaGrupos(GrupoActual)("S50_ServerSQL"), TablaGrupos(GrupoActual)("S50_catalog"), TablaGrupos(GrupoActual)("S50_userSQL"), TablaGrupos(GrupoActual)("S50_pwdSQL"), IIf(TablaGrupos(GrupoActual)("S50_userwindows") = "True", True, False))
+                    If Not TablaGrupos.Rows(GrupoActual)("S50_ServerSQL") = "" And Not TablaGrupos.Rows(GrupoActual)("S50_catalog") = "" Then ' sino hay configurado un Servidor y BbDD no hay ERP
+                        myERP = New connect_Obnovo_middleDB(TablaGrupos.Rows(GrupoActual)("S50_ServerSQL"), TablaGrupos.Rows(GrupoActual)("S50_catalog"), TablaGrupos.Rows(GrupoActual)("S50_userSQL"), TablaGrupos.Rows(GrupoActual)("S50_pwdSQL"), IIf(TablaGrupos.Rows(GrupoActual)("S50_userwindows") = "True", True, False))
                         RecuperarTodosValoresConfiguracionEurowin(False)
                     End If
             End Select

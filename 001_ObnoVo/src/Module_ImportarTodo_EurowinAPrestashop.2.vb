@@ -307,7 +307,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                 End If
 
                 For X = 0 To TablaImagenesColores.Rows.Count - 1
-                    If TablaImagenesColores(X)("Date_Upd") <> FechaActualizacion Then
+                    If TablaImagenesColores.Rows(X)("Date_Upd") <> FechaActualizacion Then
                         DisplayAndLog_label4("Borrando imagen de color: " & Trim(TablaImagenesColores.Rows(X)("NombreImagen")), False)
                         Try
                             If Trim(TablaImagenesColores.Rows(X)("NombreImagen")) <> "index.php" And _

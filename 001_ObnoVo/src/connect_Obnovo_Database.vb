@@ -137,7 +137,7 @@ Public Class connect_Obnovo_Database
             cmdR.CommandText = "select [configuracion],[valor],[numtienda] from [" & Comunes & "].dbo.EWPrestaShop where [configuracion] = 'UrlInicialWeb'  "
             Rs = cmdR.ExecuteReader
             Do While Rs.Read
-                TablaGrupos(GrupoActual)("NombreTienda" & Trim(Rs("numtienda"))) = Trim(Rs("valor"))
+                TablaGrupos.Rows(GrupoActual)("NombreTienda" & Trim(Rs("numtienda"))) = Trim(Rs("valor"))
             Loop
             Rs.Close()
             Rs = Nothing
@@ -902,8 +902,8 @@ Public Class connect_Obnovo_Database
                         End If
                     Next
                     For X As Integer = 0 To DtCamposFiltrar.Rows.Count - 1
-                        operador = DtCamposFiltrar(X)("OpcionCampoFiltrado").ToString.Trim
-                        campo = DtCamposFiltrar(X)("CampoFiltrado").ToString.Trim
+                        operador = DtCamposFiltrar.Rows(X)("OpcionCampoFiltrado").ToString.Trim
+                        campo = DtCamposFiltrar.Rows(X)("CampoFiltrado").ToString.Trim
                         Dim cmp As String
                         If campo = "Nombre" Or campo = "Observacio" Then
                             cmp = ""
@@ -912,14 +912,14 @@ Public Class connect_Obnovo_Database
                         Else
                             cmp = "valor"
                         End If
-                        Dim WhereComodin As String() = Split(DtCamposFiltrar(X)("ValoresIgual").ToString, "·|#|·")
-                        Dim WhereComodinNoIgual As String() = Split(DtCamposFiltrar(X)("ValoresDiferente").ToString, "·|#|·")
-                        Dim WhereComodinContiene As String() = Split(DtCamposFiltrar(X)("ValoresContenga").ToString, "·|#|·")
-                        Dim WhereComodinNoContiene As String() = Split(DtCamposFiltrar(X)("ValoresNoContenga").ToString, "·|#|·")
-                        Dim WhereComodinMayor As String() = Split(DtCamposFiltrar(X)("ValoresMayor").ToString, "·|#|·")
-                        Dim WhereComodinMenor As String() = Split(DtCamposFiltrar(X)("ValoresMenor").ToString, "·|#|·")
-                        Dim WhereComodinMayorIgual As String() = Split(DtCamposFiltrar(X)("ValoresMayorIgual").ToString, "·|#|·")
-                        Dim WhereComodinMenorIgual As String() = Split(DtCamposFiltrar(X)("ValoresMenorIgual").ToString, "·|#|·")
+                        Dim WhereComodin As String() = Split(DtCamposFiltrar.Rows(X)("ValoresIgual").ToString, "·|#|·")
+                        Dim WhereComodinNoIgual As String() = Split(DtCamposFiltrar.Rows(X)("ValoresDiferente").ToString, "·|#|·")
+                        Dim WhereComodinContiene As String() = Split(DtCamposFiltrar.Rows(X)("ValoresContenga").ToString, "·|#|·")
+                        Dim WhereComodinNoContiene As String() = Split(DtCamposFiltrar.Rows(X)("ValoresNoContenga").ToString, "·|#|·")
+                        Dim WhereComodinMayor As String() = Split(DtCamposFiltrar.Rows(X)("ValoresMayor").ToString, "·|#|·")
+                        Dim WhereComodinMenor As String() = Split(DtCamposFiltrar.Rows(X)("ValoresMenor").ToString, "·|#|·")
+                        Dim WhereComodinMayorIgual As String() = Split(DtCamposFiltrar.Rows(X)("ValoresMayorIgual").ToString, "·|#|·")
+                        Dim WhereComodinMenorIgual As String() = Split(DtCamposFiltrar.Rows(X)("ValoresMenorIgual").ToString, "·|#|·")
                         Dim W1 As String = ""
                         Dim W2 As String = ""
                         Dim W3 As String = ""
