@@ -172,9 +172,9 @@ Public Class Form_Main
     End Sub
 
     ''' <summary>
-    ''' Every cell change rewrites the whole row. The row is found by translationCode and
-    ''' IdiomaTranslate, not by the edited row's own codigo. Cells filled by the translate menus
-    ''' also pass through here and are saved the same way.
+    ''' Every cell change rewrites the whole row. The row is found by the edited row's own codigo
+    ''' and IdiomaTranslate. Cells filled by the translate menus also pass through here and are
+    ''' saved the same way.
     ''' </summary>
     Private Sub DataGridView2_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView2.CellValueChanged
 
@@ -186,15 +186,15 @@ Public Class Form_Main
             Case "Articulos"
                 ' Cell names must match the columns selected in refreshTranslationGrid for the
                 ' same table.
-                myEU.updateTable($"UPDATE {multi}.dbo.articulo set [codigo] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("codigo").Value.ToString)}',[traduc] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("traduc").Value.ToString)}',[amplia] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("amplia").Value.ToString)}',[observa] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("observa").Value.ToString)}',[vista] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("vista").Value.ToString)}',[ampliahtml] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("ampliahtml").Value.ToString)}',[observahtml] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("observahtml").Value.ToString)}',[metatitulo] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("metatitulo").Value.ToString)}',[metadescription] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("metadescription").Value.ToString)}',[metakeywords] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("metakeywords").Value.ToString)}' where codigo = '{sqlText(translationCode)}' and idioma ='{sqlText(IdiomaTranslate)}'")
+                myEU.updateTable($"UPDATE {multi}.dbo.articulo set [codigo] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("codigo").Value.ToString)}',[traduc] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("traduc").Value.ToString)}',[amplia] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("amplia").Value.ToString)}',[observa] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("observa").Value.ToString)}',[vista] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("vista").Value.ToString)}',[ampliahtml] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("ampliahtml").Value.ToString)}',[observahtml] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("observahtml").Value.ToString)}',[metatitulo] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("metatitulo").Value.ToString)}',[metadescription] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("metadescription").Value.ToString)}',[metakeywords] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("metakeywords").Value.ToString)}' where codigo = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("codigo").Value)}' and idioma ='{sqlText(IdiomaTranslate)}'")
             Case "Familias"
-                myEU.updateTable($"UPDATE {multi}.dbo.familias set [codigo] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("codigo").Value.ToString)}',[traduc] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("traduc").Value.ToString)}',[amplia] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("amplia").Value.ToString)}',[observa] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("observa").Value.ToString)}',[vista] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("vista").Value.ToString)}' where idioma = '{sqlText(IdiomaTranslate)}' and codigo = '{sqlText(translationCode)}'")
+                myEU.updateTable($"UPDATE {multi}.dbo.familias set [codigo] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("codigo").Value.ToString)}',[traduc] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("traduc").Value.ToString)}',[amplia] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("amplia").Value.ToString)}',[observa] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("observa").Value.ToString)}',[vista] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("vista").Value.ToString)}' where idioma = '{sqlText(IdiomaTranslate)}' and codigo = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("codigo").Value)}'")
             Case "Marcas"
-                myEU.updateTable($"UPDATE {multi}.dbo.marcas set [codigo] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("codigo").Value.ToString)}',[traduc] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("traduc").Value.ToString)}',[amplia] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("amplia").Value.ToString)}',[observa] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("observa").Value.ToString)}',[vista] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("vista").Value.ToString)}' where idioma = '{sqlText(IdiomaTranslate)}' and codigo = '{sqlText(translationCode)}'")
+                myEU.updateTable($"UPDATE {multi}.dbo.marcas set [codigo] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("codigo").Value.ToString)}',[traduc] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("traduc").Value.ToString)}',[amplia] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("amplia").Value.ToString)}',[observa] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("observa").Value.ToString)}',[vista] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("vista").Value.ToString)}' where idioma = '{sqlText(IdiomaTranslate)}' and codigo = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("codigo").Value)}'")
             ' Edits under Atributos are not written.
             Case "Atributos"
             Case Else
-                myEU.updateTable($"UPDATE {multi}.dbo.articulo set [codigo] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("codigo").Value.ToString)}',[traduc] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("traduc").Value.ToString)}',[amplia] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("amplia").Value.ToString)}',[observa] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("observa").Value.ToString)}',[vista] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("vista").Value.ToString)}',[ampliahtml] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("ampliahtml").Value.ToString)}',[observahtml] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("observahtml").Value.ToString)}',[metatitulo] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("metatitulo").Value.ToString)}',[metadescription] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("metadescription").Value.ToString)}',[metakeywords] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("metakeywords").Value.ToString)}' where codigo = '{sqlText(translationCode)}' and idioma ='{sqlText(IdiomaTranslate)}'")
+                myEU.updateTable($"UPDATE {multi}.dbo.articulo set [codigo] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("codigo").Value.ToString)}',[traduc] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("traduc").Value.ToString)}',[amplia] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("amplia").Value.ToString)}',[observa] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("observa").Value.ToString)}',[vista] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("vista").Value.ToString)}',[ampliahtml] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("ampliahtml").Value.ToString)}',[observahtml] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("observahtml").Value.ToString)}',[metatitulo] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("metatitulo").Value.ToString)}',[metadescription] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("metadescription").Value.ToString)}',[metakeywords] = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("metakeywords").Value.ToString)}' where codigo = '{sqlText(DataGridView2.Rows(e.RowIndex).Cells("codigo").Value)}' and idioma ='{sqlText(IdiomaTranslate)}'")
         End Select
 
     End Sub
@@ -280,6 +280,7 @@ Public Class Form_Main
 
         Try
             For Each row As DataGridViewRow In DataGridView1.Rows
+                encontrado = False
                 For Each row2 As DataGridViewRow In DataGridView2.Rows
                     If Not row2.Cells(0).Value = Nothing Then
                         If Not row.Cells(0).Value = Nothing Then
@@ -339,16 +340,14 @@ Public Class Form_Main
                         Exit For
                     End If
                 End If
-
-                If Not encontrado Then
-                    'Insertando el primer idioma.
-                    translatedText = AutoTranslate(DataGridView1.Rows(selectedRowIndex).Cells(1).Value, value)
-                    insertNotFoundData(value, translationCode, translatedText)
-                    encontrado = False
-                    MsgBox("Insertada fila: " & row.Cells(0).Value.ToString)
-                    Exit For
-                End If
             Next
+
+            If Not encontrado Then
+                'Insertando el primer idioma.
+                translatedText = AutoTranslate(DataGridView1.Rows(selectedRowIndex).Cells(1).Value, value)
+                insertNotFoundData(value, translationCode, translatedText)
+                MsgBox("Insertada fila: " & translationCode)
+            End If
 
             refreshTranslationGrid()
         Catch ex As Exception

@@ -92,6 +92,13 @@ Public Class languageConfig
                 newEmpresa = txtBoxEmpresaEdit.Text
             End If
 
+            Using cmd As New SqlClient.SqlCommand("update [" & common.gestion & "].[dbo].[idioma] set nombre = @nombre, empresa = @empresa where codigo = @codigo", common.myEU.getConexioLliure())
+                cmd.Parameters.AddWithValue("@nombre", newName)
+                cmd.Parameters.AddWithValue("@empresa", newEmpresa)
+                cmd.Parameters.AddWithValue("@codigo", ComboBox1.SelectedValue.ToString())
+                cmd.ExecuteNonQuery()
+            End Using
+
         Catch ex As Exception
             common.myLog("Error executing save language configuration: " & ex.ToString(), True, True)
         End Try
