@@ -299,8 +299,8 @@ Public Class Form_Main
                 Next
 
                 If Not encontrado Then
-                    translatedText = AutoTranslate(DataGridView1.Rows(selectedRowIndex).Cells(1).Value, value)
-                    insertNotFoundData(value, translationCode, translatedText)
+                    translatedText = AutoTranslate(row.Cells(1).Value, value)
+                    insertNotFoundData(value, row.Cells(0).Value, translatedText)
                     encontrado = False
                     MsgBox("Insertada fila: " & row.Cells(0).Value.ToString)
                     Exit For

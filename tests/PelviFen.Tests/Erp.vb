@@ -1,0 +1,83 @@
+Imports System.Data.SqlClient
+Imports System.Reflection
+Imports System.Windows.Forms
+
+''' <summary>
+''' Helpers of the PelviFen tests: the ERP connection ObnoVo keeps in the registry (pointed at the
+''' SQL Server stand-in), direct SQL to arrange and read rows, and the form's handlers as the UI
+''' joins them.
+''' </summary>
+Friend Module Erp
+    ' conventions.md: the SQL Server stand-in listens here and takes any SQL login.
+    Const Servidor As String = "127.0.0.1,14330"
+    Const Comunes As String = "COMUNES"
+
+    Function AbrirFormMain() As Form_Main
+        Dim clave = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\EW-PrestaShop")
+        Dim grupo As Integer = Val(clave.GetValue("grupoactual", 0))
+        clave.SetValue("S50_ServerSQL" & grupo, Servidor)
+        clave.SetValue("S50_catalog" & grupo, Comunes)
+        clave.SetValue("S50_userSQL" & grupo, "sa")
+        clave.SetValue("S50_pwdSQL" & grupo, "sa")
+        clave.SetValue("S50_userwindows" & grupo, "False")
+        clave.Close()
+        Dim f As New Form_Main
+        f.Show()    ' Form_Main_Load: configuration, languages, tree node 0
+        Application.DoEvents()
+        Return f
+    End Function
+
+    ''' <summary>Calls the handler the designer joins to an event, as the event does.</summary>
+    Sub Llamar(objeto As Object, handler As String, ParamArray args() As Object)
+        objeto.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(objeto, args)
+    End Sub
+
+    ''' <summary>Picks a table in the tree (AfterSelect loads both grids).</summary>
+    Sub Mostrar(f As Form_Main, tabla As String)
+        f.TreeView_Menu.SelectedNode = f.TreeView_Menu.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = tabla)
+    End Sub
+
+    ''' <summary>Clicks the top-grid row of the code (DataGridView1.CellClick).</summary>
+    Sub ClicBase(f As Form_Main, codigo As String)
+        Llamar(f, "DataGridView1_CellClick", f.DataGridView1, New DataGridViewCellEventArgs(1, Fila(f.DataGridView1, codigo).Index))
+    End Sub
+
+    Function Fila(grid As DataGridView, codigo As String) As DataGridViewRow
+        Return grid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) Convert.ToString(r.Cells(0).Value).Trim = codigo)
+    End Function
+
+    ''' <summary>Codes shown in a grid, in grid order (the new-row placeholder left out).</summary>
+    Function Codigos(grid As DataGridView) As List(Of String)
+        Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells(0).Value).Trim).ToList()
+    End Function
+
+    ''' <summary>A query of the test's own on the COMUNES catalog; values go as @p0, @p1...</summary>
+    Function Leer(sql As String, ParamArray valores() As Object) As DataTable
+        Dim tabla As New DataTable
+        Using conexion As New SqlConnection($"data source={Servidor}; initial catalog={Comunes}; uid=sa; pwd=sa")
+            Dim cmd As New SqlCommand(sql, conexion)
+            For i = 0 To valores.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, valores(i))
+            Next
+            Call New SqlDataAdapter(cmd).Fill(tabla)
+        End Using
+        Return tabla
+    End Function
+
+    Function Valor(sql As String, ParamArray valores() As Object) As String
+        Dim tabla = Leer(sql, valores)
+        Return If(tabla.Rows.Count = 0, Nothing, Convert.ToString(tabla.Rows(0)(0)).Trim)
+    End Function
+
+    ''' <summary>Closes the MsgBox the insert path shows, as soon as it is up.</summary>
+    Function CerrarMensajes() As Timer
+        Dim t As New Timer With {.Interval = 200}
+        AddHandler t.Tick, Sub()
+                               For Each modal In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Modal).ToList()
+                                   modal.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Return t
+    End Function
+End Module
