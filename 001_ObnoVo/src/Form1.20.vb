@@ -144,10 +144,10 @@ Partial Public Class Form1
             ' on port 22.
             If RecuperarValoresConfiguracion("SFTP", False).ToString = "True" Then
                 mySFtp = New SFTP(RecuperarValoresConfiguracion("CarpetaFtpECommerce", False).ToString, RecuperarValoresConfiguracion("UsuarioFtpECommerce", False).ToString, RecuperarValoresConfiguracion("PwdFtpECommerce", False).ToString, 22, Protocol.Sftp, "")
-                mySFtp.downloadFiles(rutaImagen, Trim(TextBox92.Text), True)
+                mySFtp.uploadFiles(rutaImagen, Trim(TextBox92.Text))
             Else
                 myFtp = New FTP(RecuperarValoresConfiguracion("CarpetaFtpECommerce", False).ToString, RecuperarValoresConfiguracion("UsuarioFtpECommerce", False).ToString, RecuperarValoresConfiguracion("PwdFtpECommerce", False).ToString, False)
-                myFtp.DownloadFile(rutaImagen, Trim(TextBox92.Text))
+                myFtp.UploadFile(rutaImagen, Trim(TextBox92.Text), True)
             End If
             myLog_msgBox("Subido correctamente")
         Catch ex As Exception

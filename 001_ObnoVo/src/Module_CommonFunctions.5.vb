@@ -207,7 +207,8 @@ Partial Public Module Module_CommonFunctions
                 mySFtp = New SFTP(RecuperarValoresConfiguracion("CarpetaFtpECommerce", 0).ToString(), RecuperarValoresConfiguracion("UsuarioFtpECommerce", 0).ToString(), RecuperarValoresConfiguracion("PwdFtpECommerce", 0).ToString(), 22, Protocol.Sftp, "")
                 ' Both branches upload before the HTTP requests below, because those URLs point at
                 ' the uploaded paths under /cache/smarty.
-                mySFtp.uploadFiles("/cache/smarty/*.php", Application.StartupPath + "\")
+                mySFtp.uploadFiles("/cache/smarty/cacheAnteriorborrar.php", Application.StartupPath + "\cacheAnteriorborrar.txt")
+                mySFtp.uploadFiles("/cache/smarty/cacherenombrar.php", Application.StartupPath + "\cacherenombrar.txt")
             Else
                 myFtp = New FTP(RecuperarValoresConfiguracion("CarpetaFtpECommerce", 0).ToString(), RecuperarValoresConfiguracion("UsuarioFtpECommerce", 0).ToString(), RecuperarValoresConfiguracion("PwdFtpECommerce", 0).ToString(), False)
                 myFtp.UploadFile("/cache/smarty/cacheAnteriorborrar.php", Application.StartupPath + "\cacheAnteriorborrar.txt", True)

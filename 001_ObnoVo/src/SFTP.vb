@@ -59,39 +59,18 @@ Public Class SFTP
     End Function
 
     ''' <summary>
-    ''' Sube uno o varios ficheros. Si el nombre remoto lleva "*" (mascara "/cache/smarty/*.php") o la
-    ''' ruta acaba en "/", se suben los ficheros de la carpeta local (o el fichero local) a esa carpeta,
-    ''' con el nombre que da la mascara. Devuelve False si alguno no se ha subido; el error queda en el log.
+    ''' Sube el fichero local a la ruta remota (las carpetas deben existir); si la ruta acaba en "/", a
+    ''' esa carpeta con el nombre del fichero local (la copia al cloud). Devuelve False si no se ha
+    ''' podido subir; el error queda en el log.
     ''' </summary>
     Public Function uploadFiles(remoto As String, local As String) As Boolean
+        If remoto.EndsWith("/") Then remoto = remoto & Path.GetFileName(local)
+        If protocolo = WinSCP.Protocol.Ftp Then Return ftpPlano.UploadFile(remoto, local, True)
         Try
-            Dim carpetaRemota As String = remoto.Substring(0, remoto.LastIndexOf("/") + 1)
-            Dim mascara As String = remoto.Substring(remoto.LastIndexOf("/") + 1)
-            Dim envios As New List(Of KeyValuePair(Of String, String))
-            If mascara.Contains("*") OrElse mascara = "" Then
-                If mascara = "" Then mascara = "*"
-                Dim ficheros As String() = If(Directory.Exists(local), Directory.GetFiles(local), New String() {local})
-                For Each fichero In ficheros
-                    Dim nombre As String = mascara.Replace("*.*", Path.GetFileName(fichero)).Replace("*", Path.GetFileNameWithoutExtension(fichero))
-                    If mascara = "*" Then nombre = Path.GetFileName(fichero)
-                    envios.Add(New KeyValuePair(Of String, String)(carpetaRemota & nombre, fichero))
-                Next
-            Else
-                envios.Add(New KeyValuePair(Of String, String)(remoto, local))
-            End If
-            If protocolo = WinSCP.Protocol.Ftp Then
-                Dim todos As Boolean = True
-                For Each envio In envios
-                    todos = ftpPlano.UploadFile(envio.Key, envio.Value, True) And todos
-                Next
-                Return todos
-            End If
             Using cliente = Conectar()
-                For Each envio In envios
-                    Using origen As FileStream = File.OpenRead(envio.Value)
-                        cliente.UploadFile(origen, Ruta(envio.Key), True)
-                    End Using
-                Next
+                Using origen As FileStream = File.OpenRead(local)
+                    cliente.UploadFile(origen, Ruta(remoto), True)
+                End Using
             End Using
             Return True
         Catch ex As Exception
