@@ -10,6 +10,7 @@ Imports Xunit
 ''' prefix ps_ on 127.0.0.1.
 ''' </summary>
 Public Class FtpTests
+    Implements IDisposable
 
     Private Shared ReadOnly HostsDir As String = If(Environment.GetEnvironmentVariable("HOSTS_DIR"), "/tmp/obnovo-hosts")
     Private Shared ReadOnly Docroot As String = Path.Combine(HostsDir, "www")
@@ -34,12 +35,22 @@ Public Class FtpTests
     ''' A new folder of the docroot, with the given subfolder, standing for a shop of its own: its
     ''' address goes in CarpetaFtpECommerce, so a test sees only what it made.
     ''' </summary>
-    Private Shared Function TiendaDePrueba(nombre As String, subcarpeta As String) As String
+    Private Function TiendaDePrueba(nombre As String, subcarpeta As String) As String
         Dim tienda As String = "ftp" & nombre & "-" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Directory.CreateDirectory(Path.Combine(Docroot, tienda, subcarpeta))
         Directory.CreateDirectory(Path.Combine(HostsDir, "temp"))
+        creadas.Add(Path.Combine(Docroot, tienda))
+        creadas.Add(Path.Combine(HostsDir, "temp", tienda))
         Return tienda
     End Function
+
+    Private ReadOnly creadas As New List(Of String)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each carpeta In creadas
+            If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
+        Next
+    End Sub
 
     Private Shared Sub Pulsar(formulario As Form1, manejador As String, control As Object)
         GetType(Form1).GetMethod(manejador, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(formulario, {control, EventArgs.Empty})
@@ -65,7 +76,8 @@ Public Class FtpTests
     <Fact>
     Public Sub SubirLogo_SubeLaImagenAlServidor()
         Dim tienda As String = TiendaDePrueba("logo", "img")
-        Dim logo As String = Path.Combine(HostsDir, "temp", tienda & ".jpg")
+        Directory.CreateDirectory(Path.Combine(HostsDir, "temp", tienda))
+        Dim logo As String = Path.Combine(HostsDir, "temp", tienda, "logo.jpg")
         Using imagen As New Drawing.Bitmap(4, 4)
             imagen.Save(logo, Drawing.Imaging.ImageFormat.Jpeg)
         End Using
