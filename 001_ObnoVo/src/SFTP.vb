@@ -18,7 +18,7 @@ Public Class SFTP
     Private ReadOnly ftpPlano As FTP
 
     ''' <param name="servidor">CarpetaFtpECommerce: servidor, con o sin "esquema://", ":puerto" y "/carpeta".</param>
-    ''' <param name="puerto">Puerto si el servidor no lleva uno.</param>
+    ''' <param name="puerto">Puerto, salvo que el servidor lleve uno tras "sftp://".</param>
     ''' <param name="huellaServidor">Huella de la clave del servidor; vacia acepta cualquiera.</param>
     Public Sub New(servidor As String, usuario As String, contrasena As String, puerto As Integer, protocolo As WinSCP.Protocol, huellaServidor As String)
         Dim direccion As String = Trim(servidor)
@@ -28,7 +28,8 @@ Public Class SFTP
             direccion = direccion.Substring(0, direccion.IndexOf("/"))
         End If
         If direccion.IndexOf(":") >= 0 Then
-            puerto = CInt(direccion.Substring(direccion.IndexOf(":") + 1))
+            ' Solo una direccion "sftp://" dice el puerto de este servidor; el de una "ftp://" es el del FTP.
+            If LCase(Trim(servidor)).StartsWith("sftp://") Then puerto = CInt(direccion.Substring(direccion.IndexOf(":") + 1))
             direccion = direccion.Substring(0, direccion.IndexOf(":"))
         End If
         Me.servidor = direccion
