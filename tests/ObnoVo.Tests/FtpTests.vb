@@ -74,6 +74,22 @@ Public Class FtpTests
     End Sub
 
     <Fact>
+    Public Sub RecuperarBBDDMysqlPrestashop_SinSettingsIncLeeParametersDePrestashop17()
+        ' A 1.7 shop has no config/settings.inc.php: the failed download sends the routine to
+        ' app/config/parameters.php.
+        Dim tienda As String = TiendaDePrueba("ps17", Path.Combine("app", "config"))
+        File.WriteAllText(Path.Combine(Docroot, tienda, "app", "config", "parameters.php"),
+            "<?php return array (" & vbLf & "  'parameters' => " & vbLf & "  array (" & vbLf &
+            "    'database_host' => 'localhost'," & vbLf & "    'database_port' => ''," & vbLf &
+            "    'database_name' => 'tienda17'," & vbLf & "    'database_user' => 'usuario17'," & vbLf &
+            "    'database_password' => 'clave17'," & vbLf & "    'database_prefix' => 'ps17_'," & vbLf & "  )," & vbLf & ");" & vbLf)
+        Configurar(False, "ftp://127.0.0.1:2121/" & tienda)
+
+        Assert.Equal("server=127.0.0.1;user id=usuario17; password=clave17; database=tienda17; pooling=false", recuperarBBDDMysqlPrestashop(True))
+        Assert.Equal("ps17_", PrefijoTablasBBDD)
+    End Sub
+
+    <Fact>
     Public Sub SubirLogo_SubeLaImagenAlServidor()
         Dim tienda As String = TiendaDePrueba("logo", "img")
         Directory.CreateDirectory(Path.Combine(HostsDir, "temp", tienda))
