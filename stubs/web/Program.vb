@@ -1,7 +1,8 @@
 ' Web stand-in for the fixed web hosts the programs name (licence server, banner, Icecat, Google's
 ' translate endpoint, Amazon's feed service, Rainforest, the Infortisa CSV URL). It is one HTTP
-' proxy on loopback: Mono's HttpClient and WebClient honour http_proxy, so plain http requests
-' arrive as "GET http://host/path" and https ones as "CONNECT host:443", after which the proxy
+' proxy on loopback: Mono's HttpClient and WebClient honour http_proxy (and https_proxy for https
+' URLs), so plain http requests arrive as "GET http://host/path" and https ones as
+' "CONNECT host:443", after which the proxy
 ' speaks TLS itself with a certificate for that host signed by a test CA kept in the keep folder.
 ' Each host has its own handler (one file each); any other host gets 502.
 '
