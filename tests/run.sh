@@ -1,0 +1,21 @@
+#!/bin/bash
+# Builds everything, starts the hosts of stubs/ (stubs/prestashop/hosts.sh), runs every test project
+# under Xvfb with the run's environment, stops the hosts. Test results (.trx) go to $HOSTS_DIR/results.
+# Usage: tests/run.sh [extra dotnet test arguments]
+set -uo pipefail
+ROOT=$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)
+cd "$ROOT"
+export HOSTS_DIR=${HOSTS_DIR:-/tmp/obnovo-hosts}
+export NUGET_PACKAGES=${NUGET_PACKAGES:-$HOME/.nuget/packages}
+dotnet build -c Release ObnoVo.slnx || exit 1
+stubs/prestashop/hosts.sh start
+stubs/prestashop/hosts.sh config
+export HOME=$HOSTS_DIR/home homedrive=$HOSTS_DIR/drive temp=$HOSTS_DIR/temp MONO_IOMAP=all
+export http_proxy=http://127.0.0.1:8899 https_proxy=http://127.0.0.1:8899 no_proxy=127.0.0.1,localhost,127.0.0.2
+mkdir -p "$HOME" "$homedrive" "$temp"
+[ -f "$HOSTS_DIR/web/ca.pem" ] && cert-sync --quiet --user "$HOSTS_DIR/web/ca.pem" >/dev/null
+rm -rf "$HOSTS_DIR/results"
+xvfb-run -a dotnet test ObnoVo.slnx -c Release --no-build --logger trx --results-directory "$HOSTS_DIR/results" "$@"
+status=$?
+stubs/prestashop/hosts.sh stop
+exit $status
