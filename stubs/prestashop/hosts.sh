@@ -13,7 +13,9 @@
 #   config writes, for group 0, the Mono registry values under $HOME/.mono/registry and runs
 #   config.sql (the EWPrestaShop rows pointing the group at these hosts) in the SQL stand-in's data.
 # State lives in $HOSTS_DIR (default /tmp/obnovo-hosts); remove it for a fresh start.
-# A host that cannot start is reported and skipped; the exit code counts them.
+# A host that cannot start is reported and skipped; the exit code counts them. MariaDB (3306) and
+# SFTP (127.0.0.2:22) have fixed addresses: one already listening there is reused as the shared one,
+# so a system mariadb or ssh service started by apt must be stopped first.
 
 HOSTS_DIR=${HOSTS_DIR:-/tmp/obnovo-hosts}
 HERE=$(cd "$(dirname "${BASH_SOURCE[0]}")" && pwd)
@@ -146,7 +148,13 @@ start_ftp() {
 
 start_sftp() {
     if ours_running sftp; then say "sftp already running"; return; fi
-    if listening 127.0.0.2 22; then say "something already listens on 127.0.0.2:22: reusing it (the shared one)"; return; fi
+    if listening 127.0.0.2 22; then
+        say "something already listens on 127.0.0.2:22: reusing it (the shared one)"
+        if command -v curl >/dev/null && ! curl -s -k --user shop:shop sftp://127.0.0.2/config/settings.inc.php >/dev/null; then
+            say "but it does not serve the shop docroot to shop/shop (a system sshd? stop it)"; failed=$((failed + 1))
+        fi
+        return
+    fi
     local c=$HOSTS_DIR/sshd
     mkdir -p "$c" /run/sshd
     [ -f "$c/host_ed25519_key" ] || ssh-keygen -q -t ed25519 -N '' -f "$c/host_ed25519_key"
