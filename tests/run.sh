@@ -9,7 +9,7 @@ export HOSTS_DIR=${HOSTS_DIR:-/tmp/obnovo-hosts}
 export NUGET_PACKAGES=${NUGET_PACKAGES:-$HOME/.nuget/packages}
 dotnet build -c Release ObnoVo.slnx || exit 1
 stubs/prestashop/hosts.sh start
-stubs/prestashop/hosts.sh config
+HOME=$HOSTS_DIR/home stubs/prestashop/hosts.sh config
 export HOME=$HOSTS_DIR/home homedrive=$HOSTS_DIR/drive temp=$HOSTS_DIR/temp MONO_IOMAP=all
 export http_proxy=http://127.0.0.1:8899 https_proxy=http://127.0.0.1:8899 no_proxy=127.0.0.1,localhost,127.0.0.2
 mkdir -p "$HOME" "$homedrive" "$temp"
