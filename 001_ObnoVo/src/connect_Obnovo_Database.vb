@@ -187,7 +187,7 @@ Public Class connect_Obnovo_Database
         Else
             myLog("RecuperarValoresConfiguracion: Leyendo valores para " & ConfiguracionObtener & vbCrLf, True, True)
             Try
-                Dim ret As String = getERPSingleValue("select * from [" & Comunes & "].dbo.EWPrestaShop where abs(coalesce(NumTienda,0))=" & Tienda_activa & " and rtrim(ltrim(configuracion))='" & TextoSQL(ConfiguracionObtener) & "'")
+                Dim ret As String = getERPSingleValue("select valor from [" & Comunes & "].dbo.EWPrestaShop where abs(coalesce(NumTienda,0))=" & Tienda_activa & " and rtrim(ltrim(configuracion))='" & TextoSQL(ConfiguracionObtener) & "'")
                 ValoresConfiguracion.Add(ConfiguracionObtener & Tienda_activa, ret)
                 RecuperarValoresConfiguracion = ret
             Catch ex As Exception
