@@ -1,0 +1,3 @@
+Public Class Form10
+
+End Class

@@ -1,0 +1,3 @@
+Public Class Log
+
+End Class
