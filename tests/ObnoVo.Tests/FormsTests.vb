@@ -154,4 +154,28 @@ Public Class FormsTests
         Assert.Equal("'02','03'", f1.TextBox1.Text)
     End Sub
 
+    <Fact>
+    Public Sub ParametrosAvanzados_ElValorCambiadoPasaAForm1()
+        modoConsola = True
+        If myEU Is Nothing Then myEU = New connect_Obnovo_Database(Nothing, Nothing)
+        Dim f1 As Form1 = Formularios.Form1
+        Dim pa As Form_ParametrosAvanzados = Formularios.Form_ParametrosAvanzados
+        pa.Show()
+        Application.DoEvents()
+        Dim raiz As GridItem = pa.PropertyGrid1.SelectedGridItem
+        While raiz.Parent IsNot Nothing
+            raiz = raiz.Parent
+        End While
+        Dim iva As GridItem = raiz.GridItems.Cast(Of GridItem).SelectMany(Function(c) c.GridItems.Cast(Of GridItem)).First(Function(g) g.Label = "Iva_defecto")
+        Dim antes As Object = iva.Value
+
+        ' The user types 21 in the grid.
+        iva.PropertyDescriptor.SetValue(Parametres, "21")
+        Pulsar(pa, "PropertyGrid1_PropertyValueChanged", New PropertyValueChangedEventArgs(iva, antes))
+        pa.Close()
+
+        ' Iva_defecto is linked to Form1.TextBox14, the box GrabarEstadoConfiguracion saves.
+        Assert.Equal("21", f1.TextBox14.Text)
+    End Sub
+
 End Class
