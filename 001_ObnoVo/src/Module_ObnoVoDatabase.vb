@@ -268,6 +268,28 @@ Public Class Connect_ERP_BBDD
     End Function
 
 
+    ''' <summary>
+    ''' The query must return the value column first and the display text second. Column 0 becomes
+    ''' ValueMember and column 1 becomes DisplayMember.
+    ''' </summary>
+    Protected Sub Cargar_Combo(ByVal ComboBox As ComboBox, ByVal Sql As String)
+        Dim ConexionGestion As New SqlConnection
+        Try
+            Dim Adaptador As New SqlDataAdapter(Sql, getConexioLliure(0))
+            Dim Datos As New DataSet
+            ' On any failure the error is logged and the combo keeps its previous data source.
+            Adaptador.Fill(Datos)
+            ComboBox.DataSource = Datos.Tables(0)
+            ComboBox.DisplayMember = Datos.Tables(0).Columns(1).Caption.ToString
+            ComboBox.ValueMember = Datos.Tables(0).Columns(0).Caption.ToString
+
+        Catch ex As Exception
+            myLog("error cargar combo" & ex.ToString, True, True)
+        End Try
+        ' ConexionGestion is never opened here, so this Close never runs.
+        If ConexionGestion.State = ConnectionState.Open Then ConexionGestion.Close()
+    End Sub
+
     Friend Function getConexioLliure(Optional connectionID As Integer = 0) As sqlconnection
 
 

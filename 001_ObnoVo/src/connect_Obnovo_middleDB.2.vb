@@ -67,27 +67,6 @@ Partial Public Class connect_Obnovo_middleDB
         execERP("if not exists (Select column_name from [" & Gestion & "].Information_Schema.Columns where table_name='subfam' and column_name='Internet') alter table [" & Gestion & "].[dbo].subfam add Internet bit default 0 null", 4)
         execERP("if not exists (Select column_name from [" & Gestion & "].Information_Schema.Columns where table_name='marcas' and column_name='Internet') alter table [" & Gestion & "].[dbo].marcas add Internet bit default 0 null", 4)
     End Sub
-    ''' <summary>
-    ''' The query must return the value column first and the display text second. Column 0 becomes
-    ''' ValueMember and column 1 becomes DisplayMember.
-    ''' </summary>
-    Private Sub Cargar_Combo(ByVal ComboBox As ComboBox, ByVal Sql As String)
-        Dim ConexionGestion As New SqlConnection
-        Try
-            Dim Adaptador As New SqlDataAdapter(Sql, getConexioLliure(0))
-            Dim Datos As New DataSet
-            ' On any failure the error is logged and the combo keeps its previous data source.
-            Adaptador.Fill(Datos)
-            ComboBox.DataSource = Datos.Tables(0)
-            ComboBox.DisplayMember = Datos.Tables(0).Columns(1).Caption.ToString
-            ComboBox.ValueMember = Datos.Tables(0).Columns(0).Caption.ToString
-
-        Catch ex As Exception
-            myLog("error cargar combo" & ex.ToString, True, True)
-        End Try
-        ' ConexionGestion is never opened here, so this Close never runs.
-        If ConexionGestion.State = ConnectionState.Open Then ConexionGestion.Close()
-    End Sub
     Public Sub cargar_combo_idioma(ByVal combo As System.Windows.Forms.ComboBox)
         ' DISTINCT applies to the code and name pair, so one code with two names shows twice.
         Cargar_Combo(combo, "select distinct(codigo) as codigo,nombre from [" & Gestion & "].dbo.idioma")
