@@ -999,6 +999,9 @@ Partial Public Class Form1
                 TipoArchivo.DataSource = TablaTipoArchivo
 
                 Dim DaListados As SqlDataAdapter = myEU.getListadoList
+                DtListados = New DataTable
+                DaListados.Fill(DtListados)
+                DataGridView22.DataSource = DtListados
 
             Catch ex As Exception
                 myLog("Listados " + ex.Message, True, True)
