@@ -34,6 +34,7 @@ Public Class connect_Obnovo_Database
                 "[FamiliaEw]='',[SubFamiliaEw]='',[MarcaEw]='',[CaracEw]='',[imagen]='" & RutaimagenEuroWin & "',[seleccionado]=1,[Peso]=0,[Position]=" & DtMysql.Rows(X)("position").ToString & ",[nleft]=" & DtMysql.Rows(X)("nleft").ToString & ",[nright]=" & DtMysql.Rows(X)("nright").ToString & ",[MetaTitulo]='" & DtMysql.Rows(X)("meta_title").ToString.Replace("'", "'+char(39)+'") & "',[MetaKeywords]='" & DtMysql.Rows(X)("meta_keywords").ToString.Replace("'", "'+char(39)+'") & "',[MetaDescripcion]='" & DtMysql.Rows(X)("meta_description").ToString.Replace("'", "'+char(39)+'") & "',[AdicionalesEW]='',[PrecioDesde]=0,[PrecioHasta]=0,[Descripcion]='" & DtMysql.Rows(X)("description").ToString.Replace("'", "'+char(39)+'") & "',[OrdenProductos]=0,[OrdenProdAscDes]=0,[OrdenProdCampoAdi]=0,[OrdenProductos2]=0,[OrdenProdAscDes2]=0,[OrdenProdCampoAdi2]=0,[Inactiva]=0,[active]=1 where [NumTienda]=" _
                 &
                 Tienda_activa & " and id=" & DtMysql.Rows(X)("id_category").ToString
+        execERP(cmd, 4)
     End Sub
 
     Function getNombreTienda(idTienda As String) As String

@@ -177,6 +177,7 @@ CREATE TABLE ps_product (
   on_sale tinyint(1) unsigned NOT NULL DEFAULT 0,
   online_only tinyint(1) unsigned NOT NULL DEFAULT 0,
   ean13 varchar(13) DEFAULT NULL,
+  upc varchar(12) DEFAULT NULL,
   ecotax decimal(17,6) NOT NULL DEFAULT 0,
   quantity int(10) NOT NULL DEFAULT 0,
   minimal_quantity int(10) unsigned NOT NULL DEFAULT 1,
