@@ -160,6 +160,42 @@ Partial Public Class Form1
         Next
         file.Close()
     End Sub
+
+    ''' <summary>
+    ''' Counterpart of Backup: asks for a script Backup wrote (by default in this shop's automatic
+    ''' backups folder) and restores the listed tables from it.
+    ''' </summary>
+    Public Sub RecuperaBackup(ByVal tablas As String())
+        If Dir(Servidor & "\BackupObnovo\Tienda_" & Tienda_activa & "\Abrir", vbDirectory) <> "" Then OpenFileDialog1.InitialDirectory = Servidor & "\BackupObnovo\Tienda_" & Tienda_activa & "\Abrir"
+        OpenFileDialog1.FileName = ""
+        If OpenFileDialog1.ShowDialog() <> DialogResult.OK Or Trim(OpenFileDialog1.FileName) = "" Then Exit Sub
+        RecuperaBackup(OpenFileDialog1.FileName, tablas)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the statements of the script that belong to the listed tables (compared without case),
+    ''' each a delete of the shop's rows and then its inserts, with |NumTienda| as this shop
+    ''' (Tienda_activa) and [|..........|] as the Comunes database. Other tables in the script are
+    ''' left as they are.
+    ''' </summary>
+    Public Sub RecuperaBackup(ByVal NombreArchivo As String, ByVal tablas As String())
+        Dim Linea As String
+        Dim NombreTabla As String
+        Dim Errores As Integer = 0
+        Dim file As New StreamReader(NombreArchivo, System.Text.Encoding.GetEncoding(1252))
+        myLog(Now & " Recuperando copia de seguridad: '" & NombreArchivo & "'")
+        Do While Not file.EndOfStream
+            Linea = file.ReadLine()
+            If InStr(Linea, "[|..........|].dbo.[") = 0 Then Continue Do
+            NombreTabla = Split(Split(Linea, "[|..........|].dbo.[", 2)(1), "]", 2)(0)
+            If Not tablas.Any(Function(t) LCase(Trim(t)) = LCase(NombreTabla)) Then Continue Do
+            Linea = Linea.Replace("[|..........|]", "[" & Comunes & "]").Replace("|NumTienda|", Tienda_activa)
+            If Not myEU.execERP(Linea, 4) Then Errores += 1
+            Application.DoEvents()
+        Loop
+        file.Close()
+        myLog(Now & " Copia de seguridad recuperada" & IIf(Errores > 0, " con " & Errores & " errores (ver log)", ""))
+    End Sub
     Private Sub Button45_Click(sender As Object, e As EventArgs) Handles BackupConfiguracionYCategoriasToolStripMenuItem.Click
         SaveFileDialog1.ShowDialog()
         If SaveFileDialog1.FileName <> "" Then

@@ -73,24 +73,24 @@ Partial Public Module Module_CommonFunctions
     ''' of its folder when it ends in "/" (the file then keeps its own name); sftp:// goes by SFTP.
     ''' </summary>
     Private Sub EnviarListadoFtp(Direccion As String, Usuario As String, Contrasena As String, RutaArchivo As String, NombreArchivo As String)
-        Dim Servidor As String = Direccion
+        Dim ServidorFtp As String = Direccion
         Dim Esquema As String = "ftp://"
-        If InStr(Servidor, "://") > 0 Then
-            Esquema = LCase(Left(Servidor, InStr(Servidor, "://") + 2))
-            Servidor = Mid(Servidor, InStr(Servidor, "://") + 3)
+        If InStr(ServidorFtp, "://") > 0 Then
+            Esquema = LCase(Left(ServidorFtp, InStr(ServidorFtp, "://") + 2))
+            ServidorFtp = Mid(ServidorFtp, InStr(ServidorFtp, "://") + 3)
         End If
         Dim Remoto As String = "/"
-        If InStr(Servidor, "/") > 0 Then
-            Remoto = Mid(Servidor, InStr(Servidor, "/"))
-            Servidor = Left(Servidor, InStr(Servidor, "/") - 1)
+        If InStr(ServidorFtp, "/") > 0 Then
+            Remoto = Mid(ServidorFtp, InStr(ServidorFtp, "/"))
+            ServidorFtp = Left(ServidorFtp, InStr(ServidorFtp, "/") - 1)
         End If
         If Remoto.EndsWith("/") Then Remoto = Remoto & NombreArchivo
 
         Dim Subido As Boolean
         If Esquema = "sftp://" Then
-            Subido = New SFTP(Esquema & Servidor, Usuario, Contrasena, 22, WinSCP.Protocol.Sftp, "").uploadFiles(Remoto, RutaArchivo)
+            Subido = New SFTP(Esquema & ServidorFtp, Usuario, Contrasena, 22, WinSCP.Protocol.Sftp, "").uploadFiles(Remoto, RutaArchivo)
         Else
-            Subido = New FTP(Esquema & Servidor, Usuario, Contrasena, False).UploadFile(Remoto, RutaArchivo, True)
+            Subido = New FTP(Esquema & ServidorFtp, Usuario, Contrasena, False).UploadFile(Remoto, RutaArchivo, True)
         End If
         If Not Subido Then myLog("Error en EjecutarListados: no se ha podido subir " & NombreArchivo & " a " & Direccion, True, True)
     End Sub
