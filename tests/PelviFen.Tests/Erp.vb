@@ -3,24 +3,16 @@ Imports System.Reflection
 Imports System.Windows.Forms
 
 ''' <summary>
-''' Helpers of the PelviFen tests: the ERP connection ObnoVo keeps in the registry (pointed at the
-''' SQL Server stand-in), direct SQL to arrange and read rows, and the form's handlers as the UI
-''' joins them.
+''' Helpers of the PelviFen tests: the form as the program opens it, direct SQL to arrange and read
+''' rows, and the form's handlers as the UI joins them.
 ''' </summary>
 Friend Module Erp
-    ' conventions.md: the SQL Server stand-in listens here and takes any SQL login.
-    Const Servidor As String = "127.0.0.1,14330"
-    Const Comunes As String = "COMUNES"
 
+    ''' <summary>
+    ''' Form_Main as the program opens it. The run (stubs/prestashop/hosts.sh config) has written
+    ''' group 0's ERP connection in the registry, pointing at the SQL Server stand-in.
+    ''' </summary>
     Function AbrirFormMain() As Form_Main
-        Dim clave = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\EW-PrestaShop")
-        Dim grupo As Integer = Val(clave.GetValue("grupoactual", 0))
-        clave.SetValue("S50_ServerSQL" & grupo, Servidor)
-        clave.SetValue("S50_catalog" & grupo, Comunes)
-        clave.SetValue("S50_userSQL" & grupo, "sa")
-        clave.SetValue("S50_pwdSQL" & grupo, "sa")
-        clave.SetValue("S50_userwindows" & grupo, "False")
-        clave.Close()
         Dim f As New Form_Main
         f.Show()    ' Form_Main_Load: configuration, languages, tree node 0
         Application.DoEvents()
@@ -51,10 +43,10 @@ Friend Module Erp
         Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) Convert.ToString(r.Cells(0).Value).Trim).ToList()
     End Function
 
-    ''' <summary>A query of the test's own on the COMUNES catalog; values go as @p0, @p1...</summary>
+    ''' <summary>A query of the test's own, on the connection the program read; values go as @p0, @p1...</summary>
     Function Leer(sql As String, ParamArray valores() As Object) As DataTable
         Dim tabla As New DataTable
-        Using conexion As New SqlConnection($"data source={Servidor}; initial catalog={Comunes}; uid=sa; pwd=sa")
+        Using conexion As New SqlConnection($"data source={common.ServidorBBDD}; initial catalog={common.BBDD}; uid={common.UsuarioBBDD}; pwd={common.ContrasenaBBDD}")
             Dim cmd As New SqlCommand(sql, conexion)
             For i = 0 To valores.Length - 1
                 cmd.Parameters.AddWithValue("@p" & i, valores(i))

@@ -112,8 +112,10 @@ Public Class PelviFenTests
         End Using
 
         Dim insertada = Leer($"select traduc, observa, vista from {common.multi}.dbo.articulo where idioma = @p0 and codigo = @p1", idioma, codigo)
+        Dim esperado = f.AutoTranslate(Convert.ToString(Fila(f.DataGridView1, codigo).Cells(1).Value), idioma)
         Assert.Equal(1, insertada.Rows.Count)
-        Assert.Equal(f.AutoTranslate(Convert.ToString(Fila(f.DataGridView1, codigo).Cells(1).Value), idioma), insertada.Rows(0)("traduc").ToString.Trim)
+        Assert.NotEqual("", esperado)
+        Assert.Equal(esperado, insertada.Rows(0)("traduc").ToString.Trim)
         Assert.StartsWith("Fila insertada: ", insertada.Rows(0)("observa").ToString)
         Assert.Contains(codigo, Codigos(f.DataGridView2))
     End Sub
