@@ -15,20 +15,27 @@ Public Class FtpTests
     Private Shared ReadOnly HostsDir As String = If(Environment.GetEnvironmentVariable("HOSTS_DIR"), "/tmp/obnovo-hosts")
     Private Shared ReadOnly Docroot As String = Path.Combine(HostsDir, "www")
 
+    ' What a test changes in the program's module state, put back by Dispose for the tests after it.
+    Private ReadOnly valoresAnteriores As New Dictionary(Of String, Tuple(Of Boolean, String))
+    Private ReadOnly estadoAnterior As Object() = {modoConsola, Servidor, myEU, myeShop, ServidorBBDD, UsuarioBBDD, ContrasenaBBDD, BBDD, PrefijoTablasBBDD}
+    Private ReadOnly creadas As New List(Of String)
+
     ''' <summary>
     ''' The shop settings the routines read with RecuperarValoresConfiguracion, put in the program's
     ''' in-memory cache of them (ValoresConfiguracion) with its own updateValorConfiguracion.
     ''' </summary>
-    Private Shared Sub Configurar(sftp As Boolean, carpeta As String)
+    Private Sub Configurar(sftp As Boolean, carpeta As String)
         modoConsola = True
         If myEU Is Nothing Then myEU = New connect_Obnovo_Database(Nothing, Nothing)
-        updateValorConfiguracion("SFTP", If(sftp, "True", "False"))
-        updateValorConfiguracion("CarpetaFtpECommerce", carpeta)
-        updateValorConfiguracion("UsuarioFtpECommerce", "shop")
-        updateValorConfiguracion("PwdFtpECommerce", "shop")
-        updateValorConfiguracion("mysqlcharset", "")
-        updateValorConfiguracion("id_shop", "1")
-        updateValorConfiguracion("id_shop_group", "0")
+        Dim valores As New Dictionary(Of String, String) From {{"SFTP", If(sftp, "True", "False")}, {"CarpetaFtpECommerce", carpeta},
+            {"UsuarioFtpECommerce", "shop"}, {"PwdFtpECommerce", "shop"}, {"mysqlcharset", ""}, {"id_shop", "1"}, {"id_shop_group", "0"}}
+        For Each valor In valores
+            Dim clave As String = valor.Key & Tienda_activa
+            If Not valoresAnteriores.ContainsKey(clave) Then
+                valoresAnteriores(clave) = Tuple.Create(ValoresConfiguracion.ContainsKey(clave), If(ValoresConfiguracion.ContainsKey(clave), ValoresConfiguracion(clave), Nothing))
+            End If
+            updateValorConfiguracion(valor.Key, valor.Value)
+        Next
     End Sub
 
     ''' <summary>
@@ -38,18 +45,21 @@ Public Class FtpTests
     Private Function TiendaDePrueba(nombre As String, subcarpeta As String) As String
         Dim tienda As String = "ftp" & nombre & "-" & Guid.NewGuid().ToString("N").Substring(0, 8)
         Directory.CreateDirectory(Path.Combine(Docroot, tienda, subcarpeta))
-        Directory.CreateDirectory(Path.Combine(HostsDir, "temp"))
+        Directory.CreateDirectory(Path.Combine(HostsDir, "temp", tienda))
         creadas.Add(Path.Combine(Docroot, tienda))
         creadas.Add(Path.Combine(HostsDir, "temp", tienda))
         Return tienda
     End Function
 
-    Private ReadOnly creadas As New List(Of String)
-
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each carpeta In creadas
             If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
         Next
+        For Each anterior In valoresAnteriores
+            If anterior.Value.Item1 Then ValoresConfiguracion(anterior.Key) = anterior.Value.Item2 Else ValoresConfiguracion.Remove(anterior.Key)
+        Next
+        modoConsola = estadoAnterior(0) : Servidor = estadoAnterior(1) : myEU = estadoAnterior(2) : myeShop = estadoAnterior(3)
+        ServidorBBDD = estadoAnterior(4) : UsuarioBBDD = estadoAnterior(5) : ContrasenaBBDD = estadoAnterior(6) : BBDD = estadoAnterior(7) : PrefijoTablasBBDD = estadoAnterior(8)
     End Sub
 
     Private Shared Sub Pulsar(formulario As Form1, manejador As String, control As Object)
@@ -92,17 +102,17 @@ Public Class FtpTests
     <Fact>
     Public Sub SubirLogo_SubeLaImagenAlServidor()
         Dim tienda As String = TiendaDePrueba("logo", "img")
-        Directory.CreateDirectory(Path.Combine(HostsDir, "temp", tienda))
         Dim logo As String = Path.Combine(HostsDir, "temp", tienda, "logo.jpg")
         Using imagen As New Drawing.Bitmap(4, 4)
             imagen.Save(logo, Drawing.Imaging.ImageFormat.Jpeg)
         End Using
         Configurar(False, "ftp://127.0.0.1:2121/" & tienda)
 
-        Dim formulario As New Form1
-        formulario.TextBox92.Text = logo
-        formulario.TextBox93.Text = "img/logo.jpg"
-        Pulsar(formulario, "Button127_Click", formulario.Button127)
+        Using formulario As New Form1
+            formulario.TextBox92.Text = logo
+            formulario.TextBox93.Text = "img/logo.jpg"
+            Pulsar(formulario, "Button127_Click", formulario.Button127)
+        End Using
 
         Assert.Equal(File.ReadAllBytes(logo), File.ReadAllBytes(Path.Combine(Docroot, tienda, "img", "logo.jpg")))
     End Sub
@@ -133,22 +143,20 @@ Public Class FtpTests
             File.WriteAllBytes(Path.Combine(Docroot, tienda, f.Key), f.Value)
         Next
         Dim destino As String = Path.Combine(HostsDir, "temp", tienda)
-        Directory.CreateDirectory(destino)
         Configurar(False, "ftp://127.0.0.1:2121/" & tienda)
 
         ' The handler opens the folder dialog on Servidor; the dialog is closed as soon as it opens,
         ' so it keeps that folder.
         Servidor = destino
-        Dim formulario As New Form1
-        Dim cerrarDialogo As New System.Windows.Forms.Timer With {.Interval = 100}
-        AddHandler cerrarDialogo.Tick, Sub()
-                                           For Each abierto In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Namespace = "System.Windows.Forms").ToList()
-                                               abierto.Close()
-                                           Next
-                                       End Sub
-        cerrarDialogo.Start()
-        Pulsar(formulario, "Button91_Click", formulario.BackupArchivosServidorFTPToolStripMenuItem)
-        cerrarDialogo.Stop()
+        Using formulario As New Form1, cerrarDialogo As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler cerrarDialogo.Tick, Sub()
+                                               For Each abierto In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Namespace = "System.Windows.Forms").ToList()
+                                                   abierto.Close()
+                                               Next
+                                           End Sub
+            cerrarDialogo.Start()
+            Pulsar(formulario, "Button91_Click", formulario.BackupArchivosServidorFTPToolStripMenuItem)
+        End Using
 
         For Each f In ficheros
             Assert.Equal(f.Value, File.ReadAllBytes(Path.Combine(destino, "Backup_Prestashop", f.Key)))
