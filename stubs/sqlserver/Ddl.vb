@@ -546,6 +546,17 @@ Public Module Ddl
             Throw New TSqlError(3101, "Exclusive access could not be obtained because the database is in use. RESTORE DATABASE is terminating abnormally.")
         End If
         Dim existing = e.Store.Exists(name)
+        Dim heldName As String = Nothing
+        Using c As New SqliteConnection("Data Source=" & source & ";Mode=ReadOnly;Pooling=False")
+            c.Open()
+            Using cmd = c.CreateCommand()
+                cmd.CommandText = "SELECT name FROM _tds_db"
+                heldName = TryCast(cmd.ExecuteScalar(), String)
+            End Using
+        End Using
+        If existing AndAlso heldName IsNot Nothing AndAlso Not String.Equals(heldName, name, StringComparison.OrdinalIgnoreCase) Then
+            Throw New TSqlError(3154, "The backup set holds a backup of a database other than the existing '" & name & "' database. RESTORE DATABASE is terminating abnormally.")
+        End If
         Dim realName = If(existing, e.Store.GetDb(name).Name, name)
         If existing Then e.Store.Detach(realName)
         File.Copy(source, e.Store.FileOf(realName), True)

@@ -98,7 +98,7 @@ Public Module Functions
         c.CreateFunction(Of Object, Object, Object, Object)("tsql_round", AddressOf TRound, True)
         c.CreateFunction(Of Object, Object)("tsql_floor", Function(a) If(IsNull(a), CObj(DBNull.Value), NumResult(Math.Floor(ToDouble(a)), a)), True)
         c.CreateFunction(Of Object, Object)("tsql_ceiling", Function(a) If(IsNull(a), CObj(DBNull.Value), NumResult(Math.Ceiling(ToDouble(a)), a)), True)
-        c.CreateFunction(Of Object, Object)("tsql_concat", Function(args As Object()) CObj(String.Concat(args.Select(Function(x) If(IsNull(x), "", ToText(x))))), True)
+        c.CreateFunction("tsql_concat", New Func(Of Object(), Object)(Function(args) CObj(String.Concat(args.Select(Function(x) If(IsNull(x), "", ToText(x)))))), True)
         c.CreateFunction(Of Object)("tsql_newid", Function() CObj(Guid.NewGuid().ToString().ToUpperInvariant()), False)
         c.CreateFunction(Of Object, Object, Object)("tsql_datediff_day", Function(a, b) If(IsNull(a) OrElse IsNull(b), CObj(DBNull.Value), CObj(CLng((ToDate(b).Date - ToDate(a).Date).TotalDays))), True)
         c.CreateFunction(Of Object, Object, Object, Object)("tsql_notnull", AddressOf TNotNull, True)

@@ -38,9 +38,9 @@ CREATE TABLE [dbo].[art_tall] ([articulo] [char](15) NOT NULL, [talla] [char](3)
 INSERT INTO [dbo].[art_tall] (articulo, talla) VALUES ('CAM001', 'S')
 INSERT INTO [dbo].[art_tall] (articulo, talla) VALUES ('CAM001', 'M')
 
-CREATE TABLE [dbo].[paises] ([codigo] [char](3) NOT NULL, [nombre] [char](40) NULL DEFAULT (''), [letra] [char](2) NULL DEFAULT (''),
+CREATE TABLE [dbo].[paises] ([codigo] [char](3) NOT NULL, [nombre] [char](40) NULL DEFAULT (''), [letra] [char](2) NULL DEFAULT (''), [prefijo] [char](5) NULL DEFAULT (''),
   CONSTRAINT [PK_paises] PRIMARY KEY CLUSTERED ([codigo] ASC))
-INSERT INTO [dbo].[paises] (codigo, nombre, letra) VALUES ('034', 'ESPAÑA', 'ES')
+INSERT INTO [dbo].[paises] (codigo, nombre, letra, prefijo) VALUES ('034', 'ESPAÑA', 'ES', '34')
 INSERT INTO [dbo].[paises] (codigo, nombre, letra) VALUES ('033', 'FRANCIA', 'FR')
 INSERT INTO [dbo].[paises] (codigo, nombre, letra) VALUES ('351', 'PORTUGAL', 'PT')
 
@@ -55,6 +55,6 @@ CREATE TABLE [dbo].[compras] ([empresa] [char](2) NOT NULL DEFAULT ('01'), [arti
   [precio] [numeric](15, 6) NULL DEFAULT ((0)), [baja] [char](1) NULL DEFAULT ('N'), [fecha] [datetime] NULL)
 INSERT INTO [dbo].[compras] (empresa, articulo, proveedor, precio, baja, fecha) VALUES ('01', 'CAM001', '4000000001', 4.5, 'N', '20250110')
 
-CREATE TABLE [dbo].[codcom] ([empresa] [char](2) NOT NULL, [codigo] [char](10) NOT NULL, [nombre] [char](40) NULL DEFAULT (''))
+CREATE TABLE [dbo].[codcom] ([empresa] [char](2) NOT NULL, [codigo] [char](10) NOT NULL, [nombre] [char](40) NULL DEFAULT (''), [clivarios] [char](10) NULL DEFAULT (''))
 INSERT INTO [dbo].[codcom] (empresa, codigo, nombre) VALUES ('01', 'WEB', 'Tienda web')
 GO

@@ -52,7 +52,7 @@ CREATE TABLE [dbo].[articulo] ([codigo] [char](15) NOT NULL, [nombre] [char](80)
   [tipo_pvp] [int] NULL DEFAULT ((1)), [unicaja] [numeric](15, 6) NULL DEFAULT ((1)), [puntos] [numeric](15, 6) NULL DEFAULT ((0)),
   [definicion2] [char](80) NULL DEFAULT (''), [nombre2] [char](80) NULL DEFAULT (''), [pverde] [numeric](15, 6) NULL DEFAULT ((0)),
   [ancho] [numeric](15, 6) NULL DEFAULT ((0)), [alto] [numeric](15, 6) NULL DEFAULT ((0)), [fondo] [numeric](15, 6) NULL DEFAULT ((0)),
-  [ubicacion] [char](20) NULL DEFAULT (''), CONSTRAINT [PK_articulo] PRIMARY KEY CLUSTERED ([codigo] ASC))
+  [ubicacion] [char](20) NULL DEFAULT (''), [desglose] [int] NULL DEFAULT ((0)), CONSTRAINT [PK_articulo] PRIMARY KEY CLUSTERED ([codigo] ASC))
 INSERT INTO [dbo].[articulo] (codigo, nombre, familia, subfamilia, marca, tipo_iva, lcolor, stockultimo, peso, imagen, observacio, internet, fechaalta, cost_ult1, barras, carac)
   VALUES ('CAM001', 'Camiseta algodón', 'ROPA', 'CAMI', 'ACME', '03', 1, 12, 0.2, 'c:\imagenes\cam001.jpg', 'Camiseta de algodón orgánico', 1, '20250115', 4.5, '8400000000011', 'ECO')
 INSERT INTO [dbo].[articulo] (codigo, nombre, familia, subfamilia, marca, tipo_iva, lcolor, stockultimo, peso, imagen, observacio, internet, fechaalta, cost_ult1, barras)
@@ -117,17 +117,17 @@ CREATE TABLE [dbo].[mcampos] ([codigo] [char](3) NOT NULL, [nombre] [char](40) N
 INSERT INTO [dbo].[mcampos] (codigo, nombre, longitud, tipo, fichero) VALUES ('001', 'Material', 30, 'C', 0)
 INSERT INTO [dbo].[mcampos] (codigo, nombre, longitud, tipo, fichero) VALUES ('002', 'Garantía (meses)', 5, 'N', 0)
 
-CREATE TABLE [dbo].[multicam] ([fichero] [int] NOT NULL DEFAULT ((0)), [codigo] [char](15) NOT NULL, [campo] [char](3) NOT NULL,
+CREATE TABLE [dbo].[multicam] ([fichero] [char](10) NOT NULL DEFAULT ('ARTICULO'), [codigo] [char](15) NOT NULL, [campo] [char](3) NOT NULL,
   [valor] [char](254) NULL DEFAULT (''), [vista] [bit] NULL DEFAULT ((1)),
   CONSTRAINT [pk__GESTION2025__multicam__ficcodcam] PRIMARY KEY CLUSTERED ([fichero] ASC, [codigo] ASC, [campo] ASC))
 CREATE NONCLUSTERED INDEX [campo] ON [dbo].[multicam] ([campo] ASC)
 CREATE NONCLUSTERED INDEX [codigo] ON [dbo].[multicam] ([codigo] ASC)
 CREATE NONCLUSTERED INDEX [fcvalor] ON [dbo].[multicam] ([fichero] ASC, [campo] ASC, [valor] ASC)
-INSERT INTO [dbo].[multicam] (fichero, codigo, campo, valor) VALUES (0, 'CAM001', '001', 'Algodón')
-INSERT INTO [dbo].[multicam] (fichero, codigo, campo, valor) VALUES (0, 'CAM001', '002', '24')
-INSERT INTO [dbo].[multicam] (fichero, codigo, campo, valor) VALUES (0, 'TAZ001', '001', 'Cerámica')
-CREATE TABLE [dbo].[multica2] ([fichero] [int] NOT NULL DEFAULT ((0)), [codigo] [char](15) NOT NULL, [campo] [char](3) NOT NULL, [valor] [char](254) NULL DEFAULT (''))
-CREATE TABLE [dbo].[multica3] ([fichero] [int] NOT NULL DEFAULT ((0)), [codigo] [char](15) NOT NULL, [campo] [char](3) NOT NULL, [valor] [char](254) NULL DEFAULT (''))
+INSERT INTO [dbo].[multicam] (fichero, codigo, campo, valor) VALUES ('ARTICULO', 'CAM001', '001', 'Algodón')
+INSERT INTO [dbo].[multicam] (fichero, codigo, campo, valor) VALUES ('ARTICULO', 'CAM001', '002', '24')
+INSERT INTO [dbo].[multicam] (fichero, codigo, campo, valor) VALUES ('ARTICULO', 'TAZ001', '001', 'Cerámica')
+CREATE TABLE [dbo].[multica2] ([fichero] [char](10) NOT NULL DEFAULT ('ARTICULO'), [codigo] [char](15) NOT NULL, [campo] [char](3) NOT NULL, [valor] [char](254) NULL DEFAULT (''))
+CREATE TABLE [dbo].[multica3] ([fichero] [char](10) NOT NULL DEFAULT ('ARTICULO'), [codigo] [char](15) NOT NULL, [campo] [char](3) NOT NULL, [valor] [char](254) NULL DEFAULT (''))
 
 CREATE TABLE [dbo].[clientes] ([codigo] [char](10) NOT NULL, [nombre] [char](80) NULL DEFAULT (''), [email] [char](100) NULL DEFAULT (''),
   [cif] [char](15) NULL DEFAULT (''), [tarifa] [char](2) NULL DEFAULT ('01'), [lin_des] [char](2) NULL DEFAULT (''), [fpag] [char](2) NULL DEFAULT ('00'),
@@ -146,7 +146,7 @@ CREATE TABLE [dbo].[env_cli] ([cliente] [char](10) NOT NULL, [linea] [int] NOT N
 INSERT INTO [dbo].[env_cli] (cliente, linea, nombre, direccion, codpos, poblacion, provincia, pais, defecto) VALUES ('4300000002', 1, 'Marta Puig', 'Rambla 10', '08001', 'Barcelona', 'Barcelona', '034', 1)
 CREATE TABLE [dbo].[telf_cli] ([cliente] [char](10) NOT NULL, [linea] [int] NOT NULL DEFAULT ((0)), [telefono] [char](15) NULL DEFAULT (''), [orden] [int] NULL DEFAULT ((0)))
 INSERT INTO [dbo].[telf_cli] (cliente, linea, telefono, orden) VALUES ('4300000002', 1, '600000000', 1)
-CREATE TABLE [dbo].[cont_cli] ([cliente] [char](10) NOT NULL, [linea] [int] NOT NULL DEFAULT ((0)), [persona] [char](40) NULL DEFAULT (''), [email] [char](100) NULL DEFAULT (''))
+CREATE TABLE [dbo].[cont_cli] ([cliente] [char](10) NOT NULL, [linea] [int] NOT NULL DEFAULT ((0)), [persona] [char](40) NULL DEFAULT (''), [email] [char](100) NULL DEFAULT (''), [cargo] [char](30) NULL DEFAULT (''))
 CREATE TABLE [dbo].[fpag] ([codigo] [char](2) NOT NULL, [nombre] [char](30) NULL DEFAULT (''), CONSTRAINT [PK_fpag] PRIMARY KEY CLUSTERED ([codigo] ASC))
 INSERT INTO [dbo].[fpag] (codigo, nombre) VALUES ('00', 'Contado')
 INSERT INTO [dbo].[fpag] (codigo, nombre) VALUES ('01', 'Tarjeta')
@@ -165,22 +165,22 @@ INSERT INTO [dbo].[ofertas] (articulo, pvp, fecha_in, fecha_fin) VALUES ('TAZ001
 CREATE TABLE [dbo].[proveed] ([codigo] [char](10) NOT NULL, [nombre] [char](80) NULL DEFAULT (''), [cif] [char](15) NULL DEFAULT (''),
   CONSTRAINT [PK_proveed] PRIMARY KEY CLUSTERED ([codigo] ASC))
 INSERT INTO [dbo].[proveed] (codigo, nombre, cif) VALUES ('4000000001', 'Textiles del Norte SA', 'A11111111')
-CREATE TABLE [dbo].[referpro] ([articulo] [char](15) NOT NULL, [proveedor] [char](10) NOT NULL, [referencia] [char](30) NULL DEFAULT (''), [precio] [numeric](15, 6) NULL DEFAULT ((0)))
+CREATE TABLE [dbo].[referpro] ([articulo] [char](15) NOT NULL, [proveedor] [char](10) NOT NULL, [referencia] [char](30) NULL DEFAULT (''), [precio] [numeric](15, 6) NULL DEFAULT ((0)), [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''), [predet] [bit] NULL DEFAULT ((0)))
 INSERT INTO [dbo].[referpro] (articulo, proveedor, referencia, precio) VALUES ('CAM001', '4000000001', 'TN-CAM-01', 4.5)
 CREATE TABLE [dbo].[stoalmmm] ([empresa] [char](2) NOT NULL, [almacen] [char](2) NOT NULL, [articulo] [char](15) NOT NULL, [maximo] [numeric](15, 6) NULL DEFAULT ((0)),
-  [minimo] [numeric](15, 6) NULL DEFAULT ((0)), [ubicacion] [char](20) NULL DEFAULT (''))
+  [minimo] [numeric](15, 6) NULL DEFAULT ((0)), [ubicacion] [char](20) NULL DEFAULT (''), [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''))
 INSERT INTO [dbo].[stoalmmm] (empresa, almacen, articulo, maximo, minimo, ubicacion) VALUES ('01', '00', 'TAZ001', 50, 5, 'A-01')
 
 CREATE TABLE [dbo].[c_pedive] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [cliente] [char](10) NULL DEFAULT (''),
   [fecha] [datetime] NULL, [entrega] [datetime] NULL, [almacen] [char](2) NULL DEFAULT ('00'), [fpag] [char](2) NULL DEFAULT ('00'), [importe] [numeric](15, 6) NULL DEFAULT ((0)),
   [totaldoc] [numeric](15, 6) NULL DEFAULT ((0)), [observacio] [text] NULL DEFAULT (''), [env_cli] [int] NULL DEFAULT ((0)), [traspasado] [bit] NULL DEFAULT ((0)),
-  [hora] [char](8) NULL DEFAULT (''), [pedido] [char](30) NULL DEFAULT (''))
+  [hora] [char](8) NULL DEFAULT (''), [pedido] [char](30) NULL DEFAULT (''), [cancelado] [bit] NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[d_pedive] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [linia] [int] NULL DEFAULT ((0)),
   [articulo] [char](15) NULL DEFAULT (''), [definicion] [char](80) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [servidas] [numeric](15, 6) NULL DEFAULT ((0)),
   [precio] [numeric](15, 6) NULL DEFAULT ((0)), [dto1] [numeric](6, 2) NULL DEFAULT ((0)), [importe] [numeric](15, 6) NULL DEFAULT ((0)), [tipo_iva] [char](2) NULL DEFAULT (''),
   [almacen] [char](2) NULL DEFAULT ('00'), [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''), [entrega] [datetime] NULL, [cliente] [char](10) NULL DEFAULT (''),
   [fecha] [datetime] NULL, [libre1] [char](100) NULL DEFAULT (''))
-CREATE TABLE [dbo].[c_pedico] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [proveedor] [char](10) NULL DEFAULT (''), [fecha] [datetime] NULL)
+CREATE TABLE [dbo].[c_pedico] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [proveedor] [char](10) NULL DEFAULT (''), [fecha] [datetime] NULL, [cancelado] [bit] NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[d_pedico] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [articulo] [char](15) NULL DEFAULT (''),
   [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [servidas] [numeric](15, 6) NULL DEFAULT ((0)), [almacen] [char](2) NULL DEFAULT ('00'), [talla] [char](3) NULL DEFAULT (''),
   [color] [char](3) NULL DEFAULT (''), [fecha] [datetime] NULL, [entrega] [datetime] NULL)
@@ -203,19 +203,21 @@ CREATE TABLE [dbo].[d_albdep] ([empresa] [char](2) NOT NULL, [numero] [char](10)
 CREATE TABLE [dbo].[d_depcom] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [articulo] [char](15) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)),
   [almacen] [char](2) NULL DEFAULT (''), [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''), [fecha] [datetime] NULL)
 CREATE TABLE [dbo].[d_precom] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [articulo] [char](15) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)),
-  [almacen] [char](2) NULL DEFAULT (''), [fecha] [datetime] NULL)
+  [almacen] [char](2) NULL DEFAULT (''), [fecha] [datetime] NULL, [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''))
 CREATE TABLE [dbo].[d_presuv] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [articulo] [char](15) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)),
-  [almacen] [char](2) NULL DEFAULT (''), [fecha] [datetime] NULL)
+  [almacen] [char](2) NULL DEFAULT (''), [fecha] [datetime] NULL, [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''))
 CREATE TABLE [dbo].[regulari] ([empresa] [char](2) NOT NULL, [almacen] [char](2) NOT NULL, [articulo] [char](15) NOT NULL, [talla] [char](3) NULL DEFAULT (''),
   [color] [char](3) NULL DEFAULT (''), [fecha] [datetime] NULL, [final] [numeric](15, 6) NULL DEFAULT ((0)))
-CREATE TABLE [dbo].[env_alb] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [linea] [int] NULL DEFAULT ((0)))
-CREATE TABLE [dbo].[factucnf] ([empresa] [char](2) NOT NULL, [serie] [char](2) NULL DEFAULT (''), [contador] [int] NULL DEFAULT ((0)), [pedidos] [int] NULL DEFAULT ((0)))
+CREATE TABLE [dbo].[env_alb] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [linea] [int] NULL DEFAULT ((0)), [nombre] [char](80) NULL DEFAULT (''), [direccion] [char](80) NULL DEFAULT (''), [codpos] [char](10) NULL DEFAULT (''), [poblacion] [char](30) NULL DEFAULT (''), [provincia] [char](30) NULL DEFAULT (''), [telefono] [char](15) NULL DEFAULT (''))
+CREATE TABLE [dbo].[portes_pdv] ([empresa] [char](2) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [numero] [char](10) NOT NULL, [pedido] [char](30) NULL DEFAULT (''),
+  [fecha] [datetime] NULL, [cliente] [char](10) NULL DEFAULT (''), [presup] [char](10) NULL DEFAULT (''), [factura] [char](10) NULL DEFAULT (''), [email] [char](100) NULL DEFAULT (''))
+CREATE TABLE [dbo].[factucnf] ([empresa] [char](2) NOT NULL, [serie] [char](2) NULL DEFAULT (''), [contador] [int] NULL DEFAULT ((0)), [pedidos] [int] NULL DEFAULT ((0)), [dias_entre] [int] NULL DEFAULT ((0)))
 INSERT INTO [dbo].[factucnf] (empresa, serie, contador, pedidos) VALUES ('01', 'WB', 0, 0)
-CREATE TABLE [dbo].[escandal] ([empresa] [char](2) NOT NULL, [articulo] [char](15) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [fecha] [datetime] NULL)
+CREATE TABLE [dbo].[escandal] ([empresa] [char](2) NOT NULL, [articulo] [char](15) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [fecha] [datetime] NULL, [componente] [char](15) NULL DEFAULT (''), [linia] [int] NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[acti_cli] ([cliente] [char](10) NOT NULL, [actividad] [char](3) NOT NULL)
 CREATE TABLE [dbo].[activi] ([codigo] [char](3) NOT NULL, [nombre] [char](30) NULL DEFAULT (''), CONSTRAINT [PK_activi] PRIMARY KEY CLUSTERED ([codigo] ASC))
 INSERT INTO [dbo].[activi] (codigo, nombre) VALUES ('WEB', 'Newsletter web')
-CREATE TABLE [dbo].[contado] ([codigo] [char](10) NOT NULL, [nombre] [char](80) NULL DEFAULT (''), [cif] [char](15) NULL DEFAULT (''), [direccion] [char](80) NULL DEFAULT (''))
+CREATE TABLE [dbo].[contado] ([codigo] [char](10) NOT NULL, [nombre] [char](80) NULL DEFAULT (''), [cif] [char](15) NULL DEFAULT (''), [direccion] [char](80) NULL DEFAULT (''), [poblacion] [char](30) NULL DEFAULT (''), [provincia] [char](30) NULL DEFAULT (''), [codpost] [char](10) NULL DEFAULT (''))
 CREATE TABLE [dbo].[codigos] ([empresa] [char](2) NOT NULL, [tipo] [char](10) NOT NULL, [ultimo] [int] NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[cuentas] ([codigo] [char](10) NOT NULL, [nombre] [char](80) NULL DEFAULT (''), CONSTRAINT [PK_cuentas] PRIMARY KEY CLUSTERED ([codigo] ASC))
 INSERT INTO [dbo].[cuentas] (codigo, nombre) VALUES ('4300000001', 'Cliente Contado')
