@@ -390,7 +390,6 @@ Public Class TdsConnection
     Private Function BulkLoad(m As Byte()) As Byte()
         Dim tw As New TokenWriter
         Dim r As New TdsReader(m, 0)
-        If Environment.GetEnvironmentVariable("TDS_DEBUG") IsNot Nothing Then Console.Error.WriteLine("BULK " & BitConverter.ToString(m))
         Dim cols As New List(Of TdsTypeInfo)
         Dim names As New List(Of String)
         Dim rows As New List(Of Object())

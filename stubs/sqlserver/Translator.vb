@@ -285,7 +285,7 @@ Public Class Translator
             If cr IsNot Nothing AndAlso cr.MultiPartIdentifier.Count = 1 Then
                 Dim name = cr.MultiPartIdentifier.Identifiers(0).Value
                 Dim oc = cols.FirstOrDefault(Function(c) String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase))
-                If oc IsNot Nothing AndAlso Not ResolvesInScope(cr, sc) Then
+                If oc IsNot Nothing AndAlso cols.Where(Function(c) String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase)).Count() = 1 Then
                     item = QN(oc.SqlName)
                     type = oc.Type
                 End If

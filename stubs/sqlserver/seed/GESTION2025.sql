@@ -113,7 +113,7 @@ INSERT INTO [dbo].[art_foto] (articulo, linea, imagen, orden, vista) VALUES ('CA
 
 CREATE TABLE [dbo].[mcampos] ([codigo] [char](3) NOT NULL, [nombre] [char](40) NULL DEFAULT (''), [longitud] [int] NULL DEFAULT ((0)),
   [tipo] [char](1) NULL DEFAULT ('C'), [fichero] [int] NULL DEFAULT ((0)), [articulo] [bit] NULL DEFAULT ((1)), [init] [bit] NULL DEFAULT ((1)),
-  [internet] [bit] NULL DEFAULT ((1)), [preguntar] [bit] NULL DEFAULT ((0)), CONSTRAINT [PK_mcampos] PRIMARY KEY CLUSTERED ([codigo] ASC))
+  [internet] [bit] NULL DEFAULT ((1)), [preguntar] [bit] NULL DEFAULT ((0)), [cliente] [bit] NULL DEFAULT ((0)), [proveedor] [bit] NULL DEFAULT ((0)), CONSTRAINT [PK_mcampos] PRIMARY KEY CLUSTERED ([codigo] ASC))
 INSERT INTO [dbo].[mcampos] (codigo, nombre, longitud, tipo, fichero) VALUES ('001', 'Material', 30, 'C', 0)
 INSERT INTO [dbo].[mcampos] (codigo, nombre, longitud, tipo, fichero) VALUES ('002', 'Garantía (meses)', 5, 'N', 0)
 
@@ -159,7 +159,7 @@ CREATE TABLE [dbo].[lin_desc] ([codigo] [char](2) NOT NULL, [articulo] [char](15
   [dto2] [numeric](6, 2) NULL DEFAULT ((0)), [dto3] [numeric](6, 2) NULL DEFAULT ((0)), [fecha_in] [datetime] NULL, [fecha_fin] [datetime] NULL,
   [uni_ini] [numeric](15, 6) NULL DEFAULT ((0)), [uni_fin] [numeric](15, 6) NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[ofertas] ([articulo] [char](15) NOT NULL, [pvp] [numeric](15, 6) NULL DEFAULT ((0)), [fecha_in] [datetime] NULL, [fecha_fin] [datetime] NULL,
-  [dto1] [numeric](6, 2) NULL DEFAULT ((0)), [unidades] [numeric](15, 6) NULL DEFAULT ((0)))
+  [dto1] [numeric](6, 2) NULL DEFAULT ((0)), [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [desde] [numeric](15, 6) NULL DEFAULT ((0)), [hasta] [numeric](15, 6) NULL DEFAULT ((0)), [descuento] [numeric](6, 2) NULL DEFAULT ((0)))
 INSERT INTO [dbo].[ofertas] (articulo, pvp, fecha_in, fecha_fin) VALUES ('TAZ001', 4.5, '20250101', '20251231')
 
 CREATE TABLE [dbo].[proveed] ([codigo] [char](10) NOT NULL, [nombre] [char](80) NULL DEFAULT (''), [cif] [char](15) NULL DEFAULT (''),
@@ -180,11 +180,11 @@ CREATE TABLE [dbo].[d_pedive] ([empresa] [char](2) NOT NULL, [numero] [char](10)
   [precio] [numeric](15, 6) NULL DEFAULT ((0)), [dto1] [numeric](6, 2) NULL DEFAULT ((0)), [importe] [numeric](15, 6) NULL DEFAULT ((0)), [tipo_iva] [char](2) NULL DEFAULT (''),
   [almacen] [char](2) NULL DEFAULT ('00'), [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''), [entrega] [datetime] NULL, [cliente] [char](10) NULL DEFAULT (''),
   [fecha] [datetime] NULL, [libre1] [char](100) NULL DEFAULT (''))
-CREATE TABLE [dbo].[c_pedico] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [proveedor] [char](10) NULL DEFAULT (''), [fecha] [datetime] NULL, [cancelado] [bit] NULL DEFAULT ((0)))
+CREATE TABLE [dbo].[c_pedico] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [proveedor] [char](10) NULL DEFAULT (''), [fecha] [datetime] NULL, [cancelado] [bit] NULL DEFAULT ((0)), [traspasado] [bit] NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[d_pedico] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [articulo] [char](15) NULL DEFAULT (''),
   [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [servidas] [numeric](15, 6) NULL DEFAULT ((0)), [almacen] [char](2) NULL DEFAULT ('00'), [talla] [char](3) NULL DEFAULT (''),
   [color] [char](3) NULL DEFAULT (''), [fecha] [datetime] NULL, [entrega] [datetime] NULL)
-CREATE TABLE [dbo].[c_albven] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [cliente] [char](10) NULL DEFAULT (''), [fecha] [datetime] NULL, [almacen] [char](2) NULL DEFAULT ('00'))
+CREATE TABLE [dbo].[c_albven] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [cliente] [char](10) NULL DEFAULT (''), [fecha] [datetime] NULL, [almacen] [char](2) NULL DEFAULT ('00'), [pedido] [char](30) NULL DEFAULT (''), [presup] [char](10) NULL DEFAULT (''), [factura] [char](10) NULL DEFAULT (''), [email] [char](100) NULL DEFAULT (''))
 CREATE TABLE [dbo].[d_albven] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [articulo] [char](15) NULL DEFAULT (''),
   [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [almacen] [char](2) NULL DEFAULT ('00'), [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''), [fecha] [datetime] NULL)
 INSERT INTO [dbo].[c_albven] (empresa, numero, letra, cliente, fecha, almacen) VALUES ('01', '     1', 'SA', '4300000001', '20250305', '00')
@@ -218,8 +218,9 @@ CREATE TABLE [dbo].[acti_cli] ([cliente] [char](10) NOT NULL, [actividad] [char]
 CREATE TABLE [dbo].[activi] ([codigo] [char](3) NOT NULL, [nombre] [char](30) NULL DEFAULT (''), CONSTRAINT [PK_activi] PRIMARY KEY CLUSTERED ([codigo] ASC))
 INSERT INTO [dbo].[activi] (codigo, nombre) VALUES ('WEB', 'Newsletter web')
 CREATE TABLE [dbo].[contado] ([codigo] [char](10) NOT NULL, [nombre] [char](80) NULL DEFAULT (''), [cif] [char](15) NULL DEFAULT (''), [direccion] [char](80) NULL DEFAULT (''), [poblacion] [char](30) NULL DEFAULT (''), [provincia] [char](30) NULL DEFAULT (''), [codpost] [char](10) NULL DEFAULT (''))
-CREATE TABLE [dbo].[codigos] ([empresa] [char](2) NOT NULL, [tipo] [char](10) NOT NULL, [ultimo] [int] NULL DEFAULT ((0)))
-CREATE TABLE [dbo].[cuentas] ([codigo] [char](10) NOT NULL, [nombre] [char](80) NULL DEFAULT (''), CONSTRAINT [PK_cuentas] PRIMARY KEY CLUSTERED ([codigo] ASC))
+CREATE TABLE [dbo].[codigos] ([empresa] [char](2) NOT NULL, [tipo] [char](10) NULL DEFAULT (''), [ultimo] [int] NULL DEFAULT ((0)), [pais] [char](3) NULL DEFAULT ('034'))
+INSERT INTO [dbo].[codigos] (empresa, tipo, ultimo, pais) VALUES ('01', 'EMPRESA', 0, '034')
+CREATE TABLE [dbo].[cuentas] ([codigo] [char](10) NOT NULL, [nombre] [char](80) NULL DEFAULT (''), [cif] [char](15) NULL DEFAULT (''), CONSTRAINT [PK_cuentas] PRIMARY KEY CLUSTERED ([codigo] ASC))
 INSERT INTO [dbo].[cuentas] (codigo, nombre) VALUES ('4300000001', 'Cliente Contado')
 INSERT INTO [dbo].[cuentas] (codigo, nombre) VALUES ('4300000002', 'Marta Puig')
 CREATE TABLE [dbo].[lineas] ([codigo] [char](2) NOT NULL, [nombre] [char](30) NULL DEFAULT (''))
