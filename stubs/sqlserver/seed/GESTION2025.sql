@@ -133,7 +133,7 @@ CREATE TABLE [dbo].[clientes] ([codigo] [char](10) NOT NULL, [nombre] [char](80)
   [cif] [char](15) NULL DEFAULT (''), [tarifa] [char](2) NULL DEFAULT ('01'), [lin_des] [char](2) NULL DEFAULT (''), [fpag] [char](2) NULL DEFAULT ('00'),
   [pronto] [numeric](6, 2) NULL DEFAULT ((0)), [fecha_baj] [datetime] NULL, [descu1] [numeric](6, 2) NULL DEFAULT ((0)), [descu2] [numeric](6, 2) NULL DEFAULT ((0)),
   [env_cli] [int] NULL DEFAULT ((0)), [direccion] [char](80) NULL DEFAULT (''), [poblacion] [char](30) NULL DEFAULT (''), [codpost] [char](10) NULL DEFAULT (''),
-  [provincia] [char](30) NULL DEFAULT (''), [pais] [char](3) NULL DEFAULT ('034'), [portes] [char](1) NULL DEFAULT ('D'), [vendedor] [char](2) NULL DEFAULT (''),
+  [provincia] [char](30) NULL DEFAULT (''), [pais] [char](3) NULL DEFAULT ('034'), [portes] [char](10) NULL DEFAULT ('DEBIDOS'), [vendedor] [char](2) NULL DEFAULT (''),
   [ruta] [char](2) NULL DEFAULT (''), [idioma] [char](3) NULL DEFAULT ('001'), CONSTRAINT [PK_clientes] PRIMARY KEY CLUSTERED ([codigo] ASC))
 INSERT INTO [dbo].[clientes] (codigo, nombre, email, cif, tarifa, direccion, poblacion, codpost, provincia, pais)
   VALUES ('4300000001', 'Cliente Contado', 'contado@example.com', '00000000T', '01', 'Calle Mayor 1', 'Lleida', '25001', 'Lleida', '034')
@@ -184,7 +184,7 @@ CREATE TABLE [dbo].[c_pedico] ([empresa] [char](2) NOT NULL, [numero] [char](10)
 CREATE TABLE [dbo].[d_pedico] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [articulo] [char](15) NULL DEFAULT (''),
   [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [servidas] [numeric](15, 6) NULL DEFAULT ((0)), [almacen] [char](2) NULL DEFAULT ('00'), [talla] [char](3) NULL DEFAULT (''),
   [color] [char](3) NULL DEFAULT (''), [fecha] [datetime] NULL, [entrega] [datetime] NULL)
-CREATE TABLE [dbo].[c_albven] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [cliente] [char](10) NULL DEFAULT (''), [fecha] [datetime] NULL, [almacen] [char](2) NULL DEFAULT ('00'), [pedido] [char](30) NULL DEFAULT (''), [presup] [char](10) NULL DEFAULT (''), [factura] [char](10) NULL DEFAULT (''), [email] [char](100) NULL DEFAULT (''))
+CREATE TABLE [dbo].[c_albven] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [cliente] [char](10) NULL DEFAULT (''), [fecha] [datetime] NULL, [almacen] [char](2) NULL DEFAULT ('00'), [pedido] [char](30) NULL DEFAULT (''), [presup] [char](10) NULL DEFAULT (''), [factura] [char](10) NULL DEFAULT (''))
 CREATE TABLE [dbo].[d_albven] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [articulo] [char](15) NULL DEFAULT (''),
   [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [almacen] [char](2) NULL DEFAULT ('00'), [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''), [fecha] [datetime] NULL)
 INSERT INTO [dbo].[c_albven] (empresa, numero, letra, cliente, fecha, almacen) VALUES ('01', '     1', 'SA', '4300000001', '20250305', '00')
