@@ -156,7 +156,7 @@ Partial Public Class Connect_s50
 
         'Relleno campos adicionales CAMPOADICIONAL:campoprestashop.
         ' Valores por defecto:
-        camposOpcionales = "#A0:meta_titulo;#A1:meta_keywords;#A1:meta_descripcion;@#@:destacado;#@#:TextoDisponible;##@:TextoNoDisponible;#@@:pesoprestashop;##$:No_Boton_Venta;#A5:montaje"
+        camposOpcionales = "#A0:meta_titulo;#A1:meta_keywords;#A2:meta_descripcion;@#@:destacado;#@#:TextoDisponible;##@:TextoNoDisponible;#@@:pesoprestashop;##$:No_Boton_Venta;#A5:montaje"
         ' Los valores del parámetro ocultan a los valores por defecto:
         If Trim(RecuperarValoresConfiguracion("ImportarCamposAdicionales", False).ToString) <> "" Then
             ' A non-empty ImportarCamposAdicionales replaces the whole default list; it is not

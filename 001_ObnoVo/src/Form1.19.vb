@@ -209,7 +209,7 @@ Partial Public Class Form1
                 If upcWeb <> "" Then xConsulta = xConsulta & IIf(xConsulta <> "", ",", "") & "'" & upcWeb.Replace("'", "''") & "'"
                 If supplierWeb <> "" Then xConsulta = xConsulta & IIf(xConsulta <> "", ",", "") & "'" & supplierWeb.Replace("'", "''") & "'"
                 If xConsulta <> "" Then
-                    myERP.getERP_findArticulo(xConsulta)
+                    refArticulo = myERP.getERP_findArticulo(xConsulta)
                 End If
             End If
 
