@@ -113,8 +113,8 @@ Partial Public Class Connect_s50
     Public Sub asignarAnchosColumnasyVariablesComunes()
         Try
             Gestion = recuperarGestion()
-            Lotes = recuperarLotes()
-            MultiIdi = recuperarMultiIdi()
+            Lotes = Trim(recuperarLotes())
+            MultiIdi = Trim(recuperarMultiIdi())
 
             LongitudCodigoFamilia = anchoColumna("familias", "codigo")
             LongitudCodigoSubFamilia = anchoColumna("subfam", "codigo")

@@ -114,7 +114,7 @@ Partial Public Class Connect_s50
 
         Try
             execERP("update [" & Gestion & "].dbo.articulo set StockUltimo=0 where codigo in (select articulo from [" & Gestion & "].dbo.pvpcol) and lcolor=1", 4)
-            Dim r As SqlDataReader = getERPdata("select articulo,coalesce(sum(coalesce(StockUltimo,0)),0) as StockUltimo from [" & Gestion & "].dbo.pvpcol group by articulo", 0)
+            Dim r As SqlDataReader = getERPdata("select articulo,coalesce(sum(coalesce(StockUltimo,0)),0) as StockUltimo from (select articulo,talla,color,max(StockUltimo) as StockUltimo from [" & Gestion & "].dbo.pvpcol group by articulo,talla,color) t group by articulo", 0)
             Try
                 While r.Read
                     execERP("update [" & Gestion & "].dbo.articulo set StockUltimo=" & Str(r("StockUltimo").ToString) & " where codigo='" & Replace(Trim(r("articulo").ToString), "'", "''") & "' and lcolor=1", 4)

@@ -1,0 +1,335 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Reflection
+Imports MySql.Data.MySqlClient
+Imports ObnoVo
+
+''' <summary>
+''' The jobs that reach the members of the s50 connector (issue 16), run as the program runs them for
+''' a group whose ERP is Sage 50: group 0 of the registry that "hosts.sh config" writes (SyncFrom s50,
+''' the SQL Server stand-in), myERP built by testERP as "Ver Tienda" does, the ERP structures by
+''' crearEstructuras. Data: the stand-in's seed (stubs/sqlserver/seed, S50_EXTRA.sql for the s50
+''' columns). Jobs that write to the shop get a shop of their own: a copy of the shop tables under
+''' another prefix and a docroot folder whose settings name it.
+''' </summary>
+Public Class S50Tests
+    Implements IDisposable
+
+    Private Shared ReadOnly HostsDir As String = If(Environment.GetEnvironmentVariable("HOSTS_DIR"), "/tmp/obnovo-hosts")
+    Private Shared ReadOnly Formularios As Global.ObnoVo.My.MyProject.MyForms = Global.ObnoVo.My.MyProject.Forms
+    Private Const MysqlTienda As String = "server=127.0.0.1;user id=shop;password=shop;database=prestashop;pooling=false"
+    Private Shared estructurasCreadas As Boolean = False
+
+    Private ReadOnly estadoAnterior As Object() = {modoConsola, myERP, myEU, myeShop, Gestion, Lotes, MultiIdi, Ejercicio, GrupoActual, Tienda_activa, Licencia_json, PrefijoTablasBBDD}
+    Private ReadOnly valoresAnteriores As New Dictionary(Of String, Tuple(Of Boolean, String))
+    Private ReadOnly guardadosAnteriores As New Dictionary(Of String, String)
+    Private prefijoPropio As String = ""
+    Private carpetaPropia As String = ""
+
+    ''' <summary>
+    ''' The s50 group as the start form leaves it: the group table read from the registry (columns as
+    ''' Inicio makes them), myERP from testERP, the ERP's structures, and the shop settings a job reads.
+    ''' </summary>
+    Public Sub New()
+        Dim t As DataTable = TablaGrupos
+        t.Columns.Clear() : t.Rows.Clear()
+        t.Columns.Add("Id", GetType(Integer)).AutoIncrement = True
+        For Each c In {"NombrePrestashop", "RutaTerminal", "PasswordSQL", "SyncFrom", "SyncTo", "GrupoEmpresa", "S50_ServerSQL", "S50_userSQL", "S50_pwdSQL", "S50_userwindows", "S50_catalog"}
+            t.Columns.Add(c, GetType(String))
+        Next
+        t.Columns.Add("NumeroTiendas", GetType(Integer))
+        t.Columns.Add("TiendaDefecto", GetType(Integer))
+        For x = 0 To Numtiendasporgrupo
+            t.Columns.Add("NombreTienda" & x, GetType(String))
+        Next
+        leerConfiguracionGrupos("registry")
+        GrupoActual = 0
+        Tienda_activa = 0
+        modoConsola = True
+        Licencia_json = json_decode("")
+        Gestion = "" : Lotes = Nothing : MultiIdi = Nothing : Ejercicio = Nothing
+        Assert.True(testERP(), "testERP: no s50 group 0 (hosts.sh config) or no SQL Server stand-in")
+        Assert.IsType(Of Connect_s50)(myERP)
+        ' As Form1's inicio does: the group's SQL login gives Comunes and the connection the forms use.
+        Conexion = getEurowinPwd()
+        Configurar(New Dictionary(Of String, String) From {
+            {"TarifaTienda", "02"}, {"TarifaPVPR", "01"}, {"AlmacenTienda", "##"}, {"AlmacenesExcluir", ""}, {"EmpresaDocumentos", "01"},
+            {"GrupoEmpresa", ""}, {"SubirTarifas", "True"}, {"TarifasExcluir", ""}, {"TallaColorPrecio", "False"}})
+        getGestion()
+        myERP.asignarAnchosColumnasyVariablesComunes()
+        ' The program's tables in Comunes, as "Crear Estructuras" makes them on a new database.
+        If Not estructurasCreadas Then
+            myERP.crearEstructuras(True)
+            estructurasCreadas = True
+        End If
+    End Sub
+
+    Private Sub Configurar(valores As Dictionary(Of String, String))
+        For Each valor In valores
+            Dim clave As String = valor.Key & Tienda_activa
+            If Not valoresAnteriores.ContainsKey(clave) Then
+                valoresAnteriores(clave) = Tuple.Create(ValoresConfiguracion.ContainsKey(clave), If(ValoresConfiguracion.ContainsKey(clave), ValoresConfiguracion(clave), Nothing))
+            End If
+            updateValorConfiguracion(valor.Key, valor.Value)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A setting stored in the group's configuration table, as Form1's GUARDAR stores it, for jobs that
+    ''' reload the configuration; Dispose puts back what was there.
+    ''' </summary>
+    Private Sub Guardar(clave As String, valor As String)
+        If Not guardadosAnteriores.ContainsKey(clave) Then
+            Dim anterior As String = myEU.getERPSingleValue("select valor from [" & Comunes & "].dbo.EWPrestaShop where NumTienda=" & Tienda_activa & " and configuracion='" & clave & "'")
+            Dim existe As Boolean = myEU.getERPSingleValue("select count(*) from [" & Comunes & "].dbo.EWPrestaShop where NumTienda=" & Tienda_activa & " and configuracion='" & clave & "'") <> "0"
+            guardadosAnteriores(clave) = If(existe, anterior, Nothing)
+        End If
+        GuardarConfiguraciones(clave, valor)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each guardado In guardadosAnteriores
+            If guardado.Value Is Nothing Then
+                myEU.execERP("delete from [" & Comunes & "].dbo.EWPrestaShop where NumTienda=" & Tienda_activa & " and configuracion='" & guardado.Key & "'")
+            Else
+                GuardarConfiguraciones(guardado.Key, guardado.Value)
+            End If
+        Next
+        If prefijoPropio <> "" Then
+            Using conexion As New MySqlConnection(MysqlTienda)
+                conexion.Open()
+                For Each tabla In TablasTienda(conexion, prefijoPropio)
+                    Call New MySqlCommand("DROP TABLE IF EXISTS `" & tabla & "`", conexion).ExecuteNonQuery()
+                Next
+            End Using
+        End If
+        If carpetaPropia <> "" AndAlso Directory.Exists(carpetaPropia) Then Directory.Delete(carpetaPropia, True)
+        For Each anterior In valoresAnteriores
+            If anterior.Value.Item1 Then ValoresConfiguracion(anterior.Key) = anterior.Value.Item2 Else ValoresConfiguracion.Remove(anterior.Key)
+        Next
+        modoConsola = estadoAnterior(0) : myERP = estadoAnterior(1) : myEU = estadoAnterior(2) : myeShop = estadoAnterior(3)
+        Gestion = estadoAnterior(4) : Lotes = estadoAnterior(5) : MultiIdi = estadoAnterior(6) : Ejercicio = estadoAnterior(7)
+        GrupoActual = estadoAnterior(8) : Tienda_activa = estadoAnterior(9) : Licencia_json = estadoAnterior(10)
+        PrefijoTablasBBDD = estadoAnterior(11)
+    End Sub
+
+    Private Shared Function TablasTienda(conexion As MySqlConnection, prefijo As String) As List(Of String)
+        Dim tablas As New List(Of String)
+        Using lector = New MySqlCommand("select table_name from information_schema.tables where table_schema='prestashop' and table_name like '" & prefijo.Replace("_", "\_") & "%'", conexion).ExecuteReader()
+            While lector.Read()
+                tablas.Add(lector.GetString(0))
+            End While
+        End Using
+        Return tablas
+    End Function
+
+    ''' <summary>
+    ''' A shop of the test's own: the shop tables copied under a new prefix, and a docroot folder whose
+    ''' config/settings.inc.php names that prefix; the group's FTP folder points at it. Orders are left
+    ''' pending download.
+    ''' </summary>
+    Private Sub TiendaPropia()
+        Dim sufijo As String = Guid.NewGuid().ToString("N").Substring(0, 6)
+        prefijoPropio = "s50" & sufijo & "_"
+        carpetaPropia = Path.Combine(HostsDir, "www", "s50-" & sufijo)
+        Using conexion As New MySqlConnection(MysqlTienda)
+            conexion.Open()
+            For Each tabla In TablasTienda(conexion, "ps_")
+                Dim copia As String = prefijoPropio & tabla.Substring(3)
+                Call New MySqlCommand("CREATE TABLE `" & copia & "` LIKE `" & tabla & "`", conexion).ExecuteNonQuery()
+                Call New MySqlCommand("INSERT INTO `" & copia & "` SELECT * FROM `" & tabla & "`", conexion).ExecuteNonQuery()
+            Next
+            For Each marca In {"fechasincronizacion_ew", "fechasincronizacion_ew2"}
+                If Convert.ToInt32(New MySqlCommand("select count(*) from information_schema.columns where table_schema='prestashop' and table_name='" & prefijoPropio & "orders' and column_name='" & marca & "'", conexion).ExecuteScalar()) > 0 Then
+                    Call New MySqlCommand("UPDATE `" & prefijoPropio & "orders` SET " & marca & "=NULL", conexion).ExecuteNonQuery()
+                End If
+            Next
+        End Using
+        Directory.CreateDirectory(Path.Combine(carpetaPropia, "config"))
+        Dim ajustes As String = File.ReadAllText(Path.Combine(HostsDir, "www", "config", "settings.inc.php"))
+        File.WriteAllText(Path.Combine(carpetaPropia, "config", "settings.inc.php"), ajustes.Replace("define('_DB_PREFIX_', 'ps_');", "define('_DB_PREFIX_', '" & prefijoPropio & "');"))
+        Guardar("CarpetaFtpECommerce", "ftp://127.0.0.1:2121/s50-" & sufijo)
+        Assert.True(testMysql(), "testMysql: the shop of the test")
+        Assert.Equal(prefijoPropio, PrefijoTablasBBDD)
+        ' The program's own columns in the shop tables (menu "Adaptar tablas"), as on a shop in use.
+        Dim consola As Boolean = modoConsola
+        modoConsola = False
+        myeShop.AdaptarTablasPrestashop()
+        modoConsola = consola
+    End Sub
+
+    Private Function ValorERP(sql As String) As String
+        Return myERP.getERPSingleValue(sql).ToString.Trim
+    End Function
+
+    Private Shared Sub Pulsar(formulario As Form, manejador As String, control As Object)
+        formulario.GetType().GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(formulario, {control, EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub Arranque_Form1CargaEjerciciosAnchosIdiomasCamposYTarifasDelERP()
+        ' As the Form1 that "Ver Tienda" opens: its Load runs DB_details_save and inicio.
+        Guardar("TarifaTienda", "02")
+        modoConsola = False
+        LongitudCodigoArticulo = 0 : LongitudDireccion = 0
+        Dim f1 As Form1 = Formularios.Form1
+        Pulsar(f1, "Form1_Load", f1)
+
+        Assert.Equal("GESTION2025", Gestion)
+        Assert.Equal({"2024", "2025"}, f1.ComboBox6.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray())
+        Assert.Equal("2025", Ejercicio)
+        ' Widths come from the declared char(n) of the ERP's columns.
+        Assert.Equal(15, LongitudCodigoArticulo)
+        Assert.Equal(4, LongitudCodigoFamilia)
+        Assert.Equal(80, LongitudDireccion)
+        Assert.True(ExistePredivIva)
+        Assert.Equal("02", ValorConfig("TarifaTienda"))
+        Assert.True(TarifaIvaInc)
+        Assert.Equal({"001", "002", "003"}, TablaIdiomas.Rows.Cast(Of DataRow).Select(Function(r) r("codigo").ToString.Trim).ToArray())
+        Assert.Equal(3, f1.ComboBox55.Items.Count)
+        Dim campos = CType(f1.DataGridView4.DataSource, DataTable)
+        Assert.Contains("Material", campos.Rows.Cast(Of DataRow).Select(Function(r) r("nombre").ToString.Trim))
+        Dim tarifas = CType(f1.DataGridView21.DataSource, DataTable)
+        Assert.Equal({" 1", " 2", " 3", "01", "02"}, tarifas.Rows.Cast(Of DataRow).Select(Function(r) r("codigo").ToString).OrderBy(Function(c) c, StringComparer.Ordinal).ToArray())
+    End Sub
+
+    Private Shared Function ValorConfig(clave As String) As String
+        Return RecuperarValoresConfiguracion(clave, False).ToString
+    End Function
+
+    <Fact>
+    Public Sub Stock_CalcularSubirStockRecalculaElStockDelERPDesdeSusAlmacenes()
+        TiendaPropia()
+        For Each ajuste In {({"AlmacenTienda", "##"}), ({"AlmacenesExcluir", ""}), ({"EmpresaDocumentos", "01"}), ({"TarifaTienda", "02"}), ({"TallasColores", "True"}), ({"NoRestarPedive", "True"}), ({"NoSumarPedico", "True"})}
+            Guardar(ajuste(0), ajuste(1))
+        Next
+        myERP.execERP("update [" & Gestion & "].dbo.articulo set StockUltimo=99 where codigo='TAZ001'")
+        myERP.execERP("update [" & Gestion & "].dbo.pvpcol set StockUltimo=0 where articulo='CAM001'")
+
+        ' As the automatic run "stock" does.
+        Inicializar_todo()
+        CalcularSubirStock(True, False)
+
+        ' TAZ001: 10 in store 00 and 8 in store 01; CAM001 by size and colour (the 3 CAM001 of the
+        ' shop's orders not yet downloaded are taken off the article, which then takes the sum of
+        ' its sizes and colours).
+        Assert.Equal(18, Val(ValorERP("select StockUltimo from [" & Gestion & "].dbo.articulo where codigo='TAZ001'")))
+        Assert.Equal(4, Val(ValorERP("select StockUltimo from [" & Gestion & "].dbo.pvpcol where articulo='CAM001' and talla='S' and color='BLA'")))
+        Assert.Equal(3, Val(ValorERP("select StockUltimo from [" & Gestion & "].dbo.pvpcol where articulo='CAM001' and talla='M' and color='NEG'")))
+        Assert.Equal(12, Val(ValorERP("select StockUltimo from [" & Gestion & "].dbo.articulo where codigo='CAM001'")))
+    End Sub
+
+    <Fact>
+    Public Sub Pedidos_miDescargaPedidosEscribeCabeceraLineasYDireccionEnElERP()
+        TiendaPropia()
+        For Each ajuste In {({"vendedorbase", "01"}), ({"almacenbase", "00"}), ({"LetraPedidos", "WB"}), ({"OperarioPedidos", "01"}), ({"AccionInsertarPortes", "1"}),
+                            ({"ArtPortes", "PORTES"}), ({"Iva_defecto", "03"}), ({"DescargaPresup", "False"}), ({"ClientePedido", ""}), ({"AltaCliente", "False"}), ({"AsociarCliente", "False"}),
+                            ({"DiasEntrega", "2"}), ({"NoEstados", "False"}), ({"EmailEnviar", "False"}), ({"EmailDescargaPed", "False"}), ({"DescargaCodigoAmazon", "False"}),
+                            ({"EmpresaDocumentos", "01"}), ({"TarifaTienda", "02"})}
+            Guardar(ajuste(0), ajuste(1))
+        Next
+        Dim numero As String = Space(LongitudCodigoPedido - 1) & "1"
+        For Each tabla In {"c_pedive", "d_pedive", "contado"}
+            myERP.execERP("delete from [" & Gestion & "].dbo." & tabla & " where empresa='01' and letra='WB' and numero in ('" & numero & "','" & Space(LongitudCodigoPedido - 1) & "2')")
+        Next
+
+        ' The order e-mail template the routine reads next to the program (here, the test host).
+        Dim plantilla As String = Path.Combine(Application.StartupPath, "email.htm")
+        Dim plantillaPuesta As Boolean = Not File.Exists(plantilla)
+        If plantillaPuesta Then File.Copy(Path.Combine(Path.GetDirectoryName(New Uri(GetType(Form1).Assembly.CodeBase).LocalPath), "email.htm"), plantilla)
+        Try
+            ' As the automatic run "pedidos" does.
+            Inicializar_todo()
+            miDescargaPedidos()
+        Finally
+            If plantillaPuesta Then File.Delete(plantilla)
+        End Try
+
+        ' Order 1 of the shop: two CAM001 at 12.396694 plus shipping, for the cash customer.
+        Dim cabecera As New DataTable
+        myERP.getERPdataAdapter("select * from [" & Gestion & "].dbo.c_pedive where empresa='01' and letra='WB' and numero='" & numero & "'").Fill(cabecera)
+        Assert.Equal(1, cabecera.Rows.Count)
+        Assert.Equal("4300000001", cabecera.Rows(0)("cliente").ToString.Trim)
+        Assert.Equal(New Date(2024, 3, 1), CDate(cabecera.Rows(0)("fecha")))
+        Assert.Equal(New Date(2024, 3, 3), CDate(cabecera.Rows(0)("entrega")))
+        Assert.Equal("12:00:00", cabecera.Rows(0)("hora").ToString.Trim)
+        Assert.Equal("01", cabecera.Rows(0)("operario").ToString.Trim)
+        Assert.Equal("00", cabecera.Rows(0)("almacen").ToString.Trim)
+        Assert.Contains("juan.garcia@example.com", cabecera.Rows(0)("observacio").ToString)
+        Dim lineas As New DataTable
+        myERP.getERPdataAdapter("select * from [" & Gestion & "].dbo.d_pedive where empresa='01' and letra='WB' and numero='" & numero & "' order by linia").Fill(lineas)
+        Assert.Equal({"CAM001", "PORTES"}, lineas.Rows.Cast(Of DataRow).Select(Function(r) r("articulo").ToString.Trim).ToArray())
+        Assert.Equal(2, CDbl(lineas.Rows(0)("unidades")))
+        Assert.Equal(12.396694, CDbl(lineas.Rows(0)("precio")), 4)
+        Assert.Equal(New Date(2024, 3, 3), CDate(lineas.Rows(0)("entrega")))
+        ' The delivery address of the order among the customer's addresses, and on the cash document.
+        Dim envio As Integer = CInt(cabecera.Rows(0)("env_cli"))
+        Assert.Equal("Calle Mayor 1, 2º B", ValorERP("select direccion from [" & Gestion & "].dbo.env_cli where cliente='4300000001' and linea=" & envio))
+        Assert.Equal("Madrid", ValorERP("select poblacion from [" & Gestion & "].dbo.contado where empresa='01' and letra='WB' and numero='" & numero & "'"))
+        ' Order 2 sells ZAP001, which the ERP did not have: it is created with the default VAT.
+        Assert.Equal("03", ValorERP("select tipo_iva from [" & Gestion & "].dbo.articulo where codigo='ZAP001'"))
+        Assert.Equal("ZAP001", ValorERP("select top 1 articulo from [" & Gestion & "].dbo.d_pedive where empresa='01' and letra='WB' and numero='" & Space(LongitudCodigoPedido - 1) & "2' order by linia"))
+    End Sub
+
+    <Fact>
+    Public Sub Clientes_ImportarClienteLoDaDeAltaYButton53LoListaConSuIdDeLaTienda()
+        TiendaPropia()
+        myERP.execERP("delete from [" & Gestion & "].dbo.clientes where email='juan.garcia@example.com'")
+
+        ImportarCliente(1)
+
+        Dim codigo As String = ValorERP("select codigo from [" & Gestion & "].dbo.clientes where email='juan.garcia@example.com'")
+        Assert.NotEqual("", codigo)
+        Assert.Equal("12345678Z", ValorERP("select cif from [" & Gestion & "].dbo.clientes where codigo='" & codigo & "'"))
+        Assert.Equal("12345678Z", ValorERP("select cif from [" & Gestion & "].dbo.cuentas where codigo='" & codigo & "'"))
+        Assert.Equal("juan.garcia@example.com", ValorERP("select email from [" & Gestion & "].dbo.cont_cli where cliente='" & codigo & "' and cargo='NEWSLETTER'"))
+
+        modoConsola = False
+        Dim f1 As Form1 = Formularios.Form1
+        Pulsar(f1, "Button53_Click", f1.Button53)
+        Dim clientes = CType(f1.DataGridView3.DataSource, DataTable)
+        Dim fila = clientes.Rows.Cast(Of DataRow).Single(Function(r) r("codigo").ToString.Trim = codigo)
+        Assert.Equal("1", fila("IdWeb2").ToString)
+        Assert.Equal("12345678Z", fila("cif").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Copias_BackupEscribeLasTablasDeConfiguracionDeLaTienda()
+        Dim fichero As String = Path.Combine(HostsDir, "temp", "s50-backup-" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".sql")
+        Try
+            Formularios.Form1.Backup(fichero, ListadoTablasConfiguraciones)
+            Dim texto As String = File.ReadAllText(fichero, Text.Encoding.GetEncoding(1252))
+            Assert.Contains("delete from [|..........|].dbo.[EWPrestaShop] where abs(coalesce(NumTienda, 0))=|NumTienda| ;", texto)
+            Assert.Contains("'UrlInicialWeb'", texto)
+            Assert.Contains("[EwPrestashopCron]", texto)
+        Finally
+            If File.Exists(fichero) Then File.Delete(fichero)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Articulos_Button55BuscaYButton56MuestraLaFichaDelERP()
+        ' CAM001's document is a PDF: MostrarProducto lists it and shows only pictures.
+        myERP.execERP("update [" & Gestion & "].dbo.art_foto set imagen='c:\imagenes\cam001-ficha.pdf' where articulo='CAM001' and linea=1")
+        modoConsola = False
+        Dim f1 As Form1 = Formularios.Form1
+        For Each combo In {f1.ComboBox21, f1.ComboBox22, f1.ComboBox23, f1.ComboBox24}
+            Dim todos As New DataTable
+            todos.Columns.Add("codigo") : todos.Rows.Add("##")
+            combo.DisplayMember = "codigo" : combo.ValueMember = "codigo" : combo.DataSource = todos
+        Next
+        f1.TextBox89.Text = "algod"
+        Pulsar(f1, "Button55_Click", f1.Button55)
+        Assert.Equal(1, f1.DataGridView19.Rows.Count)
+        Assert.Equal("Camisetas", f1.DataGridView19.Rows(0).Cells("BuscarSubfamilia").Value.ToString)
+
+        f1.DataGridView19.Rows(0).Selected = True
+        Pulsar(f1, "Button56_Click", f1.Button56)
+
+        Assert.Equal("CAM001", f1.TextBox39.Text)
+        ' Texts in each language and stock by store, size and colour.
+        Assert.Equal({"002", "003"}, DtProductoIdiomas.Rows.Cast(Of DataRow).Select(Function(r) r("idioma").ToString.Trim).OrderBy(Function(i) i).ToArray())
+        Assert.Equal(8, f1.DataGridView11.Rows.Count)
+    End Sub
+
+End Class
