@@ -62,7 +62,7 @@ Partial Public Module Module_CommonFunctions
                 For Y = 0 To TablaGrupos.Columns.Count - 1
                     Try
                         valor = ClaveRegistro.GetValue(TablaGrupos.Columns.Item(Y).ColumnName & X)
-                        If IsDBNull(valor) Then
+                        If IsDBNull(valor) Or IsNothing(valor) Then
                             valor = ""
                         End If
                         Select Case TablaGrupos.Columns.Item(Y).DataType
@@ -257,7 +257,12 @@ Partial Public Module Module_CommonFunctions
     Public Function Informacion_Licencia()
         Dim objobject
         Try
-            Dim objwmiservice = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & strComputer & "\root\cimv2")
+            Dim objwmiservice = Nothing
+            Try
+                objwmiservice = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & strComputer & "\root\cimv2")
+            Catch
+                myLog("Error Informacion_Licencia WMI", True, True)
+            End Try
 
             Dim colitems
             Try

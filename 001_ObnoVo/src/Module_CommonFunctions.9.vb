@@ -29,17 +29,9 @@ Partial Public Module Module_CommonFunctions
         End If
         ' utilizo "&" per separar comandos
         Try
-            ' When launched as a network deployment, the activation URL query replaces the command
-            ' line entirely. It uses the same "&"-separated form.
-            If ApplicationDeployment.IsNetworkDeployed Then
-                Dim startupurl As String = ApplicationDeployment.CurrentDeployment.ActivationUri.Query
-
-                ' Drops the leading "?" of the query. An empty query gives length -1, Right then
-                ' throws, and the Catch logs it while keeping the command-line value.
-                startupurl = Microsoft.VisualBasic.Right(startupurl, Len(startupurl) - 1)
-                ResultadoComandos = startupurl
-
-            End If
+            ' The ClickOnce lines are in their own method: where System.Deployment has no types
+            ' (Mono), only this call fails and the Catch logs it.
+            ComandosClickOnce()
         Catch ex As Exception
             myLog(ex.ToString, True, True)
         End Try
@@ -227,6 +219,20 @@ Partial Public Module Module_CommonFunctions
                 myLog("Error en procesar comando opcion: " & ex.ToString, True, True)
             End Try
             End
+        End If
+    End Sub
+
+    Private Sub ComandosClickOnce()
+        ' When launched as a network deployment, the activation URL query replaces the command
+        ' line entirely. It uses the same "&"-separated form.
+        If ApplicationDeployment.IsNetworkDeployed Then
+            Dim startupurl As String = ApplicationDeployment.CurrentDeployment.ActivationUri.Query
+
+            ' Drops the leading "?" of the query. An empty query gives length -1, Right then
+            ' throws, and the Catch logs it while keeping the command-line value.
+            startupurl = Microsoft.VisualBasic.Right(startupurl, Len(startupurl) - 1)
+            ResultadoComandos = startupurl
+
         End If
     End Sub
 
