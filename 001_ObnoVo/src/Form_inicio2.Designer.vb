@@ -368,12 +368,14 @@ Partial Class Form_inicio2
         '
         'LogDelSQLToolStripMenuItem
         '
+        Me.LogDelSQLToolStripMenuItem.CheckOnClick = True
         Me.LogDelSQLToolStripMenuItem.Name = "LogDelSQLToolStripMenuItem"
         Me.LogDelSQLToolStripMenuItem.Size = New System.Drawing.Size(232, 22)
         Me.LogDelSQLToolStripMenuItem.Text = "Log SQL en obnovo.log"
         '
         'RegistrarPerformanceSQLToolStripMenuItem
         '
+        Me.RegistrarPerformanceSQLToolStripMenuItem.CheckOnClick = True
         Me.RegistrarPerformanceSQLToolStripMenuItem.Name = "RegistrarPerformanceSQLToolStripMenuItem"
         Me.RegistrarPerformanceSQLToolStripMenuItem.Size = New System.Drawing.Size(232, 22)
         Me.RegistrarPerformanceSQLToolStripMenuItem.Text = "Log performance del SQL"
