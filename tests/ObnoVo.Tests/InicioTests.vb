@@ -1,0 +1,181 @@
+Imports System.Data.SqlClient
+Imports System.IO
+Imports System.Reflection
+Imports ObnoVo
+
+''' <summary>
+''' The start form Form_inicio2 and the automatic mode (issue 13), through the form's own handlers,
+''' against the hosts of stubs/prestashop/hosts.sh after "hosts.sh config": group 0 in the registry
+''' is S50 -> PrestaShop 1.6 on the SQL Server stand-in 127.0.0.1,14330 (COMUNES, sa/sa), shop 0 at
+''' http://127.0.0.1:8080; the licence server stand-in refuses every request.
+''' </summary>
+Public Class InicioTests
+
+    Private Shared ReadOnly HostsDir As String = If(Environment.GetEnvironmentVariable("HOSTS_DIR"), "/tmp/obnovo-hosts")
+    Private Shared ReadOnly Formularios As Global.ObnoVo.My.MyProject.MyForms = Global.ObnoVo.My.MyProject.Forms
+
+    ''' <summary>Runs the form's own handler, as the event does.</summary>
+    Private Shared Sub Pulsar(formulario As Form_inicio2, manejador As String)
+        GetType(Form_inicio2).GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(formulario, {formulario, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>The start form as the program opens it (its Load), with message boxes going to the log only.</summary>
+    Private Shared Function Abrir() As Form_inicio2
+        Dim f As New Form_inicio2()
+        f.Show()
+        modoConsola = True
+        Return f
+    End Function
+
+    Private Shared Function Carpeta(ParamArray partes As String()) As String
+        Return Path.Combine({Environment.GetEnvironmentVariable("homedrive"), "obnovo"}.Concat(partes).ToArray())
+    End Function
+
+    Private Shared Function UltimoMensaje() As String
+        Return File.ReadAllLines(Carpeta("logs", "obnovo.log")).Last(Function(l) l.Contains("MsgBox="))
+    End Function
+
+    <Fact>
+    Public Sub Load_LeeLosGruposDelRegistro()
+        Using f = Abrir()
+            Assert.Equal("Obnovo " & obnovoVersion, f.Text)
+            Assert.Equal(5, f.ComboBox_Grupos.Items.Count)
+            Assert.Equal("Tienda de pruebas", f.ComboBox_Grupos.Items(0))
+            Assert.Equal("S50", f.SyncFrom.Text)
+            Assert.Equal("PrestaShop 1.6", f.SyncTo.Text)
+            Assert.Equal("127.0.0.1,14330", f.S50_ServerSQL.Text)
+            Assert.Same(f.TabPage2, f.TabControl1.SelectedTab)
+            Assert.Equal("Tienda 0: 127.0.0.1:8080", f.ComboBox_Tiendas.Items(0))
+            Assert.False(f.PanelChildConnect.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub InfoLicencia_MuestraElRechazoDelServidor()
+        Using f = Abrir()
+            Pulsar(f, "btnInfoLicencia_Click")
+
+            Assert.True(f.PanelChildInfoLicencia.Visible)
+            ' The page handed to the panel's browser is the server's answer (Mono's WebBrowser keeps none).
+            Dim pagina As String = GetType(Form_inicio2).GetField("textoLicencia", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f)
+            Assert.Contains("Licencia denegada", pagina)
+            Assert.Null(Licencia_json.SelectToken("l_type"))
+            Assert.Contains("http://licenses.example/check.php?", File.ReadAllText(Path.Combine(HostsDir, "web", "peticiones.log")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GuardarConfig_EnRegistro_SeReleeTrasReiniciar()
+        Using f = Abrir()
+            Dim antes As Object() = TablaGrupos.Rows(4).ItemArray
+            Try
+                f.ComboBox_Grupos.SelectedIndex = 4
+                f.TextBox2.Text = "Grupo guardado"
+                f.S50_ServerSQL.Text = "servidor4"
+                Pulsar(f, "Button2_Click")
+
+                TablaGrupos.Rows.Clear()
+                leerConfiguracionGrupos("registry")
+                Assert.Equal("Grupo guardado", TablaGrupos.Rows(4)("NombrePrestashop"))
+                Assert.Equal("servidor4", TablaGrupos.Rows(4)("S50_ServerSQL"))
+                Assert.Equal("Tienda de pruebas", TablaGrupos.Rows(0)("NombrePrestashop"))
+                Assert.Equal(4, CInt(Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\EW-PrestaShop").GetValue("grupoactual")))
+                Assert.Contains("Grupo guardado", File.ReadAllText(Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".mono", "registry", "CurrentUser", "software", "ew-prestashop", "values.xml")))
+            Finally
+                TablaGrupos.Rows(4).ItemArray = antes
+                GrupoActual = 0
+                GuardarConfiguracionGrupos("registry")
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GuardarConfig_EnXml_SeReleeDeGruposXml()
+        Using f = Abrir()
+            Try
+                ' Unticking "Guardar en registreria windows" moves the groups to grupos.xml.
+                f.GuardarEnRegistreriaWindowsToolStripMenuItem.Checked = False
+                f.ComboBox_Grupos.SelectedIndex = 3
+                f.TextBox2.Text = "Grupo en xml"
+                Pulsar(f, "Button2_Click")
+
+                Assert.True(File.Exists(myDir & "\grupos.xml"))
+                TablaGrupos.Rows.Clear()
+                leerConfiguracionGrupos("xml")
+                Assert.Equal(5, TablaGrupos.Rows.Count)
+                Assert.Equal("Grupo en xml", TablaGrupos.Rows(3)("NombrePrestashop"))
+                Assert.Equal("127.0.0.1,14330", TablaGrupos.Rows(0)("S50_ServerSQL"))
+                Assert.Equal(1, CInt(TablaGrupos.Rows(0)("NumeroTiendas")))
+            Finally
+                Global.ObnoVo.My.MySettingsProperty.Settings.EU_SaveInRegistry = True
+                Global.ObnoVo.My.MySettingsProperty.Settings.Save()
+                File.Delete(myDir & "\grupos.xml")
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Test_ConectaConElSqlServerDelGrupo()
+        Using f = Abrir()
+            Pulsar(f, "MetroButton1_Click")
+
+            Assert.Contains("MsgBox=TEST OK", UltimoMensaje())
+            Assert.IsType(Of Connect_s50)(myERP)
+            Assert.Equal(ConnectionState.Open, Conexion.State)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CrearEstructuras_CreaLasTablasDeObnovoEnComunes()
+        Using f = Abrir()
+            Pulsar(f, "CrearEstructurasToolStripMenuItem_Click")
+
+            Assert.True(EstructurasCreadas)
+            Using cn As New SqlConnection("data source=127.0.0.1,14330;initial catalog=COMUNES;uid=sa;pwd=sa;integrated security=no")
+                cn.Open()
+                Dim cmd As New SqlCommand("select count(*) from Information_Schema.tables where table_name=@tabla", cn)
+                cmd.Parameters.AddWithValue("@tabla", "EWPrestaShopCategorias")
+                Assert.Equal(1, CInt(cmd.ExecuteScalar()))
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub VerTienda_AbreLaVentanaDelDestinoDelGrupo()
+        Using f = Abrir()
+            Try
+                Pulsar(f, "ButtonEntrar_Click")
+                Assert.True(Formularios.Form1.Visible)
+                Assert.False(f.Visible)
+                Assert.Equal(0, CInt(Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\EW-PrestaShop").GetValue("tienda_activa")))
+                Formularios.Form1.Hide()
+
+                ' An Amazon target opens the Amazon window instead of Form1.
+                f.SyncTo.SelectedItem = "Amazon"
+                Pulsar(f, "ButtonEntrar_Click")
+                Assert.False(Formularios.Form1.Visible)
+                Assert.True(Formularios.Form_Eurowin_Amazon.Visible)
+                Formularios.Form_Eurowin_Amazon.Hide()
+            Finally
+                Formularios.Form1.Hide()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ModoAutomatico_TerminaEnLaComprobacionDeLicencia()
+        Dim log As String = Carpeta("logs", "stock_0_0_obnovo.log")
+        Dim inicio As New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ObnoVo.exe") & """ grupo=0 tienda=0 opcio=stock") With {.UseShellExecute = False, .RedirectStandardError = True}
+        Using p As Process = Process.Start(inicio)
+            Dim errores As String = p.StandardError.ReadToEnd()
+            Assert.True(p.WaitForExit(120000))
+            Assert.True(p.ExitCode = 0, errores)
+        End Using
+
+        Dim texto As String = File.ReadAllText(log)
+        Assert.Contains("EJECUCION EN MODO AUTOMATICO", texto)
+        Assert.Contains("Error getWeb http://licenses.example/check.php?", texto)
+        Assert.Contains("Error en procesar comando opcion: System.NullReferenceException", texto)
+        Assert.DoesNotContain("Execucio de Opcion", texto)
+    End Sub
+End Class
