@@ -298,7 +298,7 @@ Public Class Form_Main
                     End If
                 Next
 
-                If Not encontrado Then
+                If Not encontrado And Not row.IsNewRow Then
                     translatedText = AutoTranslate(row.Cells(1).Value, value)
                     insertNotFoundData(value, row.Cells(0).Value, translatedText)
                     encontrado = False

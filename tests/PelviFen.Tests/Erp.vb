@@ -61,6 +61,12 @@ Friend Module Erp
         Return If(tabla.Rows.Count = 0, Nothing, Convert.ToString(tabla.Rows(0)(0)).Trim)
     End Function
 
+    ''' <summary>Arranges one translation row of a table: there (with a text of its own) or not.</summary>
+    Sub Traduccion(tabla As String, idioma As String, codigo As String, existe As Boolean)
+        Leer($"delete from {common.multi}.dbo.{tabla} where idioma = @p0 and codigo = @p1", idioma, codigo)
+        If existe Then Leer($"insert into {common.multi}.dbo.{tabla} (idioma, codigo, traduc, vista) values (@p0, @p1, @p2, 1)", idioma, codigo, "texto " & codigo)
+    End Sub
+
     ''' <summary>Closes the MsgBox the insert path shows, as soon as it is up.</summary>
     Function CerrarMensajes() As Timer
         Dim t As New Timer With {.Interval = 200}

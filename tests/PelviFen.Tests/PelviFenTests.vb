@@ -48,9 +48,10 @@ Public Class PelviFenTests
 
     <Fact>
     Public Sub EditarUnaTraduccionLaGuardaEnSuFila()
+        Dim clicada = "ROPA", editada = "HOGA"    ' seed: familias of base language 001
+        Traduccion("familias", idioma, clicada, True)
+        Traduccion("familias", idioma, editada, True)
         Mostrar(f, "Familias")
-        Dim clicada = Codigos(f.DataGridView2).First(Function(c) Fila(f.DataGridView1, c) IsNot Nothing)
-        Dim editada = Codigos(f.DataGridView2).First(Function(c) c <> clicada)
         Dim antes = Valor($"select traduc from {common.multi}.dbo.familias where idioma = @p0 and codigo = @p1", idioma, clicada)
         Dim texto = "editada " & DateTime.Now.Ticks
 
@@ -63,19 +64,21 @@ Public Class PelviFenTests
 
     <Fact>
     Public Sub TraducirTodo()
-        Mostrar(f, "Marcas")
-        ' The last base row has no translation yet: it must be inserted, the rest translated.
+        Mostrar(f, "Familias")
+        ' Only the last base row lacks its translation: it is inserted, the others translated.
         Dim ultima = Codigos(f.DataGridView1).Last()
-        Leer($"delete from {common.multi}.dbo.marcas where idioma = @p0 and codigo = @p1", idioma, ultima)
-        Mostrar(f, "Familias") : Mostrar(f, "Marcas")
+        For Each codigo In Codigos(f.DataGridView1)
+            Traduccion("familias", idioma, codigo, codigo <> ultima)
+        Next
+        Mostrar(f, "Marcas") : Mostrar(f, "Familias")
 
         Using CerrarMensajes()
             f.TraducirTodoToolStripMenuItem.PerformClick()
         End Using
 
         For Each codigo In Codigos(f.DataGridView1)
-            Dim esperado = f.AutoTranslate(Valor($"select traduc from {common.multi}.dbo.marcas where idioma = @p0 and codigo = @p1", "001", codigo), idioma)
-            Dim guardada = Leer($"select traduc, observa from {common.multi}.dbo.marcas where idioma = @p0 and codigo = @p1", idioma, codigo)
+            Dim esperado = f.AutoTranslate(Valor($"select traduc from {common.multi}.dbo.familias where idioma = @p0 and codigo = @p1", "001", codigo), idioma)
+            Dim guardada = Leer($"select traduc, observa from {common.multi}.dbo.familias where idioma = @p0 and codigo = @p1", idioma, codigo)
             Assert.NotEqual("", esperado)
             Assert.Equal(esperado, guardada.Rows(0)("traduc").ToString.Trim)
             Assert.StartsWith(If(codigo = ultima, "Fila insertada", "Modificada traducci"), guardada.Rows(0)("observa").ToString)
@@ -84,9 +87,11 @@ Public Class PelviFenTests
 
     <Fact>
     Public Sub TraducirSeleccion()
+        Traduccion("familias", idioma, "ROPA", True)
+        Traduccion("familias", idioma, "HOGA", True)
         Mostrar(f, "Familias")
         ' Not the first translated row: the match must be looked for in every row.
-        Dim codigo = Codigos(f.DataGridView2).Skip(1).First(Function(c) Fila(f.DataGridView1, c) IsNot Nothing)
+        Dim codigo = Codigos(f.DataGridView2)(1)
         Dim filas = Leer($"select count(*) from {common.multi}.dbo.familias where idioma = @p0", idioma).Rows(0)(0)
 
         ClicBase(f, codigo)
@@ -102,8 +107,8 @@ Public Class PelviFenTests
 
     <Fact>
     Public Sub InsertaLaFilaQueFalta()
-        Dim codigo = Codigos(f.DataGridView1).First()
-        Leer($"delete from {common.multi}.dbo.articulo where idioma = @p0 and codigo = @p1", idioma, codigo)
+        Dim codigo = Codigos(f.DataGridView1).Last()
+        Traduccion("articulo", idioma, codigo, False)
         Mostrar(f, "Marcas") : Mostrar(f, "Articulos")
 
         ClicBase(f, codigo)
@@ -112,7 +117,7 @@ Public Class PelviFenTests
         End Using
 
         Dim insertada = Leer($"select traduc, observa, vista from {common.multi}.dbo.articulo where idioma = @p0 and codigo = @p1", idioma, codigo)
-        Dim esperado = f.AutoTranslate(Convert.ToString(Fila(f.DataGridView1, codigo).Cells(1).Value), idioma)
+        Dim esperado = f.AutoTranslate(Convert.ToString(Fila(f.DataGridView1, codigo).Cells(1).Value), idioma).Trim
         Assert.Equal(1, insertada.Rows.Count)
         Assert.NotEqual("", esperado)
         Assert.Equal(esperado, insertada.Rows(0)("traduc").ToString.Trim)
