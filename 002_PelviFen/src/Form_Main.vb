@@ -152,9 +152,8 @@ Public Class Form_Main
     Private Sub DataGridView1_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellClick
 
         If e.RowIndex >= 0 Then
-            ' translationCode and selectedRowIndex are set only here. Saving edits and both
-            ' translate menus locate their rows through them, so a row must be clicked in the top
-            ' grid first.
+            ' translationCode and selectedRowIndex are set only here. Traducir seleccion locates
+            ' its row through them, so a row must be clicked in the top grid first.
             translationCode = DataGridView1.Rows(e.RowIndex).Cells(0).Value  '--> esta es mi variable global
             selectedRowIndex = e.RowIndex.ToString
             For Each row As DataGridViewRow In DataGridView2.Rows
@@ -303,7 +302,6 @@ Public Class Form_Main
                     insertNotFoundData(value, row.Cells(0).Value, translatedText)
                     encontrado = False
                     MsgBox("Insertada fila: " & row.Cells(0).Value.ToString)
-                    Exit For
                 End If
 
             Next

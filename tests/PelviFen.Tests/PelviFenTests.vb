@@ -64,24 +64,23 @@ Public Class PelviFenTests
 
     <Fact>
     Public Sub TraducirTodo()
-        Mostrar(f, "Familias")
-        ' Only the last base row lacks its translation: it is inserted, the others translated.
-        Dim ultima = Codigos(f.DataGridView1).Last()
-        For Each codigo In Codigos(f.DataGridView1)
-            Traduccion("familias", idioma, codigo, codigo <> ultima)
+        ' A base row in the middle lacks its translation: it is inserted, the others translated.
+        Dim base = Codigos(f.DataGridView1), falta = base(1)
+        For Each codigo In base
+            Traduccion("articulo", idioma, codigo, codigo <> falta)
         Next
-        Mostrar(f, "Marcas") : Mostrar(f, "Familias")
+        Mostrar(f, "Marcas") : Mostrar(f, "Articulos")
 
         Using CerrarMensajes()
             f.TraducirTodoToolStripMenuItem.PerformClick()
         End Using
 
-        For Each codigo In Codigos(f.DataGridView1)
-            Dim esperado = f.AutoTranslate(Valor($"select traduc from {common.multi}.dbo.familias where idioma = @p0 and codigo = @p1", "001", codigo), idioma)
-            Dim guardada = Leer($"select traduc, observa from {common.multi}.dbo.familias where idioma = @p0 and codigo = @p1", idioma, codigo)
+        For Each codigo In base
+            Dim esperado = f.AutoTranslate(Valor($"select traduc from {common.multi}.dbo.articulo where idioma = @p0 and codigo = @p1", "001", codigo), idioma)
+            Dim guardada = Leer($"select traduc, observa from {common.multi}.dbo.articulo where idioma = @p0 and codigo = @p1", idioma, codigo)
             Assert.NotEqual("", esperado)
             Assert.Equal(esperado, guardada.Rows(0)("traduc").ToString.Trim)
-            Assert.StartsWith(If(codigo = ultima, "Fila insertada", "Modificada traducci"), guardada.Rows(0)("observa").ToString)
+            Assert.StartsWith(If(codigo = falta, "Fila insertada", "Modificada traducci"), guardada.Rows(0)("observa").ToString)
         Next
     End Sub
 
