@@ -28,6 +28,7 @@ Public Module common
             Dim grupo As Integer = Val(ClaveRegistro.GetValue("grupoactual", 0))
             ServidorBBDD = ClaveRegistro.GetValue("S50_ServerSQL" & grupo, "").ToString.Trim
             BBDD = ClaveRegistro.GetValue("S50_catalog" & grupo, "").ToString.Trim
+            comunes = BBDD      ' as ObnoVo's Comunes: the catalog is the common database
             UsuarioBBDD = ClaveRegistro.GetValue("S50_userSQL" & grupo, "").ToString.Trim
             ContrasenaBBDD = ClaveRegistro.GetValue("S50_pwdSQL" & grupo, "").ToString.Trim
             UseWindows = ClaveRegistro.GetValue("S50_userwindows" & grupo, "").ToString = "True"
