@@ -193,11 +193,10 @@ Partial Public Class Connect_Prestashop17
         ' through Val.
         Dim Result = geteShopSingleValue(sqlstring)
         If Result = "" Then
-            Id_lang_Principal = 6
+            Return 6
         Else
-            Id_lang_Principal = Val(Result)
+            Return Val(Result)
         End If
-        Return Id_lang_Principal
     End Function
 
     Public Function leerTextoIdiomas()
