@@ -178,4 +178,42 @@ Public Class FormsTests
         Assert.Equal("21", f1.TextBox14.Text)
     End Sub
 
+    <Fact>
+    Public Sub MarcaAgua_ElDisenoSigueTrasCerrarlaParaLasRutinasDeImagen()
+        modoConsola = True
+        Dim anterior As connect_Obnovo_Database = myEU
+        ' Group 0's configuration table on the SQL Server stand-in (stubs/prestashop/hosts.sh).
+        myEU = New connect_Obnovo_Database("127.0.0.1,14330", "COMUNES", "sa", "sa", False)
+        Comunes = "COMUNES"
+        Dim claves As String() = {"MarcaAguaTexto", "MarcaAguaFuente", "MarcaAguaColor", "MarcaAguaImagen", "MarcaAguaDisposicion"}
+        Try
+            Dim ma As MarcaAgua = Formularios.MarcaAgua
+            ma.TextBox1.Text = "Mi tienda"
+            ma.CheckBox2.Checked = True
+            ma.Label1.ForeColor = Color.Red
+            ma.Label1.Location = New Point(40, 200)
+            ' As Form1.Button2 leaves it after a sync: shown, then closed.
+            ma.Visible = True
+            ma.Close()
+            For Each clave In claves
+                ValoresConfiguracion.Remove(clave & Tienda_activa)
+            Next
+
+            ' The image routines reach a new default instance, read from the shop's configuration.
+            Dim nueva As MarcaAgua = Formularios.MarcaAgua
+            Assert.NotSame(ma, nueva)
+            Assert.Equal("Mi tienda", nueva.Label1.Text)
+            Assert.True(nueva.CheckBox2.Checked)
+            Assert.False(nueva.CheckBox1.Checked)
+            Assert.Equal(Color.Red.ToArgb(), nueva.Label1.ForeColor.ToArgb())
+            Assert.Equal(New Point(40, 200), nueva.Label1.Location)
+            nueva.Dispose()
+        Finally
+            For Each clave In claves
+                ValoresConfiguracion.Remove(clave & Tienda_activa)
+            Next
+            myEU = anterior
+        End Try
+    End Sub
+
 End Class
