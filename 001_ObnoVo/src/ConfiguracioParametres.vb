@@ -702,6 +702,11 @@ Public Class ConfiguracioParametres
     <Category("Amazon"), Description(" ")> Public Property AMAZON_LListaMagatzemsERPActius As String
     <Category("Amazon"), Description("Indica si se debe enviar un email despues de la subida con los resultados de la misma")> Public Property EmailResultadosAmazon As Boolean
     <Category("Amazon"), Description("A que direccion de email se debe enviar el email. Admite multiples email separados por coma")> Public Property EmailResultadosAmazonTo As String
+    <Category("Amazon"), Description("[AMAZON_SellerId] Identificador de vendedor (Merchant) del servicio de feeds de Amazon")> Public Property AMAZON_SellerId As String
+    <Category("Amazon"), Description("[AMAZON_MarketplaceId] Marketplace de Amazon donde se suben los productos. Vacio: Amazon.es (A1RKKUPIHCS9HS)")> Public Property AMAZON_MarketplaceId As String
+    <Category("Amazon"), Description("[AMAZON_AccessKey] Clave de acceso (AWSAccessKeyId) del servicio de feeds de Amazon")> Public Property AMAZON_AccessKey As String
+    <Category("Amazon"), Description("[AMAZON_SecretKey] Clave secreta con la que se firman las llamadas al servicio de feeds de Amazon"), PasswordPropertyText(True)> Public Property AMAZON_SecretKey As String
+    <Category("Amazon"), Description("[AMAZON_RainforestApiKey] Clave de la API de Rainforest para leer los datos de producto de Amazon"), PasswordPropertyText(True)> Public Property AMAZON_RainforestApiKey As String
 
     <Category("ImportarTodo"), Description(" ")> Public Property id_product_attribute As String
     <Category("ImportarTodo"), Description(" ")> Public Property id_shop As String

@@ -893,6 +893,8 @@ Partial Public Class Connect_Eurowin
             myLog(ex.ToString, True, True)
         End Try
         conn.Close()
+        ' The Amazon tables (filters, Rainforest data, products) of Comunes.
+        ErpToAmazon.crearTaulesAmazon()
 
 
     End Sub

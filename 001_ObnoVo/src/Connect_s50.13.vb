@@ -973,6 +973,8 @@ Partial Public Class Connect_s50
             ' errors are caught and logged. The first connection is therefore closed in either
             ' case.
             cnWeb.Close()
+            ' The Amazon tables (filters, Rainforest data, products) of Comunes.
+            ErpToAmazon.crearTaulesAmazon()
         Catch ex As Exception
             ' Any error not caught above ends the run here and is logged. The control file already
             ' holds the current version at this point.

@@ -1730,7 +1730,7 @@ Partial Class Form_Eurowin_Amazon
     '
     'ServiceController_SQL
     '
-    Me.ServiceController_SQL.ServiceName = "SQLAgent$SQLEXPRESS"
+    Try : Me.ServiceController_SQL.ServiceName = "SQLAgent$SQLEXPRESS" : Catch ex As NotImplementedException : End Try
     '
     'OpenFileDialog1
     '

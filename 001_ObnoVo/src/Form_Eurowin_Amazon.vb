@@ -1,20 +1,20 @@
 Partial Public Class Form_Eurowin_Amazon
     Inherits System.Windows.Forms.Form
 
-    Private Sub Button3_Click(sender As Object, e As EventArgs)
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
         Me.Close()
         Form_inicio2.Close()
 
         End
 
     End Sub
-    Private Sub Button2_Click(sender As Object, e As EventArgs)
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Form_inicio2.Show()
         Me.Close()
 
     End Sub
 
-    Private Sub Form_Eurowin_Amazon_Load(sender As Object, e As EventArgs)
+    Private Sub Form_Eurowin_Amazon_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' On a free licence, tabs 1 to 4 are disabled by position, so reordering the tabs changes
         ' which ones are locked.
@@ -99,7 +99,7 @@ Partial Public Class Form_Eurowin_Amazon
 
     End Sub
 
-    Private Sub Form_Eurowin_Amazon_Closed(sender As Object, e As EventArgs)
+    Private Sub Form_Eurowin_Amazon_Closed(sender As Object, e As EventArgs) Handles MyBase.Closed
         ' The flag is set before the start form is shown again.
         ErpToAmazon.paraAccioEnCurs = True
 
@@ -328,7 +328,7 @@ Partial Public Class Form_Eurowin_Amazon
         End If
 
 
-        If TabControl1.SelectedIndex = 2 Then ' fitxers properts
+        If TabControl1.SelectedIndex = 3 Then ' fitxers properts
             ' Reuses the inner tab handler so the file paths and warehouse list refresh whenever
             ' this tab is opened.
             TabControl15_SelectedIndexChanged(sender, e)
@@ -336,7 +336,8 @@ Partial Public Class Form_Eurowin_Amazon
     End Sub
 
     Private Sub DataGridView_Filtros_Validated(sender As Object, e As EventArgs) Handles DataGridView_Filtros.Validated
-
+        ' The filters edited in the grid are written to EU_AmazonFiltros when the grid loses focus.
+        ErpToAmazon.guardaAmazonFiltros()
 
     End Sub
 
@@ -557,6 +558,79 @@ Partial Public Class Form_Eurowin_Amazon
         ' Filters the in-memory DataView only; no database query runs. An empty box yields Like
         ' '%%', which matches every row.
         table_products.DefaultView.RowFilter = "[product-id] Like '%" & searchText.ToString & "%' or [sku] Like '%" & searchText.ToString & "%' or [product-name] Like '%" & searchText.ToString & "%'"
+    End Sub
+
+    Private Sub btnSelectAllRows_Click(sender As Object, e As EventArgs) Handles btnSelectAllRows.Click
+        ' Ticks and selects every row; when every row is already ticked, a click clears them.
+        Dim totesMarcades As Boolean = DataGridView_products.Rows.Count > 0
+        For Each fila As DataGridViewRow In DataGridView_products.Rows
+            If Not fila.IsNewRow AndAlso Not CBool(If(fila.Cells("checkBoxColumn").Value, False)) Then totesMarcades = False
+        Next
+        For Each fila As DataGridViewRow In DataGridView_products.Rows
+            If Not fila.IsNewRow Then fila.Cells("checkBoxColumn").Value = Not totesMarcades
+        Next
+        If totesMarcades Then
+            DataGridView_products.ClearSelection()
+        Else
+            DataGridView_products.SelectAll()
+        End If
+    End Sub
+
+    Private Sub btnZoomGrid_Click(sender As Object, e As EventArgs) Handles btnZoomGrid.Click
+        Form_BiggerGrid_Products.Show()
+    End Sub
+
+    Private Sub categoryFIlter_SelectedIndexChanged(sender As Object, e As EventArgs) Handles categoryFIlter.SelectedIndexChanged
+        ' Item 0 is the "--Filtrar por categoria--" placeholder that Load puts first: it clears the
+        ' filter. The quote is doubled to stay inside the literal, as in txtGridSearch_TextChanged.
+        If IsNothing(table_products) Then Exit Sub
+        Try
+            If categoryFIlter.SelectedIndex <= 0 Then
+                table_products.DefaultView.RowFilter = ""
+            Else
+                table_products.DefaultView.RowFilter = "[Category] = '" & Convert.ToString(categoryFIlter.SelectedValue).Replace("'", "''") & "'"
+            End If
+            estadistiques()
+        Catch ex As Exception
+            myLog("Error en categoryFIlter " & ex.ToString, True, True)
+        End Try
+    End Sub
+
+    Private Sub selectedFilterBox_SelectedIndexChanged(sender As Object, e As EventArgs) Handles selectedFilterBox.SelectedIndexChanged
+        ' One filter per item, on the columns of ErpToAmazon.getAmazonProductData: profit over cost
+        ' (guany_pct), stock (quantity), cost and the competitor's buy box price (preu_competidor).
+        If IsNothing(table_products) Then Exit Sub
+        Try
+            Select Case selectedFilterBox.SelectedIndex
+                Case 0 : table_products.DefaultView.RowFilter = "[guany_pct] < 15"
+                Case 1 : table_products.DefaultView.RowFilter = "[guany_pct] < 35"
+                Case 2 : table_products.DefaultView.RowFilter = "[guany_pct] < 50"
+                Case 3 : table_products.DefaultView.RowFilter = "[guany_pct] < 100"
+                Case 4 : table_products.DefaultView.RowFilter = "[quantity] > 6"
+                Case 5 : table_products.DefaultView.RowFilter = "[cost] > 5"
+                Case 6 : table_products.DefaultView.RowFilter = "[preu_competidor] > 0"
+                Case Else : table_products.DefaultView.RowFilter = ""
+            End Select
+            estadistiques()
+        Catch ex As Exception
+            myLog("Error en selectedFilterBox " & ex.ToString, True, True)
+        End Try
+    End Sub
+
+    Private Sub estadistiques()
+        ' The statistics labels count the rows the grid shows.
+        Dim vista As DataView = table_products.DefaultView
+        Dim positius As Integer = 0
+        Dim total As Decimal = 0
+        For Each fila As DataRowView In vista
+            If Not IsDBNull(fila("guany")) Then
+                total += fila("guany")
+                If fila("guany") > 0 Then positius += 1
+            End If
+        Next
+        totalProductes.Text = vista.Count
+        preuPromigLabel.Text = If(vista.Count = 0, "0", (total / vista.Count).ToString("F2"))
+        productesGuanyPositiuLabel.Text = "Nº de productes amb guany positiu: " & positius
     End Sub
 
 

@@ -890,6 +890,8 @@ Partial Public Class connect_Obnovo_middleDB
                 myLog(ex.ToString, True, True)
             End Try
             cnex.Close()
+            ' The Amazon tables (filters, Rainforest data, products) of Comunes.
+            ErpToAmazon.crearTaulesAmazon()
 
 
         Catch ex As Exception
