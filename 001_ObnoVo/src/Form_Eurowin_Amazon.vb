@@ -216,6 +216,13 @@ Partial Public Class Form_Eurowin_Amazon
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         Button12.Enabled = False
         DescarregarFitxerTechdatadelFTP(TextBox13.Text, TextBox10.Text.Trim, TextBox11.Text.Trim, TextBox12.Text.Trim)
+        ' The download points the techdata_* settings at the files it brought; the boxes bound to
+        ' them show the new paths.
+        For Each c As Control In Panel10.Controls
+            For Each b As Binding In c.DataBindings
+                b.ReadValue()
+            Next
+        Next
         Button12.Enabled = True
     End Sub
 
