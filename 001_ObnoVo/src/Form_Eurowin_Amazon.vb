@@ -216,13 +216,15 @@ Partial Public Class Form_Eurowin_Amazon
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
         Button12.Enabled = False
         DescarregarFitxerTechdatadelFTP(TextBox13.Text, TextBox10.Text.Trim, TextBox11.Text.Trim, TextBox12.Text.Trim)
-        ' The download points the techdata_* settings at the files it brought; the boxes bound to
-        ' them show the new paths.
-        For Each c As Control In Panel10.Controls
-            For Each b As Binding In c.DataBindings
-                b.ReadValue()
-            Next
-        Next
+        ' The download points the techdata_* settings at the files it brought: the boxes show them
+        ' (read first, as writing one box may bring the others' old text back to the settings).
+        Dim rutes As String() = {My.Settings.techdata_rutaficheroKit, My.Settings.techdata_ficheroMinQty, My.Settings.techdata_ficheroPricesQb, My.Settings.techdata_ficheroMapping, My.Settings.techdata_ficheroProduct, My.Settings.techdata_FicheroPrices}
+        TextBox_ficheroKit.Text = rutes(0)
+        TextBox_MinQty.Text = rutes(1)
+        TextBox_PricesQb.Text = rutes(2)
+        TextBox_Mapping.Text = rutes(3)
+        TextBox_Product.Text = rutes(4)
+        TextBox_Prices.Text = rutes(5)
         Button12.Enabled = True
     End Sub
 
