@@ -23,6 +23,8 @@ Public Class InicioTests
     Private Shared Function Abrir() As Form_inicio2
         Dim f As New Form_inicio2()
         f.Show()
+        ' Inicio took the test host's command line for options; a start without arguments has none.
+        ResultadoComandos = ""
         modoConsola = True
         Return f
     End Function
@@ -155,9 +157,12 @@ Public Class InicioTests
                 Pulsar(f, "ButtonEntrar_Click")
                 Assert.False(Formularios.Form1.Visible)
                 Assert.True(Formularios.Form_Eurowin_Amazon.Visible)
-                Formularios.Form_Eurowin_Amazon.Hide()
             Finally
-                Formularios.Form1.Hide()
+                ' The windows and the module table their Load filled are left as the other tests expect them.
+                Formularios.Form_Eurowin_Amazon = Nothing
+                Formularios.Form1 = Nothing
+                DtCategoriasMultAsign.Rows.Clear()
+                DtCategoriasMultAsign.Columns.Clear()
             End Try
         End Using
     End Sub
