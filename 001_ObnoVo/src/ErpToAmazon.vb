@@ -75,6 +75,8 @@ Public Module ErpToAmazon
         Dim taula As String = "[" & Comunes & "].[dbo].[EU_AmazonFiltros]"
         Try
             For Each fila As DataRow In canvis.Rows
+                ' The grid's empty new row, committed by EndEdit, is no filter.
+                If fila.RowState = DataRowState.Added AndAlso Trim(Convert.ToString(fila("campo"))) = "" Then Continue For
                 Dim sql As String
                 Select Case fila.RowState
                     Case DataRowState.Deleted
@@ -97,9 +99,9 @@ Public Module ErpToAmazon
                     cmd.ExecuteNonQuery()
                 End Using
             Next
-            table_myfilter.Clear()
+            table_myfilter = New DataTable()
             myEU.getAmazonFiltros().Fill(table_myfilter)
-            table_myfilter.AcceptChanges()
+            If Not IsNothing(bindingSource_myfilter) Then bindingSource_myfilter.DataSource = table_myfilter
         Catch ex As Exception
             myLog("Error guardando los filtros de Amazon: " & ex.ToString, True, True)
         End Try

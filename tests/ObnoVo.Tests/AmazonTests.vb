@@ -248,6 +248,34 @@ Public Class AmazonTests
     End Sub
 
     <Fact>
+    Public Sub Filtros_LosCambiosDeLaRejillaQuedanEnEUAmazonFiltros()
+        Conectar()
+        Ejecutar("delete from [COMUNES].[dbo].[EU_AmazonFiltros]")
+        Licencia_json = json_decode("")
+        Dim f As New Form_Eurowin_Amazon
+        Try
+            f.Show()
+            Dim nuevo As DataRow = ErpToAmazon.table_myfilter.NewRow()
+            nuevo("campo") = "brand" : nuevo("valorFiltrado") = "LAVEX" : nuevo("operador") = "=" : nuevo("proveedor") = ""
+            ErpToAmazon.table_myfilter.Rows.Add(nuevo)
+            Pulsar(f, "DataGridView_Filtros_Validated")
+            Assert.Equal("1", myEU.getERPSingleValue("select id from [COMUNES].[dbo].[EU_AmazonFiltros] where campo='brand' and valorFiltrado='LAVEX'"))
+            Assert.Equal(1, CInt(ErpToAmazon.table_myfilter.Rows(0)("id")))
+
+            ErpToAmazon.table_myfilter.Rows(0)("valorFiltrado") = "NORTIA"
+            Pulsar(f, "DataGridView_Filtros_Validated")
+            Assert.Equal("NORTIA", myEU.getERPSingleValue("select valorFiltrado from [COMUNES].[dbo].[EU_AmazonFiltros] where id=1"))
+
+            ErpToAmazon.table_myfilter.Rows(0).Delete()
+            Pulsar(f, "DataGridView_Filtros_Validated")
+            Assert.Equal("0", myEU.getERPSingleValue("select count(*) from [COMUNES].[dbo].[EU_AmazonFiltros]"))
+        Finally
+            f.Hide()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TablaProductos_FiltrosSeleccionarTodoYZoom()
         Conectar()
         ProductosDePrueba()
