@@ -86,6 +86,7 @@ prepare() {
         rm -rf "$WWWREAL" "$HOSTS_DIR/www"
         mkdir -p "$WWWREAL"
         cp -a "$HERE/docroot/." "$WWWREAL/"
+        mkdir -p "$WWWREAL/techdata" && cp "$ROOT"/stubs/techdata/*.txt "$ROOT"/stubs/techdata/*.zip "$WWWREAL/techdata/"
         ( cd "$WWWREAL" && touch $TOPFILES )
         chown -R shop:shop "$WWWREAL"
         find "$WWWREAL" -type d -exec chmod 2775 {} +
