@@ -158,11 +158,12 @@ Public Class InicioTests
                 Assert.False(Formularios.Form1.Visible)
                 Assert.True(Formularios.Form_Eurowin_Amazon.Visible)
             Finally
-                ' The windows and the module table their Load filled are left as the other tests expect them.
+                ' The windows go, and the module's tables their Load filled are empty again, as at the start.
                 Formularios.Form_Eurowin_Amazon = Nothing
                 Formularios.Form1 = Nothing
-                DtCategoriasMultAsign.Rows.Clear()
-                DtCategoriasMultAsign.Columns.Clear()
+                For Each campo In GetType(Module_CommonFunctions).GetFields(BindingFlags.Public Or BindingFlags.Static).Where(Function(c) c.FieldType Is GetType(DataTable))
+                    CType(campo.GetValue(Nothing), DataTable).Reset()
+                Next
             End Try
         End Using
     End Sub
