@@ -60,14 +60,14 @@ Partial Public Class Form1
             ' after goes to TextBox41.
             If Len(Trim(dr.Item("observacio").ToString)) > 0 Then
                 If InStr(Trim(dr.Item("observacio").ToString), "###") > 0 Then
-                    If Microsoft.VisualBasic.Right(TextBox40.Text = Microsoft.VisualBasic.Left(Trim(dr.Item("observacio").ToString), InStr(Trim(dr.Item("observacio").ToString), "###") - 1), 1) = vbCrLf Then
-                        TextBox40.Text = Microsoft.VisualBasic.Left(Trim(dr.Item("observacio").ToString), InStr(Trim(dr.Item("observacio").ToString), "###") - 2)
+                    If Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(Trim(dr.Item("observacio").ToString), InStr(Trim(dr.Item("observacio").ToString), "###") - 1), 2) = vbCrLf Then
+                        TextBox40.Text = Microsoft.VisualBasic.Left(Trim(dr.Item("observacio").ToString), InStr(Trim(dr.Item("observacio").ToString), "###") - 3)
                     Else
                         ' For "abc###def", InStr gives 4, so Left takes 3 characters, "abc".
                         TextBox40.Text = Microsoft.VisualBasic.Left(Trim(dr.Item("observacio").ToString), InStr(Trim(dr.Item("observacio").ToString), "###") - 1)
                     End If
-                    If Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(Trim(dr.Item("observacio").ToString), Len(Trim(dr.Item("observacio").ToString)) - InStr(Trim(dr.Item("observacio").ToString), "###") - 2), 1) = vbCrLf Then
-                        TextBox41.Text = Microsoft.VisualBasic.Right(Trim(dr.Item("observacio").ToString), Len(Trim(dr.Item("observacio").ToString)) - InStr(Trim(dr.Item("observacio").ToString), "###") - 3)
+                    If Microsoft.VisualBasic.Left(Microsoft.VisualBasic.Right(Trim(dr.Item("observacio").ToString), Len(Trim(dr.Item("observacio").ToString)) - InStr(Trim(dr.Item("observacio").ToString), "###") - 2), 2) = vbCrLf Then
+                        TextBox41.Text = Microsoft.VisualBasic.Right(Trim(dr.Item("observacio").ToString), Len(Trim(dr.Item("observacio").ToString)) - InStr(Trim(dr.Item("observacio").ToString), "###") - 4)
                     Else
                         ' For "abc###def", the length is 9 - 4 - 2 = 3, so Right takes "def".
                         TextBox41.Text = Microsoft.VisualBasic.Right(Trim(dr.Item("observacio").ToString), Len(Trim(dr.Item("observacio").ToString)) - InStr(Trim(dr.Item("observacio").ToString), "###") - 2)

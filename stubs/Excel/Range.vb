@@ -1,6 +1,6 @@
 ' Stand-in for Excel's Range and Font objects (Excel is not available here): what ObnoVo calls on ranges
 ' (default Item(row[, col]) get and set, Value, Row, Column, Count, EntireRow, EntireColumn, Columns, Find,
-' Delete, AutoFit, Select, Font.FontStyle/Size), done on the cells of a ClosedXML worksheet.
+' Delete, AutoFit, Select, Font.FontStyle/Size, NumberFormat), done on the cells of a ClosedXML worksheet.
 Imports System.Globalization
 Imports System.Text.RegularExpressions
 Imports ClosedXML.Excel
@@ -154,7 +154,7 @@ Namespace Microsoft.Office.Interop.Excel
         End Function
 
         ' As Excel does with a value set from code: an empty string empties the cell and a string that
-        ' reads as a number in the current culture is stored as that number.
+        ' reads as a number in the current culture is stored as that number, unless the cell is formatted as text.
         Private Shared Sub Escribir(c As IXLCell, valor As Object)
             If valor Is Nothing OrElse TypeOf valor Is DBNull Then
                 c.Value = Blank.Value
@@ -173,7 +173,7 @@ Namespace Microsoft.Office.Interop.Excel
                     Dim numero As Double
                     If texto = "" Then
                         c.Value = Blank.Value
-                    ElseIf Double.TryParse(texto, NumberStyles.Float, CultureInfo.CurrentCulture, numero) Then
+                    ElseIf c.Style.NumberFormat.Format <> "@" AndAlso Double.TryParse(texto, NumberStyles.Float, CultureInfo.CurrentCulture, numero) Then
                         c.Value = numero
                     Else
                         c.Value = texto
@@ -226,6 +226,16 @@ Namespace Microsoft.Office.Interop.Excel
             Get
                 Return New Font(Me)
             End Get
+        End Property
+
+        ' The cells' number format; with "@" (text) a value set afterwards stays text, as in Excel.
+        Public Property NumberFormat As Object
+            Get
+                Return EstiloPrimeraCelda.NumberFormat.Format
+            End Get
+            Set(valor As Object)
+                Estilo.NumberFormat.Format = CStr(valor)
+            End Set
         End Property
 
         Friend ReadOnly Property Estilo As IXLStyle
