@@ -374,7 +374,7 @@ Partial Public Class Form1
                 fila(18) = tarifa
                 dr = myERP.getErp_tarifas(codigo)
                 Do While dr.Read
-                    If Trim(dr("codigotarifa").ToString) = tarifa Then fila(17) = Trim(Str(dr("precio")))
+                    If Trim(dr("codigotarifa").ToString) = tarifa Then fila(17) = Trim(Str(CDbl(dr("precio"))))
                 Loop
                 dr.Close()
             End If
@@ -386,7 +386,7 @@ Partial Public Class Form1
                 cmd.Parameters.AddWithValue("@proveedor", proveedor)
                 If Conexion.State = ConnectionState.Closed Then Conexion.Open()
                 dr = cmd.ExecuteReader
-                If dr.Read Then fila(5) = Trim(dr("referencia").ToString) : fila(6) = Trim(Str(Val(dr("precio").ToString)))
+                If dr.Read Then fila(5) = Trim(dr("referencia").ToString) : fila(6) = Trim(Str(CDbl(If(IsDBNull(dr("precio")), 0, dr("precio")))))
                 dr.Close()
             End If
 
