@@ -57,7 +57,7 @@ Partial Public Class Form1
             CheckBox34.Checked = dr.Item("baja")
 
             ' Notes hold two texts split by "###": the part before goes to TextBox40 and the part
-            ' after goes to TextBox41.
+            ' after goes to TextBox41. The line breaks saved around "###" are left out of both.
             If Len(Trim(dr.Item("observacio").ToString)) > 0 Then
                 If InStr(Trim(dr.Item("observacio").ToString), "###") > 0 Then
                     If Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(Trim(dr.Item("observacio").ToString), InStr(Trim(dr.Item("observacio").ToString), "###") - 1), 2) = vbCrLf Then
