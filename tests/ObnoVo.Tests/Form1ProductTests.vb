@@ -39,12 +39,6 @@ Public Class Form1ProductTests
         connect2ERP_database()
         If Not estructurasCreadas Then
             myERP.crearEstructuras(True)
-            ' Columns of the ERP's tables that these jobs read and the stand-in's seed lacks: each offer's
-            ' rate (product record) and a customer's trade name and date of entry (customer lists).
-            For Each columna In {"ofertas|tarifa|char(2) default ''", "clientes|nombre2|char(80) default ''", "clientes|f_alta|datetime"}
-                Dim partes() As String = columna.Split("|"c)
-                Erp("if not exists (select column_name from [#G#].information_schema.columns where table_name='" & partes(0) & "' and column_name='" & partes(1) & "') alter table [#G#].dbo." & partes(0) & " add " & partes(1) & " " & partes(2) & " null")
-            Next
             estructurasCreadas = True
         End If
         Directory.CreateDirectory(carpeta)

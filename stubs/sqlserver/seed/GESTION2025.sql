@@ -134,7 +134,7 @@ CREATE TABLE [dbo].[clientes] ([codigo] [char](10) NOT NULL, [nombre] [char](80)
   [pronto] [numeric](6, 2) NULL DEFAULT ((0)), [fecha_baj] [datetime] NULL, [descu1] [numeric](6, 2) NULL DEFAULT ((0)), [descu2] [numeric](6, 2) NULL DEFAULT ((0)),
   [env_cli] [int] NULL DEFAULT ((0)), [direccion] [char](80) NULL DEFAULT (''), [poblacion] [char](30) NULL DEFAULT (''), [codpost] [char](10) NULL DEFAULT (''),
   [provincia] [char](30) NULL DEFAULT (''), [pais] [char](3) NULL DEFAULT ('034'), [portes] [char](10) NULL DEFAULT ('DEBIDOS'), [vendedor] [char](2) NULL DEFAULT (''),
-  [ruta] [char](2) NULL DEFAULT (''), [idioma] [char](3) NULL DEFAULT ('001'), CONSTRAINT [PK_clientes] PRIMARY KEY CLUSTERED ([codigo] ASC))
+  [ruta] [char](2) NULL DEFAULT (''), [idioma] [char](3) NULL DEFAULT ('001'), [nombre2] [char](80) NULL DEFAULT (''), [f_alta] [datetime] NULL, CONSTRAINT [PK_clientes] PRIMARY KEY CLUSTERED ([codigo] ASC))
 INSERT INTO [dbo].[clientes] (codigo, nombre, email, cif, tarifa, direccion, poblacion, codpost, provincia, pais)
   VALUES ('4300000001', 'Cliente Contado', 'contado@example.com', '00000000T', '01', 'Calle Mayor 1', 'Lleida', '25001', 'Lleida', '034')
 INSERT INTO [dbo].[clientes] (codigo, nombre, email, cif, tarifa, direccion, poblacion, codpost, provincia, pais)
@@ -159,7 +159,7 @@ CREATE TABLE [dbo].[lin_desc] ([codigo] [char](2) NOT NULL, [articulo] [char](15
   [dto2] [numeric](6, 2) NULL DEFAULT ((0)), [dto3] [numeric](6, 2) NULL DEFAULT ((0)), [fecha_in] [datetime] NULL, [fecha_fin] [datetime] NULL,
   [uni_ini] [numeric](15, 6) NULL DEFAULT ((0)), [uni_fin] [numeric](15, 6) NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[ofertas] ([articulo] [char](15) NOT NULL, [pvp] [numeric](15, 6) NULL DEFAULT ((0)), [fecha_in] [datetime] NULL, [fecha_fin] [datetime] NULL,
-  [dto1] [numeric](6, 2) NULL DEFAULT ((0)), [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [desde] [numeric](15, 6) NULL DEFAULT ((0)), [hasta] [numeric](15, 6) NULL DEFAULT ((0)), [descuento] [numeric](6, 2) NULL DEFAULT ((0)))
+  [dto1] [numeric](6, 2) NULL DEFAULT ((0)), [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [desde] [numeric](15, 6) NULL DEFAULT ((0)), [hasta] [numeric](15, 6) NULL DEFAULT ((0)), [descuento] [numeric](6, 2) NULL DEFAULT ((0)), [tarifa] [char](2) NULL DEFAULT (''))
 INSERT INTO [dbo].[ofertas] (articulo, pvp, fecha_in, fecha_fin) VALUES ('TAZ001', 4.5, '20250101', '20251231')
 
 CREATE TABLE [dbo].[proveed] ([codigo] [char](10) NOT NULL, [nombre] [char](80) NULL DEFAULT (''), [cif] [char](15) NULL DEFAULT (''),
