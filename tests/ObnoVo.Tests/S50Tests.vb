@@ -163,7 +163,12 @@ Public Class S50Tests
     End Function
 
     Private Shared Sub Pulsar(formulario As Form, manejador As String, control As Object)
-        formulario.GetType().GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(formulario, {control, EventArgs.Empty})
+        Manejar(formulario, manejador, control, EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Runs the form's handler of an event, as the event does.</summary>
+    Private Shared Sub Manejar(formulario As Form, manejador As String, control As Object, argumentos As EventArgs)
+        formulario.GetType().GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(formulario, {control, argumentos})
     End Sub
 
     <Fact>
@@ -330,6 +335,172 @@ Public Class S50Tests
         ' Texts in each language and stock by store, size and colour.
         Assert.Equal({"002", "003"}, DtProductoIdiomas.Rows.Cast(Of DataRow).Select(Function(r) r("idioma").ToString.Trim).OrderBy(Function(i) i).ToArray())
         Assert.Equal(8, f1.DataGridView11.Rows.Count)
+    End Sub
+
+    Private Function ValorTienda(sql As String) As String
+        Using conexion As New MySqlConnection(MysqlTienda)
+            conexion.Open()
+            Return Convert.ToString(New MySqlCommand(sql.Replace("{p}", prefijoPropio), conexion).ExecuteScalar())
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub Precios_SubirOfertasPoneElPrecioDeLaTarifaDeLaTiendaEnLaWeb()
+        TiendaPropia()
+        For Each ajuste In {({"TarifaTienda", "02"}), ({"TarifaPVPR", "01"}), ({"SubirTarifas", "True"}), ({"TarifasExcluir", ""}), ({"TallaColorPrecio", "False"})}
+            Guardar(ajuste(0), ajuste(1))
+        Next
+
+        ' As the automatic run "pvp" does.
+        Inicializar_todo()
+        SubirOfertas()
+
+        ' CAM001 is 11 in tariff 02, which includes VAT: 9.090909 without the 21 %.
+        Assert.Equal(9.090909, CDbl(ValorTienda("select price from {p}product where reference='CAM001'")), 4)
+    End Sub
+
+    <Fact>
+    Public Sub Excel_Button89DaDeAltaYActualizaArticulosDelERP()
+        For Each tabla In {"articulo", "barras", "referpro", "pvp", "multicam", "regulari"}
+            myERP.execERP("delete from [" & Gestion & "].dbo." & tabla & " where " & If(tabla = "articulo" Or tabla = "multicam", "codigo", "articulo") & "='GOR001'")
+        Next
+        myERP.execERP("delete from [" & Gestion & "].dbo.regulari where articulo='PAN001'")
+        Dim fichero As String = Path.Combine(HostsDir, "temp", "s50-articulos-" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".xlsx")
+        Using libro As New ClosedXML.Excel.XLWorkbook()
+            Dim hoja = libro.AddWorksheet("Articulos")
+            hoja.Cell("A1").Value = "Codigo"
+            ' An article the ERP has: new name, brand by its name, price of tariff 01 and stock in store 01.
+            hoja.Cell("A2").Value = "PAN001" : hoja.Cell("B2").Value = "Pantalón vaquero slim" : hoja.Cell("L2").Value = "Casa Nostra"
+            hoja.Cell("R2").Value = 33 : hoja.Cell("S2").Value = "01" : hoja.Cell("V2").Value = "1/3/25" : hoja.Cell("W2").Value = "01" : hoja.Cell("X2").Value = 7
+            ' A new one, in a new family, with barcode, supplier's price and reference, price and stock.
+            hoja.Cell("A3").Value = "GOR001" : hoja.Cell("B3").Value = "Gorra de lona" : hoja.Cell("C3").Value = "03" : hoja.Cell("D3").Value = "8400000000042"
+            hoja.Cell("E3").Value = "4000000001" : hoja.Cell("F3").Value = "TN-GOR" : hoja.Cell("G3").Value = 3 : hoja.Cell("M3").Value = "Complementos"
+            hoja.Cell("R3").Value = 12.1 : hoja.Cell("S3").Value = "02" : hoja.Cell("V3").Value = "1/3/25" : hoja.Cell("W3").Value = "00" : hoja.Cell("X3").Value = 12
+            libro.SaveAs(fichero)
+        End Using
+        Dim f1 As Form1 = Formularios.Form1
+        Try
+            f1.TextBox60.Text = fichero
+            f1.ComboBox39.Items.Clear() : f1.ComboBox39.Items.Add("Articulos") : f1.ComboBox39.SelectedItem = "Articulos"
+            For Each eleccion In {Tuple.Create(f1.ComboBox36, "ROPA"), Tuple.Create(f1.ComboBox37, "03"), Tuple.Create(f1.ComboBox38, "01"), Tuple.Create(f1.ComboBox41, "4000000001"), Tuple.Create(f1.ComboBox15, "00")}
+                Dim opciones As New DataTable
+                opciones.Columns.Add("codigo") : opciones.Rows.Add(eleccion.Item2)
+                eleccion.Item1.DisplayMember = "codigo" : eleccion.Item1.ValueMember = "codigo" : eleccion.Item1.DataSource = opciones
+            Next
+            f1.CheckBox49.Checked = True
+            ' Families, brands... named in the sheet are created; Form11: what an existing article takes.
+            f1.CheckBox50.Checked = True
+            For Each marca In {Formularios.Form11.CheckBox1, Formularios.Form11.CheckBox9, Formularios.Form11.CheckBox13, Formularios.Form11.CheckBox15}
+                marca.Checked = True
+            Next
+            f1.Button89_Click(f1.Button89, EventArgs.Empty)
+            f1.Button89_Click(f1.Button89, EventArgs.Empty)
+        Finally
+            File.Delete(fichero)
+        End Try
+
+        Dim g As String = "[" & Gestion & "].dbo."
+        Dim nombre As String = ValorERP("select nombre from " & g & "articulo where codigo='PAN001'")
+        Dim marcaPan As String = ValorERP("select marca from " & g & "articulo where codigo='PAN001'")
+        Dim pvpiva As String = ValorERP("select pvpiva from " & g & "pvp where articulo='PAN001' and tarifa='01'")
+        ' PAN001 as the seed has it, for the tests after this one.
+        myERP.execERP("update " & g & "articulo set nombre='Pantalón vaquero',marca='ACME' where codigo='PAN001'")
+        myERP.execERP("update " & g & "pvp set pvp=30,pvpiva=36.3 where articulo='PAN001' and tarifa='01'")
+        Assert.Equal("Pantalón vaquero slim", nombre)
+        Assert.Equal("CASA", marcaPan)
+        Assert.Equal(39.93, Val(pvpiva), 4)
+        Assert.Equal(7, Val(ValorERP("select final from " & g & "regulari where articulo='PAN001' and almacen='01' and fecha='20250301'")))
+        Assert.Equal("Gorra de lona", ValorERP("select nombre from " & g & "articulo where codigo='GOR001'"))
+        Dim familia As String = ValorERP("select familia from " & g & "articulo where codigo='GOR001'")
+        Assert.Equal("Complementos", ValorERP("select nombre from " & g & "familias where codigo='" & familia & "'"))
+        Assert.Equal("GOR001", ValorERP("select articulo from " & g & "barras where barras='8400000000042'"))
+        Assert.Equal("TN-GOR", ValorERP("select referencia from " & g & "referpro where articulo='GOR001' and proveedor='4000000001'"))
+        Assert.Equal(3, Val(ValorERP("select precio from " & g & "referpro where articulo='GOR001' and proveedor='4000000001'")))
+        Assert.Equal(10, Val(ValorERP("select pvp from " & g & "pvp where articulo='GOR001' and tarifa='02'")), 4)
+        Assert.Equal(12, Val(ValorERP("select final from " & g & "regulari where articulo='GOR001' and almacen='00'")))
+        ' cleanupPostExport: a row in every tariff.
+        Assert.Equal("0", ValorERP("select pvp from " & g & "pvp where articulo='GOR001' and tarifa='01'").TrimEnd("0"c).TrimEnd("."c))
+    End Sub
+
+    <Fact>
+    Public Sub Icecat_ArbolesDeCaracteristicasYSuActivacion()
+        ' The feature catalogue as Button30's import leaves it: category 9001, its group 71 and two features.
+        myERP.importCaractIceCat("Lavadoras", "", "", 9001, 1)
+        myERP.insertarGrupoCaractIceCat("Rendimiento", "", "", 9001, 1, 71, 7001)
+        myERP.insertarFeatureCaractIceCat("Capacidad", "", 9001, 1, 71, 8101, 7001, 0, 501, "kg")
+        myERP.insertarFeatureCaractIceCat("Centrifugado", "", 9001, 1, 71, 8102, 7001, 0, 502, "rpm")
+        myERP.insertarRestricioCaractIceCat(501, "7")
+        myERP.insertarRestricioCaractIceCat(501, "9")
+        myERP.execERP("update [" & Comunes & "].dbo.IcecatCategoryFeature set Activo=0 where CategoryFeatureGroup_ID=71")
+
+        modoConsola = False
+        Dim f1 As Form1 = Formularios.Form1
+        f1.TreeView3.Nodes.Clear() : f1.TreeView3.SelectedNode = f1.TreeView3.Nodes.Add("9001", "Lavadoras")
+        f1.TreeView4.Nodes.Clear() : f1.TreeView4.Nodes.Add("71", "Rendimiento")
+        f1.TreeView4.SelectedNode = f1.TreeView4.Nodes(0)
+        Manejar(f1, "TreeView4_AfterSelect", f1.TreeView4, New TreeViewEventArgs(f1.TreeView4.SelectedNode, TreeViewAction.ByMouse))
+        Assert.Equal({"Capacidad", "Centrifugado"}, f1.TreeView5.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+
+        f1.TreeView5.SelectedNode = f1.TreeView5.Nodes("501")
+        Manejar(f1, "TreeView5_AfterSelect", f1.TreeView5, New TreeViewEventArgs(f1.TreeView5.SelectedNode, TreeViewAction.ByMouse))
+        Assert.Equal({"7", "9"}, f1.TreeView8.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
+
+        Dim capacidad As TreeNode = f1.TreeView7.Nodes("501")
+        capacidad.Checked = True
+        Manejar(f1, "TreeView7_AfterCheck", f1.TreeView7, New TreeViewEventArgs(capacidad, TreeViewAction.ByMouse))
+        Assert.Equal("True", ValorERP("select Activo from [" & Comunes & "].dbo.IcecatCategoryFeature where CategoryFeatureGroup_ID=71 and ID=501"))
+        Assert.Equal("False", ValorERP("select Activo from [" & Comunes & "].dbo.IcecatCategoryFeature where CategoryFeatureGroup_ID=71 and ID=502"))
+    End Sub
+
+    <Fact>
+    Public Sub Recodificar_Button100CambiaElColorYRehaceLasLineasDeTallasYColores()
+        myERP.execERP("delete from [" & Comunes & "].dbo.colores where codigo='BLN'")
+        myERP.execERP("update [" & Comunes & "].dbo.art_colo set color='BLA' where articulo='CAM001' and color='BLN'")
+        myERP.execERP("update [" & Gestion & "].dbo.pvpcol set color='BLA' where articulo='CAM001' and color='BLN'")
+        myERP.execERP("if not exists (select codigo from [" & Comunes & "].dbo.colores where codigo='BLA') insert into [" & Comunes & "].dbo.colores (codigo,nombre) values ('BLA','Blanco')")
+        Dim fichero As String = Path.Combine(HostsDir, "temp", "s50-colores-" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".xlsx")
+        Using libro As New ClosedXML.Excel.XLWorkbook()
+            Dim hoja = libro.AddWorksheet("Colores")
+            hoja.Cell("A1").Value = "BLA" : hoja.Cell("B1").Value = "BLN"
+            libro.SaveAs(fichero)
+        End Using
+        Dim f1 As Form1 = Formularios.Form1
+        Try
+            f1.TextBox68.Text = fichero
+            f1.ComboBox45.Items.Clear() : f1.ComboBox45.Items.Add("Colores") : f1.ComboBox45.SelectedItem = "Colores"
+            f1.ComboBox46.SelectedItem = "Colores"
+            f1.CheckBox55.Checked = False
+            Pulsar(f1, "Button100_Click", f1.Button100)
+        Finally
+            File.Delete(fichero)
+        End Try
+
+        Dim g As String = "[" & Gestion & "].dbo."
+        Dim codigo As String = ValorERP("select codigo from [" & Comunes & "].dbo.colores where nombre='Blanco'")
+        Dim viejos As String = ValorERP("select count(*) from " & g & "pvpcol where articulo='CAM001' and color='BLA'")
+        Dim precio As String = ValorERP("select pvp from " & g & "pvpcol where articulo='CAM001' and talla='S' and color='BLN' and tarifa='01'")
+        Dim lineas As String = ValorERP("select count(*) from " & g & "pvpcol where articulo='CAM001'")
+        ' Back to BLA, as the seed has it, for the tests after this one.
+        myERP.recodificarColores("BLA", "BLN")
+        Assert.Equal("BLN", codigo)
+        Assert.Equal("0", viejos)
+        ' The priced lines keep their price under the new code, and every size, colour and tariff has its line again.
+        Assert.Equal(10, Val(precio))
+        Assert.Equal("8", lineas)
+    End Sub
+
+    <Fact>
+    Public Sub Familias_Button34ListaLosArticulosDeSubfamiliaAjena()
+        myERP.execERP("update [" & Gestion & "].dbo.articulo set subfamilia='COCI' where codigo='PAN001'")
+        Try
+            Pulsar(Formularios.Form1, "Button34_Click", Formularios.Form1)
+            Dim filas = CType(Formularios.Form2.DataGridView1.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) r("codigo").ToString.Trim).ToArray()
+            Assert.Contains("PAN001", filas)
+            Assert.DoesNotContain("CAM001", filas)
+        Finally
+            myERP.execERP("update [" & Gestion & "].dbo.articulo set subfamilia='PANT' where codigo='PAN001'")
+            Formularios.Form2.Hide()
+        End Try
     End Sub
 
 End Class

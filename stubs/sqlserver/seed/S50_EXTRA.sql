@@ -11,58 +11,104 @@ update [COMUNES].[dbo].[ejercici] set [any]=convert(int,codigo) where [any] is n
 update [COMUNES].[dbo].[codcom] set clivarios='4300000001' where empresa='01' and rtrim(clivarios)=''
 
 -- Serial numbers in stock (compras of Comunes): company, store, size and colour of each.
-if not exists (select column_name from [COMUNES].Information_Schema.Columns where table_name='compras' and column_name='codempcom') alter table [COMUNES].[dbo].[compras] add [codempcom] [char](2) NULL DEFAULT (''), [almacen] [char](2) NULL DEFAULT (''), [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT ('')
+if not exists (select column_name from [COMUNES].Information_Schema.Columns where table_name='compras' and column_name='codempcom') alter table [COMUNES].[dbo].[compras] add [codempcom] [char](2) NULL DEFAULT ('')
+if not exists (select column_name from [COMUNES].Information_Schema.Columns where table_name='compras' and column_name='almacen') alter table [COMUNES].[dbo].[compras] add [almacen] [char](2) NULL DEFAULT ('')
+if not exists (select column_name from [COMUNES].Information_Schema.Columns where table_name='compras' and column_name='talla') alter table [COMUNES].[dbo].[compras] add [talla] [char](3) NULL DEFAULT ('')
+if not exists (select column_name from [COMUNES].Information_Schema.Columns where table_name='compras' and column_name='color') alter table [COMUNES].[dbo].[compras] add [color] [char](3) NULL DEFAULT ('')
 update [COMUNES].[dbo].[compras] set codempcom=empresa, almacen='00' where rtrim(codempcom)=''
 
 -- Supplier delivery days (availability dates of articles without stock).
 if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='proveed' and column_name='dias_ent') alter table [GESTION2025].[dbo].[proveed] add [dias_ent] [int] NULL DEFAULT ((0))
 update [GESTION2025].[dbo].[proveed] set dias_ent=7 where codigo='4000000001'
 update [GESTION2025].[dbo].[referpro] set predet=1 where articulo='CAM001' and proveedor='4000000001'
-if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='referpro' and column_name='dto1') alter table [GESTION2025].[dbo].[referpro] add [dto1] [numeric](6, 2) NULL DEFAULT ((0)), [dto2] [numeric](6, 2) NULL DEFAULT ((0)), [dto3] [numeric](6, 2) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='referpro' and column_name='dto1') alter table [GESTION2025].[dbo].[referpro] add [dto1] [numeric](6, 2) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='referpro' and column_name='dto2') alter table [GESTION2025].[dbo].[referpro] add [dto2] [numeric](6, 2) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='referpro' and column_name='dto3') alter table [GESTION2025].[dbo].[referpro] add [dto3] [numeric](6, 2) NULL DEFAULT ((0))
 
 -- Special offers by tariff.
 if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='ofertas' and column_name='tarifa') alter table [GESTION2025].[dbo].[ofertas] add [tarifa] [char](2) NULL DEFAULT ('')
 update [GESTION2025].[dbo].[ofertas] set tarifa='02' where articulo='TAZ001' and rtrim(tarifa)=''
 
--- Articles: date the article went out of sale.
+-- Articles: how sizes and colours take prices (actua_colo is a number, 2 = by size and colour), and
+-- the date the article went out of sale.
+alter table [GESTION2025].[dbo].[articulo] alter column [actua_colo] [int] NULL
 if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='articulo' and column_name='fecha_baj') alter table [GESTION2025].[dbo].[articulo] add [fecha_baj] [datetime] NULL
 
 -- Sales order header and lines as Sage 50 keeps them.
-if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='c_pedive' and column_name='vendedor') alter table [GESTION2025].[dbo].[c_pedive] add [vendedor] [char](2) NULL DEFAULT (''), [operario] [char](2) NULL DEFAULT (''), [tarifa] [char](2) NULL DEFAULT (''), [pronto] [numeric](6, 2) NULL DEFAULT ((0)), [peso] [numeric](15, 6) NULL DEFAULT ((0))
-if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_pedive' and column_name='usuario') alter table [GESTION2025].[dbo].[d_pedive] add [usuario] [char](25) NULL DEFAULT (''), [preciodiv] [numeric](15, 6) NULL DEFAULT ((0)), [dto2] [numeric](6, 2) NULL DEFAULT ((0)),
-  [importediv] [numeric](15, 6) NULL DEFAULT ((0)), [precioiva] [numeric](15, 6) NULL DEFAULT ((0)), [prediviva] [numeric](15, 6) NULL DEFAULT ((0)), [importeiva] [numeric](15, 6) NULL DEFAULT ((0)),
-  [impdiviva] [numeric](15, 6) NULL DEFAULT ((0)), [cuenta] [char](10) NULL DEFAULT (''), [familia] [char](4) NULL DEFAULT (''), [peso] [numeric](15, 6) NULL DEFAULT ((0)), [coste] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='c_pedive' and column_name='vendedor') alter table [GESTION2025].[dbo].[c_pedive] add [vendedor] [char](2) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='c_pedive' and column_name='operario') alter table [GESTION2025].[dbo].[c_pedive] add [operario] [char](2) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='c_pedive' and column_name='tarifa') alter table [GESTION2025].[dbo].[c_pedive] add [tarifa] [char](2) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='c_pedive' and column_name='pronto') alter table [GESTION2025].[dbo].[c_pedive] add [pronto] [numeric](6, 2) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='c_pedive' and column_name='peso') alter table [GESTION2025].[dbo].[c_pedive] add [peso] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_pedive' and column_name='usuario') alter table [GESTION2025].[dbo].[d_pedive] add [usuario] [char](25) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_pedive' and column_name='preciodiv') alter table [GESTION2025].[dbo].[d_pedive] add [preciodiv] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_pedive' and column_name='dto2') alter table [GESTION2025].[dbo].[d_pedive] add [dto2] [numeric](6, 2) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_pedive' and column_name='importediv') alter table [GESTION2025].[dbo].[d_pedive] add [importediv] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_pedive' and column_name='precioiva') alter table [GESTION2025].[dbo].[d_pedive] add [precioiva] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_pedive' and column_name='prediviva') alter table [GESTION2025].[dbo].[d_pedive] add [prediviva] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_pedive' and column_name='importeiva') alter table [GESTION2025].[dbo].[d_pedive] add [importeiva] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_pedive' and column_name='impdiviva') alter table [GESTION2025].[dbo].[d_pedive] add [impdiviva] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_pedive' and column_name='cuenta') alter table [GESTION2025].[dbo].[d_pedive] add [cuenta] [char](10) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_pedive' and column_name='familia') alter table [GESTION2025].[dbo].[d_pedive] add [familia] [char](4) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_pedive' and column_name='peso') alter table [GESTION2025].[dbo].[d_pedive] add [peso] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_pedive' and column_name='coste') alter table [GESTION2025].[dbo].[d_pedive] add [coste] [numeric](15, 6) NULL DEFAULT ((0))
 
 -- Cash customer's data per document.
-if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='contado' and column_name='empresa') alter table [GESTION2025].[dbo].[contado] add [empresa] [char](2) NULL DEFAULT (''), [letra] [char](2) NULL DEFAULT (''), [numero] [char](10) NULL DEFAULT (''),
-  [pais] [char](3) NULL DEFAULT (''), [telefono] [char](20) NULL DEFAULT (''), [email] [char](100) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='contado' and column_name='empresa') alter table [GESTION2025].[dbo].[contado] add [empresa] [char](2) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='contado' and column_name='letra') alter table [GESTION2025].[dbo].[contado] add [letra] [char](2) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='contado' and column_name='numero') alter table [GESTION2025].[dbo].[contado] add [numero] [char](10) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='contado' and column_name='pais') alter table [GESTION2025].[dbo].[contado] add [pais] [char](3) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='contado' and column_name='telefono') alter table [GESTION2025].[dbo].[contado] add [telefono] [char](20) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='contado' and column_name='email') alter table [GESTION2025].[dbo].[contado] add [email] [char](100) NULL DEFAULT ('')
 
 -- Delivery notes: invoice date, and the labels table the order status joins.
 if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='c_albven' and column_name='fecha_fac') alter table [GESTION2025].[dbo].[c_albven] add [fecha_fac] [datetime] NULL
 if not exists (select table_name from [GESTION2025].Information_Schema.tables where table_name='envioeti') CREATE TABLE [GESTION2025].[dbo].[envioeti] ([empresa] [char](2) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [numero] [char](10) NOT NULL, [codigocli] [char](30) NULL DEFAULT (''))
 
 -- Customers: trade name and date of registration; contacts and phones as Sage 50 keeps them.
-if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='clientes' and column_name='nombre2') alter table [GESTION2025].[dbo].[clientes] add [nombre2] [char](80) NULL DEFAULT (''), [f_alta] [datetime] NULL
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='clientes' and column_name='nombre2') alter table [GESTION2025].[dbo].[clientes] add [nombre2] [char](80) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='clientes' and column_name='f_alta') alter table [GESTION2025].[dbo].[clientes] add [f_alta] [datetime] NULL
 update [GESTION2025].[dbo].[clientes] set f_alta='20240110' where codigo='4300000001' and f_alta is null
 update [GESTION2025].[dbo].[clientes] set f_alta='20250214', nombre2='Puig Disseny' where codigo='4300000002' and f_alta is null
-if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='cont_cli' and column_name='orden') alter table [GESTION2025].[dbo].[cont_cli] add [orden] [int] NULL DEFAULT ((0)), [vista] [bit] NULL DEFAULT ((0))
-if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='telf_cli' and column_name='texto') alter table [GESTION2025].[dbo].[telf_cli] add [texto] [char](30) NULL DEFAULT (''), [vista] [bit] NULL DEFAULT ((1))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='cont_cli' and column_name='orden') alter table [GESTION2025].[dbo].[cont_cli] add [orden] [int] NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='cont_cli' and column_name='vista') alter table [GESTION2025].[dbo].[cont_cli] add [vista] [bit] NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='telf_cli' and column_name='texto') alter table [GESTION2025].[dbo].[telf_cli] add [texto] [char](30) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='telf_cli' and column_name='vista') alter table [GESTION2025].[dbo].[telf_cli] add [vista] [bit] NULL DEFAULT ((1))
 
 -- Stock movements by batch (module LOTES): the document lines carry their line number and cost, and
 -- each batch line names its document line, as the stock calculation joins them.
-if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='regulari' and column_name='linia') alter table [GESTION2025].[dbo].[regulari] add [linia] [int] NULL DEFAULT ((0)), [documento] [char](10) NULL DEFAULT (''), [pmcom] [numeric](15, 6) NULL DEFAULT ((0)), [unidades] [numeric](15, 6) NULL DEFAULT ((0))
-if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_albven' and column_name='linia') alter table [GESTION2025].[dbo].[d_albven] add [linia] [int] NULL DEFAULT ((0)), [coste] [numeric](15, 6) NULL DEFAULT ((0)), [cliente] [char](10) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='regulari' and column_name='linia') alter table [GESTION2025].[dbo].[regulari] add [linia] [int] NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='regulari' and column_name='documento') alter table [GESTION2025].[dbo].[regulari] add [documento] [char](10) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='regulari' and column_name='pmcom') alter table [GESTION2025].[dbo].[regulari] add [pmcom] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='regulari' and column_name='unidades') alter table [GESTION2025].[dbo].[regulari] add [unidades] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_albven' and column_name='linia') alter table [GESTION2025].[dbo].[d_albven] add [linia] [int] NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_albven' and column_name='coste') alter table [GESTION2025].[dbo].[d_albven] add [coste] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_albven' and column_name='cliente') alter table [GESTION2025].[dbo].[d_albven] add [cliente] [char](10) NULL DEFAULT ('')
 update [GESTION2025].[dbo].[d_albven] set linia=1, cliente='4300000001' where empresa='01' and numero='     1' and letra='SA' and linia=0
-if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_albare' and column_name='linia') alter table [GESTION2025].[dbo].[d_albare] add [linia] [int] NULL DEFAULT ((0)), [coste] [numeric](15, 6) NULL DEFAULT ((0))
-if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_albcom' and column_name='linia') alter table [GESTION2025].[dbo].[d_albcom] add [linia] [int] NULL DEFAULT ((0)), [coste] [numeric](15, 6) NULL DEFAULT ((0))
-if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='stockini' and column_name='linia') alter table [GESTION2025].[dbo].[stockini] add [linia] [int] NULL DEFAULT ((0)), [pmcom] [numeric](15, 6) NULL DEFAULT ((0))
-if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_albatr' and column_name='linia') alter table [GESTION2025].[dbo].[d_albatr] add [linia] [int] NULL DEFAULT ((0)), [pmcom] [numeric](15, 6) NULL DEFAULT ((0))
-if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltregul' and column_name='fecha') alter table [LOTES].[dbo].[ltregul] add [fecha] [datetime] NULL, [documento] [char](10) NULL DEFAULT (''), [linia] [int] NULL DEFAULT ((0)), [caducidad] [datetime] NULL
-if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbve' and column_name='letra') alter table [LOTES].[dbo].[ltalbve] add [letra] [char](2) NULL DEFAULT (''), [periodo] [int] NULL, [caducidad] [datetime] NULL
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_albare' and column_name='linia') alter table [GESTION2025].[dbo].[d_albare] add [linia] [int] NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_albare' and column_name='coste') alter table [GESTION2025].[dbo].[d_albare] add [coste] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_albcom' and column_name='linia') alter table [GESTION2025].[dbo].[d_albcom] add [linia] [int] NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_albcom' and column_name='coste') alter table [GESTION2025].[dbo].[d_albcom] add [coste] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='stockini' and column_name='linia') alter table [GESTION2025].[dbo].[stockini] add [linia] [int] NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='stockini' and column_name='pmcom') alter table [GESTION2025].[dbo].[stockini] add [pmcom] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_albatr' and column_name='linia') alter table [GESTION2025].[dbo].[d_albatr] add [linia] [int] NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='d_albatr' and column_name='pmcom') alter table [GESTION2025].[dbo].[d_albatr] add [pmcom] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltregul' and column_name='fecha') alter table [LOTES].[dbo].[ltregul] add [fecha] [datetime] NULL
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltregul' and column_name='documento') alter table [LOTES].[dbo].[ltregul] add [documento] [char](10) NULL DEFAULT ('')
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltregul' and column_name='linia') alter table [LOTES].[dbo].[ltregul] add [linia] [int] NULL DEFAULT ((0))
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltregul' and column_name='caducidad') alter table [LOTES].[dbo].[ltregul] add [caducidad] [datetime] NULL
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbve' and column_name='letra') alter table [LOTES].[dbo].[ltalbve] add [letra] [char](2) NULL DEFAULT ('')
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbve' and column_name='periodo') alter table [LOTES].[dbo].[ltalbve] add [periodo] [int] NULL
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbve' and column_name='caducidad') alter table [LOTES].[dbo].[ltalbve] add [caducidad] [datetime] NULL
 update [LOTES].[dbo].[ltalbve] set letra='SA', caducidad='20271231' where empresa='01' and numero='     1' and rtrim(letra)=''
 if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbre' and column_name='caducidad') alter table [LOTES].[dbo].[ltalbre] add [caducidad] [datetime] NULL
-if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltstini' and column_name='fecha') alter table [LOTES].[dbo].[ltstini] add [fecha] [datetime] NULL, [linia] [int] NULL DEFAULT ((0))
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltstini' and column_name='fecha') alter table [LOTES].[dbo].[ltstini] add [fecha] [datetime] NULL
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltstini' and column_name='linia') alter table [LOTES].[dbo].[ltstini] add [linia] [int] NULL DEFAULT ((0))
 update [LOTES].[dbo].[ltstini] set fecha='20250101' where empresa='01' and articulo='TAZ001' and fecha is null
-if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbco' and column_name='proveedor') alter table [LOTES].[dbo].[ltalbco] add [proveedor] [char](10) NULL DEFAULT (''), [periodo] [int] NULL, [caducidad] [datetime] NULL
-if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbtr' and column_name='ubiorig') alter table [LOTES].[dbo].[ltalbtr] add [caducidad] [datetime] NULL, [ubiorig] [char](20) NULL DEFAULT (''), [ubidest] [char](20) NULL DEFAULT ('')
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbco' and column_name='proveedor') alter table [LOTES].[dbo].[ltalbco] add [proveedor] [char](10) NULL DEFAULT ('')
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbco' and column_name='periodo') alter table [LOTES].[dbo].[ltalbco] add [periodo] [int] NULL
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbco' and column_name='caducidad') alter table [LOTES].[dbo].[ltalbco] add [caducidad] [datetime] NULL
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbtr' and column_name='caducidad') alter table [LOTES].[dbo].[ltalbtr] add [caducidad] [datetime] NULL
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbtr' and column_name='ubiorig') alter table [LOTES].[dbo].[ltalbtr] add [ubiorig] [char](20) NULL DEFAULT ('')
+if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbtr' and column_name='ubidest') alter table [LOTES].[dbo].[ltalbtr] add [ubidest] [char](20) NULL DEFAULT ('')
 GO
