@@ -146,6 +146,9 @@ Public Class S50Tests
             Next
         End Using
         Directory.CreateDirectory(Path.Combine(carpetaPropia, "config"))
+        For Each carpeta In {"img", "cache", "download", "facturas"}
+            CopiarCarpeta(Path.Combine(HostsDir, "www", carpeta), Path.Combine(carpetaPropia, carpeta))
+        Next
         Dim ajustes As String = File.ReadAllText(Path.Combine(HostsDir, "www", "config", "settings.inc.php"))
         File.WriteAllText(Path.Combine(carpetaPropia, "config", "settings.inc.php"), ajustes.Replace("define('_DB_PREFIX_', 'ps_');", "define('_DB_PREFIX_', '" & prefijoPropio & "');"))
         Guardar("CarpetaFtpECommerce", "ftp://127.0.0.1:2121/s50-" & sufijo)
@@ -156,6 +159,17 @@ Public Class S50Tests
         modoConsola = False
         myeShop.AdaptarTablasPrestashop()
         modoConsola = consola
+    End Sub
+
+    Private Shared Sub CopiarCarpeta(origen As String, destino As String)
+        If Not Directory.Exists(origen) Then Return
+        Directory.CreateDirectory(destino)
+        For Each fichero In Directory.GetFiles(origen)
+            File.Copy(fichero, Path.Combine(destino, Path.GetFileName(fichero)))
+        Next
+        For Each carpeta In Directory.GetDirectories(origen)
+            CopiarCarpeta(carpeta, Path.Combine(destino, Path.GetFileName(carpeta)))
+        Next
     End Sub
 
     Private Function ValorERP(sql As String) As String
@@ -501,6 +515,27 @@ Public Class S50Tests
             myERP.execERP("update [" & Gestion & "].dbo.articulo set subfamilia='PANT' where codigo='PAN001'")
             Formularios.Form2.Hide()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub Todo_ImportarCategoriasPrestashopSubeLosArticulosDelERPALaTienda()
+        TiendaPropia()
+        For Each ajuste In {({"TarifaTienda", "02"}), ({"TarifaPVPR", "01"}), ({"SubirTarifas", "True"}), ({"TarifasExcluir", ""}), ({"SubirSinStock", "True"}),
+                            ({"SubirPreciosCero", "True"}), ({"NoSinImagen", "False"}), ({"OpcPublicar", "True"}), ({"ImportarTodoMinimo", "True"}), ({"EscandallosCero", "True"})}
+            Guardar(ajuste(0), ajuste(1))
+        Next
+        ' A text the shop shows changed, as Form1's text table keeps it.
+        myEU.execERP("delete from [" & Comunes & "].dbo.EWPrestaShopTextos where NumTienda=" & Tienda_activa)
+        myEU.execERP("insert into [" & Comunes & "].dbo.EWPrestaShopTextos (NumTienda,id,texto,nuevotexto) values (" & Tienda_activa & ",1,'cerámica','porcelana')")
+        Try
+            ' As the automatic run "todo" does.
+            Inicializar_todo()
+            ImportarCategoriasPrestashop()
+        Finally
+            myEU.execERP("delete from [" & Comunes & "].dbo.EWPrestaShopTextos where NumTienda=" & Tienda_activa)
+        End Try
+
+        Assert.Equal("Taza porcelana", ValorTienda("select l.name from {p}product p inner join {p}product_lang l on p.id_product=l.id_product where p.reference='TAZ001' limit 1"))
     End Sub
 
 End Class

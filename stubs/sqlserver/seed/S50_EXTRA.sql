@@ -32,6 +32,14 @@ update [GESTION2025].[dbo].[ofertas] set tarifa='02' where articulo='TAZ001' and
 -- Articles: how sizes and colours take prices (actua_colo is a number, 2 = by size and colour), and
 -- the date the article went out of sale.
 alter table [GESTION2025].[dbo].[articulo] alter column [actua_colo] [int] NULL
+-- The shop's ids the program keeps on each article (category, brand, tax, product).
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='articulo' and column_name='id_category') alter table [GESTION2025].[dbo].[articulo] add [id_category] [int] NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='articulo' and column_name='name_category') alter table [GESTION2025].[dbo].[articulo] add [name_category] [varchar](128) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='articulo' and column_name='level_depth') alter table [GESTION2025].[dbo].[articulo] add [level_depth] [int] NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='articulo' and column_name='id_manufacturer') alter table [GESTION2025].[dbo].[articulo] add [id_manufacturer] [int] NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='articulo' and column_name='name_manufactur') alter table [GESTION2025].[dbo].[articulo] add [name_manufactur] [varchar](128) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='articulo' and column_name='id_tax') alter table [GESTION2025].[dbo].[articulo] add [id_tax] [int] NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='articulo' and column_name='id_product') alter table [GESTION2025].[dbo].[articulo] add [id_product] [int] NULL DEFAULT ((0))
 if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='articulo' and column_name='fecha_baj') alter table [GESTION2025].[dbo].[articulo] add [fecha_baj] [datetime] NULL
 
 -- Sales order header and lines as Sage 50 keeps them.
@@ -70,6 +78,8 @@ if not exists (select column_name from [GESTION2025].Information_Schema.Columns 
 if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='clientes' and column_name='f_alta') alter table [GESTION2025].[dbo].[clientes] add [f_alta] [datetime] NULL
 update [GESTION2025].[dbo].[clientes] set f_alta='20240110' where codigo='4300000001' and f_alta is null
 update [GESTION2025].[dbo].[clientes] set f_alta='20250214', nombre2='Puig Disseny' where codigo='4300000002' and f_alta is null
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='clientes' and column_name='tipo_iva') alter table [GESTION2025].[dbo].[clientes] add [tipo_iva] [char](2) NULL DEFAULT ('03')
+update [GESTION2025].[dbo].[clientes] set tipo_iva='03' where tipo_iva is null
 if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='cont_cli' and column_name='orden') alter table [GESTION2025].[dbo].[cont_cli] add [orden] [int] NULL DEFAULT ((0))
 if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='cont_cli' and column_name='vista') alter table [GESTION2025].[dbo].[cont_cli] add [vista] [bit] NULL DEFAULT ((0))
 if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='telf_cli' and column_name='texto') alter table [GESTION2025].[dbo].[telf_cli] add [texto] [char](30) NULL DEFAULT ('')
