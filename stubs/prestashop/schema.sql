@@ -356,6 +356,15 @@ CREATE TABLE ps_attribute_shop (
   PRIMARY KEY (id_attribute, id_shop)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
+-- the layered navigation module's table; the program only makes sure of its id_attribute column
+CREATE TABLE ps_layered_product_attribute (
+  id_attribute bigint(20) unsigned NOT NULL,
+  id_product int(10) unsigned NOT NULL,
+  id_attribute_group int(10) unsigned NOT NULL DEFAULT 0,
+  id_shop int(10) unsigned NOT NULL DEFAULT 1,
+  PRIMARY KEY (id_attribute, id_product, id_shop)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
 CREATE TABLE ps_attribute_impact (
   id_attribute_impact int(10) unsigned NOT NULL AUTO_INCREMENT,
   id_product int(11) unsigned NOT NULL,

@@ -1,0 +1,253 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Windows.Forms
+Imports ObnoVo
+Imports Xunit
+
+''' <summary>
+''' The jobs that reach the shop (issues 10 and 11) through the program's own handlers and routines,
+''' against the hosts stubs/prestashop/hosts.sh starts and configures for group 0: the SQL Server
+''' stand-in (the EWPrestaShop rows of config.sql), the shop's MariaDB, FTP 127.0.0.1:2121 and the
+''' shop's web server http://127.0.0.1:8080 over $HOSTS_DIR/www, SMTP into $HOSTS_DIR/mail. The
+''' scripts the program uploads are the files its build puts beside ObnoVo.exe.
+''' </summary>
+Public Class ShopJobsTests
+    Implements IDisposable
+
+    Private Shared ReadOnly HostsDir As String = If(Environment.GetEnvironmentVariable("HOSTS_DIR"), "/tmp/obnovo-hosts")
+    Private Shared ReadOnly Docroot As String = Path.Combine(HostsDir, "www")
+    Private Shared ReadOnly Programa As String = AppDomain.CurrentDomain.BaseDirectory
+
+    Private ReadOnly valoresAnteriores As New Dictionary(Of String, String)(ValoresConfiguracion)
+    Private ReadOnly estadoAnterior As Object() = {modoConsola, myERP, myEU, myeShop, myFtp, Instancia, Comunes, UsuarioSQL, PwdSQL, GrupoActual, Tienda_activa, Gestion}
+    Private ReadOnly limpiar As New List(Of Action)
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each accion In Enumerable.Reverse(limpiar)
+            Try
+                accion()
+            Catch
+            End Try
+        Next
+        ValoresConfiguracion.Clear()
+        For Each valor In valoresAnteriores
+            ValoresConfiguracion.Add(valor.Key, valor.Value)
+        Next
+        modoConsola = estadoAnterior(0) : myERP = estadoAnterior(1) : myEU = estadoAnterior(2) : myeShop = estadoAnterior(3) : myFtp = estadoAnterior(4)
+        Instancia = estadoAnterior(5) : Comunes = estadoAnterior(6) : UsuarioSQL = estadoAnterior(7) : PwdSQL = estadoAnterior(8)
+        GrupoActual = estadoAnterior(9) : Tienda_activa = estadoAnterior(10) : Gestion = estadoAnterior(11)
+    End Sub
+
+    ''' <summary>
+    ''' Group 0, shop 0 as "Ver Tienda" leaves them: the group's row as the registry holds it (hosts.sh
+    ''' config), testERP (the s50 connector on the SQL stand-in, the shop settings read from
+    ''' EWPrestaShop into an empty cache), testMysql (the shop's database found over FTP).
+    ''' </summary>
+    Private Sub Conectar()
+        modoConsola = True
+        Dim grupos As DataTable = TablaGrupos.Copy()
+        limpiar.Add(Sub()
+                        TablaGrupos.Clear()
+                        TablaGrupos.Columns.Clear()
+                        TablaGrupos.Merge(grupos)
+                    End Sub)
+        TablaGrupos.Clear()
+        TablaGrupos.Columns.Clear()
+        For Each c In {"SyncFrom", "SyncTo", "S50_ServerSQL", "S50_userSQL", "S50_pwdSQL", "S50_userwindows", "S50_catalog"}
+            TablaGrupos.Columns.Add(c, GetType(String))
+        Next
+        TablaGrupos.Rows.Add("s50", "PrestaShop 1.6", "127.0.0.1,14330", "sa", "sa", "False", "COMUNES")
+        GrupoActual = 0
+        Tienda_activa = 0
+        ValoresConfiguracion.Clear()
+        Assert.True(testERP())
+        getGestion()
+        Assert.True(testMysql())
+        Id_lang_Principal = myeShop.getLangDefault()
+    End Sub
+
+    ''' <summary>
+    ''' The program reads the files it ships from Application.StartupPath, which under the test host
+    ''' is the host's folder: the ones a test needs are put there from the build and taken away after.
+    ''' </summary>
+    Private Sub JuntoAlPrograma(ParamArray nombres As String())
+        For Each nombre In nombres
+            Dim destino As String = Path.Combine(Application.StartupPath, nombre)
+            If Not File.Exists(destino) Then
+                File.Copy(Path.Combine(Programa, nombre), destino)
+                limpiar.Add(Sub() File.Delete(destino))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' A file of the shop's docroot that the job writes, put back as it was when the test ends (the
+    ''' top-level ones exist beforehand: hosts.sh makes them for the SFTP user).
+    ''' </summary>
+    Private Function EnLaTienda(ruta As String) As String
+        Dim fichero As String = Path.Combine(Docroot, ruta)
+        If File.Exists(fichero) Then
+            Dim antes As Byte() = File.ReadAllBytes(fichero)
+            limpiar.Add(Sub() File.WriteAllBytes(fichero, antes))
+        Else
+            limpiar.Add(Sub() File.Delete(fichero))
+        End If
+        Return fichero
+    End Function
+
+    Private Shared Sub Pulsar(formulario As Form1, manejador As String, control As Object)
+        GetType(Form1).GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(formulario, {control, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Herramientas > Adaptar Tablas Prestashop: the program's own columns added to the shop's tables.</summary>
+    Private Shared Sub AdaptarTablas(formulario As Form1)
+        ' The routine does nothing in console mode: the menu item is a window's.
+        modoConsola = False
+        Try
+            Pulsar(formulario, "AdaptarTablasPrestashopToolStripMenuItem_Click", formulario.AdaptarTablasPrestashopToolStripMenuItem)
+        Finally
+            modoConsola = True
+        End Try
+    End Sub
+
+    Private Shared Function Columna(grid As DataGridView, nombre As String) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(nombre).Value.ToString).ToArray()
+    End Function
+
+    ' ------------------------------------------------------------------ issue 10
+
+    <Fact>
+    Public Sub TestConexion_LeeLosDatosDeLaBaseDeDatosDeLaTiendaPorFtp()
+        Conectar()
+        Using formulario As New Form1
+            Pulsar(formulario, "Button137_Click", formulario.Button137)
+
+            Assert.Equal({"127.0.0.1", "shop", "shop", "prestashop"}, {formulario.TextBox10.Text, formulario.TextBox11.Text, formulario.TextBox12.Text, formulario.TextBox16.Text})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RecargarClientes_ListaLosClientesDeLaTienda()
+        Conectar()
+        Using formulario As New Form1
+            AdaptarTablas(formulario)
+            Pulsar(formulario, "Button53_Click", formulario.Button53)
+
+            Assert.Equal({"juan.garcia@example.com", "maria.vila@example.com"}, Columna(formulario.DataGridView1, "email").OrderBy(Function(x) x).ToArray())
+            Assert.Contains("Maria Vila Puig", Columna(formulario.DataGridView1, "NombreCliente"))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ListarPedidos_ListaLosPedidosDeLaTienda()
+        Conectar()
+        Using formulario As New Form1
+            AdaptarTablas(formulario)
+            Pulsar(formulario, "Button154_Click", formulario.Button154)
+
+            Dim pedidos As DataTable = CType(formulario.DataGridView25.DataSource, DataTable)
+            Assert.Equal({"3", "2", "1"}, pedidos.Rows.Cast(Of DataRow).Select(Function(r) r("numero").ToString).ToArray())
+            Assert.Equal("maria.vila@example.com", pedidos.Rows(1)("email").ToString)
+            Assert.Equal("Polígono Sur 5", pedidos.Rows(1)("direccionpedido").ToString)
+        End Using
+    End Sub
+
+    ' ------------------------------------------------------------------ issue 11
+
+    <Fact>
+    Public Sub ReindexarBusqueda_SubeYLlamaAlScriptQueRehaceElIndiceDeBusqueda()
+        Conectar()
+        JuntoAlPrograma("searchcronobnovo.txt")
+        Dim script As String = EnLaTienda("searchcronobnovo.php")
+        myeShop.execeShop("delete from ps_search_index where id_product=1")
+
+        Using formulario As New Form1
+            ' As Form1.inicio leaves them: the shop's address, and CheckBox71 (ReindexarPal) unticked,
+            ' so the script is called.
+            formulario.TextBox2.Text = RecuperarValoresConfiguracion("UrlInicialWeb", False).ToString
+            formulario.CheckBox71.Checked = False
+            formulario.ReindexarBusqueda()
+        End Using
+
+        Assert.Equal(File.ReadAllBytes(Path.Combine(Programa, "searchcronobnovo.txt")), File.ReadAllBytes(script))
+        Assert.Equal("1", myeShop.geteShopSingleValue("select count(*) from ps_search_index i join ps_search_word w on w.id_word=i.id_word where i.id_product=1 and w.id_lang=1 and w.word='algodón'"))
+        Assert.Equal("1", myeShop.geteShopSingleValue("select count(*) from ps_product where id_product=1 and indexed=1"))
+    End Sub
+
+    <Fact>
+    Public Sub AccesoRemotoMysql_SubeLaPlantillaRellenaYAbreLaBaseDeDatosDesdeFuera()
+        Conectar()
+        JuntoAlPrograma("conexionremotamysql.txt")
+        Dim rellena As String = Path.Combine(Application.StartupPath, "conexionremotamysqltemp.txt")
+        If Not File.Exists(rellena) Then limpiar.Add(Sub() File.Delete(rellena))
+        Dim script As String = EnLaTienda("conexionremotamysql.php")
+        myeShop.execeShop("drop user if exists 'shop'@'%'")
+        limpiar.Add(Sub() myeShop.execeShop("drop user if exists 'shop'@'%'"))
+
+        Using formulario As New Form1
+            Pulsar(formulario, "Button_acceso_Remoto_mysql_Click", formulario.Button_acceso_Remoto_mysql)
+            Assert.Equal("Terminado", formulario.Label199.Text)
+        End Using
+
+        Dim texto As String = File.ReadAllText(script).Replace(vbCr, "")
+        Assert.Contains("<<<'FIN'" & vbLf & "127.0.0.1" & vbLf & "FIN", texto)
+        Assert.DoesNotContain("mysql_host", texto)
+        ' The script granted the shop's user access from any host: that account now exists.
+        Assert.True(myeShop.execeShop("drop user 'shop'@'%'"))
+    End Sub
+
+    <Fact>
+    Public Sub EuAdminer_SubeAdminerALaTiendaYSuPaginaResponde()
+        Conectar()
+        JuntoAlPrograma("eu_adminer.php")
+        Dim script As String = EnLaTienda("eu_adminer.php")
+
+        Using formulario As New Form1
+            ' "Test conexion" fills the database boxes that the address it opens carries.
+            Pulsar(formulario, "Button137_Click", formulario.Button137)
+            Try
+                Pulsar(formulario, "Button_euadminer_click", formulario.Button_euadminer)
+            Catch ex As TargetInvocationException When TypeOf ex.InnerException Is System.ComponentModel.Win32Exception
+                ' No browser to open the page with on this machine; the upload is done by then.
+            End Try
+        End Using
+
+        Assert.Equal(File.ReadAllBytes(Path.Combine(Programa, "eu_adminer.php")), File.ReadAllBytes(script))
+        ' The address the handler opens: Adminer's login to the shop's server with the user filled in
+        ' (403 until logged in).
+        Dim pagina As String
+        Try
+            pagina = New System.Net.WebClient().DownloadString("http://127.0.0.1:8080/eu_adminer.php?server=127.0.0.1&password=shop&username=shop&db=prestashop ")
+        Catch ex As System.Net.WebException When ex.Response IsNot Nothing
+            pagina = New StreamReader(ex.Response.GetResponseStream()).ReadToEnd()
+        End Try
+        Assert.Contains("<title>Login - 127.0.0.1 - Adminer</title>", pagina)
+        Assert.Contains("<input name=""auth[username]"" id=""username"" value=""shop""", pagina)
+    End Sub
+
+    <Fact>
+    Public Sub BorrarCacheSmarty_ApartaLaCacheDeLaTiendaYLaBorraLaVezSiguiente()
+        Conectar()
+        JuntoAlPrograma("cacheAnteriorborrar.txt", "cacherenombrar.txt")
+        Dim smarty As String = Path.Combine(Docroot, "cache", "smarty")
+        EnLaTienda("cache/smarty/cacheAnteriorborrar.php")
+        EnLaTienda("cache/smarty/cacherenombrar.php")
+        limpiar.Add(Sub()
+                        For Each c In {"cache_anterior", "compile_anterior"}
+                            If Directory.Exists(Path.Combine(smarty, c)) Then Directory.Delete(Path.Combine(smarty, c), True)
+                        Next
+                    End Sub)
+        File.WriteAllText(Path.Combine(smarty, "compile", "plantilla.tpl.php"), "x")
+
+        BorrarCacheSmarty()
+
+        Assert.Equal({"index.php"}, Directory.GetFiles(Path.Combine(smarty, "compile")).Select(Function(f) Path.GetFileName(f)).ToArray())
+        Assert.True(File.Exists(Path.Combine(smarty, "compile_anterior", "plantilla.tpl.php")))
+
+        BorrarCacheSmarty()
+
+        Assert.False(File.Exists(Path.Combine(smarty, "compile_anterior", "plantilla.tpl.php")))
+        Assert.Equal({"index.php"}, Directory.GetFiles(Path.Combine(smarty, "compile")).Select(Function(f) Path.GetFileName(f)).ToArray())
+    End Sub
+
+End Class
