@@ -474,7 +474,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
             End Try
 
             Try
-                If Dir(Application.StartupPath & "\redimensionarcopiarimagen.php") <> "" Then
+                If Dir(Application.StartupPath & "\redimensionarcopiarimagen.php") = "" Then
                     Dim Archivoredimensionamentimatges As New StreamWriter(Application.StartupPath & "\redimensionarcopiarimagen.php")
                     Archivoredimensionamentimatges.WriteLine("<?php")
                     Archivoredimensionamentimatges.WriteLine("$base = realpath('./');")

@@ -152,6 +152,22 @@ Public Class ShopJobsTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ProductosDeLaTienda_LeeCadaProductoConSuNombreEnElIdiomaPrincipal()
+        ' The full sync compares the ERP's articles with this list (DtArticulos).
+        Conectar()
+        Using formulario As New Form1
+            AdaptarTablas(formulario)
+        End Using
+        Dim productos As New DataTable
+
+        myeShop.getProducts().Fill(productos)
+
+        Dim camiseta As DataRow = productos.Select("reference='CAM001'").Single()
+        Assert.Equal("Camiseta básica", camiseta("name").ToString)
+        Assert.Equal(5, CInt(camiseta("id_category")))
+    End Sub
+
     ' ------------------------------------------------------------------ issue 11
 
     <Fact>
