@@ -136,8 +136,8 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                     Dim ImprimirImagen As New PictureBox
                     ' Loading into a PictureBox checks that the file is a readable image. If it
                     ' fails, the catch below logs it and the loop moves on to the next picture.
-                    ImprimirImagen.Load(imagen)
-                    If Not modoConsola Then Form1.PictureBox1.Load(imagen)
+                    ImprimirImagen.Load(imagen.Replace("\"c, IO.Path.DirectorySeparatorChar))
+                    If Not modoConsola Then Form1.PictureBox1.Load(imagen.Replace("\"c, IO.Path.DirectorySeparatorChar))
 
                     'La fecha en el eShop no está con mucho sentido (String) y no es comparable con la de la BBDD
                     FechaImagenActual = IO.File.GetLastWriteTime(imagen)
@@ -320,7 +320,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
                                     'Formatos proporcionales y cuadros.
                                     '1º) Averiguamos dimensiones confirmando qué es antes en la original
-                                    ImagenOriginal = Drawing.Image.FromFile(imagen)
+                                    ImagenOriginal = Drawing.Image.FromFile(imagen.Replace("\"c, IO.Path.DirectorySeparatorChar))
                                     ' Fit the picture inside the format box without distortion.
                                     ' Worked example: an 800x600 original has a ratio of 1.333.
                                     ' For a 250x250 format, Alto = CInt(250 / 1.333) = 188, which
@@ -403,7 +403,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
                                     'Subimos imagen procesada al ftp
                                     ' subimos el objeto imagen real.
-                                    ImagenTratada.Save(Environ("temp") & "\" & "ImagenTratada.jpg", GetCodecInfo("image/jpeg"), myEncoderParameters)
+                                    ImagenTratada.Save((Environ("temp") & "\" & "ImagenTratada.jpg").Replace("\"c, IO.Path.DirectorySeparatorChar), GetCodecInfo("image/jpeg"), myEncoderParameters)
                                     ' Every format is saved to the same temporary
                                     ' ImagenTratada.jpg, so the file only holds the format
                                     ' currently being processed.
