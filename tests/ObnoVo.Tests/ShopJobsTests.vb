@@ -171,6 +171,73 @@ Public Class ShopJobsTests
     ' ------------------------------------------------------------------ issue 11
 
     <Fact>
+    Public Sub ImportarImagenesDeArticulo_SubeLaImagenYCadaTamanoDeLaTienda()
+        ' The image step of the full sync for one article: its picture becomes a shop image, uploaded
+        ' as it is and drawn in each of the shop's product sizes.
+        Conectar()
+        Using formulario As New Form1
+            AdaptarTablas(formulario)
+        End Using
+        ' As Form1.inicio and Inicializar_todo leave them: the shop's languages besides the main one
+        ' (none here) and the pictures' folder.
+        Dim idiomasAnteriores As DataRow() = RowsIdiomas
+        limpiar.Add(Sub() RowsIdiomas = idiomasAnteriores)
+        RowsIdiomas = {}
+        Dim carpeta As String = Path.Combine(HostsDir, "temp", "imagenes" & Guid.NewGuid().ToString("N").Substring(0, 6))
+        Directory.CreateDirectory(carpeta)
+        limpiar.Add(Sub() Directory.Delete(carpeta, True))
+        Dim carpetaAnterior As String = CarpetaPredetImagenes
+        limpiar.Add(Sub() CarpetaPredetImagenes = carpetaAnterior)
+        CarpetaPredetImagenes = carpeta
+        Using foto As New Bitmap(200, 100)
+            Graphics.FromImage(foto).Clear(Color.Red)
+            foto.Save(Path.Combine(carpeta, "taza.jpg"), Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim producto As String = myeShop.geteShopSingleValue("select max(id_product)+1000 from ps_product")
+        limpiar.Add(Sub()
+                        For Each t In {"image_lang", "image_shop"}
+                            myeShop.execeShop("delete from ps_" & t & " where id_image in (select id_image from ps_image where id_product=" & producto & ")")
+                        Next
+                        myeShop.execeShop("delete from ps_image where id_product=" & producto)
+                    End Sub)
+        IdArticulo = producto
+        ' As the full sync's listing of /img/p (listarcarpetas.php, listararchivos.php) leaves the
+        ' module's tables for a shop with no product pictures yet.
+        Dim listados As Type = GetType(Form1).Assembly.GetType("ObnoVo.Module_ImportarTodo_EurowinAPrestashop")
+        For Each listado In {"TablaImagenes|NombreImagen", "TablaDirectorios|Ruta"}
+            Dim tabla As New DataTable
+            tabla.Columns.Add(listado.Split("|"c)(1), GetType(String))
+            tabla.Columns.Add(If(listado.StartsWith("TablaImagenes"), "Date_Upd", "Existe"), If(listado.StartsWith("TablaImagenes"), GetType(Date), GetType(Integer)))
+            tabla.PrimaryKey = {tabla.Columns(0)}
+            listados.GetField(listado.Split("|"c)(0), BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, tabla)
+        Next
+
+        ImportarImagenesDeArticulo("Taza de prueba", "TAZ001", "taza.jpg")
+
+        Dim imagen As String = myeShop.geteShopSingleValue("select id_image from ps_image where id_product=" & producto & " and cover=1")
+        Assert.Equal("Taza de prueba - taza", myeShop.geteShopSingleValue("select legend from ps_image_lang where id_lang=1 and id_image=" & imagen))
+        Dim remota As String = Path.Combine(Docroot, "img", "p", String.Join("/", imagen.ToCharArray()))
+        limpiar.Add(Sub()
+                        Dim carpetaRemota As String = remota
+                        Do While carpetaRemota.Length > Path.Combine(Docroot, "img", "p").Length AndAlso Not Directory.EnumerateFileSystemEntries(carpetaRemota).Any()
+                            Directory.Delete(carpetaRemota)
+                            carpetaRemota = Path.GetDirectoryName(carpetaRemota)
+                        Loop
+                    End Sub)
+        limpiar.Add(Sub() File.Delete(Path.Combine(remota, imagen & ".jpg")))
+        Assert.Equal(File.ReadAllBytes(Path.Combine(carpeta, "taza.jpg")), File.ReadAllBytes(Path.Combine(remota, imagen & ".jpg")))
+        Dim tamanos As New DataTable
+        myeShop.getTipoImagen().Fill(tamanos)
+        For Each tamano As DataRow In tamanos.Rows
+            Dim fichero As String = Path.Combine(remota, imagen & "-" & tamano("name").ToString & ".jpg")
+            limpiar.Add(Sub() File.Delete(fichero))
+            Using subida As Image = Image.FromFile(fichero)
+                Assert.Equal({CInt(tamano("width")), CInt(tamano("height"))}, {subida.Width, subida.Height})
+            End Using
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ReindexarBusqueda_SubeYLlamaAlScriptQueRehaceElIndiceDeBusqueda()
         Conectar()
         JuntoAlPrograma("searchcronobnovo.txt")
