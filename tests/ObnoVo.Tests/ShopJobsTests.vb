@@ -41,7 +41,8 @@ Public Class ShopJobsTests
     ''' <summary>
     ''' Group 0, shop 0 as "Ver Tienda" leaves them: the group's row as the registry holds it (hosts.sh
     ''' config), testERP (the s50 connector on the SQL stand-in, the shop settings read from
-    ''' EWPrestaShop into an empty cache), testMysql (the shop's database found over FTP).
+    ''' EWPrestaShop into an empty cache), the ERP's default year that Form1's Load reads (getGestion),
+    ''' testMysql (the shop's database found over FTP).
     ''' </summary>
     Private Sub Conectar()
         modoConsola = True
