@@ -1292,7 +1292,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
             Try
                 myeShop.deleteCategoriasTemporales()
-                myFtp.UploadFile("/categoryfix.php", Application.StartupPath & "\categoryfix.php", True)
+                If RecuperarValoresConfiguracion("SFTP", False).ToString = "True" Then mySFtp.uploadFiles("/categoryfix.php", Application.StartupPath & "\categoryfix.php") Else myFtp.UploadFile("/categoryfix.php", Application.StartupPath & "\categoryfix.php", True)
                 getWeb(RecuperarValoresConfiguracion("UrlInicialWeb", False).ToString & "/categoryfix.php", "", "")
             Catch ex As Exception
                 myLog("error en reorganizando categorias. Puede afectar a la busqueda de la tienda. Depurar funciones", True, True)
@@ -2203,7 +2203,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
                 Try
                     myeShop.deleteCategoriasTemporales()
-                    myFtp.UploadFile("/categoryfix.php", Application.StartupPath & "\categoryfix.php", True)
+                    If RecuperarValoresConfiguracion("SFTP", False).ToString = "True" Then mySFtp.uploadFiles("/categoryfix.php", Application.StartupPath & "\categoryfix.php") Else myFtp.UploadFile("/categoryfix.php", Application.StartupPath & "\categoryfix.php", True)
                     getWeb(RecuperarValoresConfiguracion("UrlInicialWeb", False).ToString & "/categoryfix.php", "", "")
                 Catch ex As Exception
                     myLog("error en reorganizando categorias. Puede afectar a la busqueda de la tienda. Depurar funciones", True, True)
