@@ -33,12 +33,12 @@ Partial Public Class Connect_s50
         Cargar_Combo(ComboBox62, "select top 1 '  ' as codigo,'Principal' as nombre from [" & Gestion & "].dbo.idioma union select codigo,codigo+'-'+rtrim(nombre) as nombre from [" & Gestion & "].dbo.idioma order by codigo ")
         ' The blank entry uses code '' so it can be chosen for articles with no family. This list
         ' is ordered by nombre, not codigo.
-        Cargar_Combo(ComboBox16, "select t1.codigo,rtrim(t1.nombre) as nombre from [" & Gestion & "].dbo.familias t1 union select top 1 '' as codigo,'...Familia en blanco' as nombre from [" & Gestion & "].dbo.familias order by nombre")
-        Cargar_Combo(ComboBox17, "select t1.codigo,rtrim(t1.nombre) as nombre from [" & Gestion & "].dbo.subfam t1 union select top 1 '' as codigo,'...Subfamilia en blanco' as nombre from [" & Gestion & "].dbo.subfam order by nombre")
-        Cargar_Combo(ComboBox18, "select t1.codigo,rtrim(t1.nombre) as nombre from [" & Gestion & "].dbo.marcas t1 union select top 1 '' as codigo,'...Marca en blanco' as nombre from [" & Gestion & "].dbo.marcas order by nombre")
+        Cargar_Combo(ComboBox16, "select rtrim(t1.codigo) as codigo,rtrim(t1.nombre) as nombre from [" & Gestion & "].dbo.familias t1 union select top 1 '' as codigo,'...Familia en blanco' as nombre from [" & Gestion & "].dbo.familias order by nombre")
+        Cargar_Combo(ComboBox17, "select rtrim(t1.codigo) as codigo,rtrim(t1.nombre) as nombre from [" & Gestion & "].dbo.subfam t1 union select top 1 '' as codigo,'...Subfamilia en blanco' as nombre from [" & Gestion & "].dbo.subfam order by nombre")
+        Cargar_Combo(ComboBox18, "select rtrim(t1.codigo) as codigo,rtrim(t1.nombre) as nombre from [" & Gestion & "].dbo.marcas t1 union select top 1 '' as codigo,'...Marca en blanco' as nombre from [" & Gestion & "].dbo.marcas order by nombre")
         Cargar_Combo(ComboBox25, "select t1.codigo,rtrim(t1.nombre) as nombre from [" & Gestion & "].dbo.marcas t1 union select top 1 '' as codigo,'...Marca en blanco' as nombre from [" & Gestion & "].dbo.marcas order by nombre")
-        Cargar_Combo(ComboBox19, "select t1.codigo,rtrim(t1.nombre) as nombre from [" & Gestion & "].dbo.carac t1 union select top 1 '' as codigo,'...Característica en blanco' as nombre from [" & Gestion & "].dbo.carac order by nombre")
-        Cargar_Combo(ComboBox20, "select t1.codigo,rtrim(t1.nombre) as nombre from [" & Gestion & "].dbo.tipo_iva t1 union select top 1 '' as codigo,'...Tipo Iva en blanco' as nombre from [" & Gestion & "].dbo.tipo_iva order by nombre")
+        Cargar_Combo(ComboBox19, "select rtrim(t1.codigo) as codigo,rtrim(t1.nombre) as nombre from [" & Gestion & "].dbo.carac t1 union select top 1 '' as codigo,'...Característica en blanco' as nombre from [" & Gestion & "].dbo.carac order by nombre")
+        Cargar_Combo(ComboBox20, "select rtrim(t1.codigo) as codigo,rtrim(t1.nombre) as nombre from [" & Gestion & "].dbo.tipo_iva t1 union select top 1 '' as codigo,'...Tipo Iva en blanco' as nombre from [" & Gestion & "].dbo.tipo_iva order by nombre")
         ' These lists have both a '##' entry with a one-space name and a '' blank entry. Callers
         ' can then tell "no filter" apart from "empty value".
         Cargar_Combo(ComboBox21, "select t1.codigo,rtrim(t1.nombre) as nombre from [" & Gestion & "].dbo.familias t1 union select top 1 '##' as codigo,' ' as nombre from [" & Gestion & "].dbo.familias union select top 1 '' as codigo,'...Familia en blanco' as nombre from [" & Gestion & "].dbo.familias order by nombre")

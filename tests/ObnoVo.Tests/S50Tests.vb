@@ -176,6 +176,17 @@ Public Class S50Tests
         Return myERP.getERPSingleValue(sql).ToString.Trim
     End Function
 
+    ''' <summary>The rows of an ERP query, each as its trimmed columns joined by "|".</summary>
+    Private Function FilasERP(sql As String) As String()
+        Dim filas As New List(Of String)
+        Dim lector As SqlDataReader = myERP.getERPdata(sql, 0)
+        While lector.Read()
+            filas.Add(String.Join("|", Enumerable.Range(0, lector.FieldCount).Select(Function(i) Convert.ToString(lector(i)).Trim)))
+        End While
+        lector.Close()
+        Return filas.ToArray()
+    End Function
+
     Private Shared Sub Pulsar(formulario As Form, manejador As String, control As Object)
         Manejar(formulario, manejador, control, EventArgs.Empty)
     End Sub
@@ -349,6 +360,42 @@ Public Class S50Tests
         ' Texts in each language and stock by store, size and colour.
         Assert.Equal({"002", "003"}, DtProductoIdiomas.Rows.Cast(Of DataRow).Select(Function(r) r("idioma").ToString.Trim).OrderBy(Function(i) i).ToArray())
         Assert.Equal(8, f1.DataGridView11.Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Ficha_Button61GuardaElPuntoVerdeYLasOtrasImagenesConservandoLosDocumentos()
+        Dim fotos As String = "[" & Gestion & "].dbo.art_foto"
+        Dim campos As String = "select nombre,familia,subfamilia,marca,carac,tipo_iva,lcolor,imagen from [" & Gestion & "].dbo.articulo where codigo='CAM001'"
+        Dim antes As String() = FilasERP(campos)
+        Dim puntoVerde As String() = FilasERP("select p_importe,pverde from [" & Gestion & "].dbo.articulo where codigo='CAM001'")(0).Split("|"c)
+        ' CAM001 keeps a document (PDF) with its pictures: the record lists only pictures.
+        myERP.execERP("delete from " & fotos & " where articulo='CAM001'; insert into " & fotos & " (articulo,linea,imagen,orden,vista) values ('CAM001',1,'c:\imagenes\cam001-ficha.pdf',1,1)")
+        Dim f1 As Form1 = Formularios.Form1
+        ' The record's lists, as Form1's start-up fills them.
+        myERP.cargarComboBox(f1.ComboBox1, f1.ComboBox9, f1.ComboBox31, f1.ComboBox14, f1.ComboBox2, f1.ComboBox3, f1.ComboBox4, f1.ComboBox64, f1.ComboBox61, f1.ComboBox62, f1.ComboBox16, f1.ComboBox17, f1.ComboBox18, f1.ComboBox25, f1.ComboBox19, f1.ComboBox20, f1.ComboBox21, f1.ComboBox22, f1.ComboBox23, f1.ComboBox24, f1.ComboBox32, f1.ComboBox42, f1.ComboBox47, f1.ComboBox33, f1.ComboBox34, f1.ComboBox35, f1.ComboBox36, f1.ComboBox38, f1.ComboBox37, f1.ComboBox41, f1.ComboBox15)
+        myERP.cargar_combo_idioma(f1.ComboBox55)
+        f1.MostrarProducto("CAM001")
+        ' Two pictures added as Button119 adds them, before saving: both are given the line after the last.
+        For Each ruta In {"c:\imagenes\cam001-3.jpg", "c:\imagenes\cam001-4.jpg"}
+            f1.DataGridView17.Rows.Add(New Bitmap(4, 3), myERP.getErp_NumNuevaLineaArt_foto("CAM001"))
+            f1.DataGridView17.Rows(f1.DataGridView17.RowCount - 1).Cells("OtrasImagenes").ToolTipText = ruta
+        Next
+        f1.TextBox57.Text = "0,25"
+        Try
+            ' (Mono cannot load the pictures MostrarProducto reloads afterwards: Button61 logs it.)
+            Pulsar(f1, "Button61_Click", f1.Button61)
+
+            Assert.Equal({"1|c:\imagenes\cam001-ficha.pdf|1", "2|c:\imagenes\cam001-3.jpg|1", "3|c:\imagenes\cam001-4.jpg|2"},
+                         FilasERP("select linea,imagen,orden from " & fotos & " where articulo='CAM001' order by linea"))
+            Assert.Equal({"0.25|1"}, FilasERP("select cast(p_importe as decimal(9,2)),cast(pverde as int) from [" & Gestion & "].dbo.articulo where codigo='CAM001'"))
+            ' The rest of the record is written back as it was shown.
+            Assert.Equal(antes, FilasERP(campos))
+        Finally
+            myERP.execERP("delete from " & fotos & " where articulo='CAM001'; insert into " & fotos & " (articulo,linea,imagen,orden,vista) values ('CAM001',1,'c:\imagenes\cam001-2.jpg',1,1)")
+            Dim v As String() = antes(0).Split("|"c)
+            myERP.execERP("update [" & Gestion & "].dbo.articulo set nombre='" & v(0) & "',familia='" & v(1) & "',subfamilia='" & v(2) & "',marca='" & v(3) & "',carac='" & v(4) & "',tipo_iva='" & v(5) & "',imagen='" & v(7) & "'," &
+                          "p_importe=" & puntoVerde(0) & ",pverde=" & puntoVerde(1) & " where codigo='CAM001'")
+        End Try
     End Sub
 
     Private Function ValorTienda(sql As String) As String
