@@ -138,9 +138,10 @@ Partial Public Class Connect_Eurowin
     ''' </summary>
     Public Sub asignarAnchosColumnasyVariablesComunes()
         Try
+            ' The module names come padded from their char column.
             Gestion = recuperarGestion()
-            Lotes = recuperarLotes()
-            MultiIdi = recuperarMultiIdi()
+            Lotes = recuperarLotes().Trim
+            MultiIdi = recuperarMultiIdi().Trim
 
             LongitudCodigoFamilia = anchoColumna("familias", "codigo")
             LongitudCodigoSubFamilia = anchoColumna("subfam", "codigo")

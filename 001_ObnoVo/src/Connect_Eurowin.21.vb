@@ -90,13 +90,14 @@ Partial Public Class Connect_Eurowin
     End Sub
 
     ''' <summary>
-    ''' A size and colour article gets as stock the sum of its size and colour rows.
+    ''' A size and colour article gets as stock the sum of its sizes and colours. Each one's stock is
+    ''' on its row of every tariff, so the rows of the shop tariff are summed.
     ''' </summary>
     Public Sub update_stockdesdeTallasyColores()
         Try
             execERP("update [" & Gestion & "].dbo.articulo set StockUltimo=0 where codigo in (select articulo from [" & Gestion & "].dbo.pvpcol) and lcolor=1", 4)
             Dim sumas As New DataTable
-            getERPdataAdapter("select articulo,coalesce(sum(coalesce(StockUltimo,0)),0) as StockUltimo from [" & Gestion & "].dbo.pvpcol group by articulo").Fill(sumas)
+            getERPdataAdapterParametros("select articulo,coalesce(sum(coalesce(StockUltimo,0)),0) as StockUltimo from [" & Gestion & "].dbo.pvpcol where tarifa=@tarifa group by articulo", "@tarifa", RecuperarValoresConfiguracion("TarifaTienda", False).ToString).Fill(sumas)
             For Each fila As DataRow In sumas.Rows
                 execERPParametros("update [" & Gestion & "].dbo.articulo set StockUltimo=@stock where codigo=@articulo and lcolor=1", "@stock", fila("StockUltimo"), "@articulo", Trim(fila("articulo").ToString))
             Next

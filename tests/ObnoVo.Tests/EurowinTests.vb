@@ -81,6 +81,26 @@ Public Class EurowinTests
         End If
     End Sub
 
+    Private Shared Sub ConectarTienda()
+        recuperarBBDDMysqlPrestashop(True)
+        myeShop = New Connect_Prestashop17
+        Id_lang_Principal = myeShop.getLangDefault()
+    End Sub
+
+    ''' <summary>
+    ''' Puts back the stock the seed gives the articles and their sizes and colours.
+    ''' </summary>
+    Private Sub StockDeLaSemilla()
+        limpiar.Add(Sub()
+                        For Each par In {"CAM001|12", "PAN001|5", "TAZ001|18", "OBS001|0", "KIT001|0"}
+                            myERP.execERP("update [EWGESTION2025].dbo.articulo set stockultimo=" & par.Split("|"c)(1) & " where codigo='" & par.Split("|"c)(0) & "'", 4)
+                        Next
+                        For Each par In {"S|BLA|4", "M|BLA|5", "M|NEG|3"}
+                            myERP.execERP("update [EWGESTION2025].dbo.pvpcol set stockultimo=" & par.Split("|"c)(2) & " where articulo='CAM001' and talla='" & par.Split("|"c)(0) & "' and color='" & par.Split("|"c)(1) & "'", 4)
+                        Next
+                    End Sub)
+    End Sub
+
     Private Shared Sub Configurar(ParamArray pares As String())
         For Each par In pares
             updateValorConfiguracion(par.Split("|"c)(0), par.Split("|"c)(1))
@@ -122,6 +142,30 @@ Public Class EurowinTests
         Assert.Contains("delete from [|..........|].dbo.[EWPrestaShop] where abs(coalesce(NumTienda, 0))=|NumTienda| ;", lineas)
         Assert.Contains(lineas, Function(l) l.Contains("'TarifaTienda'") And l.Contains("'01'"))
         Assert.Equal({"1", "2", "3", "01", "02"}, tarifas.Rows.Cast(Of DataRow).Select(Function(r) r("codigo").ToString.Trim).OrderBy(Function(c) c.Length).ThenBy(Function(c) c).ToArray())
+    End Sub
+
+    <Fact>
+    Public Sub Stock_CalculaElStockDeEurowinConLotesPedidosYMinimo()
+        GrupoEurowin()
+        ' The automatic stock option: Inicializar_todo (languages, shop connection, widths), then
+        ' the stock upload, here as a first load that writes it in Eurowin only.
+        Inicializar_todo()
+        ' The shop orders' download mark, which the order download adds to the shop.
+        myeShop.addCol("orders", CampoTablaPedidos, "datetime default null")
+        StockDeLaSemilla()
+        Configurar("AlmacenTienda|00", "TallasColores|True", "NoRestarPedive|False", "NoSumarPedico|False", "RestarStockMin|True")
+        CalcularSubirStock(True, False)
+
+        ' Cups: their lot in the shop's warehouse (7) less the 2 still to serve of the open order.
+        Assert.Equal(5D, CDec(ValorErp("select stockultimo from [EWGESTION2025].dbo.articulo where codigo='TAZ001'")))
+        ' Trousers: 5 in stock, 4 to receive, less the safety minimum of 1.
+        Assert.Equal(8D, CDec(ValorErp("select stockultimo from [EWGESTION2025].dbo.articulo where codigo='PAN001'")))
+        ' T-shirt by size and colour: only the shop's warehouse counts (the black M is in 01).
+        Assert.Equal(0D, CDec(ValorErp("select stockultimo from [EWGESTION2025].dbo.pvpcol where articulo='CAM001' and talla='M' and color='NEG'")))
+        Assert.Equal(5D, CDec(ValorErp("select stockultimo from [EWGESTION2025].dbo.pvpcol where articulo='CAM001' and talla='M' and color='BLA'")))
+        Assert.Equal(9D, CDec(ValorErp("select stockultimo from [EWGESTION2025].dbo.articulo where codigo='CAM001'")))
+        ' The lots the stock was counted from.
+        Assert.Equal(7D, CDec(myEU.getERPSingleValue("select sum(unidades) from [EWCOMUNES].dbo.[EW-Prestashop_StockLotesUbica] where articulo='TAZ001'")))
     End Sub
 
 End Class

@@ -56,6 +56,10 @@ INSERT INTO [dbo].[operario] (codigo, nombre) VALUES ('01', 'Administrador')
 CREATE TABLE [dbo].[compras] ([empresa] [char](2) NOT NULL DEFAULT ('01'), [articulo] [char](15) NOT NULL, [proveedor] [char](10) NULL DEFAULT (''),
   [precio] [numeric](15, 6) NULL DEFAULT ((0)), [baja] [char](1) NULL DEFAULT ('N'), [fecha] [datetime] NULL)
 INSERT INTO [dbo].[compras] (empresa, articulo, proveedor, precio, baja, fecha) VALUES ('01', 'CAM001', '4000000001', 4.5, 'N', '20250110')
+-- The serial-number stock (getERP_StockNumerosSerie) counts purchases by company and warehouse.
+ALTER TABLE [dbo].[compras] ADD [codempcom] [char](2) NULL DEFAULT ('')
+ALTER TABLE [dbo].[compras] ADD [almacen] [char](2) NULL DEFAULT ('')
+UPDATE [dbo].[compras] SET codempcom=empresa, almacen='00'
 
 CREATE TABLE [dbo].[codcom] ([empresa] [char](2) NOT NULL, [codigo] [char](10) NOT NULL, [nombre] [char](40) NULL DEFAULT (''), [clivarios] [char](10) NULL DEFAULT (''))
 INSERT INTO [dbo].[codcom] (empresa, codigo, nombre, clivarios) VALUES ('01', 'WEB', 'Tienda web', '4300000001')

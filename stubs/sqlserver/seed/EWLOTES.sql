@@ -9,7 +9,7 @@ CREATE TABLE [dbo].[ltalbre] ([empresa] [char](2) NOT NULL, [numero] [char](10) 
   [lote] [char](20) NOT NULL, [caducidad] [datetime] NULL, [ubica] [char](20) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[ltstini] ([empresa] [char](2) NOT NULL, [fecha] [datetime] NULL, [almacen] [char](2) NULL DEFAULT (''), [linia] [int] NULL DEFAULT ((0)),
   [lote] [char](20) NOT NULL, [caducidad] [datetime] NULL, [ubica] [char](20) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)))
-INSERT INTO [dbo].[ltstini] (empresa, fecha, almacen, linia, lote, caducidad, ubica, unidades) VALUES ('01', '20250101', '00', 1, 'L2025-01', '20271231', 'A-01', 10)
+INSERT INTO [dbo].[ltstini] (empresa, fecha, almacen, linia, lote, caducidad, ubica, unidades) VALUES ('01', '20250101', '00', 1, 'L2025-01', '20271231', 'A-01', 7)
 CREATE TABLE [dbo].[ltalbco] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [linia] [int] NULL DEFAULT ((0)), [proveedor] [char](10) NULL DEFAULT (''), [periodo] [int] NULL DEFAULT ((0)),
   [almacen] [char](2) NULL DEFAULT (''), [lote] [char](20) NOT NULL, [caducidad] [datetime] NULL, [ubica] [char](20) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[ltalbtr] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [linia] [int] NULL DEFAULT ((0)),
