@@ -101,10 +101,10 @@ Partial Public Class Connect_Eurowin
 
     Private Sub insertarLineaAdicional(usuario As String, definicion As String, unidades As Double, precio As Double, tipo_iva As String, ClientePedido As String, NombreTablaLineas As String, EmpresaPedidos As String, SeriePedidos As String, NumeroPedido As String, NombreCampoPredivIva As String, NombreCampoImpdivIva As String, FechaPedidoSinHora As String)
         execERPParametros("if not exists (select numero from [" & gestionPedido & "].dbo." & NombreTablaLineas & " where empresa=@empresa and letra=@letra and numero=@numero and usuario=@usuario) " &
-            "insert into [" & gestionPedido & "].dbo." & NombreTablaLineas & " (usuario,empresa,letra,numero,linia,articulo,talla,color,definicion,unidades,precio,preciodiv,dto1,importe,importediv,tipo_iva,precioiva," & NombreCampoPredivIva & ",importeiva," & NombreCampoImpdivIva & ",cliente,cuenta,familia,peso,entrega) " &
-            "select @usuario,@empresa,@letra,@numero,coalesce(max(linia),0)+1,'','','',@definicion,@unidades,@precio,@precio,0,@importe,@importe,@tipo_iva,@precio,@precio,@importe,@importe,@cliente,'','',0,@entrega from [" & gestionPedido & "].dbo." & NombreTablaLineas & " where empresa=@empresa and letra=@letra and numero=@numero",
+            "insert into [" & gestionPedido & "].dbo." & NombreTablaLineas & " (usuario,empresa,letra,numero,linia,articulo,talla,color,definicion,unidades,precio,preciodiv,dto1,importe,importediv,tipo_iva,precioiva," & NombreCampoPredivIva & ",importeiva," & NombreCampoImpdivIva & ",cliente,cuenta,familia,peso" & IIf(Es_EW_Electrodomesticos = False, ",fecha", "") & ") " &
+            "select @usuario,@empresa,@letra,@numero,coalesce(max(linia),0)+1,'','','',@definicion,@unidades,@precio,@precio,0,@importe,@importe,@tipo_iva,@precio,@precio,@importe,@importe,@cliente,'','',0" & IIf(Es_EW_Electrodomesticos = False, ",@fecha", "") & " from [" & gestionPedido & "].dbo." & NombreTablaLineas & " where empresa=@empresa and letra=@letra and numero=@numero",
             "@usuario", usuario, "@empresa", EmpresaPedidos & "", "@letra", SeriePedidos & "", "@numero", NumeroPedido & "", "@definicion", Trim(definicion & ""), "@unidades", unidades, "@precio", precio, "@importe", unidades * precio,
-            "@tipo_iva", tipo_iva, "@cliente", ClientePedido & "", "@entrega", fechaParametro(FechaPedidoSinHora))
+            "@tipo_iva", tipo_iva, "@cliente", ClientePedido & "", "@fecha", fechaParametro(FechaPedidoSinHora))
     End Sub
 
     ''' <summary>
@@ -224,9 +224,9 @@ Partial Public Class Connect_Eurowin
         If MaxDesc1Linea < 20 Then MaxDesc1Linea = 50
         Dim texto As String = Replace(Replace(Trim(Comentario & ""), vbCr, " "), vbLf, " ")
         Do While texto <> ""
-            execERPParametros("insert into [" & gestionPedido & "].dbo." & NombreTablaLineas & " (usuario,empresa,letra,numero,linia,articulo,talla,color,definicion,unidades,precio,importe,cliente,entrega) " &
-                "select 'PRESTASHOP',@empresa,@letra,@numero,coalesce(max(linia),0)+1,'','','',@definicion,0,0,0,coalesce(max(cliente),''),@entrega from [" & gestionPedido & "].dbo." & NombreTablaLineas & " where empresa=@empresa and letra=@letra and numero=@numero",
-                "@empresa", EmpresaPedidos & "", "@letra", SeriePedidos & "", "@numero", NumeroPedido & "", "@definicion", Left(texto, MaxDesc1Linea), "@entrega", fechaParametro(FechaPedidoSinHora))
+            execERPParametros("insert into [" & gestionPedido & "].dbo." & NombreTablaLineas & " (usuario,empresa,letra,numero,linia,articulo,talla,color,definicion,unidades,precio,importe,cliente" & IIf(Es_EW_Electrodomesticos = False, ",fecha", "") & ") " &
+                "select 'PRESTASHOP',@empresa,@letra,@numero,coalesce(max(linia),0)+1,'','','',@definicion,0,0,0,coalesce(max(cliente),'')" & IIf(Es_EW_Electrodomesticos = False, ",@fecha", "") & " from [" & gestionPedido & "].dbo." & NombreTablaLineas & " where empresa=@empresa and letra=@letra and numero=@numero",
+                "@empresa", EmpresaPedidos & "", "@letra", SeriePedidos & "", "@numero", NumeroPedido & "", "@definicion", Left(texto, MaxDesc1Linea), "@fecha", fechaParametro(FechaPedidoSinHora))
             texto = Mid(texto, MaxDesc1Linea + 1)
         Loop
     End Sub

@@ -40,8 +40,8 @@ Partial Public Class Connect_Eurowin
 
     ''' <summary>
     ''' One shop address of the customer: an env_cli line with the same address, town, province and
-    ''' country (or the same name) gets its phone updated; otherwise a new line is added, with its
-    ''' phones in telf_cli. A customer with no address takes this one. The customer is tagged with
+    ''' country (or the same name) gets its phone updated; otherwise a new line named "alias: contact"
+    ''' is added, with its phones in telf_cli. A customer with no address takes this one. The customer is tagged with
     ''' the activity @@ (Cliente Internet) and the birth date goes to the extra field FNA. The texts
     ''' come prepared for a SQL literal.
     ''' </summary>
@@ -68,7 +68,7 @@ Partial Public Class Connect_Eurowin
             linea = Val(getERPSingleValueParametros("select coalesce(max(linea),0)+1 as linea from [" & Gestion & "].dbo.env_cli where cliente=@cliente", v))
             Dim conLinea As Object() = v.Concat({"@linea", linea}).ToArray
             execERPParametros("update [" & Gestion & "].dbo.clientes set env_cli=@linea where codigo=@cliente and coalesce(env_cli,0)=0", conLinea)
-            execERPParametros("insert into [" & Gestion & "].dbo.env_cli (cliente,linea,nombre,direccion,poblacion,codpos,provincia,pais,telefono) values (@cliente,@linea,@nombre,@direccion,@poblacion,@codpost,@provincia,@pais,@telefono)", conLinea)
+            execERPParametros("insert into [" & Gestion & "].dbo.env_cli (cliente,linea,nombre,direccion,poblacion,codpos,provincia,pais,telefono) values (@cliente,@linea,@aliasnombre,@direccion,@poblacion,@codpost,@provincia,@pais,@telefono)", conLinea)
             For Each telefono As String() In {New String() {"@telefono", "TELEFONO"}, New String() {"@movil", "MOBIL"}}
                 If Trim(v(Array.IndexOf(v, telefono(0)) + 1)) <> "" Then
                     execERPParametros("if not exists (select cliente from [" & Gestion & "].dbo.telf_cli where cliente=@cliente and telefono=" & telefono(0) & ") " &

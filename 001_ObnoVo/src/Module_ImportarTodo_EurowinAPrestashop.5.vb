@@ -288,7 +288,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
                 End Try
 
-                If RecuperarValoresConfiguracion("DescargaCodigoAmazon", False).ToString = "True" Then myeShop.getAmazonOrderId(myData_cabecera_ped("id_order").ToString)
+                If RecuperarValoresConfiguracion("DescargaCodigoAmazon", False).ToString = "True" Then amazon_order_id = myeShop.getAmazonOrderId(myData_cabecera_ped("id_order").ToString)
 
                 If RecuperarValoresConfiguracion("AltaCliente", False).ToString = "True" Then
                     DisplayAndLog_listbox4("Dar de alta cliente." & myData_cabecera_ped("id_customer").ToString)

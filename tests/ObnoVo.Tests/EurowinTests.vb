@@ -168,4 +168,90 @@ Public Class EurowinTests
         Assert.Equal(7D, CDec(myEU.getERPSingleValue("select sum(unidades) from [EWCOMUNES].dbo.[EW-Prestashop_StockLotesUbica] where articulo='TAZ001'")))
     End Sub
 
+    ''' <summary>
+    ''' The order download marks of the shop's orders, put back when the test ends.
+    ''' </summary>
+    Private Sub MarcasDePedidos(ParamArray pedidos As String())
+        For Each pedido In pedidos
+            Dim antes As String = myeShop.geteShopSingleValue("select coalesce(date_format(" & CampoTablaPedidos & ",'%Y-%m-%d %H:%i:%s'),'null') from ps_orders where id_order=" & pedido)
+            limpiar.Add(Sub() myeShop.setOrderDownloaded(pedido, antes))
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub Pedidos_ElPedidoDeLaTiendaEntraEnEurowinConSuCliente()
+        GrupoEurowin()
+        ' The automatic orders option, in console mode: Inicializar_todo, then the download.
+        Inicializar_todo()
+        ' The shop once adapted to the program (menu "Adaptar tablas"): the customer's ERP code, the
+        ' orders' download mark, the assembly code of order lines.
+        modoConsola = False
+        myeShop.AdaptarTablasPrestashop()
+        modoConsola = True
+        ' The download reads its mail template beside the running program.
+        Dim plantilla As String = Path.Combine(Application.StartupPath, "email.htm")
+        If Not File.Exists(plantilla) Then
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "email.htm"), plantilla)
+            limpiar.Add(Sub() File.Delete(plantilla))
+        End If
+        MarcasDePedidos("1", "2", "3")
+        myeShop.setOrderDownloaded("1", "now()")
+        myeShop.setOrderDownloaded("2", "null")
+        myeShop.setOrderDownloaded("3", "now()")
+        Configurar("DescargaPresup|False", "AltaCliente|True", "AsociarCliente|False", "DescargaCodigoAmazon|True", "AccionInsertarPortes|2", "TipoIvaPortesPedidos|03",
+                   "TipoPortes_pedidos|1", "NoEstados|True", "ClientePedido|", "DiasEntrega|", "ImportarPeso|False", "Desc1Linea|False", "LongMaxLinPedido|50")
+        Dim donde As String = " where empresa='01' and letra='WB' and rtrim(ltrim(numero))='2'"
+        limpiar.Add(Sub()
+                        For Each tabla In {"c_pedive", "d_pedive", "portes_pdv", "contado"}
+                            myERP.execERP("delete from [EWGESTION2025].dbo." & tabla & donde, 4)
+                        Next
+                        For Each tabla In {"cuentas|codigo", "env_cli|cliente", "telf_cli|cliente", "acti_cli|cliente", "cont_cli|cliente", "multicam|codigo"}
+                            myERP.execERP("delete from [EWGESTION2025].dbo." & tabla.Split("|"c)(0) & " where " & tabla.Split("|"c)(1) & " in (select codigo from [EWGESTION2025].dbo.clientes where email='maria.vila@example.com')", 4)
+                        Next
+                        myERP.execERP("delete from [EWGESTION2025].dbo.clientes where email='maria.vila@example.com'", 4)
+                        myERP.execERP("delete from [EWGESTION2025].dbo.env_cli where cliente='4300000001'", 4)
+                        myERP.execERP("delete from [EWGESTION2025].dbo.fpag where nombre='PAGO CON TARJETA'", 4)
+                        myERP.execERP("delete from [EWGESTION2025].dbo.articulo where codigo='ZAP001'", 4)
+                        myERP.execERP("delete from [EWGESTION2025].dbo.barras where barras in ('8412345000024','8412345000017')", 4)
+                    End Sub)
+
+        miDescargaPedidos()
+
+        ' The shop's customer became a Eurowin customer with a new account, its tax id and addresses.
+        Dim cliente As String = ValorErp("select codigo from [EWGESTION2025].dbo.clientes where email='maria.vila@example.com'")
+        Assert.Equal("4300000003", cliente)
+        Assert.Equal("B12345678", ValorErp("select cif from [EWGESTION2025].dbo.clientes where codigo='4300000003'"))
+        Assert.Equal("2", ValorErp("select count(*) from [EWGESTION2025].dbo.env_cli where cliente='4300000003'"))
+        Assert.Equal("@@", ValorErp("select actividad from [EWGESTION2025].dbo.acti_cli where cliente='4300000003'"))
+
+        ' Without AsociarCliente the order goes to the company's cash customer, with the buyer's
+        ' address as a delivery address of it and in contado; its payment method by the shop's name.
+        Dim cabecera As New DataTable
+        myERP.getERPdataAdapter("select cliente,env_cli,fpag,pedido,hora,vendedor,almacen,tarifa,operario,fecha,entrega,convert(varchar(8000),observacio) as observacio from [EWGESTION2025].dbo.c_pedive" & donde).Fill(cabecera)
+        Dim c As DataRow = cabecera.Rows.Cast(Of DataRow).Single()
+        Dim almacen As String = ValorErp("select linea from [EWGESTION2025].dbo.env_cli where cliente='4300000001' and direccion='Polígono Sur 5'")
+        Assert.Equal({"4300000001", almacen, "405-1234567-1234567", "09:00:00", "01", "00", "01", "01"},
+                     {c("cliente"), c("env_cli"), c("pedido"), c("hora"), c("vendedor"), c("almacen"), c("tarifa"), c("operario")}.Select(Function(v) v.ToString.Trim).ToArray())
+        Assert.Equal("PAGO CON TARJETA", ValorErp("select nombre from [EWGESTION2025].dbo.fpag where codigo='" & c("fpag").ToString.Trim & "'"))
+        Assert.Equal(New Date(2024, 3, 2), CDate(c("fecha")))
+        Assert.Equal(New Date(2024, 3, 4), CDate(c("entrega")))
+        Assert.Contains("maria.vila@example.com", c("observacio").ToString)
+        Assert.Equal("Maria Vila Puig", ValorErp("select nombre from [EWGESTION2025].dbo.contado" & donde))
+
+        ' The lines: the two articles with the brand, the gift message and the customer's message.
+        Dim lineas As New DataTable
+        myERP.getERPdataAdapter("select linia,usuario,articulo,definicion,unidades,precio,dto1,importe,tipo_iva,fecha,entrega from [EWGESTION2025].dbo.d_pedive" & donde & " order by linia").Fill(lineas)
+        Assert.Equal({"ZAP001", "CAM001", "", ""}, lineas.Rows.Cast(Of DataRow).Select(Function(r) r("articulo").ToString.Trim).ToArray())
+        Assert.Equal(2D, CDec(lineas.Rows(0)("unidades")))
+        Assert.Equal(10D, CDec(lineas.Rows(0)("dto1")))
+        Assert.Equal("PRESTASHOP-RECARG", lineas.Rows(2)("usuario").ToString.Trim)
+        Assert.Equal("Entregar por la mañana", lineas.Rows(2)("definicion").ToString.Trim)
+        Assert.Equal("Por favor, llamar antes de entregar.", lineas.Rows(3)("definicion").ToString.Trim)
+        Assert.All(lineas.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(New Date(2024, 3, 2), CDate(r("fecha"))))
+        Assert.Equal(New Date(2024, 3, 4), CDate(lineas.Rows(0)("entrega")))
+        ' The shipping of the order in portes_pdv, and the shop's order marked as downloaded.
+        Assert.Equal(4.92D, Math.Round(CDec(ValorErp("select importe from [EWGESTION2025].dbo.portes_pdv" & donde)), 2))
+        Assert.NotEqual("", myeShop.geteShopSingleValue("select coalesce(" & CampoTablaPedidos & ",'') from ps_orders where id_order=2"))
+    End Sub
+
 End Class
