@@ -10,8 +10,10 @@ Partial Public Class Connect_Eurowin
     ''' lines table (d_pedive or d_presuv) when it lacks it.
     ''' </summary>
     Public Sub create_libre1_pedive(ByVal NombreTablaLineas As String)
-        If Not existeColumna(gestionPedido, NombreTablaLineas, "libre1") Then
-            execERP("alter table [" & gestionPedido & "].dbo." & NombreTablaLineas & " add libre1 char(50) default '' null", 4)
+        ' The download calls this before it knows the orders' database, which is then the company's.
+        Dim baseLineas As String = IIf(Trim(gestionPedido & "") = "", Gestion, gestionPedido)
+        If Not existeColumna(baseLineas, NombreTablaLineas, "libre1") Then
+            execERP("alter table [" & baseLineas & "].dbo." & NombreTablaLineas & " add libre1 char(50) default '' null", 4)
         End If
     End Sub
 

@@ -45,7 +45,7 @@ Partial Public Class Connect_Prestashop17
         sSql = "SELECT t1.id_product,t1.reference,t1.date_add,'' as date_upd,t1.id_category_default as id_category,t1.id_manufacturer,t3.codigoew as tipo_iva,t1.ean13,t1.supplier_reference,t1.quantity,coalesce(t8.price,0) as price,coalesce(t1.pvpr,0) as pvpr,t1.out_of_stock,t1.active,t1.indexed,t1.visibility,t1.width,t1.height,t1.depth,t1.weight,t5.name,t5.link_rewrite,t5.description,t5.description_short,coalesce(t7.id_image,0) as id_image,t1.minimal_quantity,t5.available_now,t5.available_later,t1.available_for_order,t1.wholesale_price,t1.youtube_videos,t1.puntos,t5.meta_description,t5.meta_keywords,t5.meta_title,t1.ecotax,t1.show_price,t1.Additional_Shipping_Cost,t1.location,t1.available_date " &
             "FROM " & PrefijoTablasBBDD & "product t1 left join " & PrefijoTablasBBDD & "manufacturer t2 on t1.id_manufacturer=t2.id_manufacturer left join " & PrefijoTablasBBDD & "tax t3 on t1.id_tax_rules_group=t3.id_tax " &
             "left join " & PrefijoTablasBBDD & "category t4 on t1.id_category_default=t4.id_category " &
-            "left join " & PrefijoTablasBBDD & "product_lang t5 on t1.id_product=t5.id_product and t5.id_shop=" & id_shop & "and t5.id_lang=" & Id_lang_Principal & " " &
+            "left join " & PrefijoTablasBBDD & "product_lang t5 on t1.id_product=t5.id_product and t5.id_shop=" & id_shop & " and t5.id_lang=" & Id_lang_Principal & " " &
             "left join " & PrefijoTablasBBDD & "category t6 on t4.id_parent=t6.id_category " &
             "left join " & PrefijoTablasBBDD & "image t7 on t1.id_product=t7.id_product and t7.position=1 and t7.cover=1 " &
             "left join " & PrefijoTablasBBDD & "product_shop t8 on t8.id_shop=" & id_shop & " and t1.id_product=t8.id_product "

@@ -111,6 +111,62 @@ Public Class EurowinTests
         Return myERP.getERPSingleValue(sql).ToString.Trim
     End Function
 
+    ''' <summary>
+    ''' A shop of its own for a test that writes the catalogue: a folder of the FTP docroot with the
+    ''' shop's files and a settings.inc.php whose table prefix is ew_, and the shop tables of
+    ''' stubs/prestashop/schema.sql made again under that prefix in the same database. Returns the
+    ''' folder; the tables are dropped when the test ends.
+    ''' </summary>
+    Private Function TiendaPropia() As String
+        Dim nombre As String = "eurowin-" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim raiz As String = Path.Combine(HostsDir, "www", nombre)
+        Dim origen As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "..", "stubs", "prestashop")
+        For Each fichero In Directory.GetFiles(Path.Combine(origen, "docroot"), "*", SearchOption.AllDirectories)
+            Dim destino As String = Path.Combine(raiz, fichero.Substring(Path.Combine(origen, "docroot").Length + 1))
+            Directory.CreateDirectory(Path.GetDirectoryName(destino))
+            File.Copy(fichero, destino)
+        Next
+        limpiar.Add(Sub() Directory.Delete(raiz, True))
+        Dim ajustes As String = Path.Combine(raiz, "config", "settings.inc.php")
+        File.WriteAllText(ajustes, File.ReadAllText(ajustes).Replace("define('_DB_PREFIX_', 'ps_');", "define('_DB_PREFIX_', 'ew_');"))
+        Configurar("CarpetaFtpECommerce|ftp://127.0.0.1:2121/" & nombre, "UrlInicialWeb|http://127.0.0.1:8080/" & nombre, "SFTP|False")
+        Dim esquema As String = File.ReadAllText(Path.Combine(origen, "schema.sql")).Replace("ps_", "ew_")
+        Using conexion As New MySql.Data.MySqlClient.MySqlConnection(recuperarBBDDMysqlPrestashop(True))
+            conexion.Open()
+            Dim tablas As New List(Of String)
+            Using lector = New MySql.Data.MySqlClient.MySqlCommand("select table_name from information_schema.tables where table_schema=database() and table_name like 'ew\_%'", conexion).ExecuteReader()
+                While lector.Read()
+                    tablas.Add(lector.GetString(0))
+                End While
+            End Using
+            For Each tabla In tablas
+                Call New MySql.Data.MySqlClient.MySqlCommand("drop table `" & tabla & "`", conexion).ExecuteNonQuery()
+            Next
+            Call New MySql.Data.MySqlClient.MySqlScript(conexion, esquema).Execute()
+        End Using
+        limpiar.Add(Sub()
+                        Using conexion As New MySql.Data.MySqlClient.MySqlConnection(recuperarBBDDMysqlPrestashop(False))
+                            conexion.Open()
+                            Dim tablas As New List(Of String)
+                            Using lector = New MySql.Data.MySqlClient.MySqlCommand("select table_name from information_schema.tables where table_schema=database() and table_name like 'ew\_%'", conexion).ExecuteReader()
+                                While lector.Read()
+                                    tablas.Add(lector.GetString(0))
+                                End While
+                            End Using
+                            For Each tabla In tablas
+                                Call New MySql.Data.MySqlClient.MySqlCommand("drop table `" & tabla & "`", conexion).ExecuteNonQuery()
+                            Next
+                        End Using
+                    End Sub)
+        ConectarTienda()
+        ' The shop once adapted to the program (menu "Adaptar tablas"): the customer's ERP code, the
+        ' orders' download mark, the assembly code of order lines.
+        modoConsola = False
+        myeShop.AdaptarTablasPrestashop()
+        modoConsola = True
+        Return nombre
+    End Function
+
     <Fact>
     Public Sub Inicio_ElGrupoEurowinCargaEjerciciosAnchosYListasDeForm1()
         GrupoEurowin()
@@ -168,35 +224,20 @@ Public Class EurowinTests
         Assert.Equal(7D, CDec(myEU.getERPSingleValue("select sum(unidades) from [EWCOMUNES].dbo.[EW-Prestashop_StockLotesUbica] where articulo='TAZ001'")))
     End Sub
 
-    ''' <summary>
-    ''' The order download marks of the shop's orders, put back when the test ends.
-    ''' </summary>
-    Private Sub MarcasDePedidos(ParamArray pedidos As String())
-        For Each pedido In pedidos
-            Dim antes As String = myeShop.geteShopSingleValue("select coalesce(date_format(" & CampoTablaPedidos & ",'%Y-%m-%d %H:%i:%s'),'null') from ps_orders where id_order=" & pedido)
-            limpiar.Add(Sub() myeShop.setOrderDownloaded(pedido, antes))
-        Next
-    End Sub
-
     <Fact>
     Public Sub Pedidos_ElPedidoDeLaTiendaEntraEnEurowinConSuCliente()
         GrupoEurowin()
         ' The automatic orders option, in console mode: Inicializar_todo, then the download.
         Inicializar_todo()
-        ' The shop once adapted to the program (menu "Adaptar tablas"): the customer's ERP code, the
-        ' orders' download mark, the assembly code of order lines.
-        modoConsola = False
-        myeShop.AdaptarTablasPrestashop()
-        modoConsola = True
+        TiendaPropia()
         ' The download reads its mail template beside the running program.
         Dim plantilla As String = Path.Combine(Application.StartupPath, "email.htm")
         If Not File.Exists(plantilla) Then
             File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "email.htm"), plantilla)
             limpiar.Add(Sub() File.Delete(plantilla))
         End If
-        MarcasDePedidos("1", "2", "3")
+        ' Only the shop's second order is still to download.
         myeShop.setOrderDownloaded("1", "now()")
-        myeShop.setOrderDownloaded("2", "null")
         myeShop.setOrderDownloaded("3", "now()")
         Configurar("DescargaPresup|False", "AltaCliente|True", "AsociarCliente|False", "DescargaCodigoAmazon|True", "AccionInsertarPortes|2", "TipoIvaPortesPedidos|03",
                    "TipoPortes_pedidos|1", "NoEstados|True", "ClientePedido|", "DiasEntrega|", "ImportarPeso|False", "Desc1Linea|False", "LongMaxLinPedido|50")
@@ -251,7 +292,19 @@ Public Class EurowinTests
         Assert.Equal(New Date(2024, 3, 4), CDate(lineas.Rows(0)("entrega")))
         ' The shipping of the order in portes_pdv, and the shop's order marked as downloaded.
         Assert.Equal(4.92D, Math.Round(CDec(ValorErp("select importe from [EWGESTION2025].dbo.portes_pdv" & donde)), 2))
-        Assert.NotEqual("", myeShop.geteShopSingleValue("select coalesce(" & CampoTablaPedidos & ",'') from ps_orders where id_order=2"))
+        Assert.NotEqual("", myeShop.geteShopSingleValue("select coalesce(" & CampoTablaPedidos & ",'') from ew_orders where id_order=2"))
+    End Sub
+
+    <Fact>
+    Public Sub Todo_ElCatalogoDeEurowinSubeALaTienda()
+        GrupoEurowin()
+        Inicializar_todo()
+        TiendaPropia()
+        Configurar("TallasColores|True", "SubirSinStock|True", "SubirPreciosCero|False", "OpcPublicar|True", "EscandallosCero|True")
+
+        ImportarCategoriasPrestashop()
+
+        Assert.Equal("Taza cerámica", myeShop.geteShopSingleValue("select t2.name from ew_product t1 join ew_product_lang t2 on t1.id_product=t2.id_product and t2.id_lang=1 where t1.reference='TAZ001'"))
     End Sub
 
 End Class

@@ -3,6 +3,7 @@
 -- The tables and rows of COMUNES.sql, ejercici with Eurowin's year column [any], the cash customer of
 -- the company (codcom.clivarios), and the EWPrestaShop rows of shop 0 that point the group at the
 -- loopback hosts of stubs/prestashop/hosts.sh (as config.sql does for COMUNES) with its shop settings.
+-- Colours keep Eurowin's rgb as a number (blue, green, red bytes), which the upload turns into #rrggbb.
 CREATE TABLE [dbo].[ejercici] ([codigo] [char](4) NOT NULL, [nombre] [char](30) NULL DEFAULT (''), [conexion] [char](20) NULL, [predet] [bit] NULL DEFAULT ((0)),
   [grupo] [char](10) NULL DEFAULT (''), [fecha_ini] [datetime] NULL, [fecha_fin] [datetime] NULL, [any] [char](4) NULL DEFAULT (''),
   CONSTRAINT [PK_ejercici] PRIMARY KEY CLUSTERED ([codigo] ASC))
@@ -16,9 +17,9 @@ INSERT INTO [dbo].[modulos] (nombre, tablas, activo) VALUES ('LOTES', 'EWLOTES',
 CREATE TABLE [dbo].[colores] ([codigo] [char](3) NOT NULL, [nombre] [char](30) NULL DEFAULT (''), [grupo] [char](3) NULL DEFAULT (''),
   [rgb] [char](10) NULL DEFAULT (''), [imagen] [char](150) NULL DEFAULT (''), [orden] [int] NULL DEFAULT ((0)),
   CONSTRAINT [PK_colores] PRIMARY KEY CLUSTERED ([codigo] ASC))
-INSERT INTO [dbo].[colores] (codigo, nombre, grupo, rgb) VALUES ('BLA', 'Blanco', '', '#FFFFFF')
-INSERT INTO [dbo].[colores] (codigo, nombre, grupo, rgb) VALUES ('NEG', 'Negro', '', '#000000')
-INSERT INTO [dbo].[colores] (codigo, nombre, grupo, rgb) VALUES ('ROJ', 'Rojo', '', '#FF0000')
+INSERT INTO [dbo].[colores] (codigo, nombre, grupo, rgb) VALUES ('BLA', 'Blanco', '', '16777215')
+INSERT INTO [dbo].[colores] (codigo, nombre, grupo, rgb) VALUES ('NEG', 'Negro', '', '0')
+INSERT INTO [dbo].[colores] (codigo, nombre, grupo, rgb) VALUES ('ROJ', 'Rojo', '', '255')
 
 CREATE TABLE [dbo].[tallas] ([codigo] [char](3) NOT NULL, [nombre] [char](30) NULL DEFAULT (''), [grupo] [char](3) NULL DEFAULT (''),
   [rgb] [char](10) NULL DEFAULT (''), [imagen] [char](150) NULL DEFAULT (''), [orden] [int] NULL DEFAULT ((0)),

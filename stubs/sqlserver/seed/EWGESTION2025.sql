@@ -236,9 +236,16 @@ ALTER TABLE [dbo].[articulo] ADD [name_manufactur] [char](254) NULL DEFAULT ('')
 ALTER TABLE [dbo].[articulo] ADD [id_tax] [int] NULL DEFAULT ((0))
 ALTER TABLE [dbo].[articulo] ADD [id_product] [int] NULL DEFAULT ((0))
 ALTER TABLE [dbo].[articulo] ADD [descuen] [numeric](6, 2) NULL DEFAULT ((0))
+-- Eurowin's actua_colo says how a size and colour article takes its prices (0, 1 or 2).
+ALTER TABLE [dbo].[articulo] ALTER COLUMN [actua_colo] [int] NULL
+ALTER TABLE [dbo].[ofertas] ADD [talla] [char](3) NULL DEFAULT ('')
+ALTER TABLE [dbo].[ofertas] ADD [color] [char](3) NULL DEFAULT ('')
+UPDATE [dbo].[ofertas] SET talla='', color=''
 UPDATE [dbo].[articulo] SET id_category=0, name_category='', level_depth=0, id_manufacturer=0, name_manufactur='', id_tax=0, id_product=0, descuen=0
 ALTER TABLE [dbo].[clientes] ADD [nombre2] [char](80) NULL DEFAULT ('')
 ALTER TABLE [dbo].[clientes] ADD [f_alta] [datetime] NULL
+ALTER TABLE [dbo].[clientes] ADD [tipo_iva] [char](2) NULL DEFAULT ('03')
+UPDATE [dbo].[clientes] SET tipo_iva='03'
 ALTER TABLE [dbo].[marcas] ADD [foto] [char](50) NULL DEFAULT ('')
 ALTER TABLE [dbo].[proveed] ADD [dias_ent] [int] NULL DEFAULT ((0))
 ALTER TABLE [dbo].[referpro] ADD [dto1] [numeric](6, 2) NULL DEFAULT ((0))
