@@ -300,11 +300,25 @@ Public Class EurowinTests
         GrupoEurowin()
         Inicializar_todo()
         TiendaPropia()
-        Configurar("TallasColores|True", "SubirSinStock|True", "SubirPreciosCero|False", "OpcPublicar|True", "EscandallosCero|True")
+        Configurar("TallasColores|True", "SubirSinStock|True", "SubirPreciosCero|False", "OpcPublicar|True", "EscandallosCero|True", "NoMostrarBarras|False", "ComprobarEAN|False")
+        ' A text substitution of the shop, stored with ·#· for its spaces.
+        myEU.execERP("insert into [EWCOMUNES].dbo.EWPrestaShopTextos (Id,Texto,NuevoTexto,NumTienda) values (901,'dos·#·tazas','2·#·tazas',0)", 4)
+        limpiar.Add(Sub() myEU.execERP("delete from [EWCOMUNES].dbo.EWPrestaShopTextos where Id=901", 4))
 
         ImportarCategoriasPrestashop()
 
-        Assert.Equal("Taza cerámica", myeShop.geteShopSingleValue("select t2.name from ew_product t1 join ew_product_lang t2 on t1.id_product=t2.id_product and t2.id_lang=1 where t1.reference='TAZ001'"))
+        Dim producto As Func(Of String, String, String) = Function(campo, referencia) myeShop.geteShopSingleValue("select " & campo & " from ew_product t1 join ew_product_lang t2 on t1.id_product=t2.id_product and t2.id_lang=1 where t1.reference='" & referencia & "'").ToString
+        Assert.Equal("Taza cerámica", producto("t2.name", "TAZ001"))
+        Assert.Equal("Kit de 2 tazas", producto("t2.name", "KIT001"))
+        ' Its EAN from the article's barcodes; its tax, the shop's one for the article's VAT type.
+        Assert.Equal("8400000000035", producto("t1.ean13", "TAZ001"))
+        Assert.Equal(ValorErp("select id_tax from [EWGESTION2025].dbo.articulo where codigo='TAZ001'"), producto("t1.id_tax_rules_group", "TAZ001"))
+        Assert.Equal(myeShop.geteShopSingleValue("select id_tax from ew_tax where codigoew='02'").ToString, producto("t1.id_tax_rules_group", "TAZ001"))
+        ' The article the shop already had is related by its reference.
+        Assert.Equal("1", ValorErp("select id_product from [EWGESTION2025].dbo.articulo where codigo='CAM001'"))
+        ' The kit (an assembly article) offers its components by subfamily: Cocina, the cup.
+        Assert.Equal("Cocina", myeShop.geteShopSingleValue("select public_name from ew_attribute_group_lang where name='COCI'").ToString)
+        Assert.Equal("Taza cerámica", myeShop.geteShopSingleValue("select t2.name from ew_attribute t1 join ew_attribute_lang t2 on t1.id_attribute=t2.id_attribute join ew_attribute_group_lang t3 on t1.id_attribute_group=t3.id_attribute_group where t3.name='COCI'").ToString)
     End Sub
 
 End Class
