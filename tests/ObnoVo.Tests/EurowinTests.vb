@@ -107,6 +107,22 @@ Public Class EurowinTests
         Next
     End Sub
 
+    ''' <summary>
+    ''' A file the program reads beside itself (Application.StartupPath), copied there from the
+    ''' test's build output when missing and removed when the test ends.
+    ''' </summary>
+    Private Sub JuntoAlPrograma(relativa As String)
+        Dim destino As String = Path.Combine(Application.StartupPath, relativa)
+        If File.Exists(destino) Then Exit Sub
+        Directory.CreateDirectory(Path.GetDirectoryName(destino))
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, relativa), destino)
+        limpiar.Add(Sub() File.Delete(destino))
+    End Sub
+
+    Private Shared Sub Pulsar(f As Form1, manejador As String)
+        GetType(Form1).GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(f, {f, EventArgs.Empty})
+    End Sub
+
     Private Shared Function ValorErp(sql As String) As String
         Return myERP.getERPSingleValue(sql).ToString.Trim
     End Function
@@ -231,11 +247,7 @@ Public Class EurowinTests
         Inicializar_todo()
         TiendaPropia()
         ' The download reads its mail template beside the running program.
-        Dim plantilla As String = Path.Combine(Application.StartupPath, "email.htm")
-        If Not File.Exists(plantilla) Then
-            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "email.htm"), plantilla)
-            limpiar.Add(Sub() File.Delete(plantilla))
-        End If
+        JuntoAlPrograma("email.htm")
         ' Only the shop's second order is still to download.
         myeShop.setOrderDownloaded("1", "now()")
         myeShop.setOrderDownloaded("3", "now()")
@@ -319,6 +331,47 @@ Public Class EurowinTests
         ' The kit (an assembly article) offers its components by subfamily: Cocina, the cup.
         Assert.Equal("Cocina", myeShop.geteShopSingleValue("select public_name from ew_attribute_group_lang where name='COCI'").ToString)
         Assert.Equal("Taza cerámica", myeShop.geteShopSingleValue("select t2.name from ew_attribute t1 join ew_attribute_lang t2 on t1.id_attribute=t2.id_attribute join ew_attribute_group_lang t3 on t1.id_attribute_group=t3.id_attribute_group where t3.name='COCI'").ToString)
+    End Sub
+
+    <Fact>
+    Public Sub Productos_LaBusquedaLlevaALaFichaConSuStockPorAlmacenTallaYColor()
+        GrupoEurowin()
+        ' The connection Form1's start-up opens for the queries the form runs itself.
+        Conexion = getEurowinPwd()
+        ' The T-shirt's pictures are set aside: GDI+ under Mono opens no path with backslashes, which
+        ' is how the record joins a picture to its folder (Form1.12.vb:198-208).
+        Dim fotos As New DataTable
+        myERP.getERPdataAdapter("select articulo,imagen,linea from [EWGESTION2025].dbo.art_foto where articulo='CAM001'").Fill(fotos)
+        myERP.execERP("delete from [EWGESTION2025].dbo.art_foto where articulo='CAM001'", 4)
+        limpiar.Add(Sub()
+                        For Each foto As DataRow In fotos.Rows
+                            myERP.execERP("insert into [EWGESTION2025].dbo.art_foto (articulo,imagen,linea) values ('CAM001','" & Trim(foto("imagen").ToString) & "'," & foto("linea").ToString & ")", 4)
+                        Next
+                    End Sub)
+
+        Using f As New Form1()
+            myERP.cargarComboBox(f.ComboBox1, f.ComboBox9, f.ComboBox31, f.ComboBox14, f.ComboBox2, f.ComboBox3, f.ComboBox4, f.ComboBox64, f.ComboBox61, f.ComboBox62, f.ComboBox16, f.ComboBox17, f.ComboBox18, f.ComboBox25, f.ComboBox19, f.ComboBox20, f.ComboBox21, f.ComboBox22, f.ComboBox23, f.ComboBox24, f.ComboBox32, f.ComboBox42, f.ComboBox47, f.ComboBox33, f.ComboBox34, f.ComboBox35, f.ComboBox36, f.ComboBox38, f.ComboBox37, f.ComboBox41, f.ComboBox15)
+            ' Every word in order, in code and name, within the family chosen.
+            f.ComboBox21.SelectedValue = "HOGA"
+            f.TextBox89.Text = "taza"
+            Pulsar(f, "Button55_Click")
+            Dim filas = f.DataGridView19.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow)
+            Assert.Equal({"KIT001|Kit de dos tazas|Hogar|Cocina", "TAZ001|Taza cerámica|Hogar|Cocina"},
+                         filas.Select(Function(r) String.Join("|", {"BuscarCodigo", "BuscarNombre", "BuscarFamilia", "BuscarSubfamilia"}.Select(Function(c) Trim(r.Cells(c).Value.ToString)))).ToArray())
+
+            f.ComboBox21.SelectedValue = "##"
+            f.TextBox89.Text = "camiseta"
+            Pulsar(f, "Button55_Click")
+            f.DataGridView19.Rows(0).Selected = True
+            Pulsar(f, "Button56_Click")
+
+            Assert.Equal("Camiseta algodón", f.TextBox38.Text)
+            ' Its stock grid: each warehouse with each size and colour, and what is in stock there.
+            Dim stock = f.DataGridView11.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join("|", {"CodigoAlmacenStockTC", "CodigoTallaStock", "CodigoColorStock", "StockTC"}.Select(Function(c) Trim(r.Cells(c).Value.ToString)))).ToArray()
+            Assert.Equal(8, stock.Length)
+            Assert.Contains("00|M|BLA|5", stock)
+            Assert.Contains("00|S|BLA|4", stock)
+        End Using
     End Sub
 
 End Class

@@ -240,7 +240,8 @@ ALTER TABLE [dbo].[articulo] ADD [descuen] [numeric](6, 2) NULL DEFAULT ((0))
 ALTER TABLE [dbo].[articulo] ALTER COLUMN [actua_colo] [int] NULL
 ALTER TABLE [dbo].[ofertas] ADD [talla] [char](3) NULL DEFAULT ('')
 ALTER TABLE [dbo].[ofertas] ADD [color] [char](3) NULL DEFAULT ('')
-UPDATE [dbo].[ofertas] SET talla='', color=''
+ALTER TABLE [dbo].[ofertas] ADD [tarifa] [char](2) NULL DEFAULT ('')
+UPDATE [dbo].[ofertas] SET talla='', color='', tarifa='01'
 UPDATE [dbo].[articulo] SET id_category=0, name_category='', level_depth=0, id_manufacturer=0, name_manufactur='', id_tax=0, id_product=0, descuen=0
 ALTER TABLE [dbo].[clientes] ADD [nombre2] [char](80) NULL DEFAULT ('')
 ALTER TABLE [dbo].[clientes] ADD [f_alta] [datetime] NULL
