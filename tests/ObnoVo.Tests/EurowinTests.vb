@@ -374,4 +374,67 @@ Public Class EurowinTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Excel_LasFilasDanDeAltaYActualizanArticulosDeEurowin()
+        GrupoEurowin()
+        Dim fichero As String = Path.Combine(carpeta, "articulos.xlsx")
+        Using libro As New Global.ClosedXML.Excel.XLWorkbook()
+            Dim hoja = libro.AddWorksheet("Articulos")
+            hoja.Cell("A1").Value = "Codigo"
+            ' A new jug: family and subfamily by name, its tariff price, barcode and stock at a date.
+            For Each celda In {"A|JAR001", "B|Jarra de vidrio", "C|02", "D|8400000000042", "M|Hogar", "N|Cocina", "R|12.5", "S|01", "V|5/3/25", "W|00", "X|6"}
+                hoja.Cell(celda.Split("|"c)(0) & "2").Value = celda.Split("|"c)(1)
+            Next
+            ' The cup, known: a new name and price, as ticked in Form11.
+            For Each celda In {"A|TAZ001", "B|Taza de cerámica blanca", "R|6", "S|01"}
+                hoja.Cell(celda.Split("|"c)(0) & "3").Value = celda.Split("|"c)(1)
+            Next
+            libro.SaveAs(fichero)
+        End Using
+        Dim nombreTaza As String = ValorErp("select nombre from [EWGESTION2025].dbo.articulo where codigo='TAZ001'")
+        limpiar.Add(Sub()
+                        For Each tabla In {"articulo|codigo", "pvp|articulo", "barras|articulo", "regulari|articulo", "multicam|codigo", "referpro|articulo"}
+                            myERP.execERP("delete from [EWGESTION2025].dbo." & tabla.Split("|"c)(0) & " where " & tabla.Split("|"c)(1) & "='JAR001'", 4)
+                        Next
+                        myERP.execERP("update [EWGESTION2025].dbo.articulo set nombre='" & nombreTaza & "' where codigo='TAZ001'", 4)
+                        myERP.execERP("update [EWGESTION2025].dbo.pvp set pvp=5,pvpiva=5 where articulo='TAZ001' and tarifa='01'", 4)
+                    End Sub)
+        Dim f11 As Form11 = Formularios.Form11
+        Dim marcadas = {f11.CheckBox1, f11.CheckBox3, f11.CheckBox13, f11.CheckBox15}
+        limpiar.Add(Sub()
+                        For Each marca In marcadas
+                            marca.Checked = False
+                        Next
+                    End Sub)
+
+        Using f As New Form1()
+            myERP.cargarComboBox(f.ComboBox1, f.ComboBox9, f.ComboBox31, f.ComboBox14, f.ComboBox2, f.ComboBox3, f.ComboBox4, f.ComboBox64, f.ComboBox61, f.ComboBox62, f.ComboBox16, f.ComboBox17, f.ComboBox18, f.ComboBox25, f.ComboBox19, f.ComboBox20, f.ComboBox21, f.ComboBox22, f.ComboBox23, f.ComboBox24, f.ComboBox32, f.ComboBox42, f.ComboBox47, f.ComboBox33, f.ComboBox34, f.ComboBox35, f.ComboBox36, f.ComboBox38, f.ComboBox37, f.ComboBox41, f.ComboBox15)
+            ' The file and sheet (Button90), and the defaults for what a row leaves out.
+            f.TextBox60.Text = fichero
+            f.ComboBox39.Items.Add("Articulos")
+            f.ComboBox39.SelectedItem = "Articulos"
+            f.ComboBox36.SelectedValue = "ROPA" : f.ComboBox37.SelectedValue = "03" : f.ComboBox38.SelectedValue = "02"
+            f.ComboBox41.SelectedValue = "4000000001" : f.ComboBox15.SelectedValue = "00" : f.ComboBox3.SelectedValue = "01"
+            f.CheckBox49.Checked = True
+            ' The first click opens Form11 for its choices, the second imports.
+            f.Button89_Click(f.Button89, EventArgs.Empty)
+            For Each marca In marcadas
+                marca.Checked = True
+            Next
+            f.Button89_Click(f.Button89, EventArgs.Empty)
+        End Using
+
+        Dim jarra As New DataTable
+        myERP.getERPdataAdapter("select rtrim(nombre) as nombre,familia,subfamilia,tipo_iva from [EWGESTION2025].dbo.articulo where codigo='JAR001'").Fill(jarra)
+        Assert.Equal({"Jarra de vidrio", "HOGA", "COCI", "02"}, jarra.Rows(0).ItemArray.Select(Function(v) v.ToString.Trim).ToArray())
+        Assert.Equal(12.5D, CDec(ValorErp("select pvp from [EWGESTION2025].dbo.pvp where articulo='JAR001' and tarifa='01'")))
+        Assert.Equal("JAR001", ValorErp("select articulo from [EWGESTION2025].dbo.barras where barras='8400000000042'"))
+        Dim regularizacion As New DataTable
+        myERP.getERPdataAdapter("select final,fecha from [EWGESTION2025].dbo.regulari where articulo='JAR001' and almacen='00' and empresa='01'").Fill(regularizacion)
+        Assert.Equal(6D, CDec(regularizacion.Rows.Cast(Of DataRow).Single()("final")))
+        Assert.Equal(New Date(2025, 3, 5), CDate(regularizacion.Rows(0)("fecha")))
+        Assert.Equal("Taza de cerámica blanca", ValorErp("select nombre from [EWGESTION2025].dbo.articulo where codigo='TAZ001'"))
+        Assert.Equal(6D, CDec(ValorErp("select pvp from [EWGESTION2025].dbo.pvp where articulo='TAZ001' and tarifa='01'")))
+    End Sub
+
 End Class
