@@ -36,6 +36,11 @@ Public Class EurowinTests
             End Try
         Next
         If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
+        ' The program's default forms (Form1, Form2, Form11...) made during the test belong to its
+        ' thread; the next test runs on another one, where Mono's WinForms must not reuse them.
+        For Each campo In GetType(Global.ObnoVo.My.MyProject.MyForms).GetFields(BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).Where(Function(c) GetType(Form).IsAssignableFrom(c.FieldType))
+            If campo.GetValue(Formularios) IsNot Nothing Then GetType(Global.ObnoVo.My.MyProject.MyForms).GetProperty(campo.Name.Substring(2)).SetValue(Formularios, Nothing)
+        Next
         ValoresConfiguracion.Clear()
         For Each anterior In valoresAnteriores
             ValoresConfiguracion(anterior.Key) = anterior.Value
@@ -312,6 +317,7 @@ Public Class EurowinTests
         GrupoEurowin()
         Inicializar_todo()
         TiendaPropia()
+        StockDeLaSemilla()
         Configurar("TallasColores|True", "SubirSinStock|True", "SubirPreciosCero|False", "OpcPublicar|True", "EscandallosCero|True", "NoMostrarBarras|False", "ComprobarEAN|False")
         ' A text substitution of the shop, stored with ·#· for its spaces.
         myEU.execERP("insert into [EWCOMUNES].dbo.EWPrestaShopTextos (Id,Texto,NuevoTexto,NumTienda) values (901,'dos·#·tazas','2·#·tazas',0)", 4)
@@ -435,6 +441,57 @@ Public Class EurowinTests
         Assert.Equal(New Date(2025, 3, 5), CDate(regularizacion.Rows(0)("fecha")))
         Assert.Equal("Taza de cerámica blanca", ValorErp("select nombre from [EWGESTION2025].dbo.articulo where codigo='TAZ001'"))
         Assert.Equal(6D, CDec(ValorErp("select pvp from [EWGESTION2025].dbo.pvp where articulo='TAZ001' and tarifa='01'")))
+    End Sub
+
+    <Fact>
+    Public Sub Categorias_LaCategoriaCuentaMuestraSusArticulosYPasaAlMenu()
+        GrupoEurowin()
+        Configurar("TarifaTienda|01", "AlmacenTienda|00", "SubirSinStock|False", "SubirPreciosCero|False", "NoSinImagen|False", "PorDefectoNoPublicar|False")
+        ' A category of the shop for the Eurowin family Hogar, under the root.
+        myEU.execERP("insert into [EWCOMUNES].dbo.EWPrestaShopCategorias (Id,Padre,Nombre,Descripcion,FamiliaEw,SubFamiliaEw,MarcaEw,CaracEw,AdicionalesEW,PrecioDesde,PrecioHasta,imagen,seleccionado,Peso,Inactiva,Position,nleft,nright,active,NumTienda,menu) " &
+                     "values (901,1,'Hogar','','HOGA','','','','',0,0,'',0,0,0,1,0,0,1,0,0)", 4)
+        limpiar.Add(Sub() myEU.execERP("delete from [EWCOMUNES].dbo.EWPrestaShopCategorias where Id=901", 4))
+
+        Using f As New Form1()
+            ' The category tree as the start-up loads it, and the category chosen in it.
+            f.mybutton15()
+            Dim nodo As TreeNode = f.TreeView_Categorias.Nodes.Find("901", True).Single()
+            f.TreeView_Categorias.SelectedNode = nodo
+            ' Of the three Hogar articles only the cup is in stock, priced and not discontinued.
+            Assert.Equal("Id:901 Nivel:1 :: Hogar->[subiran 1 de un total de 3 art.]", f.Label62.Text)
+
+            ' Its menu mark, from the category tree's context menu.
+            Pulsar(f, "ActivarDesactivarMenuToolStripMenuItem_Click")
+            Assert.Equal("[M] Hogar", nodo.Text)
+            Assert.Equal("True", ValorErp("select menu from [EWCOMUNES].dbo.EWPrestaShopCategorias where Id=901"))
+
+            ' The articles tab: the same tree, and the category's articles with their stock in the
+            ' shop's warehouse (the cup's lot) and whether they will be uploaded. The
+            ' tree's window exists, as on the form on screen, so choosing a node raises AfterSelect.
+            Assert.NotEqual(IntPtr.Zero, f.TreeView_CategoriasArticulos.Handle)
+            Pulsar(f, "Button59_Click")
+            f.TreeView_CategoriasArticulos.SelectedNode = f.TreeView_CategoriasArticulos.Nodes.Find("901", True).Single()
+            Assert.Equal({"KIT001|0|NO", "OBS001|0|NO", "TAZ001|7|SI"}, f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text.Trim & "|" & i.SubItems(2).Text & "|" & i.SubItems(3).Text).ToArray())
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Familias_LaComprobacionListaLosArticulosDeFamiliaOSubfamiliaInexistente()
+        GrupoEurowin()
+        ' A jug filed under the T-shirts' subfamily, and one under a family that does not exist.
+        myERP.execERP("insert into [EWGESTION2025].dbo.articulo (codigo,nombre,familia,subfamilia) values ('JAR002','Jarra azul','HOGA','CAMI'),('JAR003','Jarra roja','XXXX','')", 4)
+        limpiar.Add(Sub() myERP.execERP("delete from [EWGESTION2025].dbo.articulo where codigo in ('JAR002','JAR003')", 4))
+        Dim f2 As Form2 = Formularios.Form2
+        limpiar.Add(Sub() f2.Close())
+
+        Using f As New Form1()
+            ' Menu "Comprobar familias ERP".
+            Pulsar(f, "Button34_Click")
+        End Using
+
+        Dim filas = CType(f2.DataGridView1.DataSource, DataTable).Rows.Cast(Of DataRow)
+        Assert.Equal({"JAR002|HOGA|CAMI", "JAR003|XXXX|"}, filas.Select(Function(r) Trim(r("codigo").ToString) & "|" & Trim(r("familia").ToString) & "|" & Trim(r("subfamilia").ToString)).ToArray())
+        Assert.True(f2.Visible)
     End Sub
 
 End Class
