@@ -494,4 +494,30 @@ Public Class EurowinTests
         Assert.True(f2.Visible)
     End Sub
 
+    <Fact>
+    Public Sub Icecat_LaFichaDelCodigoDeBarrasDaNombreCaracteristicasEImagenAlArticulo()
+        GrupoEurowin()
+        ' A laptop whose barcode Icecat knows; the other barcodes of the seed it does not.
+        myERP.execERP("insert into [EWGESTION2025].dbo.articulo (codigo,nombre,familia,baja) values ('NB14','Portatil',' ',0)", 4)
+        myERP.execERP("insert into [EWGESTION2025].dbo.barras (articulo,barras,unidades) values ('NB14','8412345000010',1)", 4)
+        limpiar.Add(Sub() myERP.execERP("delete from [EWGESTION2025].dbo.articulo where codigo='NB14'; delete from [EWGESTION2025].dbo.barras where articulo='NB14'", 4))
+        ' The connection Form1's start-up opens for the queries the form runs itself.
+        Conexion = getEurowinPwd()
+
+        Using f As New Form1()
+            ' "Importar características de todos los artículos" (Icecat tab).
+            Pulsar(f, "Button28_Click")
+        End Using
+
+        Dim portatil As New DataTable
+        myERP.getERPdataAdapter("select rtrim(nombre) as nombre,convert(varchar(8000),observacio) as observacio,rtrim(imagen) as imagen from [EWGESTION2025].dbo.articulo where codigo='NB14'").Fill(portatil)
+        Dim fila As DataRow = portatil.Rows(0)
+        Assert.Equal("Nortia NB-14 i5 8GB 512GB", fila("nombre"))
+        Assert.Contains("i5-1135G7", fila("observacio").ToString)
+        ' Its picture, downloaded into the group's server folder, as the article's image.
+        Assert.Equal(UCase(carpeta & "\imagenes\NB14.JPG"), fila("imagen"))
+        ' The cup's barcode is not in Icecat: the cup stays as it was.
+        Assert.Equal("Taza cerámica", ValorErp("select nombre from [EWGESTION2025].dbo.articulo where codigo='TAZ001'"))
+    End Sub
+
 End Class
