@@ -128,6 +128,15 @@ Public Class EurowinTests
         GetType(Form1).GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(f, {f, EventArgs.Empty})
     End Sub
 
+    ''' <summary>
+    ''' A category of the shop (901) for the Eurowin family Hogar, under the root.
+    ''' </summary>
+    Private Sub CategoriaHogar()
+        myEU.execERP("insert into [EWCOMUNES].dbo.EWPrestaShopCategorias (Id,Padre,Nombre,Descripcion,FamiliaEw,SubFamiliaEw,MarcaEw,CaracEw,AdicionalesEW,PrecioDesde,PrecioHasta,imagen,seleccionado,Peso,Inactiva,Position,nleft,nright,active,NumTienda,menu) " &
+                     "values (901,1,'Hogar','','HOGA','','','','',0,0,'',0,0,0,1,0,0,1,0,0)", 4)
+        limpiar.Add(Sub() myEU.execERP("delete from [EWCOMUNES].dbo.EWPrestaShopCategorias where Id=901", 4))
+    End Sub
+
     Private Shared Function ValorErp(sql As String) As String
         Return myERP.getERPSingleValue(sql).ToString.Trim
     End Function
@@ -447,10 +456,7 @@ Public Class EurowinTests
     Public Sub Categorias_LaCategoriaCuentaMuestraSusArticulosYPasaAlMenu()
         GrupoEurowin()
         Configurar("TarifaTienda|01", "AlmacenTienda|00", "SubirSinStock|False", "SubirPreciosCero|False", "NoSinImagen|False", "PorDefectoNoPublicar|False")
-        ' A category of the shop for the Eurowin family Hogar, under the root.
-        myEU.execERP("insert into [EWCOMUNES].dbo.EWPrestaShopCategorias (Id,Padre,Nombre,Descripcion,FamiliaEw,SubFamiliaEw,MarcaEw,CaracEw,AdicionalesEW,PrecioDesde,PrecioHasta,imagen,seleccionado,Peso,Inactiva,Position,nleft,nright,active,NumTienda,menu) " &
-                     "values (901,1,'Hogar','','HOGA','','','','',0,0,'',0,0,0,1,0,0,1,0,0)", 4)
-        limpiar.Add(Sub() myEU.execERP("delete from [EWCOMUNES].dbo.EWPrestaShopCategorias where Id=901", 4))
+        CategoriaHogar()
 
         Using f As New Form1()
             ' The category tree as the start-up loads it, and the category chosen in it.
@@ -518,6 +524,35 @@ Public Class EurowinTests
         Assert.Equal(UCase(carpeta & "\imagenes\NB14.JPG"), fila("imagen"))
         ' The cup's barcode is not in Icecat: the cup stays as it was.
         Assert.Equal("Taza cerámica", ValorErp("select nombre from [EWGESTION2025].dbo.articulo where codigo='TAZ001'"))
+    End Sub
+
+    <Fact>
+    Public Sub Precios_ElPrecioYLaOfertaDeEurowinLleganALaTienda()
+        GrupoEurowin()
+        Inicializar_todo()
+        TiendaPropia()
+        StockDeLaSemilla()
+        Configurar("TallasColores|True", "SubirSinStock|True", "SubirPreciosCero|False", "OpcPublicar|True", "EscandallosCero|True", "TarifaTienda|01")
+        ' The catalogue in the shop first, as the full upload leaves it: the cup in its category.
+        CategoriaHogar()
+        ImportarCategoriasPrestashop()
+        ' Then the cup's price of the shop's tariff changes, and it is on offer this year.
+        myERP.execERP("update [EWGESTION2025].dbo.pvp set pvp=7,pvpiva=7 where articulo='TAZ001' and tarifa='01'", 4)
+        myERP.execERP("update [EWGESTION2025].dbo.ofertas set fecha_in='" & Now.Year & "0101',fecha_fin='" & Now.Year & "1231' where articulo='TAZ001'", 4)
+        limpiar.Add(Sub()
+                        myERP.execERP("update [EWGESTION2025].dbo.pvp set pvp=5,pvpiva=5 where articulo='TAZ001' and tarifa='01'", 4)
+                        myERP.execERP("update [EWGESTION2025].dbo.ofertas set fecha_in='20250101',fecha_fin='20251231' where articulo='TAZ001'", 4)
+                    End Sub)
+
+        ' "PVP" (Button25): the prices job.
+        SubirOfertas()
+
+        Dim idTaza As String = myeShop.geteShopSingleValue("select id_product from ew_product where reference='TAZ001'").ToString
+        Assert.Equal(7D, CDec(myeShop.geteShopSingleValue("select price from ew_product_shop where id_product=" & idTaza)))
+        ' The offer of 4.50 (4.95 with its 10 % VAT) as an amount off the 7.70 of the price with VAT, for this year.
+        Dim oferta As New DataTable
+        myeShop.getDataAdapter("select price,reduction,reduction_type,year(`from`) as desde from ew_specific_price where id_product_attribute=0 and id_product=" & idTaza, 0).Fill(oferta)
+        Assert.Equal({"7", "2.75", "amount", Now.Year.ToString}, oferta.Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture), v.ToString)).ToArray())
     End Sub
 
 End Class
