@@ -349,18 +349,18 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
-    Public Sub Productos_LaBusquedaLlevaALaFichaConSuStockPorAlmacenTallaYColor()
+    Public Sub Productos_LaBusquedaLlevaALaFichaConSuStockYLaFichaSeGuarda()
         GrupoEurowin()
         ' The connection Form1's start-up opens for the queries the form runs itself.
         Conexion = getEurowinPwd()
         ' The T-shirt's pictures are set aside: GDI+ under Mono opens no path with backslashes, which
         ' is how the record joins a picture to its folder (Form1.12.vb:198-208).
         Dim fotos As New DataTable
-        myERP.getERPdataAdapter("select articulo,imagen,linea from [EWGESTION2025].dbo.art_foto where articulo='CAM001'").Fill(fotos)
+        myERP.getERPdataAdapter("select imagen,linea,orden,vista from [EWGESTION2025].dbo.art_foto where articulo='CAM001'").Fill(fotos)
         myERP.execERP("delete from [EWGESTION2025].dbo.art_foto where articulo='CAM001'", 4)
         limpiar.Add(Sub()
                         For Each foto As DataRow In fotos.Rows
-                            myERP.execERP("insert into [EWGESTION2025].dbo.art_foto (articulo,imagen,linea) values ('CAM001','" & Trim(foto("imagen").ToString) & "'," & foto("linea").ToString & ")", 4)
+                            myERP.execERP("insert into [EWGESTION2025].dbo.art_foto (articulo,imagen,linea,orden,vista) values ('CAM001','" & Trim(foto("imagen").ToString) & "'," & foto("linea").ToString & "," & foto("orden").ToString & "," & IIf(CBool(foto("vista")), 1, 0) & ")", 4)
                         Next
                     End Sub)
 
@@ -386,6 +386,17 @@ Public Class EurowinTests
             Assert.Equal(8, stock.Length)
             Assert.Contains("00|M|BLA|5", stock)
             Assert.Contains("00|S|BLA|4", stock)
+
+            ' The record edited and saved (Guardar): a new name and a green dot of 0,25.
+            limpiar.Add(Sub() myERP.execERP("update [EWGESTION2025].dbo.articulo set nombre='Camiseta algodón',imagen='c:\imagenes\cam001.jpg',p_importe=0,pverde=0 where codigo='CAM001'", 4))
+            f.TextBox38.Text = "Camiseta de algodón"
+            f.TextBox57.Text = "0,25"
+            Pulsar(f, "Button61_Click")
+            Dim ficha As New DataTable
+            myERP.getERPdataAdapter("select rtrim(nombre) as nombre,familia,convert(varchar(200),observacio) as observacio,p_importe,pverde from [EWGESTION2025].dbo.articulo where codigo='CAM001'").Fill(ficha)
+            Assert.Equal({"Camiseta de algodón", "ROPA", "Camiseta de algodón orgánico", "0.25", "1"}, ficha.Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture), Trim(v.ToString))).ToArray())
+            Assert.Equal("8400000000011", ValorErp("select barras from [EWGESTION2025].dbo.barras where articulo='CAM001'"))
+            Assert.Equal("Camiseta de algodón", f.TextBox38.Text)
         End Using
     End Sub
 
