@@ -18,13 +18,13 @@ Partial Public Class Connect_Eurowin
         Dim dt As New DataTable
         Dim i As Integer = 0
 
-        cmd.Connection = ConexionERPDDBB(0)
+        cmd.Connection = getConexioLliure(0)
         ' CommandTimeout is in seconds, so 120000 allows about 33 hours per statement.
         cmd.CommandTimeout = 120000
 
         ' The cmd1 reader stays open through the whole tallgrup loop while cmd runs its own
         ' queries, so the two commands are given separate connections.
-        cmd1.Connection = ConexionERPDDBB(1)
+        cmd1.Connection = getConexioLliure(1)
         cmd1.CommandTimeout = 120000
 
         ' Appending "" turns Nothing into an empty string, so the parameters never carry a null.

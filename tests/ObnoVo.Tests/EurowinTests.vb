@@ -566,4 +566,44 @@ Public Class EurowinTests
         Assert.Equal({"7", "2.75", "amount", Now.Year.ToString}, oferta.Rows.Cast(Of DataRow).Single().ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture), v.ToString)).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub Recodificar_LaTallaCambiaDeCodigoYSusLineasDePrecioSeCompletan()
+        GrupoEurowin()
+        ' A size X of the T-shirt, to become XL.
+        myEU.execERP("insert into [EWCOMUNES].dbo.tallas (codigo,nombre,grupo,rgb,imagen,orden) values ('X','Extra','','','',9); insert into [EWCOMUNES].dbo.art_tall (articulo,talla) values ('CAM001','X')", 4)
+        limpiar.Add(Sub()
+                        myEU.execERP("delete from [EWCOMUNES].dbo.tallas where codigo in ('X','XL'); delete from [EWCOMUNES].dbo.art_tall where talla in ('X','XL')", 4)
+                        myERP.execERP("delete from [EWGESTION2025].dbo.pvpcol where talla in ('X','XL')", 4)
+                    End Sub)
+        Dim fichero As String = Path.Combine(carpeta, "tallas.xlsx")
+        Using libro As New Global.ClosedXML.Excel.XLWorkbook()
+            Dim hoja = libro.AddWorksheet("Tallas")
+            hoja.Cell("A1").Value = "Actual" : hoja.Cell("B1").Value = "Nuevo"
+            hoja.Cell("A2").Value = "X" : hoja.Cell("B2").Value = "XL"
+            libro.SaveAs(fichero)
+        End Using
+
+        Using f As New Form1()
+            ' The file and sheet (Button101), what to recode, and the header row.
+            f.TextBox68.Text = fichero
+            f.ComboBox45.Items.Add("Tallas")
+            f.ComboBox45.SelectedItem = "Tallas"
+            f.ComboBox46.SelectedItem = "Tallas"
+            f.CheckBox55.Checked = True
+            Pulsar(f, "Button100_Click")
+        End Using
+
+        Assert.Equal("Extra", ValorErp("select nombre from [EWCOMUNES].dbo.tallas where codigo='XL'"))
+        Assert.Equal("0", ValorErp("select count(*) from [EWCOMUNES].dbo.tallas where codigo='X'"))
+        Dim tallas As New DataTable
+        myERP.getERPdataAdapter("select rtrim(talla) as talla from [EWCOMUNES].dbo.art_tall where articulo='CAM001' order by talla").Fill(tallas)
+        Assert.Equal({"M", "S", "XL"}, tallas.Rows.Cast(Of DataRow).Select(Function(r) r("talla").ToString).ToArray())
+        ' The new size has its price lines, empty, in each tariff and colour; the priced ones stay.
+        Dim lineas As New DataTable
+        myERP.getERPdataAdapter("select rtrim(color)+'/'+rtrim(tarifa) as linea,pvp from [EWGESTION2025].dbo.pvpcol where articulo='CAM001' and talla='XL' order by color,tarifa").Fill(lineas)
+        Assert.Equal({"BLA/01", "BLA/02", "NEG/01", "NEG/02"}, lineas.Rows.Cast(Of DataRow).Select(Function(r) r("linea").ToString).ToArray())
+        Assert.All(lineas.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(0D, CDec(r("pvp"))))
+        Assert.Equal(10.5D, CDec(ValorErp("select pvp from [EWGESTION2025].dbo.pvpcol where articulo='CAM001' and talla='M' and color='NEG' and tarifa='01'")))
+    End Sub
+
 End Class
