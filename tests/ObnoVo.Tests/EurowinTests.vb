@@ -606,4 +606,23 @@ Public Class EurowinTests
         Assert.Equal(10.5D, CDec(ValorErp("select pvp from [EWGESTION2025].dbo.pvpcol where articulo='CAM001' and talla='M' and color='NEG' and tarifa='01'")))
     End Sub
 
+    <Fact>
+    Public Sub Clientes_LosDeLaTiendaSeEmparejanPorEmailConLosDeEurowin()
+        GrupoEurowin()
+        Inicializar_todo()
+        TiendaPropia()
+        ' Juan shops with the e-mail Eurowin has for Marta Puig (4300000002).
+        myeShop.execeShop("update ew_customer set email='marta@example.com' where id_customer=1")
+
+        Using f As New Form1()
+            ' "Recargar" of the customers tab.
+            Pulsar(f, "Button53_Click")
+            Dim erp = CType(f.DataGridView3.DataSource, DataTable).Rows.Cast(Of DataRow)
+            Assert.Equal({"4300000001|Cliente Contado|01-General|", "4300000002|Marta Puig|02-Web IVA incluido|1"},
+                         erp.Select(Function(r) String.Join("|", {"codigo", "nombre", "tarifaew", "IdWeb2"}.Select(Function(c) Trim(r(c).ToString)))).ToArray())
+        End Using
+        ' The shop's customer now carries the Eurowin code.
+        Assert.Equal("4300000002", myeShop.geteShopSingleValue("select idclienteerp from ew_customer where id_customer=1").ToString)
+    End Sub
+
 End Class
