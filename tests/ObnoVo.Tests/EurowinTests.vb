@@ -625,4 +625,23 @@ Public Class EurowinTests
         Assert.Equal("4300000002", myeShop.geteShopSingleValue("select idclienteerp from ew_customer where id_customer=1").ToString)
     End Sub
 
+    <Fact>
+    Public Sub FiltrosCategoria_LosCamposAdicionalesDeEurowinFiltranPorSuNombre()
+        GrupoEurowin()
+        Using f As New Form1()
+            ' A category's extra filter on the article field 001 of Eurowin, as stored.
+            f.TextBox23.Text = "·|#|·001·|#|·=·|#|·Algodón" & vbCrLf
+            Assert.Equal(" 'Material' sea igual a 'Algodón'" & vbCrLf, f.TextBox22.Text)
+
+            ' Its editor (Button93): Eurowin's article fields to choose from, and the filter's row.
+            Pulsar(f, "Button93_Click")
+            Dim f12 As Form12 = Formularios.Form12
+            Dim campos = CType(f12.CaNombre.DataSource, DataTable).Rows.Cast(Of DataRow).Select(Function(r) Trim(r("codigo").ToString) & "|" & Trim(r("nombre").ToString)).ToArray()
+            Assert.Contains("001|Material", campos)
+            Assert.Contains("Nombre|Nombre del artículo", campos)
+            Assert.DoesNotContain("FNA|Fecha Nacimiento", campos)
+            Assert.Equal({"", "001", "=", "Algodón"}, Enumerable.Range(0, 4).Select(Function(c) f12.DataGridView2.Rows(0).Cells(c).Value.ToString).ToArray())
+        End Using
+    End Sub
+
 End Class
