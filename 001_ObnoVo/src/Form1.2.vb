@@ -486,20 +486,20 @@ Partial Public Class Form1
                     TextBox8.Text = RecuperarValoresConfiguracion("IcecatPassWord", False).ToString
                 End If
 
-                ' RadioButton3 and RadioButton4 are set one after the other. If both settings are
-                ' "True" and the buttons share a container, checking RadioButton4 unchecks
-                ' RadioButton3. If neither is "True", both stay unchecked.
+                ' RadioButton4 (Full Icecat) and RadioButton3 (Open Icecat) are set one after the
+                ' other. If both settings are "True" and the buttons share a container, checking
+                ' RadioButton3 unchecks RadioButton4. If neither is "True", both stay unchecked.
                 If RecuperarValoresConfiguracion("IcecatFull", False).ToString = "True" Then
-                    RadioButton3.Checked = True
+                    RadioButton4.Checked = True
                 Else
-                    RadioButton3.Checked = False
+                    RadioButton4.Checked = False
                 End If
 
 
                 If RecuperarValoresConfiguracion("IcecatOpen", False).ToString = "True" Then
-                    RadioButton4.Checked = True
+                    RadioButton3.Checked = True
                 Else
-                    RadioButton4.Checked = False
+                    RadioButton3.Checked = False
                 End If
 
                 If RecuperarValoresConfiguracion("SustituirObs", False).ToString = "True" Then

@@ -462,30 +462,35 @@ Partial Public Class Form1
                 todoRunning = True
                 Call Button2_Click(sender, e)
                 todoRunning = False
+                todoLastRun = Now
             End If
 
-            If (Val(val_STOCK_selectedItem) > 0 And (Now > DateAdd(DateInterval.Minute, Val(val_STOCK_selectedItem), todoLastRun))) Then
+            If (Val(val_STOCK_selectedItem) > 0 And (Now > DateAdd(DateInterval.Minute, Val(val_STOCK_selectedItem), stockLastRun))) Then
                 stockRunning = True
                 Call Button4_Click(sender, e)
                 stockRunning = False
+                stockLastRun = Now
             End If
 
-            If (Val(val_PVP_selectedItem) > 0 And (Now > DateAdd(DateInterval.Minute, Val(val_PVP_selectedItem), todoLastRun))) Then
+            If (Val(val_PVP_selectedItem) > 0 And (Now > DateAdd(DateInterval.Minute, Val(val_PVP_selectedItem), pvpLastRun))) Then
                 pvpRunning = True
                 Call Button25_Click(sender, e)
                 pvpRunning = False
+                pvpLastRun = Now
             End If
 
-            If (Val(val_PEDIDOS_selectedItem) > 0 And (Now > DateAdd(DateInterval.Minute, Val(val_PEDIDOS_selectedItem), todoLastRun))) Then
+            If (Val(val_PEDIDOS_selectedItem) > 0 And (Now > DateAdd(DateInterval.Minute, Val(val_PEDIDOS_selectedItem), pedidoLastRun))) Then
                 pedidoRunning = True
                 Call DescargaPedidos_Click(sender, e)
                 pedidoRunning = False
+                pedidoLastRun = Now
             End If
 
-            If (Val(val_FACTURAS_selectedItem) > 0 And (Now > DateAdd(DateInterval.Minute, Val(val_FACTURAS_selectedItem), todoLastRun))) Then
+            If (Val(val_FACTURAS_selectedItem) > 0 And (Now > DateAdd(DateInterval.Minute, Val(val_FACTURAS_selectedItem), facturaLastRun))) Then
                 facturaRunning = True
                 ImportarFacturas()
                 facturaRunning = False
+                facturaLastRun = Now
             End If
         Catch ex As Exception
             myLog("ERROR in Timer_Programacion_Tick" & ex.ToString(), True, True)
@@ -493,7 +498,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ComboBox44_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox44.SelectedIndexChanged,
-        ComboBox12.SelectedIndexChanged, ComboBox43.SelectedIndexChanged, ComboBox40.SelectedIndexChanged
+        ComboBox12.SelectedIndexChanged, ComboBox43.SelectedIndexChanged, ComboBox40.SelectedIndexChanged, ComboBox66.SelectedIndexChanged
         Timer_Programacion.Enabled = True
 
         ' The timer stops only when all five intervals add up to 0.

@@ -61,17 +61,17 @@ Partial Public Class Form1
 
             Dim rowsCaract() As DataRow
 
-            If xn5.Attributes.Item("Code").InnerText <> "-1" Then
+            If xn5.Attributes("Code").InnerText <> "-1" Then
 
-                IdProducto = xn5.Attributes.Item("ID").InnerText
-                IdProdIcecat = xn5.Attributes.Item("Prod_id").InnerText
-                IdProducto = xn5.Attributes.Item("ID").InnerText
-                NombreProducto = xn5.Attributes.Item("Name").InnerText
-                TituloProd = xn5.Attributes.Item("Title").InnerText
+                IdProducto = xn5.Attributes("ID").InnerText
+                IdProdIcecat = xn5.Attributes("Prod_id").InnerText
+                IdProducto = xn5.Attributes("ID").InnerText
+                NombreProducto = xn5.Attributes("Name").InnerText
+                TituloProd = xn5.Attributes("Title").InnerText
 
-                FechaCreacion = xn5.Attributes.Item("ReleaseDate").InnerText
+                FechaCreacion = xn5.Attributes("ReleaseDate").InnerText
 
-                LinkRelacionado = xn5.Attributes.Item("HighPic").InnerText
+                LinkRelacionado = xn5.Attributes("HighPic").InnerText
 
 
                 ListBox5.Items.Add("Obtenida ficha:" & NombreProducto)
@@ -83,25 +83,25 @@ Partial Public Class Form1
                 For i = 0 To xn5.ChildNodes.Count - 1
                     '//Categoria de producto
                     If xn5.ChildNodes.Item(i).Name = "Category" Then
-                        IdCategoria = xn5.ChildNodes.Item(i).Attributes.Item("ID").InnerText
+                        IdCategoria = xn5.ChildNodes.Item(i).Attributes("ID").InnerText
                     End If
 
 
                     '//Datos IceCat
                     If xn5.ChildNodes.Item(i).Name = "EANCode" Then
                         xn5 = xn5.ChildNodes.Item(i)
-                        CodigoEAN = xn5.Attributes.Item("EAN").InnerText
+                        CodigoEAN = xn5.Attributes("EAN").InnerText
                         xn5 = xn5.ParentNode '//xn=  <Product /Row>
                     End If
 
 
                     If xn5.ChildNodes.Item(i).Name = "CategoryFeatureGroup" Then '//Secciones y subsecciones de caracteristicas
                         xn5 = xn5.ChildNodes.Item(i)
-                        IdCaracteristica = xn5.Attributes.Item("ID").InnerText
+                        IdCaracteristica = xn5.Attributes("ID").InnerText
 
                         xn5 = xn5.Item("FeatureGroup")
                         xn5 = xn5.Item("Name")
-                        NombreGrupoCaracteristica = xn5.Attributes.Item("Value").InnerText
+                        NombreGrupoCaracteristica = xn5.Attributes("Value").InnerText
                         DatosCategorias.Rows.Add(IdCaracteristica, NombreGrupoCaracteristica)
 
                         xn5 = xn5.ParentNode
@@ -113,16 +113,16 @@ Partial Public Class Form1
                         xn5 = xn5.ChildNodes.Item(i)
 
 
-                        ValorCaracteristicaEspecifica = xn5.Attributes.Item("Value").InnerText
-                        IdCaracteristica = xn5.Attributes.Item("CategoryFeatureGroup_ID").InnerText
-                        IdValorCaracteristica = xn5.Attributes.Item("CategoryFeature_ID").InnerText
-                        ValorPresentacion = xn5.Attributes.Item("Presentation_Value").InnerText
+                        ValorCaracteristicaEspecifica = xn5.Attributes("Value").InnerText
+                        IdCaracteristica = xn5.Attributes("CategoryFeatureGroup_ID").InnerText
+                        IdValorCaracteristica = xn5.Attributes("CategoryFeature_ID").InnerText
+                        ValorPresentacion = xn5.Attributes("Presentation_Value").InnerText
 
                         xn5 = xn5.Item("Feature")
-                        IdFeature = xn5.Attributes.Item("ID").InnerText
+                        IdFeature = xn5.Attributes("ID").InnerText
 
                         xn5 = xn5.Item("Name")
-                        CaracteristicaEspecifica = xn5.Attributes.Item("Value").InnerText
+                        CaracteristicaEspecifica = xn5.Attributes("Value").InnerText
                         If CaracteristicaEspecifica <> "Source data-sheet" Then
                             DatosCaracteristicas.Rows.Add(IdCaracteristica, CaracteristicaEspecifica, ValorPresentacion)
                             myERP.comandoIceCat(IdProducto, IdValorCaracteristica, IdCaracteristica, IdFeature, ValorCaracteristicaEspecifica, ValorPresentacion)
@@ -136,7 +136,7 @@ Partial Public Class Form1
 
                     If xn5.ChildNodes.Item(i).Name = "ProductDescription" Then
                         xn5 = xn5.ChildNodes.Item(i)
-                        If xn5.HasAttributes Then Descripcion = xn5.Attributes.Item("LongDesc").InnerText
+                        If xn5.HasAttributes Then Descripcion = xn5.Attributes("LongDesc").InnerText
                         xn5 = xn5.ParentNode '//xn=  <Product /Row>
                     End If
 
@@ -157,8 +157,8 @@ Partial Public Class Form1
                     If xn5.ChildNodes.Item(i).Name = "Supplier" Then
                         xn5 = xn5.ChildNodes.Item(i)
 
-                        IdMarca = xn5.Attributes.Item("ID").InnerText
-                        NombreMarca = xn5.Attributes.Item("Name").InnerText
+                        IdMarca = xn5.Attributes("ID").InnerText
+                        NombreMarca = xn5.Attributes("Name").InnerText
 
                         xn5 = xn5.ParentNode '//xn=  <Product /Row>
                     End If
@@ -171,7 +171,7 @@ Partial Public Class Form1
                             If xn5.Attributes.Count = 0 Then
                                 FamiliaProducto = ""
                             Else
-                                FamiliaProducto = xn5.Attributes.Item("Value").InnerText
+                                FamiliaProducto = xn5.Attributes("Value").InnerText
                             End If
 
                             xn5 = xn5.ParentNode

@@ -34,6 +34,7 @@ Partial Public Class Form1
     Public stockLastRun As DateTime = Now
     Public pvpLastRun As DateTime = Now
     Public pedidoLastRun As DateTime = Now
+    Public facturaLastRun As DateTime = Now
     Public todoRunning As Boolean = False
     Public stockRunning As Boolean = False
     Public pvpRunning As Boolean = False
@@ -60,8 +61,6 @@ Partial Public Class Form1
         If modoConsola = False Then
             Form_espere.Show()
         End If
-        ' Removing this page first moves the later TabControl3 pages down by one, so the indices
-        ' in the free-licence block count from after this removal.
         TabControl3.TabPages.Remove(TabPageOpciones) 'eliminar la seccion multigrupo de las configuraciones
 
         Me.Top = 0
@@ -138,7 +137,7 @@ Partial Public Class Form1
             TabControl3.TabPages.Item(7).Enabled = False 'scrapper
             TabControl3.TabPages.Item(8).Enabled = False 'google etc
             TabControl3.TabPages.Item(9).Enabled = False 'banners
-            TabControl3.TabPages.Item(10).Enabled = False 'costes de envio
+            TabPageOpciones.Enabled = False 'costes de envio
             Button4.Enabled = False 'comision bancaria
             Button25.Enabled = False 'pixar
             ComboBox6.Enabled = False 'manejo de cifras

@@ -30,7 +30,7 @@ Partial Public Module Module_CommonFunctions
     Dim dg_CommandoMysql As DataGridView
     Dim Cn As MySqlConnection = Nothing
 
-    dg_CommandoMysql = New DataGridView
+    dg_CommandoMysql = If(Momento = 0, Form1.DataGridView16, New DataGridView)
     dg_CommandoMysql.DataSource = DtCrons
     MyTablaTemporal = dg_CommandoMysql
 
