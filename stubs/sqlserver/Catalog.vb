@@ -47,7 +47,7 @@ Public Class Store
     ''' <summary>The database of that name, or error 911 as SQL Server gives it.</summary>
     Public Function GetDb(name As String) As DatabaseInfo
         Dim db As DatabaseInfo = Nothing
-        If Databases.TryGetValue(name, db) Then Return db
+        If Databases.TryGetValue(name.TrimEnd(" "c), db) Then Return db
         Throw New TSqlError(911, "Database '" & name & "' does not exist. Make sure that the name is entered correctly.")
     End Function
 

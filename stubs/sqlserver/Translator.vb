@@ -80,7 +80,7 @@ Public Class Translator
 
     ''' <summary>The database a name refers to: its own database part, or the session's current one.</summary>
     Public Function DbOf(n As SchemaObjectName) As String
-        If n.DatabaseIdentifier IsNot Nothing AndAlso n.DatabaseIdentifier.Value <> "" Then Return n.DatabaseIdentifier.Value
+        If n.DatabaseIdentifier IsNot Nothing AndAlso n.DatabaseIdentifier.Value <> "" Then Return n.DatabaseIdentifier.Value.TrimEnd(" "c)
         Return S.CurrentDb
     End Function
 
