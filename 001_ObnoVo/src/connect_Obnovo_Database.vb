@@ -504,7 +504,7 @@ Public Class connect_Obnovo_Database
         cmdAux.ExecuteNonQuery()
     End Sub
 
-    Sub updateTreeViewNodo(ContadorNodos As Integer, name As String, col As String)
+    Sub updateTreeViewNodo(ContadorNodos As Integer, col As String, name As String)
         execERP("update [" & Comunes & "].dbo.[EWPrestaShopCategorias] set " & col & "=" & ContadorNodos & " where abs(coalesce(NumTienda,0))=" & Tienda_activa & " and id=" & name, 4)
     End Sub
 
