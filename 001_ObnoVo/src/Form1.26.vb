@@ -200,16 +200,17 @@ Partial Public Class Form1
                 myLog_msgBox("No hay ninguna ficha de Icecat descargada")
                 Exit Sub
             End If
-            If Dir(Servidor & "\imagenes", FileAttribute.Directory) = "" Then MkDir(Servidor & "\imagenes")
             Dim SecCaract() As String = Split(RichTextBox2.Text, "|#|")
-            If Trim(SecCaract(1)) <> "" Then
-                Dim RutaImagen As String = Servidor & "\imagenes\" & Trim(TextBox6.Text) & ".JPG"
-                getWebDownload(Trim(SecCaract(1)), RutaImagen, "", "")
-                myERP.updateIcecatImgtoArt(RutaImagen)
-                PictureBox7.Load(RutaImagen)
-                PictureBox12.Load(RutaImagen)
-            End If
             myERP.updateIcecatObservaciotoArt(SecCaract(0))
+            If Trim(SecCaract(1)) <> "" Then
+                IO.Directory.CreateDirectory(IO.Path.Combine(Servidor, "imagenes"))
+                Dim RutaImagen As String = IO.Path.Combine(Servidor, "imagenes", Trim(TextBox6.Text) & ".JPG")
+                If getWebDownload(Trim(SecCaract(1)), RutaImagen, "", "") Then
+                    myERP.updateIcecatImgtoArt(RutaImagen)
+                    PictureBox7.Load(RutaImagen)
+                    PictureBox12.Load(RutaImagen)
+                End If
+            End If
         Catch ex As Exception
             myLog("Error Button83 : " & ex.ToString, True, True)
         End Try
