@@ -23,13 +23,14 @@ Partial Public Class Connect_s50
     ''' <summary>
     ''' Las otras imagenes de la ficha (DataGridView17: la imagen en OtrasImagenes, su ruta en el
     ''' tooltip, su linea en LineaImagenes) pasan a art_foto en el orden de la lista. La ficha solo
-    ''' muestra jpg/jpeg: los documentos del articulo se conservan. La imagen principal (img) no se
-    ''' repite como otra imagen; una linea ya usada (dos imagenes anadidas sin guardar) toma la siguiente.
+    ''' muestra jpg/jpeg: los documentos del articulo y su codigo QR (linea 100, de generarCodigoQR)
+    ''' se conservan. La imagen principal (img) no se repite como otra imagen; una linea ya usada (dos
+    ''' imagenes anadidas sin guardar) toma la siguiente.
     ''' </summary>
     Public Sub guardarImagenes2(codigo As Object, DataGridView17 As Object, img As Object)
         Dim articulo As String = Trim(Convert.ToString(codigo))
         Dim ancho As Integer = anchoColumna("art_foto", "imagen")
-        execERPParametros("delete from [" & Gestion & "].dbo.art_foto where articulo=@codigo and (lower(rtrim(imagen)) like '%.jpg' or lower(rtrim(imagen)) like '%.jpeg')", "@codigo", articulo)
+        execERPParametros("delete from [" & Gestion & "].dbo.art_foto where articulo=@codigo and linea<>100 and (lower(rtrim(imagen)) like '%.jpg' or lower(rtrim(imagen)) like '%.jpeg')", "@codigo", articulo)
         Dim usadas As New List(Of Integer)
         Dim mayor As Integer = 0
         Dim lector As SqlDataReader = datosERPParametros("select linea from [" & Gestion & "].dbo.art_foto where articulo=@codigo", "@codigo", articulo)
@@ -45,6 +46,7 @@ Partial Public Class Connect_s50
             Dim ruta As String = Trim(fila.Cells("OtrasImagenes").ToolTipText)
             If ruta = "" OrElse ruta = Trim(Convert.ToString(img)) Then Continue For
             Dim linea As Integer = Val(Convert.ToString(fila.Cells("LineaImagenes").Value))
+            If linea = 100 Then Continue For
             If linea <= 0 OrElse usadas.Contains(linea) Then linea = mayor + 1
             usadas.Add(linea)
             mayor = Math.Max(mayor, linea)
