@@ -24,6 +24,7 @@ Public Class S50Tests
     Private ReadOnly valoresAnteriores As New Dictionary(Of String, Tuple(Of Boolean, String))
     Private ReadOnly guardadosAnteriores As New Dictionary(Of String, String)
     Private prefijoPropio As String = ""
+    Private ReadOnly copias As New List(Of String)
     Private carpetaPropia As String = ""
 
     ''' <summary>
@@ -88,6 +89,10 @@ Public Class S50Tests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        For Each tabla In Enumerable.Reverse(copias)
+            Dim copia As String = tabla.Replace("].dbo.[", "].dbo.[s50copia_")
+            myERP.execERP("delete from " & tabla & "; insert into " & tabla & " select * from " & copia & "; drop table " & copia)
+        Next
         For Each guardado In guardadosAnteriores
             If guardado.Value Is Nothing Then
                 myEU.execERP("delete from [" & Comunes & "].dbo.EWPrestaShop where NumTienda=" & Tienda_activa & " and configuracion='" & guardado.Key & "'")
@@ -111,6 +116,20 @@ Public Class S50Tests
         Gestion = estadoAnterior(4) : Lotes = estadoAnterior(5) : MultiIdi = estadoAnterior(6) : Ejercicio = estadoAnterior(7)
         GrupoActual = estadoAnterior(8) : Tienda_activa = estadoAnterior(9) : Licencia_json = estadoAnterior(10)
         PrefijoTablasBBDD = estadoAnterior(11)
+    End Sub
+
+    ''' <summary>
+    ''' The ERP tables the job changes (of database bd): each is copied and Dispose puts its rows back
+    ''' as they were, so the tests after this one find the seed's data.
+    ''' </summary>
+    Private Sub Conservar(bd As String, ParamArray tablas() As String)
+        For Each nombre In tablas
+            Dim tabla As String = "[" & bd & "].dbo.[" & nombre & "]"
+            Dim copia As String = "[" & bd & "].dbo.[s50copia_" & nombre & "]"
+            If ValorERP("select count(*) from [" & bd & "].Information_Schema.Tables where table_name='s50copia_" & nombre & "'") <> "0" Then myERP.execERP("drop table " & copia)
+            Assert.True(myERP.execERP("select * into " & copia & " from " & tabla), "copy of " & tabla)
+            copias.Add(tabla)
+        Next
     End Sub
 
     Private Shared Function TablasTienda(conexion As MySqlConnection, prefijo As String) As List(Of String)
@@ -198,12 +217,16 @@ Public Class S50Tests
 
     <Fact>
     Public Sub Arranque_Form1CargaEjerciciosAnchosIdiomasCamposYTarifasDelERP()
-        ' As the Form1 that "Ver Tienda" opens: its Load runs DB_details_save and inicio.
+        ' The steps of the Load of the Form1 that "Ver Tienda" opens, without showing the window (Mono's
+        ' browser control fails once another Form1 was disposed; Form1ConfigTests opens it).
         Guardar("TarifaTienda", "02")
         modoConsola = False
         LongitudCodigoArticulo = 0 : LongitudDireccion = 0
         Dim f1 As Form1 = Formularios.Form1
-        Pulsar(f1, "Form1_Load", f1)
+        RecuperarTodosValoresConfiguracionEurowin(True)
+        recuperarBBDDMysqlPrestashop(True)
+        DB_details_save(False)
+        f1.inicio(True)
 
         Assert.Equal("GESTION2025", Gestion)
         Assert.Equal({"2024", "2025"}, f1.ComboBox6.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray())
@@ -233,6 +256,7 @@ Public Class S50Tests
         For Each ajuste In {({"AlmacenTienda", "##"}), ({"AlmacenesExcluir", ""}), ({"EmpresaDocumentos", "01"}), ({"TarifaTienda", "02"}), ({"TallasColores", "True"}), ({"NoRestarPedive", "True"}), ({"NoSumarPedico", "True"})}
             Guardar(ajuste(0), ajuste(1))
         Next
+        Conservar(Gestion, "articulo", "pvpcol")
         myERP.execERP("update [" & Gestion & "].dbo.articulo set StockUltimo=99 where codigo='TAZ001'")
         myERP.execERP("update [" & Gestion & "].dbo.pvpcol set StockUltimo=0 where articulo='CAM001'")
 
@@ -258,18 +282,20 @@ Public Class S50Tests
                             ({"EmpresaDocumentos", "01"}), ({"TarifaTienda", "02"})}
             Guardar(ajuste(0), ajuste(1))
         Next
+        Conservar(Gestion, "articulo", "barras", "c_pedive", "d_pedive", "contado", "env_cli", "fpag")
+        Conservar(Comunes, "art_tall")
         Dim numero As String = Space(LongitudCodigoPedido - 1) & "1"
         For Each tabla In {"c_pedive", "d_pedive", "contado"}
             myERP.execERP("delete from [" & Gestion & "].dbo." & tabla & " where empresa='01' and letra='WB' and numero in ('" & numero & "','" & Space(LongitudCodigoPedido - 1) & "2')")
         Next
 
+        ' As the automatic run "pedidos" does.
+        Inicializar_todo()
         ' The order e-mail template the routine reads next to the program (here, the test host).
         Dim plantilla As String = Path.Combine(Application.StartupPath, "email.htm")
         Dim plantillaPuesta As Boolean = Not File.Exists(plantilla)
         If plantillaPuesta Then File.Copy(Path.Combine(Path.GetDirectoryName(New Uri(GetType(Form1).Assembly.CodeBase).LocalPath), "email.htm"), plantilla)
         Try
-            ' As the automatic run "pedidos" does.
-            Inicializar_todo()
             miDescargaPedidos()
         Finally
             If plantillaPuesta Then File.Delete(plantilla)
@@ -304,6 +330,8 @@ Public Class S50Tests
     <Fact>
     Public Sub Clientes_ImportarClienteLoDaDeAltaYButton53LoListaConSuIdDeLaTienda()
         TiendaPropia()
+        Conservar(Gestion, "clientes", "cuentas", "cont_cli", "telf_cli", "env_cli", "acti_cli", "activi", "mcampos", "multicam")
+        Conservar(Comunes, "paises")
         myERP.execERP("delete from [" & Gestion & "].dbo.clientes where email='juan.garcia@example.com'")
 
         ImportarCliente(1)
@@ -340,6 +368,7 @@ Public Class S50Tests
     <Fact>
     Public Sub Articulos_Button55BuscaYButton56MuestraLaFichaDelERP()
         ' CAM001's document is a PDF: MostrarProducto lists it and shows only pictures.
+        Conservar(Gestion, "art_foto")
         myERP.execERP("update [" & Gestion & "].dbo.art_foto set imagen='c:\imagenes\cam001-ficha.pdf' where articulo='CAM001' and linea=1")
         modoConsola = False
         Dim f1 As Form1 = Formularios.Form1
@@ -364,10 +393,11 @@ Public Class S50Tests
 
     <Fact>
     Public Sub Ficha_Button61GuardaElPuntoVerdeYLasOtrasImagenesConservandoLosDocumentos()
+        Conservar(Gestion, "articulo", "art_foto", "barras", "idi_art")
+        If Trim(MultiIdi) <> "" Then Conservar(MultiIdi, "articulo")
         Dim fotos As String = "[" & Gestion & "].dbo.art_foto"
         Dim campos As String = "select nombre,familia,subfamilia,marca,carac,tipo_iva,lcolor,imagen from [" & Gestion & "].dbo.articulo where codigo='CAM001'"
         Dim antes As String() = FilasERP(campos)
-        Dim puntoVerde As String() = FilasERP("select p_importe,pverde from [" & Gestion & "].dbo.articulo where codigo='CAM001'")(0).Split("|"c)
         ' CAM001 keeps a document (PDF) with its pictures: the record lists only pictures.
         myERP.execERP("delete from " & fotos & " where articulo='CAM001'; insert into " & fotos & " (articulo,linea,imagen,orden,vista) values ('CAM001',1,'c:\imagenes\cam001-ficha.pdf',1,1)")
         Dim f1 As Form1 = Formularios.Form1
@@ -381,21 +411,15 @@ Public Class S50Tests
             f1.DataGridView17.Rows(f1.DataGridView17.RowCount - 1).Cells("OtrasImagenes").ToolTipText = ruta
         Next
         f1.TextBox57.Text = "0,25"
-        Try
-            ' (Mono cannot load the pictures MostrarProducto reloads afterwards: Button61 logs it.)
-            Pulsar(f1, "Button61_Click", f1.Button61)
 
-            Assert.Equal({"1|c:\imagenes\cam001-ficha.pdf|1", "2|c:\imagenes\cam001-3.jpg|1", "3|c:\imagenes\cam001-4.jpg|2"},
-                         FilasERP("select linea,imagen,orden from " & fotos & " where articulo='CAM001' order by linea"))
-            Assert.Equal({"0.25|1"}, FilasERP("select cast(p_importe as decimal(9,2)),cast(pverde as int) from [" & Gestion & "].dbo.articulo where codigo='CAM001'"))
-            ' The rest of the record is written back as it was shown.
-            Assert.Equal(antes, FilasERP(campos))
-        Finally
-            myERP.execERP("delete from " & fotos & " where articulo='CAM001'; insert into " & fotos & " (articulo,linea,imagen,orden,vista) values ('CAM001',1,'c:\imagenes\cam001-2.jpg',1,1)")
-            Dim v As String() = antes(0).Split("|"c)
-            myERP.execERP("update [" & Gestion & "].dbo.articulo set nombre='" & v(0) & "',familia='" & v(1) & "',subfamilia='" & v(2) & "',marca='" & v(3) & "',carac='" & v(4) & "',tipo_iva='" & v(5) & "',imagen='" & v(7) & "'," &
-                          "p_importe=" & puntoVerde(0) & ",pverde=" & puntoVerde(1) & " where codigo='CAM001'")
-        End Try
+        ' (Mono cannot load the pictures MostrarProducto reloads afterwards: Button61 logs it.)
+        Pulsar(f1, "Button61_Click", f1.Button61)
+
+        Assert.Equal({"1|c:\imagenes\cam001-ficha.pdf|1", "2|c:\imagenes\cam001-3.jpg|1", "3|c:\imagenes\cam001-4.jpg|2"},
+                     FilasERP("select linea,imagen,orden from " & fotos & " where articulo='CAM001' order by linea"))
+        Assert.Equal({"0.25|1"}, FilasERP("select cast(p_importe as decimal(9,2)),cast(pverde as int) from [" & Gestion & "].dbo.articulo where codigo='CAM001'"))
+        ' The rest of the record is written back as it was shown.
+        Assert.Equal(antes, FilasERP(campos))
     End Sub
 
     Private Function ValorTienda(sql As String) As String
@@ -422,6 +446,7 @@ Public Class S50Tests
 
     <Fact>
     Public Sub Excel_Button89DaDeAltaYActualizaArticulosDelERP()
+        Conservar(Gestion, "articulo", "barras", "familias", "subfam", "marcas", "referpro", "pvp", "multicam", "regulari")
         For Each tabla In {"articulo", "barras", "referpro", "pvp", "multicam", "regulari"}
             myERP.execERP("delete from [" & Gestion & "].dbo." & tabla & " where " & If(tabla = "articulo" Or tabla = "multicam", "codigo", "articulo") & "='GOR001'")
         Next
@@ -485,6 +510,7 @@ Public Class S50Tests
 
     <Fact>
     Public Sub Icecat_ArbolesDeCaracteristicasYSuActivacion()
+        Conservar(Comunes, "IcecatCategories", "IcecatCategoryFeature", "IcecatCategoryFeatureGroup", "IcecatFeature", "IcecatFeatureGroup", "IcecatRestrictedValue")
         ' The feature catalogue as Button30's import leaves it: category 9001, its group 71 and two features.
         myERP.importCaractIceCat("Lavadoras", "", "", 9001, 1)
         myERP.insertarGrupoCaractIceCat("Rendimiento", "", "", 9001, 1, 71, 7001)
@@ -515,6 +541,8 @@ Public Class S50Tests
 
     <Fact>
     Public Sub Recodificar_Button100CambiaElColorYRehaceLasLineasDeTallasYColores()
+        Conservar(Comunes, "colores", "art_colo")
+        Conservar(Gestion, "pvpcol")
         myERP.execERP("delete from [" & Comunes & "].dbo.colores where codigo='BLN'")
         myERP.execERP("update [" & Comunes & "].dbo.art_colo set color='BLA' where articulo='CAM001' and color='BLN'")
         myERP.execERP("update [" & Gestion & "].dbo.pvpcol set color='BLA' where articulo='CAM001' and color='BLN'")
@@ -567,6 +595,7 @@ Public Class S50Tests
     <Fact>
     Public Sub Todo_ImportarCategoriasPrestashopSubeLosArticulosDelERPALaTienda()
         TiendaPropia()
+        Conservar(Gestion, "articulo", "multicam")
         For Each ajuste In {({"TarifaTienda", "02"}), ({"TarifaPVPR", "01"}), ({"SubirTarifas", "True"}), ({"TarifasExcluir", ""}), ({"SubirSinStock", "True"}),
                             ({"SubirPreciosCero", "True"}), ({"NoSinImagen", "False"}), ({"OpcPublicar", "True"}), ({"ImportarTodoMinimo", "True"}), ({"EscandallosCero", "True"})}
             Guardar(ajuste(0), ajuste(1))
