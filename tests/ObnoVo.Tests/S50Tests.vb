@@ -13,7 +13,7 @@ Imports ObnoVo
 ''' another prefix and a docroot folder whose settings name it.
 ''' </summary>
 Public Class S50Tests
-    Implements IDisposable
+    Implements IClassFixture(Of S50Fin), IDisposable
 
     Private Shared ReadOnly HostsDir As String = If(Environment.GetEnvironmentVariable("HOSTS_DIR"), "/tmp/obnovo-hosts")
     Private Shared ReadOnly Formularios As Global.ObnoVo.My.MyProject.MyForms = Global.ObnoVo.My.MyProject.Forms
@@ -31,7 +31,7 @@ Public Class S50Tests
     ''' The s50 group as the start form leaves it: the group table read from the registry (columns as
     ''' Inicio makes them), myERP from testERP, the ERP's structures, and the shop settings a job reads.
     ''' </summary>
-    Public Sub New()
+    Public Sub New(fin As S50Fin)
         Dim t As DataTable = TablaGrupos
         t.Columns.Clear() : t.Rows.Clear()
         t.Columns.Add("Id", GetType(Integer)).AutoIncrement = True
@@ -614,4 +614,18 @@ Public Class S50Tests
         Assert.Equal("Taza porcelana", ValorTienda("select l.name from {p}product p inner join {p}product_lang l on p.id_product=l.id_product where p.reference='TAZ001' limit 1"))
     End Sub
 
+End Class
+
+''' <summary>
+''' After the last test of S50Tests: the module's tables the start-up steps filled are emptied again, as
+''' at the start, for the classes that run next.
+''' </summary>
+Public Class S50Fin
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each campo In GetType(Module_CommonFunctions).GetFields(BindingFlags.Public Or BindingFlags.Static).Where(Function(c) c.FieldType Is GetType(DataTable))
+            CType(campo.GetValue(Nothing), DataTable)?.Reset()
+        Next
+    End Sub
 End Class
