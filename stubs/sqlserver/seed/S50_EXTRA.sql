@@ -121,4 +121,17 @@ if not exists (select column_name from [LOTES].Information_Schema.Columns where 
 if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbtr' and column_name='caducidad') alter table [LOTES].[dbo].[ltalbtr] add [caducidad] [datetime] NULL
 if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbtr' and column_name='ubiorig') alter table [LOTES].[dbo].[ltalbtr] add [ubiorig] [char](20) NULL DEFAULT ('')
 if not exists (select column_name from [LOTES].Information_Schema.Columns where table_name='ltalbtr' and column_name='ubidest') alter table [LOTES].[dbo].[ltalbtr] add [ubidest] [char](20) NULL DEFAULT ('')
+
+-- Discounts the product record lists (getErp_Descuentos): by customer, size and colour and units, and
+-- the article's own discount beside its family's and brand's.
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='descuen' and column_name='pvp') alter table [GESTION2025].[dbo].[descuen] add [pvp] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='descuen' and column_name='subfamilia') alter table [GESTION2025].[dbo].[descuen] add [subfamilia] [char](4) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='descuen' and column_name='talla') alter table [GESTION2025].[dbo].[descuen] add [talla] [char](3) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='descuen' and column_name='color') alter table [GESTION2025].[dbo].[descuen] add [color] [char](3) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='descuen' and column_name='uni_min') alter table [GESTION2025].[dbo].[descuen] add [uni_min] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='descuen' and column_name='uni_max') alter table [GESTION2025].[dbo].[descuen] add [uni_max] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='lin_desc' and column_name='pvp') alter table [GESTION2025].[dbo].[lin_desc] add [pvp] [numeric](15, 6) NULL DEFAULT ((0))
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='lin_desc' and column_name='subfamilia') alter table [GESTION2025].[dbo].[lin_desc] add [subfamilia] [char](4) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='lin_desc' and column_name='marca') alter table [GESTION2025].[dbo].[lin_desc] add [marca] [char](4) NULL DEFAULT ('')
+if not exists (select column_name from [GESTION2025].Information_Schema.Columns where table_name='articulo' and column_name='descuen') alter table [GESTION2025].[dbo].[articulo] add [descuen] [numeric](6, 2) NULL DEFAULT ((0))
 GO
