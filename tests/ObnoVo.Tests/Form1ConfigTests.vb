@@ -7,9 +7,11 @@ Imports ObnoVo
 ''' <summary>
 ''' Form1 as the program opens it: the start form's "Ver Tienda" on group 0 of the registry that
 ''' "stubs/prestashop/hosts.sh config" writes (s50 on the SQL Server stand-in, the shop on the local
-''' hosts). Crear Estructuras runs first, as on a new installation. Message boxes are answered Yes and
-''' file dialogs keep the name set before them (an Open dialog gets FicheroAbrir typed in). The
-''' automatic backup of the start-up goes to a folder of its own (Servidor).
+''' hosts), after Crear Estructuras where the Obnovo tables are missing. As in the other test classes the
+''' program runs with modoConsola (no wait window, messages to the log); a test turns it off with
+''' Ventana only where the job needs the window's answers. Message boxes are answered Yes and file
+''' dialogs keep the name set before them (an Open dialog gets FicheroAbrir typed in). The automatic
+''' backup of the start-up goes to a folder of its own (Servidor).
 ''' </summary>
 Public Class Form1Arrancado
     Implements IDisposable
@@ -23,16 +25,29 @@ Public Class Form1Arrancado
     Public Sub New()
         Directory.CreateDirectory(Carpeta)
         AddHandler dialogos.Tick, AddressOf ResponderDialogos
-        dialogos.Start()
         Inicio = New Form_inicio2()
         Inicio.Show()
         ' Inicio took the test host's command line for options; a start without arguments has none.
         ResultadoComandos = ""
         Servidor = Carpeta
-        Llamar(Inicio, "CrearEstructurasToolStripMenuItem_Click")
+        modoConsola = True
+        ' Crear Estructuras, as on a new installation, when the Obnovo tables are not there yet.
+        Dim tablas As Object
+        Using cn = ConexionErp(), cmd As New SqlClient.SqlCommand("select count(*) from Information_Schema.Tables where table_name='EWPrestaShopCategorias'", cn)
+            cn.Open()
+            tablas = cmd.ExecuteScalar()
+        End Using
+        If CInt(tablas) = 0 Then Llamar(Inicio, "CrearEstructurasToolStripMenuItem_Click")
         Llamar(Inicio, "ButtonEntrar_Click")
         F1 = Global.ObnoVo.My.MyProject.Forms.Form1
+        dialogos.Start()
     End Sub
+
+    ''' <summary>The group's ERP server (the registry's S50_* values), as testERP connects to it.</summary>
+    Public Shared Function ConexionErp() As SqlConnection
+        Dim grupo As DataRow = TablaGrupos.Rows(GrupoActual)
+        Return New SqlConnection("data source=" & grupo("S50_ServerSQL").ToString & ";initial catalog=" & grupo("S50_catalog").ToString & ";uid=" & grupo("S50_userSQL").ToString & ";pwd=" & grupo("S50_pwdSQL").ToString)
+    End Function
 
     Public Shared Sub Llamar(formulario As Form, manejador As String, Optional control As Object = Nothing, Optional argumentos As EventArgs = Nothing)
         formulario.GetType().GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(formulario, {If(control, formulario), If(argumentos, EventArgs.Empty)})
@@ -108,15 +123,9 @@ Public Class Form1ConfigTests
         Form1Arrancado.Llamar(f, manejador, control, argumentos)
     End Sub
 
-    ''' <summary>The group's ERP server (the registry's S50_* values), as testERP connects to it.</summary>
-    Private Shared Function ConexionErp() As SqlConnection
-        Dim grupo As DataRow = TablaGrupos.Rows(GrupoActual)
-        Return New SqlConnection("data source=" & grupo("S50_ServerSQL").ToString & ";initial catalog=" & grupo("S50_catalog").ToString & ";uid=" & grupo("S50_userSQL").ToString & ";pwd=" & grupo("S50_pwdSQL").ToString)
-    End Function
-
     ''' <summary>A statement on the ERP, values as @p0, @p1... and #G# for the Gestion database; the first value it returns.</summary>
     Private Shared Function Erp(sql As String, ParamArray valores() As Object) As Object
-        Using cn = ConexionErp(), cmd As New SqlCommand(sql.Replace("#G#", Gestion), cn)
+        Using cn = Form1Arrancado.ConexionErp(), cmd As New SqlCommand(sql.Replace("#G#", Gestion), cn)
             For i As Integer = 0 To valores.Length - 1
                 cmd.Parameters.AddWithValue("@p" & i, valores(i))
             Next
@@ -127,7 +136,7 @@ Public Class Form1ConfigTests
 
     Private Shared Function ErpTabla(sql As String, ParamArray valores() As Object) As DataTable
         Dim tabla As New DataTable
-        Using cn = ConexionErp(), da As New SqlDataAdapter(sql.Replace("#G#", Gestion), cn)
+        Using cn = Form1Arrancado.ConexionErp(), da As New SqlDataAdapter(sql.Replace("#G#", Gestion), cn)
             For i As Integer = 0 To valores.Length - 1
                 da.SelectCommand.Parameters.AddWithValue("@p" & i, valores(i))
             Next
@@ -186,9 +195,27 @@ Public Class Form1ConfigTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Runs the handler as in the window (modoConsola off): the save writes the configuration, questions are asked.</summary>
+    Private Sub Ventana(manejador As String, control As Object)
+        modoConsola = False
+        Try
+            Pulsar(manejador, control)
+        Finally
+            modoConsola = True
+        End Try
+    End Sub
+
     Private Sub Editar()
         f.TabControl1.SelectedTab = f.TabPageConfigurar
         Pulsar("Button46_Click", f.Button46)
+    End Sub
+
+    ''' <summary>
+    ''' After the test's rows are put back, the form reads the configuration again (as Cancelar does), so
+    ''' a later save does not write back what this test changed.
+    ''' </summary>
+    Private Sub Releer()
+        limpiar.Add(Sub() f.inicio(False))
     End Sub
 
     <Fact>
@@ -263,12 +290,14 @@ Public Class Form1ConfigTests
         Assert.Equal("si", Trim(Erp("select valor from [COMUNES].dbo.EWPrestaShop where configuracion=@p0", clave).ToString))
 
         Dim filas As Integer = f.DataGridView16.RowCount
-        Pulsar("Button111_Click", f.Button111)
+        Ventana("Button111_Click", f.Button111)
         Assert.Equal(filas - 1, f.DataGridView16.RowCount)
     End Sub
 
     <Fact>
     Public Sub Listados_LaPestanaLosCargaYGuardarLaConfiguracionLosConserva()
+        Releer()
+        Erp("delete from [COMUNES].dbo.EwPrestashopListado where id=9801")
         Erp("insert into [COMUNES].dbo.EwPrestashopListado (id,nombre,tipo,tipoarchivo,momento,instruccion,direccion,usuario,contrasena,TitulosListado,numtienda,existe) values (9801,@p0,0,0,0,'select 1','','','',1,0,1)", "listado" & u)
         limpiar.Add(Sub() Erp("delete from [COMUNES].dbo.EwPrestashopListado where id=9801"))
         ' As a start-up that did not bind the listings grid.
@@ -278,12 +307,13 @@ Public Class Form1ConfigTests
         Pulsar("TabControl3_Click", f.TabControl3)
         Assert.Contains(DtListados.Rows.Cast(Of DataRow), Function(r) Trim(r("nombre").ToString) = "listado" & u)
 
-        Pulsar("GUARDAR_Click", f.GUARDAR)
+        Ventana("GUARDAR_Click", f.GUARDAR)
         Assert.Equal(1, CInt(Erp("select existe from [COMUNES].dbo.EwPrestashopListado where id=9801")))
     End Sub
 
     <Fact>
     Public Sub Idiomas_ElIdiomaDeLaTiendaPasaALaLineaYSeGuarda()
+        Releer()
         Dim antes As DataRow = ErpTabla("select id_lang,name_lang from [#G#].dbo.idioma where codigo='002'").Rows(0)
         limpiar.Add(Sub() Erp("update [#G#].dbo.idioma set id_lang=@p0,name_lang=@p1 where codigo='002'", antes("id_lang"), antes("name_lang")))
         Editar()
@@ -294,13 +324,14 @@ Public Class Form1ConfigTests
         f.DataGridView14.CurrentCell = f.DataGridView14.Rows(1).Cells("CodigoIdioma")
 
         Pulsar("Button107_Click", f.Button107)
-        Pulsar("GUARDAR_Click", f.GUARDAR)
+        Ventana("GUARDAR_Click", f.GUARDAR)
 
         Assert.Equal(TiendaFilas("select id_lang,name from ps_lang")(1), String.Join("|", ErpTabla("select id_lang,rtrim(name_lang) from [#G#].dbo.idioma where codigo='002'").Rows(0).ItemArray))
     End Sub
 
     <Fact>
     Public Sub CamposAdicionales_SeleccionYTraduccionSeGuardan()
+        Releer()
         Dim internet As Object = Erp("select internet from [#G#].dbo.mcampos where codigo='001'")
         limpiar.Add(Sub() Erp("update [#G#].dbo.mcampos set internet=@p0 where codigo='001'", internet))
         limpiar.Add(Sub() Erp("delete from [COMUNES].dbo.EWPrestaShopAdiIdioma where campo='001'"))
@@ -313,7 +344,7 @@ Public Class Form1ConfigTests
         Assert.Equal("001", f.Label173.Text)
         Assert.Equal({"001", "002", "003"}, f.DataGridView15.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("IdiomaAdicional").Value.ToString).ToArray())
         f.DataGridView15.Rows(1).Cells("Traduccion").Value = "Material " & u
-        Pulsar("GUARDAR_Click", f.GUARDAR)
+        Ventana("GUARDAR_Click", f.GUARDAR)
 
         Assert.Equal(Not CBool(internet), CBool(Erp("select internet from [#G#].dbo.mcampos where codigo='001'")))
         Assert.Equal("Material " & u, Trim(Erp("select traduccion from [COMUNES].dbo.EWPrestaShopAdiIdioma where campo='001' and idioma='002' and numtienda=0").ToString))
@@ -324,7 +355,7 @@ Public Class Form1ConfigTests
         Dim para As String = "prueba" & u & "@example.com"
         Conservar(f.TextBox33, f.TextBox69, f.TextBox73, f.TextBox74, f.TextBox75, f.CheckBox58)
         f.TextBox33.Text = para
-        Pulsar("Button52_Click", f.Button52)
+        Ventana("Button52_Click", f.Button52)
         Assert.Contains("Subject: Prueba", Correo(para))
         Assert.Equal("Envio Correcto a " & para, f.Label61.Text)
 
@@ -335,7 +366,7 @@ Public Class Form1ConfigTests
         f.TextBox75.Text = RecuperarValoresConfiguracion("EmailServer", False).ToString
         f.TextBox74.Text = RecuperarValoresConfiguracion("EmailPuerto", False).ToString
         f.TextBox73.Text = "tienda@example.com"
-        Pulsar("Button104_Click", f.Button104)
+        Ventana("Button104_Click", f.Button104)
         Assert.Contains("Subject: Prueba", Correo("ekomi" & u & "@example.com"))
         Assert.Equal("Envio Correcto", f.Label134.Text)
         f.CheckBox58.Checked = False
