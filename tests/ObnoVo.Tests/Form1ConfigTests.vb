@@ -499,6 +499,7 @@ Public Class Form1ConfigTests
         Dim antes As Integer = CInt(Erp("select count(*) from [COMUNES].dbo.EWPrestaShopCategorias where abs(coalesce(NumTienda,0))=0"))
         f.SaveFileDialog1.FileName = copia
         Pulsar("Button43_Click", f.HacerBackupCategoriasToolStripMenuItem)
+        limpiar.Add(Sub() f.RecuperaBackup(copia, {"ewprestashopcategorias", "ewprestashopcatIdioma", "ewprestashopmultasign", "ewprestashopcatart"}))
         f.TabControl1.SelectedTab = f.TabPageCategorias
 
         ' A family of the ERP with one subfamily, in no category yet.
