@@ -28,6 +28,11 @@ Partial Public Class Form1
     Dim inicializando As Boolean = False
     Dim DtCategoriasTreeview As New DataTable()
     Dim TablaIdiomasAdicionales As New DataTable
+    ' Mono 6.8's minor GC misses the last 512-byte card of a large object that does not start on one, losing what only Form1's last fields hold: 512 bytes without references, laid out after them all, keep them out of it.
+    Dim relleno As RellenoGC
+    <StructLayout(LayoutKind.Sequential, Size:=512)> Private Structure RellenoGC
+        Dim b As Byte
+    End Structure
 
 
     Public todoLastRun As DateTime = Now
