@@ -38,6 +38,8 @@ Public Class Form1Arrancado
             tablas = cmd.ExecuteScalar()
         End Using
         If CInt(tablas) = 0 Then Llamar(Inicio, "CrearEstructurasToolStripMenuItem_Click")
+        ' A window of its own, as at the program's start (another class may have left the default one open).
+        Global.ObnoVo.My.MyProject.Forms.Form1 = Nothing
         Llamar(Inicio, "ButtonEntrar_Click")
         F1 = Global.ObnoVo.My.MyProject.Forms.Form1
         dialogos.Start()
@@ -79,7 +81,8 @@ Public Class Form1Arrancado
         Inicio.Dispose()
         ' The module's tables the start-up filled are emptied again, as at the start.
         For Each campo In GetType(Module_CommonFunctions).GetFields(BindingFlags.Public Or BindingFlags.Static).Where(Function(c) c.FieldType Is GetType(DataTable))
-            CType(campo.GetValue(Nothing), DataTable).Reset()
+            ' A new table, as the module declares it: on Mono a grid bound later to a Reset table shows no rows.
+            campo.SetValue(Nothing, New DataTable)
         Next
         Servidor = ""
         modoConsola = True

@@ -4,6 +4,7 @@ Imports ObnoVo
 ' The program's forms are default instances and its tables module fields, shared by every test
 ' class; Mono's WinForms also runs on one UI thread. Test classes must therefore run one at a time.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+<Assembly: TestCollectionOrderer("ObnoVo.Tests.OrdenDeClases", "ObnoVo.Tests")>
 
 ''' <summary>
 ''' The forms other code opens (issue 4), each doing the job its caller hands it: the user's

@@ -28,6 +28,7 @@ Public Class FoundationTests
         ' exist as the program leaves it (one copy, created by the module).
         Dim multi As DataTable = Module_CommonFunctions.DtCategoriasMultAsign
         Assert.NotNull(multi)
+        multi.Reset()
         multi.Columns.Add("id", GetType(Integer))
         multi.Rows.Add(4)
         Try

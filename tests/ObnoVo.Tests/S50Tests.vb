@@ -116,6 +116,8 @@ Public Class S50Tests
         Gestion = estadoAnterior(4) : Lotes = estadoAnterior(5) : MultiIdi = estadoAnterior(6) : Ejercicio = estadoAnterior(7)
         GrupoActual = estadoAnterior(8) : Tienda_activa = estadoAnterior(9) : Licencia_json = estadoAnterior(10)
         PrefijoTablasBBDD = estadoAnterior(11)
+        ' The default window a test opened goes too: its grids stay bound to the module's tables.
+        Formularios.Form1 = Nothing
     End Sub
 
     ''' <summary>
@@ -625,7 +627,8 @@ Public Class S50Fin
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each campo In GetType(Module_CommonFunctions).GetFields(BindingFlags.Public Or BindingFlags.Static).Where(Function(c) c.FieldType Is GetType(DataTable))
-            CType(campo.GetValue(Nothing), DataTable)?.Reset()
+            ' A new table, as the module declares it: on Mono a grid bound later to a Reset table shows no rows.
+            campo.SetValue(Nothing, New DataTable)
         Next
     End Sub
 End Class
