@@ -126,38 +126,38 @@ Partial Public Module Module_CommonFunctions
       End Try
       ' X is the module-wide public field, so after the loop it holds Rows.Count and any other
       ' code reading X sees that value.
-      For X = 0 To DtCrons.Rows.Count - 1
+      For X = 0 To newDtCrons.Rows.Count - 1
         ' Tasks with blank instruction text are skipped.
-        If DtCrons.Rows(X)("instruccion").ToString.Trim <> "" Then
-          Dim myTipoCron As String = DtCrons.Rows(X)("tipo").ToString
+        If newDtCrons.Rows(X)("instruccion").ToString.Trim <> "" Then
+          Dim myTipoCron As String = newDtCrons.Rows(X)("tipo").ToString
           If myTipoCron = "0" Then    ' MYSQL
             Try
-              myeShop.execeShop(SustituirVariablesInstruccion(DtCrons.Rows(X)("instruccion").ToString), 8)
+              myeShop.execeShop(SustituirVariablesInstruccion(newDtCrons.Rows(X)("instruccion").ToString), 8)
             Catch ex As Exception
               ' Each task's failure is logged and the loop goes on to the next task.
               myLog("Error en EjecutarCrons0 " + ex.ToString, True, True)
             End Try
           ElseIf myTipoCron = "1" Then   ' WWWget
             Try
-              getWeb(SustituirVariablesInstruccion(DtCrons.Rows(X)("instruccion").ToString), "", "")
+              getWeb(SustituirVariablesInstruccion(newDtCrons.Rows(X)("instruccion").ToString), "", "")
             Catch ex As Exception
               myLog("Error en EjecutarCrons1 " + ex.ToString, True, True)
             End Try
           ElseIf myTipoCron = "2" Then  ' Procesos BBDD
             Try
-              myEU.execERP(SustituirVariablesInstruccion(DtCrons.Rows(X)("instruccion").ToString), 4)
+              myEU.execERP(SustituirVariablesInstruccion(newDtCrons.Rows(X)("instruccion").ToString), 4)
             Catch ex As Exception
               myLog("Error en EjecutarCrons2 " + ex.ToString, True, True)
             End Try
           ElseIf myTipoCron = "3" Then  ' Proceso EXE
             Try
-              Shell(SustituirVariablesInstruccion(DtCrons.Rows(X)("instruccion").ToString), AppWinStyle.NormalFocus, False, -1)
+              Shell(SustituirVariablesInstruccion(newDtCrons.Rows(X)("instruccion").ToString), AppWinStyle.NormalFocus, False, -1)
             Catch ex As Exception
               myLog("Error en EjecutarCrons3 " + ex.ToString, True, True)
             End Try
           ElseIf myTipoCron = "4" Then  ' Proceso EXE
             Try
-              Shell(SustituirVariablesInstruccion(DtCrons.Rows(X)("instruccion").ToString), AppWinStyle.NormalFocus, True, -1)
+              Shell(SustituirVariablesInstruccion(newDtCrons.Rows(X)("instruccion").ToString), AppWinStyle.NormalFocus, True, -1)
             Catch ex As Exception
               myLog("Error en EjecutarCrons4 " + ex.ToString, True, True)
             End Try

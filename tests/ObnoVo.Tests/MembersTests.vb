@@ -111,6 +111,19 @@ Public Class MembersTests
     End Sub
 
     <Fact>
+    Public Sub EjecutarCrons_UnaEtapaEjecutaLasTareasDeEsaEtapa()
+        Conectar()
+        myEU.execERP("delete from [COMUNES].dbo.EwPrestashopCron where id=9704 and numtienda=0")
+        Assert.True(myEU.execERP("insert into [COMUNES].dbo.EwPrestashopCron (id,nombre,tipo,momento,instruccion,numtienda,existe) values (9704,'pendiente',2,3,'update [COMUNES].dbo.EwPrestashopCron set nombre=''hecho'' where id=9704',0,1)"))
+        limpiar.Add(Sub() myEU.execERP("delete from [COMUNES].dbo.EwPrestashopCron where id=9704 and numtienda=0"))
+
+        ' Stage 3 is the end of the stock upload; the window's cron list is not loaded in an automatic run.
+        EjecutarCrons(3)
+
+        Assert.Equal("hecho", myEU.getERPSingleValue("select nombre from [COMUNES].dbo.EwPrestashopCron where id=9704 and numtienda=0").Trim())
+    End Sub
+
+    <Fact>
     Public Sub RecuperaBackup_DevuelveLasTablasQueGuardoBackup()
         Conectar()
         Dim nombre As String = "cron " & Unico()
