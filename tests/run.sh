@@ -2,6 +2,7 @@
 # Builds everything, starts the hosts of stubs/ (stubs/prestashop/hosts.sh), runs every test project
 # under Xvfb with the run's environment, stops the hosts. Test results (.trx) go to $HOSTS_DIR/results.
 # Usage: tests/run.sh [extra dotnet test arguments]
+# The test projects run one after another (-m:1): they share the stand-ins' databases.
 set -uo pipefail
 ROOT=$(cd "$(dirname "${BASH_SOURCE[0]}")/.." && pwd)
 cd "$ROOT"
@@ -15,7 +16,7 @@ export http_proxy=http://127.0.0.1:8899 https_proxy=http://127.0.0.1:8899 no_pro
 mkdir -p "$HOME" "$homedrive" "$temp"
 [ -f "$HOSTS_DIR/web/ca.pem" ] && cert-sync --quiet --user "$HOSTS_DIR/web/ca.pem" >/dev/null
 rm -rf "$HOSTS_DIR/results"
-xvfb-run -a dotnet test ObnoVo.slnx -c Release --no-build --logger trx --results-directory "$HOSTS_DIR/results" "$@"
+xvfb-run -a dotnet test ObnoVo.slnx -c Release --no-build -m:1 --logger trx --results-directory "$HOSTS_DIR/results" "$@"
 status=$?
 stubs/prestashop/hosts.sh stop
 exit $status

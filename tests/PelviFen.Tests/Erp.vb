@@ -67,6 +67,24 @@ Friend Module Erp
         If existe Then Leer($"insert into {common.multi}.dbo.{tabla} (idioma, codigo, traduc, vista) values (@p0, @p1, @p2, 1)", idioma, codigo, "texto " & codigo)
     End Sub
 
+    ''' <summary>
+    ''' The translation tables a test changes are copied first and put back after it: the program's
+    ''' other tests read the seed's translations from the same database.
+    ''' </summary>
+    Function Conservar(ParamArray tablas() As String) As String()
+        For Each tabla In tablas
+            If Valor($"select count(*) from {common.multi}.Information_Schema.Tables where table_name = @p0", "pfcopia_" & tabla) <> "0" Then Leer($"drop table {common.multi}.dbo.pfcopia_{tabla}")
+            Leer($"select * into {common.multi}.dbo.pfcopia_{tabla} from {common.multi}.dbo.{tabla}")
+        Next
+        Return tablas
+    End Function
+
+    Sub Restaurar(tablas As String())
+        For Each tabla In tablas
+            Leer($"delete from {common.multi}.dbo.{tabla}; insert into {common.multi}.dbo.{tabla} select * from {common.multi}.dbo.pfcopia_{tabla}; drop table {common.multi}.dbo.pfcopia_{tabla}")
+        Next
+    End Sub
+
     ''' <summary>Closes the MsgBox the insert path shows, as soon as it is up.</summary>
     Function CerrarMensajes() As Timer
         Dim t As New Timer With {.Interval = 200}

@@ -10,10 +10,12 @@ Public Class PelviFenTests
 
     Private ReadOnly f As Form_Main = AbrirFormMain()
     Private ReadOnly idioma As String = Convert.ToString(f.ComboBox1.SelectedValue)
+    Private ReadOnly copias As String() = Conservar("articulo", "familias", "marcas")
 
     Public Sub Dispose() Implements IDisposable.Dispose
         f.Close()
         f.Dispose()
+        Restaurar(copias)
     End Sub
 
     <Fact>
