@@ -1,7 +1,7 @@
 ' Stand-in for SQL Server (stubs/sqlserver): the store. One SQLite file per database name in the data
 ' folder, all attached to one SQLite connection, and in each file the stand-in's own catalog of the
 ' declared SQL Server types (_tds_* tables) with the views that answer INFORMATION_SCHEMA, sysobjects,
-' sys.objects and sys.indexes.
+' sys.objects, sys.indexes and sysdatabases.
 
 Public Class DatabaseInfo
     Public Name As String
@@ -232,6 +232,7 @@ Public Class Store
             Col("parent_object_id", "int"), Col("type", "char(2)"), Col("type_desc", "nvarchar(60)"), Col("create_date", "datetime"), Col("modify_date", "datetime"), Col("is_ms_shipped", "bit"))},
         {"sys.tables", View("tables", "_tds_v_systables", Col("name", "nvarchar(128)"), Col("object_id", "int"), Col("schema_id", "int"), Col("type", "char(2)"),
             Col("type_desc", "nvarchar(60)"), Col("create_date", "datetime"))},
+        {"dbo.sysdatabases", View("sysdatabases", "_tds_v_sysdatabases", Col("name", "nvarchar(128)"), Col("dbid", "smallint"))},
         {"sys.indexes", View("indexes", "_tds_v_indexes", Col("object_id", "int"), Col("name", "nvarchar(128)"), Col("index_id", "int"), Col("type", "tinyint"),
             Col("type_desc", "nvarchar(60)"), Col("is_unique", "bit"), Col("is_primary_key", "bit"), Col("is_unique_constraint", "bit"))}
     }
@@ -259,6 +260,8 @@ Public Class Store
             Case "_tds_v_indexes"
                 Return "SELECT t.id AS object_id, i.name, i.index_id, CASE WHEN i.clustered THEN 1 ELSE 2 END AS type, CASE WHEN i.clustered THEN 'CLUSTERED' ELSE 'NONCLUSTERED' END AS type_desc, " &
                        "i.is_unique, CASE WHEN i.kind='PK' THEN 1 ELSE 0 END AS is_primary_key, CASE WHEN i.kind='UQ' THEN 1 ELSE 0 END AS is_unique_constraint FROM _tds_indexes i JOIN _tds_tables t ON t.name = i.tbl"
+            Case "_tds_v_sysdatabases"
+                Return "SELECT name, seq AS dbid FROM pragma_database_list WHERE name NOT IN ('main', 'temp')"
         End Select
         Throw New ArgumentException(name)
     End Function

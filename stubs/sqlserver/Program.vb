@@ -24,6 +24,8 @@ Module Program
         Dim store As New Store(data)
         Dim engine As New Engine(store)
         Dim failures = 0
+        ' The server's own database, where a login that names no catalog lands.
+        If Not store.Exists("master") Then store.CreateDatabase("master")
         If seed IsNot Nothing Then failures += ApplySeed(engine, seed)
         If exec IsNot Nothing Then
             Dim database = Arg(args, "--database")
