@@ -6,72 +6,6 @@ Partial Public Class Connect_s50
 #Region "Sentencias con parametros"
 
     ''' <summary>
-    ''' Sentencia sobre una conexion libre del grupo con sus valores como parametros: pares nombre,
-    ''' valor, por ejemplo ("@codigo", codigo). Un valor Nothing se envia como "".
-    ''' </summary>
-    Private Function comandoERP(sql As String, ParamArray pares() As Object) As SqlCommand
-        If My.Settings.EU_LogSQLActivado Then myLog("comandoERP INFO: " & sql)
-        Dim comando As New SqlCommand(sql, getConexioLliure(0))
-        comando.CommandTimeout = 120000
-        For i As Integer = 0 To UBound(pares) - 1 Step 2
-            comando.Parameters.AddWithValue(CStr(pares(i)), If(IsNothing(pares(i + 1)), "", pares(i + 1)))
-        Next
-        Return comando
-    End Function
-
-    ''' <summary>
-    ''' Como execERP: False si la sentencia falla (el error queda en el log), True si no.
-    ''' </summary>
-    Private Function execERPParametros(sql As String, ParamArray pares() As Object) As Boolean
-        Try
-            comandoERP(sql, pares).ExecuteNonQuery()
-        Catch ex As Exception
-            myLog("ERROR execERP:" & sql & vbCrLf & ex.ToString)
-            Return False
-        End Try
-        Return True
-    End Function
-
-    ''' <summary>
-    ''' Como getERPdata: el lector queda abierto y el que llama lo cierra. Nothing si falla.
-    ''' </summary>
-    Private Function datosERPParametros(sql As String, ParamArray pares() As Object) As SqlDataReader
-        Try
-            Return comandoERP(sql, pares).ExecuteReader()
-        Catch ex As Exception
-            myLog("ERROR getERPdata:" & sql & vbCrLf & ex.ToString)
-            Return Nothing
-        End Try
-    End Function
-
-    ''' <summary>
-    ''' Como getERPSingleValue: la primera columna de la primera fila como texto, "" si no hay fila,
-    ''' es nula o la consulta falla.
-    ''' </summary>
-    Private Function valorERPParametros(sql As String, ParamArray pares() As Object) As String
-        valorERPParametros = ""
-        Try
-            Using lector As SqlDataReader = comandoERP(sql, pares).ExecuteReader()
-                If lector.Read() AndAlso Not IsDBNull(lector(0)) Then valorERPParametros = lector(0).ToString
-            End Using
-        Catch ex As Exception
-            myLog("error reading " & sql & vbCrLf & ex.ToString)
-        End Try
-    End Function
-
-    Private Function adaptadorERP(sql As String, ParamArray pares() As Object) As SqlDataAdapter
-        Return New SqlDataAdapter(comandoERP(sql, pares))
-    End Function
-
-    ''' <summary>
-    ''' Los que llaman preparan algunos textos para pegarlos en SQL (' como '+char(39)+'); como
-    ''' parametro el texto debe llevar la comilla tal cual.
-    ''' </summary>
-    Private Shared Function sinEscapeSQL(valor As Object) As String
-        Return Replace(Convert.ToString(valor), "'+char(39)+'", "'", 1, -1, CompareMethod.Text)
-    End Function
-
-    ''' <summary>
     ''' Fecha de texto "yyyymmdd" con hora opcional ("20250301 9:5:3"); DBNull si no lo es.
     ''' </summary>
     Private Shared Function fechaERP(valor As Object) As Object
@@ -84,7 +18,7 @@ Partial Public Class Connect_s50
     End Function
 
     Private Function existeColumna(tabla As String, columna As String, Optional bd As String = "") As Boolean
-        Return valorERPParametros("select column_name from [" & If(bd = "", Gestion, bd) & "].Information_Schema.Columns where table_name=@tabla and upper(column_name)=upper(@columna)", "@tabla", tabla, "@columna", columna) <> ""
+        Return getERPSingleValueParametros("select column_name from [" & If(bd = "", Gestion, bd) & "].Information_Schema.Columns where table_name=@tabla and upper(column_name)=upper(@columna)", "@tabla", tabla, "@columna", columna) <> ""
     End Function
 
     ''' <summary>
@@ -137,7 +71,7 @@ Partial Public Class Connect_s50
                 End If
             Next
 
-            Es_EW_Electrodomesticos = valorERPParametros("select table_name from [" & Gestion & "].Information_Schema.tables where table_name='art_pc'") <> ""
+            Es_EW_Electrodomesticos = getERPSingleValueParametros("select table_name from [" & Gestion & "].Information_Schema.tables where table_name='art_pc'") <> ""
             Es_EW_STD = Not Es_EW_Electrodomesticos
 
             OfertasConCampoTarifa = existeColumna("ofertas", "tarifa")
@@ -175,14 +109,14 @@ Partial Public Class Connect_s50
     ''' Ejercicios del grupo de empresas (todos si el grupo esta en blanco): ano y base de datos.
     ''' </summary>
     Public Function getErp_recuperar_Ejercicios(ByVal GrupoEmpresa As String) As SqlDataReader
-        Return datosERPParametros("select distinct([any]) as ano,conexion from [" & Comunes & "].dbo.ejercici where (rtrim(@grupo)='' or grupo=@grupo) order by [any]", "@grupo", GrupoEmpresa & "")
+        Return getERPdataParametros("select distinct([any]) as ano,conexion from [" & Comunes & "].dbo.ejercici where (rtrim(@grupo)='' or grupo=@grupo) order by [any]", "@grupo", GrupoEmpresa & "")
     End Function
 
     ''' <summary>
     ''' Longitud de las cuentas de clientes (la de sus codigos numericos mas largos).
     ''' </summary>
     Public Function getERP_getLongitudCodigoCliente() As Integer
-        Dim longitud As Integer = Val(valorERPParametros("select max(len(rtrim(codigo))) from [" & Gestion & "].dbo.clientes where isnumeric(codigo)=1"))
+        Dim longitud As Integer = Val(getERPSingleValueParametros("select max(len(rtrim(codigo))) from [" & Gestion & "].dbo.clientes where isnumeric(codigo)=1"))
         If longitud = 0 Then longitud = anchoColumna("clientes", "codigo")
         Return longitud
     End Function
@@ -200,7 +134,7 @@ Partial Public Class Connect_s50
     End Function
 
     Private Function cuentaFamilias(columna As String, grupo As String) As String
-        Dim cuenta As String = Trim(valorERPParametros("select top 1 " & columna & " from [" & Gestion & "].dbo.familias where rtrim(" & columna & ")<>'' group by " & columna & " order by count(*) desc"))
+        Dim cuenta As String = Trim(getERPSingleValueParametros("select top 1 " & columna & " from [" & Gestion & "].dbo.familias where rtrim(" & columna & ")<>'' group by " & columna & " order by count(*) desc"))
         If cuenta = "" Then cuenta = grupo & StrDup(Math.Max(getERP_getLongitudCodigoCliente() - 2, 0), "0") & "1"
         Return cuenta
     End Function
@@ -216,7 +150,7 @@ Partial Public Class Connect_s50
     ''' "True" si la tarifa de la tienda lleva el IVA incluido, "False" si no, "" si no existe.
     ''' </summary>
     Public Function getErp_Iva_inc() As String
-        Return valorERPParametros("select iva_inc from [" & Gestion & "].dbo.tarifas where codigo=@tarifa", "@tarifa", RecuperarValoresConfiguracion("TarifaTienda", False).ToString)
+        Return getERPSingleValueParametros("select iva_inc from [" & Gestion & "].dbo.tarifas where codigo=@tarifa", "@tarifa", RecuperarValoresConfiguracion("TarifaTienda", False).ToString)
     End Function
 
     ''' <summary>
@@ -257,7 +191,7 @@ Partial Public Class Connect_s50
     End Function
 
     Public Function getErp_getmcamposNombre(codigo) As String
-        Return Trim(valorERPParametros("select nombre from [" & Gestion & "].dbo.mcampos where codigo=@codigo", "@codigo", Trim(Convert.ToString(codigo))))
+        Return Trim(getERPSingleValueParametros("select nombre from [" & Gestion & "].dbo.mcampos where codigo=@codigo", "@codigo", Trim(Convert.ToString(codigo))))
     End Function
 
     ''' <summary>
@@ -287,18 +221,18 @@ Partial Public Class Connect_s50
     ''' </summary>
     Public Function getBackupsListDatatable(ListaTablas As String) As SqlDataAdapter
         Dim nombres As String = "," & Replace(Replace(Convert.ToString(ListaTablas), "'", ""), " ", "") & ","
-        Return adaptadorERP("select table_catalog,table_name from [" & Comunes & "].INFORMATION_SCHEMA.tables where charindex(','+lower(table_name)+',',@tablas)>0", "@tablas", LCase(nombres))
+        Return getERPdataAdapterParametros("select table_catalog,table_name from [" & Comunes & "].INFORMATION_SCHEMA.tables where charindex(','+lower(table_name)+',',@tablas)>0", "@tablas", LCase(nombres))
     End Function
 
     Public Function getBackupsCamposListDatatable(tablename As String) As SqlDataAdapter
-        Return adaptadorERP("select column_name,ordinal_position,is_nullable,data_type,collation_name from [" & Comunes & "].INFORMATION_SCHEMA.columns where table_name=@tablename order by ordinal_position", "@tablename", tablename & "")
+        Return getERPdataAdapterParametros("select column_name,ordinal_position,is_nullable,data_type,collation_name from [" & Comunes & "].INFORMATION_SCHEMA.columns where table_name=@tablename order by ordinal_position", "@tablename", tablename & "")
     End Function
 
     ''' <summary>
     ''' Filas de la tienda activa de una tabla de Obnovo (NumTienda nulo cuenta como la tienda 0).
     ''' </summary>
     Public Function getContenidoTabla(tabla As String) As SqlDataReader
-        Return datosERPParametros("select * from [" & Comunes & "].dbo.[" & Replace(tabla, "]", "") & "] where abs(coalesce(NumTienda,0))=@tienda", "@tienda", Tienda_activa)
+        Return getERPdataParametros("select * from [" & Comunes & "].dbo.[" & Replace(tabla, "]", "") & "] where abs(coalesce(NumTienda,0))=@tienda", "@tienda", Tienda_activa)
     End Function
 
 #End Region

@@ -19,7 +19,7 @@ Partial Public Class Connect_s50
     ''' </summary>
     Public Function getERP_tarifasDatatable() As SqlDataAdapter
         Dim excluir As String = "," & Replace(Replace(RecuperarValoresConfiguracion("TarifasExcluir", False).ToString, "'", ""), " ", "") & ","
-        Return adaptadorERP("select case when codigo=@tienda then 1 else 0 end as predet,codigo,nombre,iva_inc from [" & Gestion & "].dbo.tarifas " &
+        Return getERPdataAdapterParametros("select case when codigo=@tienda then 1 else 0 end as predet,codigo,nombre,iva_inc from [" & Gestion & "].dbo.tarifas " &
                             "where codigo=@tienda or (@subir='True' and charindex(','+rtrim(codigo)+',',@excluir)=0) order by codigo",
                             "@tienda", RecuperarValoresConfiguracion("TarifaTienda", False).ToString, "@subir", RecuperarValoresConfiguracion("SubirTarifas", False).ToString, "@excluir", excluir)
     End Function
@@ -31,7 +31,7 @@ Partial Public Class Connect_s50
     Public Function getERP_tarifas() As SqlDataReader
         Dim excluir As String = "," & Replace(Replace(RecuperarValoresConfiguracion("TarifasExcluir", False).ToString, "'", ""), " ", "") & ","
         Dim todas As Boolean = RecuperarValoresConfiguracion("SubirTarifas", False).ToString = "True" And RecuperarValoresConfiguracion("TallaColorPrecio", False).ToString = "False"
-        Return datosERPParametros("select 1 as tipo,codigo,nombre,iva_inc from [" & Gestion & "].dbo.tarifas where " &
+        Return getERPdataParametros("select 1 as tipo,codigo,nombre,iva_inc from [" & Gestion & "].dbo.tarifas where " &
                                   IIf(todas, "charindex(','+rtrim(codigo)+',',@excluir)=0", "codigo=@tienda") &
                                   IIf(RecuperarValoresConfiguracion("SubirGruposLineas", False).ToString = "True", " union select 2 as tipo,codigo,nombre,convert(bit,0) as iva_inc from [" & Gestion & "].dbo.lineas", "") &
                                   " order by tipo,codigo", "@excluir", excluir, "@tienda", RecuperarValoresConfiguracion("TarifaTienda", False).ToString)
@@ -52,7 +52,7 @@ Partial Public Class Connect_s50
     ''' Codigos de barras del articulo, primero los de longitud EAN.
     ''' </summary>
     Public Function getERP_CodigoBarrasArticulo(ByVal articulo As String) As SqlDataReader
-        Return datosERPParametros("select replace(barras,' ','') as barras,unidades from [" & Gestion & "].dbo.barras where articulo=@articulo and rtrim(barras)<>'' order by case when len(rtrim(barras)) in (12,13) then 0 else 1 end,barras", "@articulo", articulo & "")
+        Return getERPdataParametros("select replace(barras,' ','') as barras,unidades from [" & Gestion & "].dbo.barras where articulo=@articulo and rtrim(barras)<>'' order by case when len(rtrim(barras)) in (12,13) then 0 else 1 end,barras", "@articulo", articulo & "")
     End Function
 
     ''' <summary>
@@ -60,11 +60,11 @@ Partial Public Class Connect_s50
     ''' predeterminado); "" si no tiene proveedor.
     ''' </summary>
     Public Function getERP_diasentrega(ByVal articulo As String) As String
-        Return valorERPParametros("select top 1 coalesce(t2.dias_ent,0) from [" & Gestion & "].dbo.referpro t1 inner join [" & Gestion & "].dbo.proveed t2 on t1.proveedor=t2.codigo where t1.articulo=@articulo order by t1.predet desc", "@articulo", articulo & "")
+        Return getERPSingleValueParametros("select top 1 coalesce(t2.dias_ent,0) from [" & Gestion & "].dbo.referpro t1 inner join [" & Gestion & "].dbo.proveed t2 on t1.proveedor=t2.codigo where t1.articulo=@articulo order by t1.predet desc", "@articulo", articulo & "")
     End Function
 
     Public Function getERP_foto(ByVal marca As String) As SqlDataReader
-        Return datosERPParametros("select foto as imagen from [" & Gestion & "].dbo.marcas where not ltrim(foto)='' and codigo=@marca", "@marca", marca & "")
+        Return getERPdataParametros("select foto as imagen from [" & Gestion & "].dbo.marcas where not ltrim(foto)='' and codigo=@marca", "@marca", marca & "")
     End Function
 
     ''' <summary>
@@ -93,7 +93,7 @@ Partial Public Class Connect_s50
     ''' observacion de los articulos que se van a subir ("·#·" es un espacio).
     ''' </summary>
     Public Sub update_textosNuevo(ByVal texto As String)
-        Dim nuevo As String = valorERPParametros("select top 1 nuevotexto from [" & Comunes & "].dbo.EWPrestaShopTextos where abs(coalesce(NumTienda,0))=@tienda and rtrim(texto)=@texto order by id", "@tienda", Tienda_activa, "@texto", Trim(texto))
+        Dim nuevo As String = getERPSingleValueParametros("select top 1 nuevotexto from [" & Comunes & "].dbo.EWPrestaShopTextos where abs(coalesce(NumTienda,0))=@tienda and rtrim(texto)=@texto order by id", "@tienda", Tienda_activa, "@texto", Trim(texto))
         Dim buscado As String = Replace(Trim(texto), "·#·", " ")
         If buscado = "" Then Exit Sub
         nuevo = Replace(Trim(nuevo), "·#·", " ")
@@ -119,7 +119,7 @@ Partial Public Class Connect_s50
     ''' Subfamilias de los componentes del escandallo del articulo.
     ''' </summary>
     Public Function getSubfamiliasMontajes(ByVal articulo As String) As SqlDataAdapter
-        Return adaptadorERP("select t3.codigo as codigosubfamilia,max(rtrim(t3.nombre)) as nombresubfamilia from [" & Gestion & "].dbo.escandal t1 " &
+        Return getERPdataAdapterParametros("select t3.codigo as codigosubfamilia,max(rtrim(t3.nombre)) as nombresubfamilia from [" & Gestion & "].dbo.escandal t1 " &
                             "inner join [" & Gestion & "].dbo.articulo t2 on t1.componente=t2.codigo inner join [" & Gestion & "].dbo.subfam t3 on t2.subfamilia=t3.codigo " &
                             "where t1.articulo=@articulo group by t3.codigo order by t3.codigo", "@articulo", articulo & "")
     End Function
@@ -128,7 +128,7 @@ Partial Public Class Connect_s50
     ''' Componentes del escandallo del articulo de una subfamilia: las opciones de ese atributo.
     ''' </summary>
     Public Function getAtributosMontajes(ByVal articulo As String, ByVal subfamiliamontajeart As String) As SqlDataAdapter
-        Return adaptadorERP("select t1.componente,rtrim(t2.nombre) as nombre,coalesce(t2.peso,0) as peso,coalesce(t2.StockUltimo,0) as stock,t2.subfamilia from [" & Gestion & "].dbo.escandal t1 " &
+        Return getERPdataAdapterParametros("select t1.componente,rtrim(t2.nombre) as nombre,coalesce(t2.peso,0) as peso,coalesce(t2.StockUltimo,0) as stock,t2.subfamilia from [" & Gestion & "].dbo.escandal t1 " &
                             "inner join [" & Gestion & "].dbo.articulo t2 on t1.componente=t2.codigo where t1.articulo=@articulo and t2.subfamilia=@subfamilia order by t1.componente",
                             "@articulo", articulo & "", "@subfamilia", subfamiliamontajeart & "")
     End Function

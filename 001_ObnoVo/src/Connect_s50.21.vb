@@ -37,12 +37,12 @@ Partial Public Class Connect_s50
     ''' (ClientePedido); "" si el cliente no existe.
     ''' </summary>
     Public Function getErp_diasEntrega3(ByVal EmpresaPedidos As String) As String
-        Return valorERPParametros("select t1.dias_entre from [" & Gestion & "].dbo.factucnf t1 inner join [" & Gestion & "].dbo.clientes t2 on t2.codigo=@cliente where t1.empresa=@empresa",
+        Return getERPSingleValueParametros("select t1.dias_entre from [" & Gestion & "].dbo.factucnf t1 inner join [" & Gestion & "].dbo.clientes t2 on t2.codigo=@cliente where t1.empresa=@empresa",
                                   "@cliente", RecuperarValoresConfiguracion("ClientePedido", False).ToString.Trim, "@empresa", EmpresaPedidos & "")
     End Function
 
     Public Function getErp_art_Iva(articulo As String) As SqlDataReader
-        Return datosERPParametros("select tipo_iva,iva_inc,codigo,marca from [" & gestionPedido & "].dbo.articulo where codigo=@articulo", "@articulo", Trim(articulo))
+        Return getERPdataParametros("select tipo_iva,iva_inc,codigo,marca from [" & gestionPedido & "].dbo.articulo where codigo=@articulo", "@articulo", Trim(articulo))
     End Function
 
     ''' <summary>
@@ -108,11 +108,11 @@ Partial Public Class Connect_s50
         Next
 
         Dim componentes As New DataTable
-        adaptadorERP("select t1.componente,coalesce(t1.unidades,1) as unidades,coalesce(t2.nombre,'') as nombre,coalesce(t2.cost_ult1,0) as coste,coalesce(t2.tipo_iva,'') as tipo_iva,coalesce(t2.familia,'') as familia " &
+        getERPdataAdapterParametros("select t1.componente,coalesce(t1.unidades,1) as unidades,coalesce(t2.nombre,'') as nombre,coalesce(t2.cost_ult1,0) as coste,coalesce(t2.tipo_iva,'') as tipo_iva,coalesce(t2.familia,'') as familia " &
                      "from [" & gestionPedido & "].dbo.escandal t1 left join [" & gestionPedido & "].dbo.articulo t2 on t1.componente=t2.codigo where t1.articulo=@articulo order by t1.componente", "@articulo", Trim(articulo)).Fill(componentes)
         For Each codigo As String In escogidos
             If componentes.Select("componente='" & codigo.Replace("'", "''") & "'").Length = 0 Then
-                Dim nombre As String = valorERPParametros("select nombre from [" & gestionPedido & "].dbo.articulo where codigo=@codigo", "@codigo", codigo)
+                Dim nombre As String = getERPSingleValueParametros("select nombre from [" & gestionPedido & "].dbo.articulo where codigo=@codigo", "@codigo", codigo)
                 componentes.Rows.Add(codigo, 1, nombre, 0, "", "")
             End If
         Next
@@ -156,9 +156,9 @@ Partial Public Class Connect_s50
     ''' </summary>
     Public Sub insertarDireccionClienteContado(ByVal Nombre As String, ByVal cif As String, ByVal DireccionTotal As String, ByVal NombreTablaLineas As String, ByVal EmpresaPedidos As String, ByVal SeriePedidos As String, ByVal NumeroPedido As String, ByVal NombreCampoPredivIva As String, ByVal NombreCampoImpdivIva As String, ByVal ClientePedido As String, ByVal FechaPedidoSinHora As String, ByVal AliasDireccion As String, ByVal Telefono As String, ByVal CodPost As String, ByVal Poblacion As String, ByVal Provincia As String, ByVal CodigoPais As String, ByVal Mobil As String, ByVal EmailCliente As String)
         If Trim(ClientePedido) <> Trim(getErp_clienteContado(EmpresaPedidos)) Then Exit Sub
-        Dim pares() As Object = {"@empresa", EmpresaPedidos & "", "@letra", SeriePedidos & "", "@numero", numeroPedidoERP(NumeroPedido), "@codigo", Trim(ClientePedido), "@nombre", Trim(sinEscapeSQL(Nombre)),
-                                 "@cif", Trim(sinEscapeSQL(cif)), "@direccion", Left(Trim(sinEscapeSQL(DireccionTotal)), LongitudDireccion), "@codpost", Trim(sinEscapeSQL(CodPost)), "@poblacion", Trim(sinEscapeSQL(Poblacion)),
-                                 "@provincia", Trim(sinEscapeSQL(Provincia)), "@pais", Trim(CodigoPais), "@telefono", Trim(sinEscapeSQL(IIf(Trim(Telefono) = "", Mobil, Telefono))), "@email", Trim(sinEscapeSQL(EmailCliente))}
+        Dim pares() As Object = {"@empresa", EmpresaPedidos & "", "@letra", SeriePedidos & "", "@numero", numeroPedidoERP(NumeroPedido), "@codigo", Trim(ClientePedido), "@nombre", Trim(textoParametro(Nombre)),
+                                 "@cif", Trim(textoParametro(cif)), "@direccion", Left(Trim(textoParametro(DireccionTotal)), LongitudDireccion), "@codpost", Trim(textoParametro(CodPost)), "@poblacion", Trim(textoParametro(Poblacion)),
+                                 "@provincia", Trim(textoParametro(Provincia)), "@pais", Trim(CodigoPais), "@telefono", Trim(textoParametro(IIf(Trim(Telefono) = "", Mobil, Telefono))), "@email", Trim(textoParametro(EmailCliente))}
         execERPParametros("if not exists (select numero from [" & gestionPedido & "].dbo.contado where empresa=@empresa and letra=@letra and numero=@numero) " &
                           "insert into [" & gestionPedido & "].dbo.contado (empresa,letra,numero,codigo,nombre,cif,direccion,codpost,poblacion,provincia,pais,telefono,email) values (@empresa,@letra,@numero,@codigo,@nombre,@cif,@direccion,@codpost,@poblacion,@provincia,@pais,@telefono,@email) " &
                           "else update [" & gestionPedido & "].dbo.contado set codigo=@codigo,nombre=@nombre,cif=@cif,direccion=@direccion,codpost=@codpost,poblacion=@poblacion,provincia=@provincia,pais=@pais,telefono=@telefono,email=@email where empresa=@empresa and letra=@letra and numero=@numero", pares)
@@ -170,10 +170,10 @@ Partial Public Class Connect_s50
     ''' </summary>
     Public Sub insertarDireccionClienteElectroTpv(ByVal Nombre As String, ByVal cif As String, ByVal DireccionTotal As String, ByVal NombreTablaLineas As String, ByVal EmpresaPedidos As String, ByVal SeriePedidos As String, ByVal NumeroPedido As String, ByVal NombreCampoPredivIva As String, ByVal NombreCampoImpdivIva As String, ByVal ClientePedido As String, ByVal FechaPedidoSinHora As String, ByVal AliasDireccion As String, ByVal Telefono As String, ByVal CodPost As String, ByVal Poblacion As String, ByVal Provincia As String, ByVal CodigoPais As String, ByVal Mobil As String, ByVal EmailCliente As String)
         execERP("if not exists (select table_name from [" & gestionPedido & "].Information_Schema.tables where table_name='clientes_direc') CREATE TABLE [" & gestionPedido & "].dbo.clientes_direc ([empresa] [char](2) NOT NULL,[letra] [char](2) NOT NULL,[numero] [char](10) NOT NULL,[cliente] [char](10) default '' null,[alias] [char](50) default '' null,[nombre] [char](80) default '' null,[cif] [char](15) default '' null,[direccion] [char](" & Math.Max(LongitudDireccion, 80) & ") default '' null,[codpost] [char](10) default '' null,[poblacion] [char](30) default '' null,[provincia] [char](30) default '' null,[pais] [char](3) default '' null,[telefono] [char](20) default '' null,[movil] [char](20) default '' null,[email] [char](100) default '' null,[fecha] [datetime] null)", 4)
-        Dim pares() As Object = {"@empresa", EmpresaPedidos & "", "@letra", SeriePedidos & "", "@numero", numeroPedidoERP(NumeroPedido), "@cliente", Trim(ClientePedido), "@alias", Left(Trim(sinEscapeSQL(AliasDireccion)), 50),
-                                 "@nombre", Left(Trim(sinEscapeSQL(Nombre)), 80), "@cif", Left(Trim(sinEscapeSQL(cif)), 15), "@direccion", Trim(sinEscapeSQL(DireccionTotal)), "@codpost", Left(Trim(sinEscapeSQL(CodPost)), 10),
-                                 "@poblacion", Left(Trim(sinEscapeSQL(Poblacion)), 30), "@provincia", Left(Trim(sinEscapeSQL(Provincia)), 30), "@pais", Left(Trim(CodigoPais), 3), "@telefono", Left(Trim(sinEscapeSQL(Telefono)), 20),
-                                 "@movil", Left(Trim(sinEscapeSQL(Mobil)), 20), "@email", Left(Trim(sinEscapeSQL(EmailCliente)), 100), "@fecha", fechaERP(FechaPedidoSinHora)}
+        Dim pares() As Object = {"@empresa", EmpresaPedidos & "", "@letra", SeriePedidos & "", "@numero", numeroPedidoERP(NumeroPedido), "@cliente", Trim(ClientePedido), "@alias", Left(Trim(textoParametro(AliasDireccion)), 50),
+                                 "@nombre", Left(Trim(textoParametro(Nombre)), 80), "@cif", Left(Trim(textoParametro(cif)), 15), "@direccion", Trim(textoParametro(DireccionTotal)), "@codpost", Left(Trim(textoParametro(CodPost)), 10),
+                                 "@poblacion", Left(Trim(textoParametro(Poblacion)), 30), "@provincia", Left(Trim(textoParametro(Provincia)), 30), "@pais", Left(Trim(CodigoPais), 3), "@telefono", Left(Trim(textoParametro(Telefono)), 20),
+                                 "@movil", Left(Trim(textoParametro(Mobil)), 20), "@email", Left(Trim(textoParametro(EmailCliente)), 100), "@fecha", fechaERP(FechaPedidoSinHora)}
         execERPParametros("if not exists (select numero from [" & gestionPedido & "].dbo.clientes_direc where empresa=@empresa and letra=@letra and numero=@numero) " &
                           "insert into [" & gestionPedido & "].dbo.clientes_direc (empresa,letra,numero,cliente,alias,nombre,cif,direccion,codpost,poblacion,provincia,pais,telefono,movil,email,fecha) values (@empresa,@letra,@numero,@cliente,@alias,@nombre,@cif,@direccion,@codpost,@poblacion,@provincia,@pais,@telefono,@movil,@email,@fecha) " &
                           "else update [" & gestionPedido & "].dbo.clientes_direc set cliente=@cliente,alias=@alias,nombre=@nombre,cif=@cif,direccion=@direccion,codpost=@codpost,poblacion=@poblacion,provincia=@provincia,pais=@pais,telefono=@telefono,movil=@movil,email=@email,fecha=@fecha where empresa=@empresa and letra=@letra and numero=@numero", pares)
@@ -184,16 +184,16 @@ Partial Public Class Connect_s50
     ''' se le anade. Devuelve el numero de linea.
     ''' </summary>
     Public Function getERP_getEnv_Cli(ClientePedido As String, AliasDireccion As String, Nombre As String, DireccionTotal As String, Direccion1 As String, Poblacion As String, CodPost As String, Provincia As String, ProvinciaPais As String) As Integer
-        Dim pares() As Object = {"@cliente", Trim(ClientePedido), "@total", Trim(sinEscapeSQL(DireccionTotal)), "@direccion1", Trim(sinEscapeSQL(Direccion1)), "@poblacion", Trim(sinEscapeSQL(Poblacion)), "@codpos", Trim(sinEscapeSQL(CodPost))}
-        Dim linea As Integer = Val(valorERPParametros("select min(linea) from [" & gestionPedido & "].dbo.env_cli where cliente=@cliente and upper(rtrim(direccion)) in (upper(@total),upper(@direccion1)) and upper(rtrim(poblacion))=upper(@poblacion) and rtrim(codpos)=@codpos", pares))
+        Dim pares() As Object = {"@cliente", Trim(ClientePedido), "@total", Trim(textoParametro(DireccionTotal)), "@direccion1", Trim(textoParametro(Direccion1)), "@poblacion", Trim(textoParametro(Poblacion)), "@codpos", Trim(textoParametro(CodPost))}
+        Dim linea As Integer = Val(getERPSingleValueParametros("select min(linea) from [" & gestionPedido & "].dbo.env_cli where cliente=@cliente and upper(rtrim(direccion)) in (upper(@total),upper(@direccion1)) and upper(rtrim(poblacion))=upper(@poblacion) and rtrim(codpos)=@codpos", pares))
         If linea > 0 Then Return linea
 
-        linea = Val(valorERPParametros("select coalesce(max(linea),0)+1 from [" & gestionPedido & "].dbo.env_cli where cliente=@cliente", "@cliente", Trim(ClientePedido)))
-        Dim nombreEnvio As String = Trim(sinEscapeSQL(Nombre))
-        If Trim(AliasDireccion) <> "" Then nombreEnvio = Trim(sinEscapeSQL(AliasDireccion)) & ": " & nombreEnvio
+        linea = Val(getERPSingleValueParametros("select coalesce(max(linea),0)+1 from [" & gestionPedido & "].dbo.env_cli where cliente=@cliente", "@cliente", Trim(ClientePedido)))
+        Dim nombreEnvio As String = Trim(textoParametro(Nombre))
+        If Trim(AliasDireccion) <> "" Then nombreEnvio = Trim(textoParametro(AliasDireccion)) & ": " & nombreEnvio
         execERPParametros("insert into [" & gestionPedido & "].dbo.env_cli (cliente,linea,nombre,direccion,codpos,poblacion,provincia) values (@cliente,@linea,@nombre,@direccion,@codpos,@poblacion,@provincia)",
-                          "@cliente", Trim(ClientePedido), "@linea", linea, "@nombre", Left(nombreEnvio, 80), "@direccion", Left(Trim(sinEscapeSQL(DireccionTotal)), LongitudDireccion), "@codpos", Trim(sinEscapeSQL(CodPost)),
-                          "@poblacion", Left(Trim(sinEscapeSQL(Poblacion)), LongitudPoblacion), "@provincia", Left(Trim(sinEscapeSQL(Provincia)), LongitudProvincia))
+                          "@cliente", Trim(ClientePedido), "@linea", linea, "@nombre", Left(nombreEnvio, 80), "@direccion", Left(Trim(textoParametro(DireccionTotal)), LongitudDireccion), "@codpos", Trim(textoParametro(CodPost)),
+                          "@poblacion", Left(Trim(textoParametro(Poblacion)), LongitudPoblacion), "@provincia", Left(Trim(textoParametro(Provincia)), LongitudProvincia))
         Return linea
     End Function
 
@@ -206,7 +206,7 @@ Partial Public Class Connect_s50
                           "insert into [" & gestionPedido & "].dbo." & cabeceras & " (empresa,letra,numero,cliente,fecha,entrega,importe,totaldoc,peso,observacio,fpag,env_cli,pronto,vendedor,cancelado,traspasado) " &
                           "values (@empresa,@letra,@numero,@cliente,@fecha,@entrega,@importe,@importe,@peso,@observacio,@fpag,@env_cli,@pronto,@vendedor,@cancelado,0)",
                           "@empresa", EmpresaPedidos & "", "@letra", SeriePedidos & "", "@numero", numeroPedidoERP(NumeroPedido), "@cliente", Trim(ClientePedido), "@fecha", fechaERP(FechaPedidoSinHora),
-                          "@entrega", fechaERP(FechaEntregaSinHora), "@importe", Val(TotalBasePedidoConPortes), "@peso", Val(Peso), "@observacio", sinEscapeSQL(Observacio), "@fpag", Trim(Fpag),
+                          "@entrega", fechaERP(FechaEntregaSinHora), "@importe", Val(TotalBasePedidoConPortes), "@peso", Val(Peso), "@observacio", textoParametro(Observacio), "@fpag", Trim(Fpag),
                           "@env_cli", Val(Env_Cli), "@pronto", Val(DtoPP), "@vendedor", Trim(Nota), "@cancelado", IIf(Val(Cancelado) <> 0, 1, 0))
     End Sub
 
@@ -248,7 +248,7 @@ Partial Public Class Connect_s50
     Sub getERP_insertarComentarios(NombreTablaLineas As String, EmpresaPedidos As String, SeriePedidos As String, NumeroPedido As String, linea As String, sMensaje As String, FechaPedidoSinHora As String)
         Dim campoPredivIva As String = IIf(ExistePrecioDivIva And Not ExistePredivIva, "preciodiviva", "prediviva")
         Dim campoImpdivIva As String = IIf(ExisteImportedivIva And Not ExisteImpdivIva, "importediviva", "impdiviva")
-        Dim cliente As String = valorERPParametros("select cliente from [" & gestionPedido & "].dbo." & Replace(NombreTablaLineas, "d_", "c_", 1, 1) & " where empresa=@empresa and letra=@letra and numero=@numero",
+        Dim cliente As String = getERPSingleValueParametros("select cliente from [" & gestionPedido & "].dbo." & Replace(NombreTablaLineas, "d_", "c_", 1, 1) & " where empresa=@empresa and letra=@letra and numero=@numero",
                                                    "@empresa", EmpresaPedidos & "", "@letra", SeriePedidos & "", "@numero", numeroPedidoERP(NumeroPedido))
         insertarNotasPedidoERP(NombreTablaLineas, campoPredivIva, campoImpdivIva, EmpresaPedidos, SeriePedidos, NumeroPedido, cliente, Replace(Replace(sMensaje & "", vbCr, " "), vbLf, " "), FechaPedidoSinHora)
     End Sub

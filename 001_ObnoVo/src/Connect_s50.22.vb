@@ -10,7 +10,7 @@ Partial Public Class Connect_s50
     ''' borra el que ya tiene.
     ''' </summary>
     Public Sub actualizarClienteCIF(ByVal CifCliente As String, ByVal Cliente As String)
-        Dim cif As String = Left(UCase(Trim(sinEscapeSQL(CifCliente))), 15)
+        Dim cif As String = Left(UCase(Trim(textoParametro(CifCliente))), 15)
         If cif = "" Or Trim(Cliente) = "" Then Exit Sub
         execERPParametros("update [" & Gestion & "].dbo.clientes set cif=@cif where codigo=@cliente", "@cif", cif, "@cliente", Trim(Cliente))
         execERPParametros("update [" & Gestion & "].dbo.cuentas set cif=@cif where codigo=@cliente", "@cif", cif, "@cliente", Trim(Cliente))
@@ -38,7 +38,7 @@ Partial Public Class Connect_s50
     ''' </summary>
     Function EncontrarCliente(ByVal codigo As String) As String
         If Gestion = "" Then Return ""
-        Dim texto As String = Trim(valorERPParametros("select nombre from [" & Gestion & "].dbo.clientes where codigo=@codigo", "@codigo", Trim(codigo)))
+        Dim texto As String = Trim(getERPSingleValueParametros("select nombre from [" & Gestion & "].dbo.clientes where codigo=@codigo", "@codigo", Trim(codigo)))
         If texto = "" Then Return "¡¡No encontrado!!"
         Return texto
     End Function

@@ -11,7 +11,7 @@ Partial Public Class Connect_s50
 #Region "Busquedas de codigos"
 
     Public Function getERP_getArticulo(codigo As Object) As String
-        Return Trim(valorERPParametros("select codigo from [" & Gestion & "].dbo.articulo where codigo=@codigo", "@codigo", Trim(Convert.ToString(codigo))))
+        Return Trim(getERPSingleValueParametros("select codigo from [" & Gestion & "].dbo.articulo where codigo=@codigo", "@codigo", Trim(Convert.ToString(codigo))))
     End Function
 
     ''' <summary>
@@ -24,18 +24,18 @@ Partial Public Class Connect_s50
             If Trim(codigo.Groups(1).Value) <> "" Then codigos.Add(Trim(Replace(codigo.Groups(1).Value, "''", "'")))
         Next
         For Each codigo As String In codigos
-            Dim articulo As String = Trim(valorERPParametros("select top 1 articulo from (select articulo,1 as orden from [" & Gestion & "].dbo.barras where rtrim(barras)=@codigo union select articulo,2 as orden from [" & Gestion & "].dbo.referpro where rtrim(referencia)=@codigo) t order by orden,articulo", "@codigo", codigo))
+            Dim articulo As String = Trim(getERPSingleValueParametros("select top 1 articulo from (select articulo,1 as orden from [" & Gestion & "].dbo.barras where rtrim(barras)=@codigo union select articulo,2 as orden from [" & Gestion & "].dbo.referpro where rtrim(referencia)=@codigo) t order by orden,articulo", "@codigo", codigo))
             If articulo <> "" Then Return articulo
         Next
         Return ""
     End Function
 
     Public Function GetERP_getTarifa(codigo As Object) As String
-        Return valorERPParametros("select codigo from [" & Gestion & "].dbo.tarifas where codigo=@codigo", "@codigo", Trim(Convert.ToString(codigo)))
+        Return getERPSingleValueParametros("select codigo from [" & Gestion & "].dbo.tarifas where codigo=@codigo", "@codigo", Trim(Convert.ToString(codigo)))
     End Function
 
     Public Function getERP_getProveedor(codigo As Object) As String
-        Return valorERPParametros("select codigo from [" & Gestion & "].dbo.proveed where codigo=@codigo", "@codigo", Trim(Convert.ToString(codigo)))
+        Return getERPSingleValueParametros("select codigo from [" & Gestion & "].dbo.proveed where codigo=@codigo", "@codigo", Trim(Convert.ToString(codigo)))
     End Function
 
     ''' <summary>
@@ -60,18 +60,18 @@ Partial Public Class Connect_s50
 
     Private Function codigoPorNombre(tabla As String, nombre As Object) As String
         If Trim(Convert.ToString(nombre)) = "" Then Return ""
-        Return valorERPParametros("select top 1 codigo from [" & Gestion & "].dbo." & tabla & " where nombre=@nombre or codigo=@nombre order by case when codigo=@nombre then 0 else 1 end", "@nombre", Trim(Convert.ToString(nombre)))
+        Return getERPSingleValueParametros("select top 1 codigo from [" & Gestion & "].dbo." & tabla & " where nombre=@nombre or codigo=@nombre order by case when codigo=@nombre then 0 else 1 end", "@nombre", Trim(Convert.ToString(nombre)))
     End Function
 
     Public Function getERP_getTipo_iva(codigo As Object) As String
-        Return valorERPParametros("select codigo from [" & Gestion & "].dbo.tipo_iva where codigo=@codigo", "@codigo", Trim(Convert.ToString(codigo)))
+        Return getERPSingleValueParametros("select codigo from [" & Gestion & "].dbo.tipo_iva where codigo=@codigo", "@codigo", Trim(Convert.ToString(codigo)))
     End Function
 
     ''' <summary>
     ''' Tipo de IVA con ese porcentaje (el de codigo menor); "" si ninguno.
     ''' </summary>
     Function getERP_getTipo_iva_byIVA(rate As String) As String
-        Return Trim(valorERPParametros("select coalesce(min(codigo),'') as codigo from [" & Gestion & "].dbo.tipo_iva where iva=@iva", "@iva", Val(rate)))
+        Return Trim(getERPSingleValueParametros("select coalesce(min(codigo),'') as codigo from [" & Gestion & "].dbo.tipo_iva where iva=@iva", "@iva", Val(rate)))
     End Function
 
 #End Region
@@ -109,9 +109,9 @@ Partial Public Class Connect_s50
     ''' </summary>
     Public Function getERP_getObservacioArticulo(CodigoImportar As Object, nombre As Object, idioma As Object) As String
         If Trim(Convert.ToString(idioma)) = "" Then
-            Return valorERPParametros("select observacio from [" & Gestion & "].dbo.articulo where codigo=@codigo", "@codigo", Trim(Convert.ToString(CodigoImportar)))
+            Return getERPSingleValueParametros("select observacio from [" & Gestion & "].dbo.articulo where codigo=@codigo", "@codigo", Trim(Convert.ToString(CodigoImportar)))
         End If
-        Return valorERPParametros("select observa from [" & If(Trim(MultiIdi) <> "", MultiIdi & "].dbo.articulo where codigo=@codigo", Gestion & "].dbo.idi_art where articulo=@codigo") & " and idioma=@idioma",
+        Return getERPSingleValueParametros("select observa from [" & If(Trim(MultiIdi) <> "", MultiIdi & "].dbo.articulo where codigo=@codigo", Gestion & "].dbo.idi_art where articulo=@codigo") & " and idioma=@idioma",
                                   "@codigo", Trim(Convert.ToString(CodigoImportar)), "@idioma", Trim(Convert.ToString(idioma)))
     End Function
 
@@ -192,8 +192,8 @@ Partial Public Class Connect_s50
     ''' columna se calcula con el IVA del articulo.
     ''' </summary>
     Private Sub actualizarPvpTarifa(articulo As String, tarifa As String, precio As Double)
-        Dim iva As Double = Val(valorERPParametros("select coalesce(t2.iva,0) from [" & Gestion & "].dbo.articulo t1 inner join [" & Gestion & "].dbo.tipo_iva t2 on t1.tipo_iva=t2.codigo where t1.codigo=@articulo", "@articulo", articulo))
-        Dim ivaIncluido As Boolean = valorERPParametros("select iva_inc from [" & Gestion & "].dbo.tarifas where codigo=@tarifa", "@tarifa", tarifa) = "True"
+        Dim iva As Double = Val(getERPSingleValueParametros("select coalesce(t2.iva,0) from [" & Gestion & "].dbo.articulo t1 inner join [" & Gestion & "].dbo.tipo_iva t2 on t1.tipo_iva=t2.codigo where t1.codigo=@articulo", "@articulo", articulo))
+        Dim ivaIncluido As Boolean = getERPSingleValueParametros("select iva_inc from [" & Gestion & "].dbo.tarifas where codigo=@tarifa", "@tarifa", tarifa) = "True"
         Dim pvp As Double = IIf(ivaIncluido, Math.Round(precio / (1 + iva / 100), 6), precio)
         Dim pvpiva As Double = IIf(ivaIncluido, precio, Math.Round(precio * (1 + iva / 100), 6))
         execERPParametros("if not exists (select articulo from [" & Gestion & "].dbo.pvp where articulo=@articulo and tarifa=@tarifa) " &
@@ -242,7 +242,7 @@ Partial Public Class Connect_s50
             If IsDBNull(fecha) Then fecha = Today
             If almacen <> "" Then
                 Dim linea As Integer = Val(Convert.ToString(LineaRegulari))
-                If linea = 0 Then linea = Val(valorERPParametros("select coalesce(max(linia),0)+1 from [" & Gestion & "].dbo.regulari where empresa=@empresa and almacen=@almacen and fecha=@fecha", "@empresa", empresa, "@almacen", almacen, "@fecha", fecha))
+                If linea = 0 Then linea = Val(getERPSingleValueParametros("select coalesce(max(linia),0)+1 from [" & Gestion & "].dbo.regulari where empresa=@empresa and almacen=@almacen and fecha=@fecha", "@empresa", empresa, "@almacen", almacen, "@fecha", fecha))
                 execERPParametros("insert into [" & Gestion & "].dbo.regulari (empresa,almacen,fecha,linia,articulo,talla,color,final) values (@empresa,@almacen,@fecha,@linia,@articulo,'','',@final)",
                                   "@empresa", empresa, "@almacen", almacen, "@fecha", fecha, "@linia", linea, "@articulo", codigo, "@final", Val(Trim(Convert.ToString(StockImportar))))
             End If
@@ -314,11 +314,11 @@ Partial Public Class Connect_s50
 #Region "Importacion del catalogo de la tienda"
 
     Public Function getERP_marca(marca As String) As SqlDataReader
-        Return datosERPParametros("select * from [" & Gestion & "].dbo.marcas where upper(nombre)=upper(@nombre)", "@nombre", Trim(marca))
+        Return getERPdataParametros("select * from [" & Gestion & "].dbo.marcas where upper(nombre)=upper(@nombre)", "@nombre", Trim(marca))
     End Function
 
     Public Function getERP_marca2(ByVal nombre As String) As String
-        Return Trim(valorERPParametros("select codigo from [" & Gestion & "].dbo.marcas where upper(nombre)=upper(@nombre)", "@nombre", Trim(nombre)))
+        Return Trim(getERPSingleValueParametros("select codigo from [" & Gestion & "].dbo.marcas where upper(nombre)=upper(@nombre)", "@nombre", Trim(nombre)))
     End Function
 
     Sub getERP_importarMarca(ByVal CodigoMarca As String, RutaimagenEuroWin As String, nombre As String)

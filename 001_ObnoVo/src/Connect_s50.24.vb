@@ -38,8 +38,8 @@ Partial Public Class Connect_s50
                             "left join [" & Gestion & "].dbo.multicam t3 on rtrim(t3.codigo)=rtrim(t1.codigo) and t3.campo='###' where 1=1 " &
                             IIf(filtro <> "", " and (" & filtro & ") ", "") & IIf(Trim(ArticuloLocalizar) <> "", " and t1.codigo=@articulo ", "") & " order by t1.codigo"
         Dim pares() As Object = {"@tarifa", RecuperarValoresConfiguracion("TarifaTienda", False).ToString, "@articulo", Trim(ArticuloLocalizar & "")}
-        If tipo = 1 Then Return adaptadorERP(sql, pares)
-        Return datosERPParametros(sql, pares)
+        If tipo = 1 Then Return getERPdataAdapterParametros(sql, pares)
+        Return getERPdataParametros(sql, pares)
     End Function
 
     ''' <summary>
@@ -52,10 +52,10 @@ Partial Public Class Connect_s50
             Dim desde As String = " from [" & Gestion & "].dbo.articulo t1 left join [" & Gestion & "].dbo.pvp t2 on t1.codigo=t2.articulo and t2.tarifa=@tarifa " &
                                   "left join [" & Gestion & "].dbo.multicam t3 on rtrim(t3.codigo)=rtrim(t1.codigo) and t3.campo='###' where 1=1 " & IIf(Len(filtro) > 5, " and (" & filtro & ") ", "")
             Dim pares() As Object = {"@tarifa", RecuperarValoresConfiguracion("TarifaTienda", False).ToString}
-            Dim total As String = valorERPParametros("select count(*)" & desde, pares)
+            Dim total As String = getERPSingleValueParametros("select count(*)" & desde, pares)
             ' Las mismas reglas que la tabla de articulos a subir (prepararTablaArticulosaSubir).
             Dim condiciones As String = " and not t1.baja=1 "
-            If RecuperarValoresConfiguracion("OpcPublicar", False).ToString = "False" And valorERPParametros("select codigo from [" & Gestion & "].dbo.mcampos where codigo='###'") <> "" Then
+            If RecuperarValoresConfiguracion("OpcPublicar", False).ToString = "False" And getERPSingleValueParametros("select codigo from [" & Gestion & "].dbo.mcampos where codigo='###'") <> "" Then
                 condiciones &= " and upper(rtrim(coalesce(t3.valor,'.F.')))" & IIf(RecuperarValoresConfiguracion("PorDefectoNoPublicar", False).ToString = "True", " in ", " not in ") & "('TRUE','.T.','T','1') "
             Else
                 condiciones &= " and t1.internet=1 "
@@ -63,7 +63,7 @@ Partial Public Class Connect_s50
             If RecuperarValoresConfiguracion("SubirSinStock", False).ToString <> "True" Then condiciones &= " and coalesce(t1.StockUltimo,0)>0 "
             If RecuperarValoresConfiguracion("NoSinImagen", False).ToString = "True" Then condiciones &= " and len(rtrim(ltrim(t1.imagen)))>1 "
             If RecuperarValoresConfiguracion("SubirPreciosCero", False).ToString <> "True" Then condiciones &= " and coalesce(t2.pvp,0)>0 "
-            Dim suben As String = valorERPParametros("select count(*)" & desde & condiciones, pares)
+            Dim suben As String = getERPSingleValueParametros("select count(*)" & desde & condiciones, pares)
             Return String.Format("subiran {0} de un total de {1} art.", suben, total)
         Catch ex As Exception
             myLog("Error en contarElementosCategoria para nodo " & NodoSeleccionado & ". " & ex.ToString, True, True)
@@ -85,7 +85,7 @@ Partial Public Class Connect_s50
     ''' Combinaciones almacen, talla y color del articulo para su stock (DataGridView11).
     ''' </summary>
     Public Function getErp_TyCparaStock(ByVal codigo As String) As SqlDataReader
-        Return datosERPParametros("select t3.codigo as almacen,t1.talla,t2.color,rtrim(t3.nombre) as nombrealmacen,coalesce(rtrim(t4.nombre),'') as nombretalla,coalesce(rtrim(t5.nombre),'') as nombrecolor " &
+        Return getERPdataParametros("select t3.codigo as almacen,t1.talla,t2.color,rtrim(t3.nombre) as nombrealmacen,coalesce(rtrim(t4.nombre),'') as nombretalla,coalesce(rtrim(t5.nombre),'') as nombrecolor " &
                                   "from [" & Comunes & "].dbo.art_tall t1 inner join [" & Comunes & "].dbo.art_colo t2 on t1.articulo=t2.articulo inner join [" & Gestion & "].dbo.almacen t3 on 1=1 " &
                                   "left join [" & Comunes & "].dbo.tallas t4 on t1.talla=t4.codigo left join [" & Comunes & "].dbo.colores t5 on t2.color=t5.codigo " &
                                   "where t1.articulo=@articulo order by t3.codigo,t1.talla,t2.color", "@articulo", Trim(codigo))
@@ -96,16 +96,16 @@ Partial Public Class Connect_s50
     ''' </summary>
     Public Function getErp_IdiomaArticulos(MultiIdi As String, codigo As String) As SqlDataAdapter
         If Trim(MultiIdi) <> "" Then
-            Return adaptadorERP("select t1.idioma,t1.articulo as codigo,t1.definicion as traduc,coalesce(t2.amplia,'') as amplia,coalesce(t2.observa,'') as observa,coalesce(t2.metatitulo,'') as metatitulo,coalesce(t2.metadescription,'') as metadescription,coalesce(t2.metakeywords,'') as metakeywords from [" & Gestion & "].dbo.[idi_art] t1 left join [" & MultiIdi & "].dbo.[articulo] t2 on t1.articulo=t2.codigo and t1.idioma=t2.idioma where t1.articulo=@codigo ", "@codigo", If(codigo, ""))
+            Return getERPdataAdapterParametros("select t1.idioma,t1.articulo as codigo,t1.definicion as traduc,coalesce(t2.amplia,'') as amplia,coalesce(t2.observa,'') as observa,coalesce(t2.metatitulo,'') as metatitulo,coalesce(t2.metadescription,'') as metadescription,coalesce(t2.metakeywords,'') as metakeywords from [" & Gestion & "].dbo.[idi_art] t1 left join [" & MultiIdi & "].dbo.[articulo] t2 on t1.articulo=t2.codigo and t1.idioma=t2.idioma where t1.articulo=@codigo ", "@codigo", If(codigo, ""))
         End If
-        Return adaptadorERP("select idioma,[articulo] as codigo,[definicion] as traduc,coalesce(amplia,'') as amplia,coalesce(observa,'') as observa,coalesce(metatitulo,'') as metatitulo,coalesce(metadescription,'') as metadescription,coalesce(metakeywords,'') as metakeywords from [" & Gestion & "].dbo.[idi_art] where articulo=@codigo ", "@codigo", If(codigo, ""))
+        Return getERPdataAdapterParametros("select idioma,[articulo] as codigo,[definicion] as traduc,coalesce(amplia,'') as amplia,coalesce(observa,'') as observa,coalesce(metatitulo,'') as metatitulo,coalesce(metadescription,'') as metadescription,coalesce(metakeywords,'') as metakeywords from [" & Gestion & "].dbo.[idi_art] where articulo=@codigo ", "@codigo", If(codigo, ""))
     End Function
 
     ''' <summary>
     ''' Imagenes y documentos del articulo por orden de linea (DataGridView17).
     ''' </summary>
     Public Function getErp_ImagenesyDocs(ByVal codigo As String) As SqlDataReader
-        Return datosERPParametros("select imagen,linea,orden from [" & Gestion & "].dbo.art_foto where articulo=@codigo and rtrim(imagen)<>'' order by linea", "@codigo", Trim(codigo))
+        Return getERPdataParametros("select imagen,linea,orden from [" & Gestion & "].dbo.art_foto where articulo=@codigo and rtrim(imagen)<>'' order by linea", "@codigo", Trim(codigo))
     End Function
 
 #End Region
@@ -118,7 +118,7 @@ Partial Public Class Connect_s50
     ''' </summary>
     Public Function barrasDataTable(ByVal almacen, ByVal barras) As SqlDataAdapter
         Dim excluidos As String = "," & Replace(Replace(Convert.ToString(almacen), "'", ""), " ", "") & ","
-        Return adaptadorERP("select t1.articulo,replace(t1.barras,' ','') as barras,coalesce(rtrim(t3.nombre),'') as abrev from [" & Gestion & "].dbo.barras t1 " &
+        Return getERPdataAdapterParametros("select t1.articulo,replace(t1.barras,' ','') as barras,coalesce(rtrim(t3.nombre),'') as abrev from [" & Gestion & "].dbo.barras t1 " &
                             "inner join [" & Gestion & "].dbo.articulo t2 on t1.articulo=t2.codigo left join [" & Gestion & "].dbo.marcas t3 on t2.marca=t3.codigo " &
                             "where rtrim(t1.barras)<>'' and (rtrim(@barras)='' or rtrim(t1.barras)=rtrim(@barras)) " &
                             "and (@excluidos=',,' or t1.articulo in (select articulo from [" & Gestion & "].dbo.stocks where charindex(','+rtrim(almacen)+',',@excluidos)=0)) order by t1.articulo",
@@ -138,8 +138,8 @@ Partial Public Class Connect_s50
     Public Sub actualizarImagenDetallesIceCat(ByVal articulo, ByVal Observaciones, ByVal Nombre)
         Dim campos As String = "observacio=@observacio"
         If Trim(Convert.ToString(Nombre)) <> "" Then campos &= ",nombre=@nombre"
-        execERPParametros("update [" & Gestion & "].dbo.articulo set " & campos & " where codigo=@codigo", "@observacio", sinEscapeSQL(Observaciones),
-                          "@nombre", Left(Trim(sinEscapeSQL(Nombre)), LongitudNombreArticulo), "@codigo", Trim(Convert.ToString(articulo)))
+        execERPParametros("update [" & Gestion & "].dbo.articulo set " & campos & " where codigo=@codigo", "@observacio", textoParametro(Observaciones),
+                          "@nombre", Left(Trim(textoParametro(Nombre)), LongitudNombreArticulo), "@codigo", Trim(Convert.ToString(articulo)))
     End Sub
 
     ''' <summary>
@@ -152,14 +152,14 @@ Partial Public Class Connect_s50
 
     Public Sub updateIcecatObservaciotoArt(ByVal Observaciones As String)
         execERPParametros("update [" & Gestion & "].dbo.articulo set observacio=@observacio where codigo in (select articulo from [" & Gestion & "].dbo.barras where rtrim(barras)=@barras)",
-                          "@observacio", sinEscapeSQL(Observaciones), "@barras", Trim(Form1.TextBox6.Text))
+                          "@observacio", textoParametro(Observaciones), "@barras", Trim(Form1.TextBox6.Text))
     End Sub
 
     ''' <summary>
     ''' Valores predeterminados de una caracteristica (TreeView8): Id, RestrictedValue, Imagen.
     ''' </summary>
     Public Function IcecatBuscarCaracteristicas(ByVal name As String, Optional ByVal name2 As String = "") As SqlDataAdapter
-        Return adaptadorERP("select ID as Id,RestrictedValue,coalesce(Imagen,'') as Imagen from [" & Comunes & "].dbo.IcecatRestrictedValue where ID=@id and (@valor='' or RestrictedValue=@valor) order by RestrictedValue",
+        Return getERPdataAdapterParametros("select ID as Id,RestrictedValue,coalesce(Imagen,'') as Imagen from [" & Comunes & "].dbo.IcecatRestrictedValue where ID=@id and (@valor='' or RestrictedValue=@valor) order by RestrictedValue",
                             "@id", Val(name), "@valor", Trim(name2 & ""))
     End Function
 
@@ -167,7 +167,7 @@ Partial Public Class Connect_s50
     ''' Caracteristicas de un grupo de caracteristicas de categoria (TreeView5 y TreeView7).
     ''' </summary>
     Public Function IcecatFeatureCategoriasCaracteristicas(ByVal grupo As String) As SqlDataAdapter
-        Return adaptadorERP("select ID as Id,rtrim(Name) as name,coalesce(Activo,0) as Activo from [" & Comunes & "].dbo.IcecatCategoryFeature where CategoryFeatureGroup_ID=@grupo order by Name", "@grupo", Val(grupo))
+        Return getERPdataAdapterParametros("select ID as Id,rtrim(Name) as name,coalesce(Activo,0) as Activo from [" & Comunes & "].dbo.IcecatCategoryFeature where CategoryFeatureGroup_ID=@grupo order by Name", "@grupo", Val(grupo))
     End Function
 
     ''' <summary>

@@ -33,7 +33,7 @@ Partial Public Class Connect_s50
         execERPParametros("delete from [" & Gestion & "].dbo.art_foto where articulo=@codigo and linea<>100 and (lower(rtrim(imagen)) like '%.jpg' or lower(rtrim(imagen)) like '%.jpeg')", "@codigo", articulo)
         Dim usadas As New List(Of Integer)
         Dim mayor As Integer = 0
-        Dim lector As SqlDataReader = datosERPParametros("select linea from [" & Gestion & "].dbo.art_foto where articulo=@codigo", "@codigo", articulo)
+        Dim lector As SqlDataReader = getERPdataParametros("select linea from [" & Gestion & "].dbo.art_foto where articulo=@codigo", "@codigo", articulo)
         If Not IsNothing(lector) Then
             Do While lector.Read
                 usadas.Add(lector.GetInt32(0))
