@@ -240,6 +240,20 @@ Public Class Form1ConfigTests
     End Sub
 
     <Fact>
+    Public Sub MultiIdioma_AbreElEditorDeTraduccionesSobreElErpDelGrupo()
+        Pulsar("MultiIdiomaToolStripMenuItem_Click", f.MultiIdiomaToolStripMenuItem)
+        Dim editor = Application.OpenForms.OfType(Of PelviFen.Form_Main).Single()
+        Try
+            ' The languages other than the base one, read from the group's ERP (Form_Main_Load).
+            Dim idiomas = CType(editor.Controls.Find("ComboBox1", True).Single(), ComboBox)
+            Assert.Equal({"002", "003"}, idiomas.Items.Cast(Of DataRowView).Select(Function(r) Trim(r("codigo").ToString)).OrderBy(Function(c) c).ToArray())
+            Assert.Equal("Articulos", CType(editor.Controls.Find("TreeView_Menu", True).Single(), TreeView).SelectedNode.Text)
+        Finally
+            editor.Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub LicenciaFree_DesactivaSusPaginasYLaCargaTermina()
         Dim licencia = Licencia_json
         Try
