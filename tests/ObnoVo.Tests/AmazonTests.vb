@@ -86,10 +86,6 @@ Public Class AmazonTests
         Next
     End Sub
 
-    Private Shared Sub Pulsar(formulario As Form, manejador As String, Optional argumentos As EventArgs = Nothing)
-        GetType(Form_Eurowin_Amazon).GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(formulario, {formulario, If(argumentos, EventArgs.Empty)})
-    End Sub
-
     Private Shared Function Ejecutar(sql As String, ParamArray valores() As Object) As Integer
         Using cmd As New SqlCommand(sql, myEU.getConexioLliure(0))
             For i As Integer = 0 To valores.Length - 1

@@ -124,10 +124,6 @@ Public Class EurowinTests
         limpiar.Add(Sub() File.Delete(destino))
     End Sub
 
-    Private Shared Sub Pulsar(f As Form1, manejador As String)
-        GetType(Form1).GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(f, {f, EventArgs.Empty})
-    End Sub
-
     ''' <summary>
     ''' A category of the shop (901) for the Eurowin family Hogar, under the root.
     ''' </summary>

@@ -37,10 +37,10 @@ Public Class Form1Arrancado
             cn.Open()
             tablas = cmd.ExecuteScalar()
         End Using
-        If CInt(tablas) = 0 Then Llamar(Inicio, "CrearEstructurasToolStripMenuItem_Click")
+        If CInt(tablas) = 0 Then Pulsar(Inicio, "CrearEstructurasToolStripMenuItem_Click")
         ' A window of its own, as at the program's start (another class may have left the default one open).
         Global.ObnoVo.My.MyProject.Forms.Form1 = Nothing
-        Llamar(Inicio, "ButtonEntrar_Click")
+        Pulsar(Inicio, "ButtonEntrar_Click")
         F1 = Global.ObnoVo.My.MyProject.Forms.Form1
         dialogos.Start()
     End Sub
@@ -50,10 +50,6 @@ Public Class Form1Arrancado
         Dim grupo As DataRow = TablaGrupos.Rows(GrupoActual)
         Return New SqlConnection("data source=" & grupo("S50_ServerSQL").ToString & ";initial catalog=" & grupo("S50_catalog").ToString & ";uid=" & grupo("S50_userSQL").ToString & ";pwd=" & grupo("S50_pwdSQL").ToString)
     End Function
-
-    Public Shared Sub Llamar(formulario As Form, manejador As String, Optional control As Object = Nothing, Optional argumentos As EventArgs = Nothing)
-        formulario.GetType().GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(formulario, {If(control, formulario), If(argumentos, EventArgs.Empty)})
-    End Sub
 
     Private Sub ResponderDialogos(sender As Object, e As EventArgs)
         For Each abierto In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Namespace = "System.Windows.Forms").ToList()
@@ -123,7 +119,7 @@ Public Class Form1ConfigTests
     End Sub
 
     Private Sub Pulsar(manejador As String, Optional control As Object = Nothing, Optional argumentos As EventArgs = Nothing)
-        Form1Arrancado.Llamar(f, manejador, control, argumentos)
+        Manejadores.Pulsar(f, manejador, control, argumentos)
     End Sub
 
     ''' <summary>A statement on the ERP, values as @p0, @p1... and #G# for the Gestion database; the first value it returns.</summary>

@@ -96,7 +96,7 @@ Public Class Form1ProductTests
     End Function
 
     Private Sub Pulsar(manejador As String, Optional argumentos As EventArgs = Nothing)
-        GetType(Form1).GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(f, {f, If(argumentos, EventArgs.Empty)})
+        Manejadores.Pulsar(f, manejador, argumentos:=argumentos)
     End Sub
 
     ''' <summary>

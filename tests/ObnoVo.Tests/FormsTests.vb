@@ -14,11 +14,6 @@ Public Class FormsTests
 
     Private Shared ReadOnly Formularios As Global.ObnoVo.My.MyProject.MyForms = Global.ObnoVo.My.MyProject.Forms
 
-    ''' <summary>Runs the form's own handler, as a click on the control does.</summary>
-    Private Shared Sub Pulsar(formulario As Form, manejador As String, Optional argumentos As EventArgs = Nothing)
-        formulario.GetType().GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(formulario, {formulario, If(argumentos, EventArgs.Empty)})
-    End Sub
-
     ''' <summary>The category the user has selected in Form1's tree.</summary>
     Private Shared Function SeleccionarCategoria(id As Integer) As Form1
         Dim f1 As Form1 = Formularios.Form1
@@ -84,7 +79,7 @@ Public Class FormsTests
 
             ' The user ticks A1 and A3 and unticks A2.
             For Each fila In {0, 1, 2}
-                Pulsar(sa, "DataGridView1_CellClick", New DataGridViewCellEventArgs(columna, fila))
+                Pulsar(sa, "DataGridView1_CellClick", argumentos:=New DataGridViewCellEventArgs(columna, fila))
             Next
             Pulsar(sa, "Button1_Click")
 
@@ -172,7 +167,7 @@ Public Class FormsTests
 
         ' The user types 21 in the grid.
         iva.PropertyDescriptor.SetValue(Parametres, "21")
-        Pulsar(pa, "PropertyGrid1_PropertyValueChanged", New PropertyValueChangedEventArgs(iva, antes))
+        Pulsar(pa, "PropertyGrid1_PropertyValueChanged", argumentos:=New PropertyValueChangedEventArgs(iva, antes))
         pa.Close()
 
         ' Iva_defecto is linked to Form1.TextBox14, the box GrabarEstadoConfiguracion saves.

@@ -62,10 +62,6 @@ Public Class FtpTests
         ServidorBBDD = estadoAnterior(4) : UsuarioBBDD = estadoAnterior(5) : ContrasenaBBDD = estadoAnterior(6) : BBDD = estadoAnterior(7) : PrefijoTablasBBDD = estadoAnterior(8)
     End Sub
 
-    Private Shared Sub Pulsar(formulario As Form1, manejador As String, control As Object)
-        GetType(Form1).GetMethod(manejador, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(formulario, {control, EventArgs.Empty})
-    End Sub
-
     <Fact>
     Public Sub RecuperarBBDDMysqlPrestashop_LeeSettingsIncPorFtp()
         Configurar(False, "ftp://127.0.0.1:2121")

@@ -14,11 +14,6 @@ Public Class InicioTests
     Private Shared ReadOnly HostsDir As String = If(Environment.GetEnvironmentVariable("HOSTS_DIR"), "/tmp/obnovo-hosts")
     Private Shared ReadOnly Formularios As Global.ObnoVo.My.MyProject.MyForms = Global.ObnoVo.My.MyProject.Forms
 
-    ''' <summary>Runs the form's own handler, as the event does.</summary>
-    Private Shared Sub Pulsar(formulario As Form_inicio2, manejador As String)
-        GetType(Form_inicio2).GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(formulario, {formulario, EventArgs.Empty})
-    End Sub
-
     ''' <summary>The start form as the program opens it (its Load), with message boxes going to the log only.</summary>
     Private Shared Function Abrir() As Form_inicio2
         Dim f As New Form_inicio2()

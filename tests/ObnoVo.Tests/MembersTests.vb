@@ -61,10 +61,6 @@ Public Class MembersTests
         Id_lang_Principal = myeShop.getLangDefault()
     End Sub
 
-    Private Shared Sub Pulsar(formulario As Form1, manejador As String)
-        GetType(Form1).GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(formulario, {formulario, EventArgs.Empty})
-    End Sub
-
     Private Sub Listado(id As Integer, nombre As String, tipo As Integer, momento As Integer, instruccion As String, direccion As String, titulos As Integer)
         myEU.execERP("delete from [COMUNES].dbo.EwPrestashopListado where id=" & id & " and numtienda=0")
         Assert.True(myEU.execERP("insert into [COMUNES].dbo.EwPrestashopListado (id,nombre,tipo,tipoarchivo,momento,instruccion,direccion,usuario,contrasena,TitulosListado,numtienda,existe) values (" &

@@ -208,15 +208,6 @@ Public Class S50Tests
         Return filas.ToArray()
     End Function
 
-    Private Shared Sub Pulsar(formulario As Form, manejador As String, control As Object)
-        Manejar(formulario, manejador, control, EventArgs.Empty)
-    End Sub
-
-    ''' <summary>Runs the form's handler of an event, as the event does.</summary>
-    Private Shared Sub Manejar(formulario As Form, manejador As String, control As Object, argumentos As EventArgs)
-        formulario.GetType().GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(formulario, {control, argumentos})
-    End Sub
-
     <Fact>
     Public Sub Arranque_Form1CargaEjerciciosAnchosIdiomasCamposYTarifasDelERP()
         ' The steps of the Load of the Form1 that "Ver Tienda" opens, without showing the window (Mono's
@@ -527,16 +518,16 @@ Public Class S50Tests
         f1.TreeView3.Nodes.Clear() : f1.TreeView3.SelectedNode = f1.TreeView3.Nodes.Add("9001", "Lavadoras")
         f1.TreeView4.Nodes.Clear() : f1.TreeView4.Nodes.Add("71", "Rendimiento")
         f1.TreeView4.SelectedNode = f1.TreeView4.Nodes(0)
-        Manejar(f1, "TreeView4_AfterSelect", f1.TreeView4, New TreeViewEventArgs(f1.TreeView4.SelectedNode, TreeViewAction.ByMouse))
+        Pulsar(f1, "TreeView4_AfterSelect", f1.TreeView4, New TreeViewEventArgs(f1.TreeView4.SelectedNode, TreeViewAction.ByMouse))
         Assert.Equal({"Capacidad", "Centrifugado"}, f1.TreeView5.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
 
         f1.TreeView5.SelectedNode = f1.TreeView5.Nodes("501")
-        Manejar(f1, "TreeView5_AfterSelect", f1.TreeView5, New TreeViewEventArgs(f1.TreeView5.SelectedNode, TreeViewAction.ByMouse))
+        Pulsar(f1, "TreeView5_AfterSelect", f1.TreeView5, New TreeViewEventArgs(f1.TreeView5.SelectedNode, TreeViewAction.ByMouse))
         Assert.Equal({"7", "9"}, f1.TreeView8.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text).ToArray())
 
         Dim capacidad As TreeNode = f1.TreeView7.Nodes("501")
         capacidad.Checked = True
-        Manejar(f1, "TreeView7_AfterCheck", f1.TreeView7, New TreeViewEventArgs(capacidad, TreeViewAction.ByMouse))
+        Pulsar(f1, "TreeView7_AfterCheck", f1.TreeView7, New TreeViewEventArgs(capacidad, TreeViewAction.ByMouse))
         Assert.Equal("True", ValorERP("select Activo from [" & Comunes & "].dbo.IcecatCategoryFeature where CategoryFeatureGroup_ID=71 and ID=501"))
         Assert.Equal("False", ValorERP("select Activo from [" & Comunes & "].dbo.IcecatCategoryFeature where CategoryFeatureGroup_ID=71 and ID=502"))
     End Sub

@@ -96,10 +96,6 @@ Public Class ShopJobsTests
         Return fichero
     End Function
 
-    Private Shared Sub Pulsar(formulario As Form1, manejador As String, control As Object)
-        GetType(Form1).GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(formulario, {control, EventArgs.Empty})
-    End Sub
-
     ''' <summary>Herramientas > Adaptar Tablas Prestashop: the program's own columns added to the shop's tables.</summary>
     Private Shared Sub AdaptarTablas(formulario As Form1)
         ' The routine does nothing in console mode: the menu item is a window's.
