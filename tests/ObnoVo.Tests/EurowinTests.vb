@@ -29,12 +29,7 @@ Public Class EurowinTests
     Private ReadOnly carpeta As String = Path.Combine(Path.GetTempPath(), "eurowin-" & Guid.NewGuid().ToString("N").Substring(0, 8))
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each accion In limpiar
-            Try
-                accion()
-            Catch
-            End Try
-        Next
+        Deshacer(limpiar)
         If Directory.Exists(carpeta) Then Directory.Delete(carpeta, True)
         ' The program's default forms (Form1, Form2, Form11...) made during the test belong to its
         ' thread; the next test runs on another one, where Mono's WinForms must not reuse them.
@@ -133,6 +128,19 @@ Public Class EurowinTests
         limpiar.Add(Sub() myEU.execERP("delete from [EWCOMUNES].dbo.EWPrestaShopCategorias where Id=901", 4))
     End Sub
 
+    ''' <summary>Drops the shop tables of the ew_ prefix, those of the Eurowin tests' own shop.</summary>
+    Private Shared Sub BorrarTablasEw(conexion As MySql.Data.MySqlClient.MySqlConnection)
+        Dim tablas As New List(Of String)
+        Using lector = New MySql.Data.MySqlClient.MySqlCommand("select table_name from information_schema.tables where table_schema=database() and table_name like 'ew\_%'", conexion).ExecuteReader()
+            While lector.Read()
+                tablas.Add(lector.GetString(0))
+            End While
+        End Using
+        For Each tabla In tablas
+            Call New MySql.Data.MySqlClient.MySqlCommand("drop table `" & tabla & "`", conexion).ExecuteNonQuery()
+        Next
+    End Sub
+
     Private Shared Function ValorErp(sql As String) As String
         Return myERP.getERPSingleValue(sql).ToString.Trim
     End Function
@@ -159,29 +167,13 @@ Public Class EurowinTests
         Dim esquema As String = File.ReadAllText(Path.Combine(origen, "schema.sql")).Replace("ps_", "ew_")
         Using conexion As New MySql.Data.MySqlClient.MySqlConnection(recuperarBBDDMysqlPrestashop(True))
             conexion.Open()
-            Dim tablas As New List(Of String)
-            Using lector = New MySql.Data.MySqlClient.MySqlCommand("select table_name from information_schema.tables where table_schema=database() and table_name like 'ew\_%'", conexion).ExecuteReader()
-                While lector.Read()
-                    tablas.Add(lector.GetString(0))
-                End While
-            End Using
-            For Each tabla In tablas
-                Call New MySql.Data.MySqlClient.MySqlCommand("drop table `" & tabla & "`", conexion).ExecuteNonQuery()
-            Next
+            BorrarTablasEw(conexion)
             Call New MySql.Data.MySqlClient.MySqlScript(conexion, esquema).Execute()
         End Using
         limpiar.Add(Sub()
                         Using conexion As New MySql.Data.MySqlClient.MySqlConnection(recuperarBBDDMysqlPrestashop(False))
                             conexion.Open()
-                            Dim tablas As New List(Of String)
-                            Using lector = New MySql.Data.MySqlClient.MySqlCommand("select table_name from information_schema.tables where table_schema=database() and table_name like 'ew\_%'", conexion).ExecuteReader()
-                                While lector.Read()
-                                    tablas.Add(lector.GetString(0))
-                                End While
-                            End Using
-                            For Each tabla In tablas
-                                Call New MySql.Data.MySqlClient.MySqlCommand("drop table `" & tabla & "`", conexion).ExecuteNonQuery()
-                            Next
+                            BorrarTablasEw(conexion)
                         End Using
                     End Sub)
         ConectarTienda()

@@ -110,16 +110,11 @@ Public Class Form1ConfigTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each accion In Enumerable.Reverse(limpiar)
-            Try
-                accion()
-            Catch
-            End Try
-        Next
+        Deshacer(Enumerable.Reverse(limpiar))
     End Sub
 
     Private Sub Pulsar(manejador As String, Optional control As Object = Nothing, Optional argumentos As EventArgs = Nothing)
-        Manejadores.Pulsar(f, manejador, control, argumentos)
+        Ayudas.Pulsar(f, manejador, control, argumentos)
     End Sub
 
     ''' <summary>A statement on the ERP, values as @p0, @p1... and #G# for the Gestion database; the first value it returns.</summary>

@@ -46,12 +46,7 @@ Public Class Form1ProductTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each accion In Enumerable.Reverse(limpiar)
-            Try
-                accion()
-            Catch
-            End Try
-        Next
+        Deshacer(Enumerable.Reverse(limpiar))
         f.Dispose()
         Directory.Delete(carpeta, True)
         myERP = estadoAnterior(0) : myEU = estadoAnterior(1) : myeShop = estadoAnterior(2) : LongitudImagen = estadoAnterior(3) : LongitudColor = estadoAnterior(4) : Lotes = estadoAnterior(5)
@@ -96,7 +91,7 @@ Public Class Form1ProductTests
     End Function
 
     Private Sub Pulsar(manejador As String, Optional argumentos As EventArgs = Nothing)
-        Manejadores.Pulsar(f, manejador, argumentos:=argumentos)
+        Ayudas.Pulsar(f, manejador, argumentos:=argumentos)
     End Sub
 
     ''' <summary>

@@ -21,12 +21,7 @@ Public Class MembersTests
     Private ReadOnly limpiar As New List(Of Action)
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each accion In limpiar
-            Try
-                accion()
-            Catch
-            End Try
-        Next
+        Deshacer(limpiar)
     End Sub
 
     Private Shared Function Unico() As String

@@ -23,12 +23,7 @@ Public Class ShopJobsTests
     Private ReadOnly limpiar As New List(Of Action)
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each accion In Enumerable.Reverse(limpiar)
-            Try
-                accion()
-            Catch
-            End Try
-        Next
+        Deshacer(Enumerable.Reverse(limpiar))
         ValoresConfiguracion.Clear()
         For Each valor In valoresAnteriores
             ValoresConfiguracion.Add(valor.Key, valor.Value)

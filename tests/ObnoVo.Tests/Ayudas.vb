@@ -1,7 +1,7 @@
 Imports System.Reflection
 
-''' <summary>The form's own handlers, run as their events run them.</summary>
-Friend Module Manejadores
+''' <summary>What the test classes share: a form's handlers run as their events run them, and the undoing of what a test changed.</summary>
+Friend Module Ayudas
 
     ''' <summary>
     ''' Runs the handler the form joins to an event: the sender is the control that raises it (the
@@ -9,5 +9,15 @@ Friend Module Manejadores
     ''' </summary>
     Sub Pulsar(formulario As Form, manejador As String, Optional control As Object = Nothing, Optional argumentos As EventArgs = Nothing)
         formulario.GetType().GetMethod(manejador, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(formulario, {If(control, formulario), If(argumentos, EventArgs.Empty)})
+    End Sub
+
+    ''' <summary>Runs each action that puts back what a test changed; one that fails does not stop the others.</summary>
+    Sub Deshacer(acciones As IEnumerable(Of Action))
+        For Each accion In acciones
+            Try
+                accion()
+            Catch
+            End Try
+        Next
     End Sub
 End Module
