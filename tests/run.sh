@@ -16,7 +16,9 @@ export http_proxy=http://127.0.0.1:8899 https_proxy=http://127.0.0.1:8899 no_pro
 mkdir -p "$HOME" "$homedrive" "$temp"
 [ -f "$HOSTS_DIR/web/ca.pem" ] && cert-sync --quiet --user "$HOSTS_DIR/web/ca.pem" >/dev/null
 rm -rf "$HOSTS_DIR/results"
-xvfb-run -a dotnet test ObnoVo.slnx -c Release --no-build -m:1 --logger trx --results-directory "$HOSTS_DIR/results" "$@"
+# -noreset: without it Xvfb resets when a test project's last X client leaves, and the next project's
+# first connection can come during the reset and be refused ("Could not open display").
+xvfb-run -a -s "-screen 0 1280x1024x24 -noreset" dotnet test ObnoVo.slnx -c Release --no-build -m:1 --logger trx --results-directory "$HOSTS_DIR/results" "$@"
 status=$?
 stubs/prestashop/hosts.sh stop
 exit $status
