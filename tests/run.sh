@@ -9,6 +9,9 @@ cd "$ROOT"
 export HOSTS_DIR=${HOSTS_DIR:-/tmp/obnovo-hosts}
 export NUGET_PACKAGES=${NUGET_PACKAGES:-$HOME/.nuget/packages}
 dotnet build -c Release ObnoVo.slnx || exit 1
+# Each run starts from the seeds (the tests read the seed data): the hosts' state of an earlier run goes.
+stubs/prestashop/hosts.sh stop
+rm -rf "$HOSTS_DIR"
 stubs/prestashop/hosts.sh start
 HOME=$HOSTS_DIR/home stubs/prestashop/hosts.sh config
 export HOME=$HOSTS_DIR/home homedrive=$HOSTS_DIR/drive temp=$HOSTS_DIR/temp MONO_IOMAP=all
