@@ -216,7 +216,7 @@ Public Class Form_Main
             Dim lenguajeSeleccionado As String = myEU.getERPSingleValue("select abreviatura from [MULTIII1].[dbo].[codigoInternacional] where codigo='" & sqlText(languageCode) & "'").Trim
 
             ' Define la URL de la API de Google Translate con los parámetros necesarios
-            Dim url As String = $"https://translate.googleapis.com/translate_a/single?client=gtx&sl={"en"}&tl={lenguajeSeleccionado.ToString()}&dt=t&q={Uri.EscapeUriString(str)}"
+            Dim url As String = $"https://translate.googleapis.com/translate_a/single?client=gtx&sl={"en"}&tl={lenguajeSeleccionado.ToString()}&dt=t&q={Uri.EscapeDataString(str)}"
 
             ' .Result blocks the UI thread until the reply arrives. Network errors come out as an
             ' exception caught below.

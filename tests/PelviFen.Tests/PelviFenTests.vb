@@ -93,6 +93,9 @@ Public Class PelviFenTests
         Mostrar(f, "Familias")
         ' Not the first translated row: the match must be looked for in every row.
         Dim codigo = Codigos(f.DataGridView2)(1)
+        ' & and # are part of the text: the whole of it reaches the service.
+        Leer($"update {common.multi}.dbo.familias set traduc = @p0 where idioma = @p1 and codigo = @p2", "Sal & pimienta #1", "001", codigo)
+        Mostrar(f, "Marcas") : Mostrar(f, "Familias")
         Dim filas = Leer($"select count(*) from {common.multi}.dbo.familias where idioma = @p0", idioma).Rows(0)(0)
 
         ClicBase(f, codigo)
@@ -101,7 +104,7 @@ Public Class PelviFenTests
         End Using
 
         Dim esperado = f.AutoTranslate(Valor($"select traduc from {common.multi}.dbo.familias where idioma = @p0 and codigo = @p1", "001", codigo), idioma)
-        Assert.NotEqual("", esperado)
+        Assert.EndsWith("] Sal & pimienta #1", esperado)
         Assert.Equal(esperado, Valor($"select traduc from {common.multi}.dbo.familias where idioma = @p0 and codigo = @p1", idioma, codigo))
         Assert.Equal(filas, Leer($"select count(*) from {common.multi}.dbo.familias where idioma = @p0", idioma).Rows(0)(0))
     End Sub
