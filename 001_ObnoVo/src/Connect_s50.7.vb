@@ -24,12 +24,12 @@ Partial Public Class Connect_s50
         ' Two connections are needed because the tallgrup loop keeps a reader open on sqlcomand2
         ' while sqlcomand1 runs queries. A SqlConnection without MARS allows only one open reader
         ' at a time.
-        sqlcomand1.Connection = ConexionERPDDBB(0)
+        sqlcomand1.Connection = getConexioLliure(0)
         ' CommandTimeout is in seconds. The adapters below keep their own default timeout.
         sqlcomand1.CommandTimeout = 120000
         Dim sqlcomand1reader As SqlClient.SqlDataReader
 
-        sqlcomand2.Connection = ConexionERPDDBB(1)
+        sqlcomand2.Connection = getConexioLliure(1)
         sqlcomand2.CommandTimeout = 120000
         Dim sqlcomand2reader As SqlClient.SqlDataReader
         Dim sqladapter As New SqlDataAdapter

@@ -572,6 +572,39 @@ Public Class S50Tests
     End Sub
 
     <Fact>
+    Public Sub Recodificar_Button100CambiaLaTallaEnTallasArticulosYPrecios()
+        Conservar(Comunes, "tallas", "tallgrup", "art_tall")
+        Conservar(Gestion, "pvpcol")
+        Dim fichero As String = Path.Combine(HostsDir, "temp", "s50-tallas-" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".xlsx")
+        Using libro As New ClosedXML.Excel.XLWorkbook()
+            Dim hoja = libro.AddWorksheet("Tallas")
+            hoja.Cell("A1").Value = "S" : hoja.Cell("B1").Value = "P"
+            libro.SaveAs(fichero)
+        End Using
+        Dim f1 As Form1 = Formularios.Form1
+        Try
+            f1.TextBox68.Text = fichero
+            f1.ComboBox45.Items.Clear() : f1.ComboBox45.Items.Add("Tallas") : f1.ComboBox45.SelectedItem = "Tallas"
+            f1.ComboBox46.SelectedItem = "Tallas"
+            f1.CheckBox55.Checked = False
+            Pulsar(f1, "Button100_Click", f1.Button100)
+        Finally
+            File.Delete(fichero)
+        End Try
+
+        Dim nombre As String = ValorERP("select nombre from [" & Comunes & "].dbo.tallas where codigo='P'")
+        Dim tallas As String() = FilasERP("select talla from [" & Comunes & "].dbo.art_tall where articulo='CAM001' order by talla")
+        Dim viejos As String = ValorERP("select count(*) from [" & Gestion & "].dbo.pvpcol where talla='S'")
+        Dim precio As String = ValorERP("select pvp from [" & Gestion & "].dbo.pvpcol where articulo='CAM001' and talla='P' and color='BLA' and tarifa='01'")
+        ' Back to S in the tables the copies do not cover (stock and document lines).
+        myERP.recodificarTallas("S", "P")
+        Assert.Equal("Pequeña", nombre)
+        Assert.Equal({"M", "P"}, tallas)
+        Assert.Equal("0", viejos)
+        Assert.Equal(10, Val(precio))
+    End Sub
+
+    <Fact>
     Public Sub Familias_Button34ListaLosArticulosDeSubfamiliaAjena()
         myERP.execERP("update [" & Gestion & "].dbo.articulo set subfamilia='COCI' where codigo='PAN001'")
         Try
