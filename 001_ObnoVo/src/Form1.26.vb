@@ -203,8 +203,8 @@ Partial Public Class Form1
             Dim SecCaract() As String = Split(RichTextBox2.Text, "|#|")
             myERP.updateIcecatObservaciotoArt(SecCaract(0))
             If Trim(SecCaract(1)) <> "" Then
-                IO.Directory.CreateDirectory(IO.Path.Combine(Servidor, "imagenes"))
-                Dim RutaImagen As String = IO.Path.Combine(Servidor, "imagenes", Trim(TextBox6.Text) & ".JPG")
+                IO.Directory.CreateDirectory(Servidor & "\imagenes")
+                Dim RutaImagen As String = Servidor & "\imagenes\" & Trim(TextBox6.Text) & ".JPG"
                 If getWebDownload(Trim(SecCaract(1)), RutaImagen, "", "") Then
                     myERP.updateIcecatImgtoArt(RutaImagen)
                     PictureBox7.Load(RutaImagen)

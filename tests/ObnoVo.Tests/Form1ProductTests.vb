@@ -217,6 +217,28 @@ Public Class Form1ProductTests
         Assert.Equal({"Marca renovada|" & otra}, ErpFilas("select nombre,foto from [#G#].dbo.marcas where codigo=@p0", codigo))
     End Sub
 
+    <Fact>
+    Public Sub Icecat_Button83GuardaLaImagenDeLaFichaSinServidorComoEnUnGrupoS50()
+        ' Only a Eurowin terminal's config.ini gives Servidor; an s50 group has none.
+        Dim servidorAntes As String = Servidor
+        Servidor = Nothing
+        limpiar.Add(Sub() Servidor = servidorAntes)
+        Dim codigo As String = Articulo("Lavadora", "HOGA", "")
+        Erp("insert into [#G#].dbo.barras (articulo,barras,unidades) values (@p0,'8412345000027',1)", codigo)
+        ' The window of "Ver Tienda" (the connector reads its barcode box) with a sheet Button26 downloaded.
+        Dim f1 As Form1 = Global.ObnoVo.My.MyProject.Forms.Form1
+        limpiar.Add(Sub() Global.ObnoVo.My.MyProject.Forms.Form1 = Nothing)
+        f1.TextBox6.Text = "8412345000027"
+        f1.RichTextBox2.Text = "Lavadora Lavex WM-8|#|http://images.icecat.biz/img/8412345000027.jpg|#|Lavadoras"
+        Dim ruta As String = "\imagenes\8412345000027.JPG"
+        limpiar.Add(Sub() File.Delete(ruta))
+
+        Ayudas.Pulsar(f1, "Button83_Click", f1.Button83)
+
+        Assert.Equal({ruta}, ErpFilas("select imagen from [#G#].dbo.articulo where codigo=@p0", codigo))
+        Assert.True(File.Exists(ruta))
+    End Sub
+
     ''' <summary>An ERP customer with rate 02 and, when enWeb, the shop's customer with its e-mail.</summary>
     Private Function Cliente(enWeb As Boolean) As String
         Dim email As String = "f1p" & u.ToLower() & "@example.com"
