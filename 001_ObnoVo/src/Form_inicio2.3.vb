@@ -413,7 +413,7 @@ Partial Public Class Form_inicio2
     Private Sub reiniciarEstado()
         Instancia = Nothing
         PwdSQL = ""
-        Gestion = ""
+        Gestion = Nothing
         ValoresConfiguracion.Clear()
         myERP = Nothing
         myEU = Nothing

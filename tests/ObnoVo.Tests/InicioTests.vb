@@ -138,6 +138,28 @@ Public Class InicioTests
     End Sub
 
     <Fact>
+    Public Sub CrearEstructuras_TrasTestYCerrarSesionTrabajaEnLaGestionDelGrupo()
+        Using f = Abrir(), cn As New SqlConnection("data source=127.0.0.1,14330;initial catalog=COMUNES;uid=sa;pwd=sa;integrated security=no")
+            cn.Open()
+            Dim g As String = "[" & New SqlCommand("select conexion from [COMUNES].dbo.ejercici where predet=1", cn).ExecuteScalar().ToString.Trim & "].dbo.articulo"
+            Dim nombre As String = New SqlCommand("select nombre from " & g & " where codigo='OBS001'", cn).ExecuteScalar().ToString
+            ' An article without a name: Crear Estructuras gives it its code.
+            Call New SqlCommand("update " & g & " set nombre='' where codigo='OBS001'", cn).ExecuteNonQuery()
+            Try
+                Pulsar(f, "MetroButton1_Click")
+                Pulsar(f, "btnSalir_Click")
+                Pulsar(f, "CrearEstructurasToolStripMenuItem_Click")
+
+                Assert.Equal("OBS001", New SqlCommand("select nombre from " & g & " where codigo='OBS001'", cn).ExecuteScalar().ToString.Trim)
+            Finally
+                Dim deshacer As New SqlCommand("update " & g & " set nombre=@nombre where codigo='OBS001'", cn)
+                deshacer.Parameters.AddWithValue("@nombre", nombre)
+                deshacer.ExecuteNonQuery()
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub VerTienda_AbreLaVentanaDelDestinoDelGrupo()
         Using f = Abrir()
             Try
