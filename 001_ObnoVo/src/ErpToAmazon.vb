@@ -200,6 +200,7 @@ Public Module ErpToAmazon
         getGestion()
         Dim local As String = My.Settings.Infortisa_rutaFicheroLocal
         Try
+            local = Path.GetFullPath(local)
             Dim carpeta As String = Path.GetDirectoryName(local)
             If carpeta <> "" AndAlso Not Directory.Exists(carpeta) Then Directory.CreateDirectory(carpeta)
         Catch ex As Exception

@@ -158,6 +158,24 @@ Public Class AmazonTests
     End Sub
 
     <Fact>
+    Public Sub Cargar_InfortisaConLaRutaLocalPorDefecto()
+        Conectar()
+        Ejecutar("if exists (select table_name from [" & Gestion & "].Information_Schema.Tables where table_name='EU_Infortisa') drop table [" & Gestion & "].dbo.EU_Infortisa")
+        ' The setting's default, a drive path: without drives (Mono) it lies under the working folder, the test's here.
+        Global.ObnoVo.My.MySettings.Default.Infortisa_rutaFicheroLocal = "c:\obnovo\infortisa_tarifas.csv"
+        Dim trabajo As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = carpeta
+        Try
+            Using f As New Form_Eurowin_Amazon
+                Pulsar(f, "Button9_Click")
+            End Using
+        Finally
+            Environment.CurrentDirectory = trabajo
+        End Try
+        Assert.Equal("489,90", myEU.getERPSingleValue("select PRECIOSUBDIST from [" & Gestion & "].dbo.EU_Infortisa where CODIGOINTERNO='NT14I5512'"))
+    End Sub
+
+    <Fact>
     Public Sub PrepararTabla_UneERPYProveedoresBajoLosFiltros()
         Conectar()
         FicherosProveedores()
