@@ -525,7 +525,11 @@ Public Module Ddl
         Dim target = DiskPath(e, device)
         Directory.CreateDirectory(Path.GetDirectoryName(target))
         If File.Exists(target) Then File.Delete(target)
-        e.Store.Exec("VACUUM " & Q(db.Name) & " INTO @p0", target)
+        ' SQLite's backup, not VACUUM INTO: that attaches the file, beyond SQLite's ten attached databases.
+        Using copy As New SqliteConnection("Data Source=" & target & ";Pooling=False")
+            copy.Open()
+            e.Store.Conn.BackupDatabase(copy, "main", db.Name)
+        End Using
         Dim o As New Outcome
         o.Infos.Add("BACKUP DATABASE successfully processed " & db.Name & " to '" & device & "'.")
         outs.Add(o)

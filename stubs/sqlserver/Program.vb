@@ -1,7 +1,10 @@
 ' Stand-in for SQL Server (stubs/sqlserver): the command line.
 '   --listen 127.0.0.1,14330 --data DIR [--seed stubs/sqlserver/seed]   serve TDS on that address
 '   --data DIR --exec FILE.sql [--database NAME] [--seed DIR]            run a T-SQL script, no listening
-' Each seed file NAME.sql creates database NAME (a SQLite file DIR/NAME.sqlite) when it does not exist yet.
+' Each seed file NAME.sql creates database NAME (a SQLite file DIR/NAME.sqlite) when it does not exist yet;
+' a seed file that names its databases itself ([COMUNES].[dbo].x) is a script over them, run after.
+
+Imports System.Text.RegularExpressions
 
 Module Program
 
@@ -43,11 +46,15 @@ Module Program
         Return 0
     End Function
 
-    ''' <summary>Creates each database of the seed folder that does not exist yet and runs its script.</summary>
+    ''' <summary>
+    ''' Creates each database of the seed folder that does not exist yet and runs its script; then, when it
+    ''' made one, runs the seed's scripts over the databases they name (as S50_EXTRA.sql), from master.
+    ''' </summary>
     Private Function ApplySeed(engine As Engine, seedDir As String) As Integer
         Dim files = Directory.GetFiles(seedDir, "*.sql").OrderBy(Function(f) f, StringComparer.OrdinalIgnoreCase).ToList()
+        Dim scripts = files.Where(Function(f) Regex.IsMatch(File.ReadAllText(f), "\[[^\]]+\]\.(\[dbo\]|dbo|Information_Schema)\.", RegexOptions.IgnoreCase)).ToList()
         Dim fresh As New List(Of String)
-        For Each f In files
+        For Each f In files.Except(scripts)
             Dim name = Path.GetFileNameWithoutExtension(f)
             If Not engine.Store.Exists(name) Then
                 engine.Store.CreateDatabase(name)
@@ -58,6 +65,11 @@ Module Program
         For Each f In fresh
             failures += RunScript(engine, Path.GetFileNameWithoutExtension(f), File.ReadAllText(f), False)
             Console.WriteLine("seeded " & Path.GetFileNameWithoutExtension(f))
+        Next
+        If fresh.Count = 0 Then Return failures
+        For Each f In scripts
+            failures += RunScript(engine, "master", File.ReadAllText(f), False)
+            Console.WriteLine("ran " & Path.GetFileName(f))
         Next
         Return failures
     End Function
