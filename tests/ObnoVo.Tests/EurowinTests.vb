@@ -6,7 +6,7 @@ Imports Xunit
 
 ''' <summary>
 ''' A Eurowin group (issue 15) through the program's own start and jobs, against the SQL Server
-''' stand-in 127.0.0.1,14330 and the Eurowin databases of its seed (EWCOMUNES, EWGESTION2025,
+''' stand-in 127.0.0.1,14330 and the Eurowin databases of its seed (EWCOMUNES, 2025EW,
 ''' EWLOTES), the shop's MariaDB and the FTP of stubs/prestashop/hosts.sh. The Eurowin credentials
 ''' come from config.ini and the Visual FoxPro file CFGCLISRV.DBF, which has no driver here; as the
 ''' program keeps them once found (Instancia, UsuarioSQL, PwdSQL, Servidor), getEurowinPwd2 connects
@@ -74,7 +74,7 @@ Public Class EurowinTests
         getGestion()
         myERP.asignarAnchosColumnasyVariablesComunes()
         ' The start form's Crear Estructuras: the Obnovo tables of EWCOMUNES and the columns and
-        ' extra fields the program adds to EWGESTION2025.
+        ' extra fields the program adds to 2025EW.
         If Not estructurasCreadas Then
             myERP.crearEstructuras(True)
             estructurasCreadas = True
@@ -93,10 +93,10 @@ Public Class EurowinTests
     Private Sub StockDeLaSemilla()
         limpiar.Add(Sub()
                         For Each par In {"CAM001|12", "PAN001|5", "TAZ001|18", "OBS001|0", "KIT001|0"}
-                            myERP.execERP("update [EWGESTION2025].dbo.articulo set stockultimo=" & par.Split("|"c)(1) & " where codigo='" & par.Split("|"c)(0) & "'", 4)
+                            myERP.execERP("update [2025EW].dbo.articulo set stockultimo=" & par.Split("|"c)(1) & " where codigo='" & par.Split("|"c)(0) & "'", 4)
                         Next
                         For Each par In {"S|BLA|4", "M|BLA|5", "M|NEG|3"}
-                            myERP.execERP("update [EWGESTION2025].dbo.pvpcol set stockultimo=" & par.Split("|"c)(2) & " where articulo='CAM001' and talla='" & par.Split("|"c)(0) & "' and color='" & par.Split("|"c)(1) & "'", 4)
+                            myERP.execERP("update [2025EW].dbo.pvpcol set stockultimo=" & par.Split("|"c)(2) & " where articulo='CAM001' and talla='" & par.Split("|"c)(0) & "' and color='" & par.Split("|"c)(1) & "'", 4)
                         Next
                     End Sub)
     End Sub
@@ -197,7 +197,7 @@ Public Class EurowinTests
 
         Assert.Equal({"2024", "2025"}, f1.ComboBox6.Items.Cast(Of Object).Select(Function(x) x.ToString).ToArray())
         Assert.Equal("2025", Ejercicio)
-        Assert.Equal("EWGESTION2025", Gestion)
+        Assert.Equal("2025EW", Gestion)
         Assert.Equal("EWLOTES", Lotes.Trim)
         Assert.Equal({15, 80, 4, 3}, {LongitudCodigoArticulo, LongitudNombreArticulo, LongitudCodigoFamilia, LongitudTalla})
         Assert.Equal({"01", "6000000001", "7000000001"}, {EmpresaStock, CtaCompra, CtaVenta})
@@ -231,13 +231,13 @@ Public Class EurowinTests
         CalcularSubirStock(True, False)
 
         ' Cups: their lot in the shop's warehouse (7) less the 2 still to serve of the open order.
-        Assert.Equal(5D, CDec(ValorErp("select stockultimo from [EWGESTION2025].dbo.articulo where codigo='TAZ001'")))
+        Assert.Equal(5D, CDec(ValorErp("select stockultimo from [2025EW].dbo.articulo where codigo='TAZ001'")))
         ' Trousers: 5 in stock, 4 to receive, less the safety minimum of 1.
-        Assert.Equal(8D, CDec(ValorErp("select stockultimo from [EWGESTION2025].dbo.articulo where codigo='PAN001'")))
+        Assert.Equal(8D, CDec(ValorErp("select stockultimo from [2025EW].dbo.articulo where codigo='PAN001'")))
         ' T-shirt by size and colour: only the shop's warehouse counts (the black M is in 01).
-        Assert.Equal(0D, CDec(ValorErp("select stockultimo from [EWGESTION2025].dbo.pvpcol where articulo='CAM001' and talla='M' and color='NEG'")))
-        Assert.Equal(5D, CDec(ValorErp("select stockultimo from [EWGESTION2025].dbo.pvpcol where articulo='CAM001' and talla='M' and color='BLA'")))
-        Assert.Equal(9D, CDec(ValorErp("select stockultimo from [EWGESTION2025].dbo.articulo where codigo='CAM001'")))
+        Assert.Equal(0D, CDec(ValorErp("select stockultimo from [2025EW].dbo.pvpcol where articulo='CAM001' and talla='M' and color='NEG'")))
+        Assert.Equal(5D, CDec(ValorErp("select stockultimo from [2025EW].dbo.pvpcol where articulo='CAM001' and talla='M' and color='BLA'")))
+        Assert.Equal(9D, CDec(ValorErp("select stockultimo from [2025EW].dbo.articulo where codigo='CAM001'")))
         ' The lots the stock was counted from.
         Assert.Equal(7D, CDec(myEU.getERPSingleValue("select sum(unidades) from [EWCOMUNES].dbo.[EW-Prestashop_StockLotesUbica] where articulo='TAZ001'")))
     End Sub
@@ -258,44 +258,44 @@ Public Class EurowinTests
         Dim donde As String = " where empresa='01' and letra='WB' and rtrim(ltrim(numero))='2'"
         limpiar.Add(Sub()
                         For Each tabla In {"c_pedive", "d_pedive", "portes_pdv", "contado"}
-                            myERP.execERP("delete from [EWGESTION2025].dbo." & tabla & donde, 4)
+                            myERP.execERP("delete from [2025EW].dbo." & tabla & donde, 4)
                         Next
                         For Each tabla In {"cuentas|codigo", "env_cli|cliente", "telf_cli|cliente", "acti_cli|cliente", "cont_cli|cliente", "multicam|codigo"}
-                            myERP.execERP("delete from [EWGESTION2025].dbo." & tabla.Split("|"c)(0) & " where " & tabla.Split("|"c)(1) & " in (select codigo from [EWGESTION2025].dbo.clientes where email='maria.vila@example.com')", 4)
+                            myERP.execERP("delete from [2025EW].dbo." & tabla.Split("|"c)(0) & " where " & tabla.Split("|"c)(1) & " in (select codigo from [2025EW].dbo.clientes where email='maria.vila@example.com')", 4)
                         Next
-                        myERP.execERP("delete from [EWGESTION2025].dbo.clientes where email='maria.vila@example.com'", 4)
-                        myERP.execERP("delete from [EWGESTION2025].dbo.env_cli where cliente='4300000001'", 4)
-                        myERP.execERP("delete from [EWGESTION2025].dbo.fpag where nombre='PAGO CON TARJETA'", 4)
-                        myERP.execERP("delete from [EWGESTION2025].dbo.articulo where codigo='ZAP001'", 4)
-                        myERP.execERP("delete from [EWGESTION2025].dbo.barras where barras in ('8412345000024','8412345000017')", 4)
+                        myERP.execERP("delete from [2025EW].dbo.clientes where email='maria.vila@example.com'", 4)
+                        myERP.execERP("delete from [2025EW].dbo.env_cli where cliente='4300000001'", 4)
+                        myERP.execERP("delete from [2025EW].dbo.fpag where nombre='PAGO CON TARJETA'", 4)
+                        myERP.execERP("delete from [2025EW].dbo.articulo where codigo='ZAP001'", 4)
+                        myERP.execERP("delete from [2025EW].dbo.barras where barras in ('8412345000024','8412345000017')", 4)
                     End Sub)
 
         miDescargaPedidos()
 
         ' The shop's customer became a Eurowin customer with a new account, its tax id and addresses.
-        Dim cliente As String = ValorErp("select codigo from [EWGESTION2025].dbo.clientes where email='maria.vila@example.com'")
+        Dim cliente As String = ValorErp("select codigo from [2025EW].dbo.clientes where email='maria.vila@example.com'")
         Assert.Equal("4300000003", cliente)
-        Assert.Equal("B12345678", ValorErp("select cif from [EWGESTION2025].dbo.clientes where codigo='4300000003'"))
-        Assert.Equal("2", ValorErp("select count(*) from [EWGESTION2025].dbo.env_cli where cliente='4300000003'"))
-        Assert.Equal("@@", ValorErp("select actividad from [EWGESTION2025].dbo.acti_cli where cliente='4300000003'"))
+        Assert.Equal("B12345678", ValorErp("select cif from [2025EW].dbo.clientes where codigo='4300000003'"))
+        Assert.Equal("2", ValorErp("select count(*) from [2025EW].dbo.env_cli where cliente='4300000003'"))
+        Assert.Equal("@@", ValorErp("select actividad from [2025EW].dbo.acti_cli where cliente='4300000003'"))
 
         ' Without AsociarCliente the order goes to the company's cash customer, with the buyer's
         ' address as a delivery address of it and in contado; its payment method by the shop's name.
         Dim cabecera As New DataTable
-        myERP.getERPdataAdapter("select cliente,env_cli,fpag,pedido,hora,vendedor,almacen,tarifa,operario,fecha,entrega,convert(varchar(8000),observacio) as observacio from [EWGESTION2025].dbo.c_pedive" & donde).Fill(cabecera)
+        myERP.getERPdataAdapter("select cliente,env_cli,fpag,pedido,hora,vendedor,almacen,tarifa,operario,fecha,entrega,convert(varchar(8000),observacio) as observacio from [2025EW].dbo.c_pedive" & donde).Fill(cabecera)
         Dim c As DataRow = cabecera.Rows.Cast(Of DataRow).Single()
-        Dim almacen As String = ValorErp("select linea from [EWGESTION2025].dbo.env_cli where cliente='4300000001' and direccion='Polígono Sur 5'")
+        Dim almacen As String = ValorErp("select linea from [2025EW].dbo.env_cli where cliente='4300000001' and direccion='Polígono Sur 5'")
         Assert.Equal({"4300000001", almacen, "405-1234567-1234567", "09:00:00", "01", "00", "01", "01"},
                      {c("cliente"), c("env_cli"), c("pedido"), c("hora"), c("vendedor"), c("almacen"), c("tarifa"), c("operario")}.Select(Function(v) v.ToString.Trim).ToArray())
-        Assert.Equal("PAGO CON TARJETA", ValorErp("select nombre from [EWGESTION2025].dbo.fpag where codigo='" & c("fpag").ToString.Trim & "'"))
+        Assert.Equal("PAGO CON TARJETA", ValorErp("select nombre from [2025EW].dbo.fpag where codigo='" & c("fpag").ToString.Trim & "'"))
         Assert.Equal(New Date(2024, 3, 2), CDate(c("fecha")))
         Assert.Equal(New Date(2024, 3, 4), CDate(c("entrega")))
         Assert.Contains("maria.vila@example.com", c("observacio").ToString)
-        Assert.Equal("Maria Vila Puig", ValorErp("select nombre from [EWGESTION2025].dbo.contado" & donde))
+        Assert.Equal("Maria Vila Puig", ValorErp("select nombre from [2025EW].dbo.contado" & donde))
 
         ' The lines: the two articles with the brand, the gift message and the customer's message.
         Dim lineas As New DataTable
-        myERP.getERPdataAdapter("select linia,usuario,articulo,definicion,unidades,precio,dto1,importe,tipo_iva,fecha,entrega from [EWGESTION2025].dbo.d_pedive" & donde & " order by linia").Fill(lineas)
+        myERP.getERPdataAdapter("select linia,usuario,articulo,definicion,unidades,precio,dto1,importe,tipo_iva,fecha,entrega from [2025EW].dbo.d_pedive" & donde & " order by linia").Fill(lineas)
         Assert.Equal({"ZAP001", "CAM001", "", ""}, lineas.Rows.Cast(Of DataRow).Select(Function(r) r("articulo").ToString.Trim).ToArray())
         Assert.Equal(2D, CDec(lineas.Rows(0)("unidades")))
         Assert.Equal(10D, CDec(lineas.Rows(0)("dto1")))
@@ -305,7 +305,7 @@ Public Class EurowinTests
         Assert.All(lineas.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(New Date(2024, 3, 2), CDate(r("fecha"))))
         Assert.Equal(New Date(2024, 3, 4), CDate(lineas.Rows(0)("entrega")))
         ' The shipping of the order in portes_pdv, and the shop's order marked as downloaded.
-        Assert.Equal(4.92D, Math.Round(CDec(ValorErp("select importe from [EWGESTION2025].dbo.portes_pdv" & donde)), 2))
+        Assert.Equal(4.92D, Math.Round(CDec(ValorErp("select importe from [2025EW].dbo.portes_pdv" & donde)), 2))
         Assert.NotEqual("", myeShop.geteShopSingleValue("select coalesce(" & CampoTablaPedidos & ",'') from ew_orders where id_order=2"))
     End Sub
 
@@ -327,10 +327,10 @@ Public Class EurowinTests
         Assert.Equal("Kit de 2 tazas", producto("t2.name", "KIT001"))
         ' Its EAN from the article's barcodes; its tax, the shop's one for the article's VAT type.
         Assert.Equal("8400000000035", producto("t1.ean13", "TAZ001"))
-        Assert.Equal(ValorErp("select id_tax from [EWGESTION2025].dbo.articulo where codigo='TAZ001'"), producto("t1.id_tax_rules_group", "TAZ001"))
+        Assert.Equal(ValorErp("select id_tax from [2025EW].dbo.articulo where codigo='TAZ001'"), producto("t1.id_tax_rules_group", "TAZ001"))
         Assert.Equal(myeShop.geteShopSingleValue("select id_tax from ew_tax where codigoew='02'").ToString, producto("t1.id_tax_rules_group", "TAZ001"))
         ' The article the shop already had is related by its reference.
-        Assert.Equal("1", ValorErp("select id_product from [EWGESTION2025].dbo.articulo where codigo='CAM001'"))
+        Assert.Equal("1", ValorErp("select id_product from [2025EW].dbo.articulo where codigo='CAM001'"))
         ' The kit (an assembly article) offers its components by subfamily: Cocina, the cup.
         Assert.Equal("Cocina", myeShop.geteShopSingleValue("select public_name from ew_attribute_group_lang where name='COCI'").ToString)
         Assert.Equal("Taza cerámica", myeShop.geteShopSingleValue("select t2.name from ew_attribute t1 join ew_attribute_lang t2 on t1.id_attribute=t2.id_attribute join ew_attribute_group_lang t3 on t1.id_attribute_group=t3.id_attribute_group where t3.name='COCI'").ToString)
@@ -344,11 +344,11 @@ Public Class EurowinTests
         ' The T-shirt's pictures are set aside: GDI+ under Mono opens no path with backslashes, which
         ' is how the record joins a picture to its folder (Form1.12.vb:198-208).
         Dim fotos As New DataTable
-        myERP.getERPdataAdapter("select imagen,linea,orden,vista from [EWGESTION2025].dbo.art_foto where articulo='CAM001'").Fill(fotos)
-        myERP.execERP("delete from [EWGESTION2025].dbo.art_foto where articulo='CAM001'", 4)
+        myERP.getERPdataAdapter("select imagen,linea,orden,vista from [2025EW].dbo.art_foto where articulo='CAM001'").Fill(fotos)
+        myERP.execERP("delete from [2025EW].dbo.art_foto where articulo='CAM001'", 4)
         limpiar.Add(Sub()
                         For Each foto As DataRow In fotos.Rows
-                            myERP.execERP("insert into [EWGESTION2025].dbo.art_foto (articulo,imagen,linea,orden,vista) values ('CAM001','" & Trim(foto("imagen").ToString) & "'," & foto("linea").ToString & "," & foto("orden").ToString & "," & IIf(CBool(foto("vista")), 1, 0) & ")", 4)
+                            myERP.execERP("insert into [2025EW].dbo.art_foto (articulo,imagen,linea,orden,vista) values ('CAM001','" & Trim(foto("imagen").ToString) & "'," & foto("linea").ToString & "," & foto("orden").ToString & "," & IIf(CBool(foto("vista")), 1, 0) & ")", 4)
                         Next
                     End Sub)
 
@@ -376,14 +376,14 @@ Public Class EurowinTests
             Assert.Contains("00|S|BLA|4", stock)
 
             ' The record edited and saved (Guardar): a new name and a green dot of 0,25.
-            limpiar.Add(Sub() myERP.execERP("update [EWGESTION2025].dbo.articulo set nombre='Camiseta algodón',imagen='c:\imagenes\cam001.jpg',p_importe=0,pverde=0 where codigo='CAM001'", 4))
+            limpiar.Add(Sub() myERP.execERP("update [2025EW].dbo.articulo set nombre='Camiseta algodón',imagen='c:\imagenes\cam001.jpg',p_importe=0,pverde=0 where codigo='CAM001'", 4))
             f.TextBox38.Text = "Camiseta de algodón"
             f.TextBox57.Text = "0,25"
             Pulsar(f, "Button61_Click")
             Dim ficha As New DataTable
-            myERP.getERPdataAdapter("select rtrim(nombre) as nombre,familia,convert(varchar(200),observacio) as observacio,p_importe,pverde from [EWGESTION2025].dbo.articulo where codigo='CAM001'").Fill(ficha)
+            myERP.getERPdataAdapter("select rtrim(nombre) as nombre,familia,convert(varchar(200),observacio) as observacio,p_importe,pverde from [2025EW].dbo.articulo where codigo='CAM001'").Fill(ficha)
             Assert.Equal({"Camiseta de algodón", "ROPA", "Camiseta de algodón orgánico", "0.25", "1"}, ficha.Rows(0).ItemArray.Select(Function(v) If(TypeOf v Is Decimal, CDec(v).ToString("0.##", Globalization.CultureInfo.InvariantCulture), Trim(v.ToString))).ToArray())
-            Assert.Equal("8400000000011", ValorErp("select barras from [EWGESTION2025].dbo.barras where articulo='CAM001'"))
+            Assert.Equal("8400000000011", ValorErp("select barras from [2025EW].dbo.barras where articulo='CAM001'"))
             Assert.Equal("Camiseta de algodón", f.TextBox38.Text)
         End Using
     End Sub
@@ -405,13 +405,13 @@ Public Class EurowinTests
             Next
             libro.SaveAs(fichero)
         End Using
-        Dim nombreTaza As String = ValorErp("select nombre from [EWGESTION2025].dbo.articulo where codigo='TAZ001'")
+        Dim nombreTaza As String = ValorErp("select nombre from [2025EW].dbo.articulo where codigo='TAZ001'")
         limpiar.Add(Sub()
                         For Each tabla In {"articulo|codigo", "pvp|articulo", "barras|articulo", "regulari|articulo", "multicam|codigo", "referpro|articulo"}
-                            myERP.execERP("delete from [EWGESTION2025].dbo." & tabla.Split("|"c)(0) & " where " & tabla.Split("|"c)(1) & "='JAR001'", 4)
+                            myERP.execERP("delete from [2025EW].dbo." & tabla.Split("|"c)(0) & " where " & tabla.Split("|"c)(1) & "='JAR001'", 4)
                         Next
-                        myERP.execERP("update [EWGESTION2025].dbo.articulo set nombre='" & nombreTaza & "' where codigo='TAZ001'", 4)
-                        myERP.execERP("update [EWGESTION2025].dbo.pvp set pvp=5,pvpiva=5 where articulo='TAZ001' and tarifa='01'", 4)
+                        myERP.execERP("update [2025EW].dbo.articulo set nombre='" & nombreTaza & "' where codigo='TAZ001'", 4)
+                        myERP.execERP("update [2025EW].dbo.pvp set pvp=5,pvpiva=5 where articulo='TAZ001' and tarifa='01'", 4)
                     End Sub)
         Dim f11 As Form11 = Formularios.Form11
         Dim marcadas = {f11.CheckBox1, f11.CheckBox3, f11.CheckBox13, f11.CheckBox15}
@@ -439,16 +439,16 @@ Public Class EurowinTests
         End Using
 
         Dim jarra As New DataTable
-        myERP.getERPdataAdapter("select rtrim(nombre) as nombre,familia,subfamilia,tipo_iva from [EWGESTION2025].dbo.articulo where codigo='JAR001'").Fill(jarra)
+        myERP.getERPdataAdapter("select rtrim(nombre) as nombre,familia,subfamilia,tipo_iva from [2025EW].dbo.articulo where codigo='JAR001'").Fill(jarra)
         Assert.Equal({"Jarra de vidrio", "HOGA", "COCI", "02"}, jarra.Rows(0).ItemArray.Select(Function(v) v.ToString.Trim).ToArray())
-        Assert.Equal(12.5D, CDec(ValorErp("select pvp from [EWGESTION2025].dbo.pvp where articulo='JAR001' and tarifa='01'")))
-        Assert.Equal("JAR001", ValorErp("select articulo from [EWGESTION2025].dbo.barras where barras='8400000000042'"))
+        Assert.Equal(12.5D, CDec(ValorErp("select pvp from [2025EW].dbo.pvp where articulo='JAR001' and tarifa='01'")))
+        Assert.Equal("JAR001", ValorErp("select articulo from [2025EW].dbo.barras where barras='8400000000042'"))
         Dim regularizacion As New DataTable
-        myERP.getERPdataAdapter("select final,fecha from [EWGESTION2025].dbo.regulari where articulo='JAR001' and almacen='00' and empresa='01'").Fill(regularizacion)
+        myERP.getERPdataAdapter("select final,fecha from [2025EW].dbo.regulari where articulo='JAR001' and almacen='00' and empresa='01'").Fill(regularizacion)
         Assert.Equal(6D, CDec(regularizacion.Rows.Cast(Of DataRow).Single()("final")))
         Assert.Equal(New Date(2025, 3, 5), CDate(regularizacion.Rows(0)("fecha")))
-        Assert.Equal("Taza de cerámica blanca", ValorErp("select nombre from [EWGESTION2025].dbo.articulo where codigo='TAZ001'"))
-        Assert.Equal(6D, CDec(ValorErp("select pvp from [EWGESTION2025].dbo.pvp where articulo='TAZ001' and tarifa='01'")))
+        Assert.Equal("Taza de cerámica blanca", ValorErp("select nombre from [2025EW].dbo.articulo where codigo='TAZ001'"))
+        Assert.Equal(6D, CDec(ValorErp("select pvp from [2025EW].dbo.pvp where articulo='TAZ001' and tarifa='01'")))
     End Sub
 
     <Fact>
@@ -484,8 +484,8 @@ Public Class EurowinTests
     Public Sub Familias_LaComprobacionListaLosArticulosDeFamiliaOSubfamiliaInexistente()
         GrupoEurowin()
         ' A jug filed under the T-shirts' subfamily, and one under a family that does not exist.
-        myERP.execERP("insert into [EWGESTION2025].dbo.articulo (codigo,nombre,familia,subfamilia) values ('JAR002','Jarra azul','HOGA','CAMI'),('JAR003','Jarra roja','XXXX','')", 4)
-        limpiar.Add(Sub() myERP.execERP("delete from [EWGESTION2025].dbo.articulo where codigo in ('JAR002','JAR003')", 4))
+        myERP.execERP("insert into [2025EW].dbo.articulo (codigo,nombre,familia,subfamilia) values ('JAR002','Jarra azul','HOGA','CAMI'),('JAR003','Jarra roja','XXXX','')", 4)
+        limpiar.Add(Sub() myERP.execERP("delete from [2025EW].dbo.articulo where codigo in ('JAR002','JAR003')", 4))
         Dim f2 As Form2 = Formularios.Form2
         limpiar.Add(Sub() f2.Close())
 
@@ -503,9 +503,9 @@ Public Class EurowinTests
     Public Sub Icecat_LaFichaDelCodigoDeBarrasDaNombreCaracteristicasEImagenAlArticulo()
         GrupoEurowin()
         ' A laptop whose barcode Icecat knows; the other barcodes of the seed it does not.
-        myERP.execERP("insert into [EWGESTION2025].dbo.articulo (codigo,nombre,familia,baja) values ('NB14','Portatil',' ',0)", 4)
-        myERP.execERP("insert into [EWGESTION2025].dbo.barras (articulo,barras,unidades) values ('NB14','8412345000010',1)", 4)
-        limpiar.Add(Sub() myERP.execERP("delete from [EWGESTION2025].dbo.articulo where codigo='NB14'; delete from [EWGESTION2025].dbo.barras where articulo='NB14'", 4))
+        myERP.execERP("insert into [2025EW].dbo.articulo (codigo,nombre,familia,baja) values ('NB14','Portatil',' ',0)", 4)
+        myERP.execERP("insert into [2025EW].dbo.barras (articulo,barras,unidades) values ('NB14','8412345000010',1)", 4)
+        limpiar.Add(Sub() myERP.execERP("delete from [2025EW].dbo.articulo where codigo='NB14'; delete from [2025EW].dbo.barras where articulo='NB14'", 4))
         ' The connection Form1's start-up opens for the queries the form runs itself.
         Conexion = getEurowinPwd()
 
@@ -515,14 +515,14 @@ Public Class EurowinTests
         End Using
 
         Dim portatil As New DataTable
-        myERP.getERPdataAdapter("select rtrim(nombre) as nombre,convert(varchar(8000),observacio) as observacio,rtrim(imagen) as imagen from [EWGESTION2025].dbo.articulo where codigo='NB14'").Fill(portatil)
+        myERP.getERPdataAdapter("select rtrim(nombre) as nombre,convert(varchar(8000),observacio) as observacio,rtrim(imagen) as imagen from [2025EW].dbo.articulo where codigo='NB14'").Fill(portatil)
         Dim fila As DataRow = portatil.Rows(0)
         Assert.Equal("Nortia NB-14 i5 8GB 512GB", fila("nombre"))
         Assert.Contains("i5-1135G7", fila("observacio").ToString)
         ' Its picture, downloaded into the group's server folder, as the article's image.
         Assert.Equal(UCase(carpeta & "\imagenes\NB14.JPG"), fila("imagen"))
         ' The cup's barcode is not in Icecat: the cup stays as it was.
-        Assert.Equal("Taza cerámica", ValorErp("select nombre from [EWGESTION2025].dbo.articulo where codigo='TAZ001'"))
+        Assert.Equal("Taza cerámica", ValorErp("select nombre from [2025EW].dbo.articulo where codigo='TAZ001'"))
     End Sub
 
     <Fact>
@@ -536,11 +536,11 @@ Public Class EurowinTests
         CategoriaHogar()
         ImportarCategoriasPrestashop()
         ' Then the cup's price of the shop's tariff changes, and it is on offer this year.
-        myERP.execERP("update [EWGESTION2025].dbo.pvp set pvp=7,pvpiva=7 where articulo='TAZ001' and tarifa='01'", 4)
-        myERP.execERP("update [EWGESTION2025].dbo.ofertas set fecha_in='" & Now.Year & "0101',fecha_fin='" & Now.Year & "1231' where articulo='TAZ001'", 4)
+        myERP.execERP("update [2025EW].dbo.pvp set pvp=7,pvpiva=7 where articulo='TAZ001' and tarifa='01'", 4)
+        myERP.execERP("update [2025EW].dbo.ofertas set fecha_in='" & Now.Year & "0101',fecha_fin='" & Now.Year & "1231' where articulo='TAZ001'", 4)
         limpiar.Add(Sub()
-                        myERP.execERP("update [EWGESTION2025].dbo.pvp set pvp=5,pvpiva=5 where articulo='TAZ001' and tarifa='01'", 4)
-                        myERP.execERP("update [EWGESTION2025].dbo.ofertas set fecha_in='20250101',fecha_fin='20251231' where articulo='TAZ001'", 4)
+                        myERP.execERP("update [2025EW].dbo.pvp set pvp=5,pvpiva=5 where articulo='TAZ001' and tarifa='01'", 4)
+                        myERP.execERP("update [2025EW].dbo.ofertas set fecha_in='20250101',fecha_fin='20251231' where articulo='TAZ001'", 4)
                     End Sub)
 
         ' "PVP" (Button25): the prices job.
@@ -561,7 +561,7 @@ Public Class EurowinTests
         myEU.execERP("insert into [EWCOMUNES].dbo.tallas (codigo,nombre,grupo,rgb,imagen,orden) values ('X','Extra','','','',9); insert into [EWCOMUNES].dbo.art_tall (articulo,talla) values ('CAM001','X')", 4)
         limpiar.Add(Sub()
                         myEU.execERP("delete from [EWCOMUNES].dbo.tallas where codigo in ('X','XL'); delete from [EWCOMUNES].dbo.art_tall where talla in ('X','XL')", 4)
-                        myERP.execERP("delete from [EWGESTION2025].dbo.pvpcol where talla in ('X','XL')", 4)
+                        myERP.execERP("delete from [2025EW].dbo.pvpcol where talla in ('X','XL')", 4)
                     End Sub)
         Dim fichero As String = Path.Combine(carpeta, "tallas.xlsx")
         Using libro As New Global.ClosedXML.Excel.XLWorkbook()
@@ -588,10 +588,10 @@ Public Class EurowinTests
         Assert.Equal({"M", "S", "XL"}, tallas.Rows.Cast(Of DataRow).Select(Function(r) r("talla").ToString).ToArray())
         ' The new size has its price lines, empty, in each tariff and colour; the priced ones stay.
         Dim lineas As New DataTable
-        myERP.getERPdataAdapter("select rtrim(color)+'/'+rtrim(tarifa) as linea,pvp from [EWGESTION2025].dbo.pvpcol where articulo='CAM001' and talla='XL' order by color,tarifa").Fill(lineas)
+        myERP.getERPdataAdapter("select rtrim(color)+'/'+rtrim(tarifa) as linea,pvp from [2025EW].dbo.pvpcol where articulo='CAM001' and talla='XL' order by color,tarifa").Fill(lineas)
         Assert.Equal({"BLA/01", "BLA/02", "NEG/01", "NEG/02"}, lineas.Rows.Cast(Of DataRow).Select(Function(r) r("linea").ToString).ToArray())
         Assert.All(lineas.Rows.Cast(Of DataRow), Sub(r) Assert.Equal(0D, CDec(r("pvp"))))
-        Assert.Equal(10.5D, CDec(ValorErp("select pvp from [EWGESTION2025].dbo.pvpcol where articulo='CAM001' and talla='M' and color='NEG' and tarifa='01'")))
+        Assert.Equal(10.5D, CDec(ValorErp("select pvp from [2025EW].dbo.pvpcol where articulo='CAM001' and talla='M' and color='NEG' and tarifa='01'")))
     End Sub
 
     <Fact>

@@ -221,7 +221,7 @@ Public Class S50Tests
         DB_details_save(False)
         f1.inicio(True)
 
-        Assert.Equal("GESTION2025", Gestion)
+        Assert.Equal("2025AA", Gestion)
         Assert.Equal({"2024", "2025"}, f1.ComboBox6.Items.Cast(Of Object).Select(Function(i) i.ToString).ToArray())
         Assert.Equal("2025", Ejercicio)
         ' Widths come from the declared char(n) of the ERP's columns.

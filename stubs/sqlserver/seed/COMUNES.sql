@@ -3,8 +3,8 @@
 CREATE TABLE [dbo].[ejercici] ([codigo] [char](4) NOT NULL, [nombre] [char](30) NULL DEFAULT (''), [conexion] [char](20) NULL, [predet] [bit] NULL DEFAULT ((0)),
   [grupo] [char](10) NULL DEFAULT (''), [fecha_ini] [datetime] NULL, [fecha_fin] [datetime] NULL,
   CONSTRAINT [PK_ejercici] PRIMARY KEY CLUSTERED ([codigo] ASC))
-INSERT INTO [dbo].[ejercici] (codigo, nombre, conexion, predet, grupo, fecha_ini, fecha_fin) VALUES ('2024', 'Ejercicio 2024', 'GESTION2024', 0, '', '20240101', '20241231')
-INSERT INTO [dbo].[ejercici] (codigo, nombre, conexion, predet, grupo, fecha_ini, fecha_fin) VALUES ('2025', 'Ejercicio 2025', 'GESTION2025', 1, '', '20250101', '20251231')
+INSERT INTO [dbo].[ejercici] (codigo, nombre, conexion, predet, grupo, fecha_ini, fecha_fin) VALUES ('2024', 'Ejercicio 2024', '2024AA', 0, '', '20240101', '20241231')
+INSERT INTO [dbo].[ejercici] (codigo, nombre, conexion, predet, grupo, fecha_ini, fecha_fin) VALUES ('2025', 'Ejercicio 2025', '2025AA', 1, '', '20250101', '20251231')
 
 CREATE TABLE [dbo].[modulos] ([nombre] [char](10) NOT NULL, [tablas] [char](20) NULL DEFAULT (''), [activo] [bit] NULL DEFAULT ((1)),
   CONSTRAINT [PK_modulos] PRIMARY KEY CLUSTERED ([nombre] ASC))

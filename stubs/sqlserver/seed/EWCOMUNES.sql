@@ -1,5 +1,5 @@
 -- Seed of the stand-in for SQL Server: the common database of a Eurowin group (config.ini [COMUNES]
--- EWCOMUNES), apart from the s50 group's COMUNES: its years point at EWGESTION2025, its lots at EWLOTES.
+-- EWCOMUNES), apart from the s50 group's COMUNES: its years point at 2025EW, its lots at EWLOTES.
 -- The tables and rows of COMUNES.sql, ejercici with Eurowin's year column [any], the cash customer of
 -- the company (codcom.clivarios), and the EWPrestaShop rows of shop 0 that point the group at the
 -- loopback hosts of stubs/prestashop/hosts.sh (as config.sql does for COMUNES) with its shop settings.
@@ -7,8 +7,8 @@
 CREATE TABLE [dbo].[ejercici] ([codigo] [char](4) NOT NULL, [nombre] [char](30) NULL DEFAULT (''), [conexion] [char](20) NULL, [predet] [bit] NULL DEFAULT ((0)),
   [grupo] [char](10) NULL DEFAULT (''), [fecha_ini] [datetime] NULL, [fecha_fin] [datetime] NULL, [any] [char](4) NULL DEFAULT (''),
   CONSTRAINT [PK_ejercici] PRIMARY KEY CLUSTERED ([codigo] ASC))
-INSERT INTO [dbo].[ejercici] (codigo, nombre, conexion, predet, grupo, fecha_ini, fecha_fin, [any]) VALUES ('2024', 'Ejercicio 2024', 'EWGESTION2024', 0, '', '20240101', '20241231', '2024')
-INSERT INTO [dbo].[ejercici] (codigo, nombre, conexion, predet, grupo, fecha_ini, fecha_fin, [any]) VALUES ('2025', 'Ejercicio 2025', 'EWGESTION2025', 1, '', '20250101', '20251231', '2025')
+INSERT INTO [dbo].[ejercici] (codigo, nombre, conexion, predet, grupo, fecha_ini, fecha_fin, [any]) VALUES ('2024', 'Ejercicio 2024', '2024EW', 0, '', '20240101', '20241231', '2024')
+INSERT INTO [dbo].[ejercici] (codigo, nombre, conexion, predet, grupo, fecha_ini, fecha_fin, [any]) VALUES ('2025', 'Ejercicio 2025', '2025EW', 1, '', '20250101', '20251231', '2025')
 
 CREATE TABLE [dbo].[modulos] ([nombre] [char](10) NOT NULL, [tablas] [char](20) NULL DEFAULT (''), [activo] [bit] NULL DEFAULT ((1)),
   CONSTRAINT [PK_modulos] PRIMARY KEY CLUSTERED ([nombre] ASC))

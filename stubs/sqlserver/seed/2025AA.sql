@@ -1,8 +1,7 @@
--- Seed of the stand-in for SQL Server: the Gestion database of a Eurowin group (ejercici 2025 of
--- EWCOMUNES). The tables and rows of GESTION2025.sql, plus what Eurowin's connector (Connect_Eurowin)
--- reads and writes there: the columns the order download, the customer import, the stock upload, the
--- lots, the Excel import and the program's own structures use, and a few rows for them (an assembly
--- kit, open sales and purchase orders, a safety minimum, a supplier's delivery days).
+-- Seed of the stand-in for SQL Server: the ERP's Gestion database of the default year (ejercici 2025);
+-- named, as the ERP names a year's database, by the year and a two-character suffix.
+-- Eurowin-style char(n) columns; a handful of consistent rows: articles in families, prices per tariff,
+-- stock per warehouse, three languages ('001' base).
 CREATE TABLE [dbo].[empresa] ([codigo] [char](2) NOT NULL, [nombre] [char](40) NULL DEFAULT (''), [cif] [char](15) NULL DEFAULT (''),
   CONSTRAINT [PK_empresa] PRIMARY KEY CLUSTERED ([codigo] ASC))
 INSERT INTO [dbo].[empresa] (codigo, nombre, cif) VALUES ('01', 'Demo Comercial SL', 'B00000000')
@@ -121,7 +120,7 @@ INSERT INTO [dbo].[mcampos] (codigo, nombre, longitud, tipo, fichero) VALUES ('0
 
 CREATE TABLE [dbo].[multicam] ([fichero] [char](10) NOT NULL DEFAULT ('ARTICULO'), [codigo] [char](15) NOT NULL, [campo] [char](3) NOT NULL,
   [valor] [char](254) NULL DEFAULT (''), [vista] [bit] NULL DEFAULT ((1)),
-  CONSTRAINT [pk__EWGESTION2025__multicam__ficcodcam] PRIMARY KEY CLUSTERED ([fichero] ASC, [codigo] ASC, [campo] ASC))
+  CONSTRAINT [pk__2025AA__multicam__ficcodcam] PRIMARY KEY CLUSTERED ([fichero] ASC, [codigo] ASC, [campo] ASC))
 CREATE NONCLUSTERED INDEX [campo] ON [dbo].[multicam] ([campo] ASC)
 CREATE NONCLUSTERED INDEX [codigo] ON [dbo].[multicam] ([codigo] ASC)
 CREATE NONCLUSTERED INDEX [fcvalor] ON [dbo].[multicam] ([fichero] ASC, [campo] ASC, [valor] ASC)
@@ -136,7 +135,7 @@ CREATE TABLE [dbo].[clientes] ([codigo] [char](10) NOT NULL, [nombre] [char](80)
   [pronto] [numeric](6, 2) NULL DEFAULT ((0)), [fecha_baj] [datetime] NULL, [descu1] [numeric](6, 2) NULL DEFAULT ((0)), [descu2] [numeric](6, 2) NULL DEFAULT ((0)),
   [env_cli] [int] NULL DEFAULT ((0)), [direccion] [char](80) NULL DEFAULT (''), [poblacion] [char](30) NULL DEFAULT (''), [codpost] [char](10) NULL DEFAULT (''),
   [provincia] [char](30) NULL DEFAULT (''), [pais] [char](3) NULL DEFAULT ('034'), [portes] [char](10) NULL DEFAULT ('DEBIDOS'), [vendedor] [char](2) NULL DEFAULT (''),
-  [ruta] [char](2) NULL DEFAULT (''), [idioma] [char](3) NULL DEFAULT ('001'), CONSTRAINT [PK_clientes] PRIMARY KEY CLUSTERED ([codigo] ASC))
+  [ruta] [char](2) NULL DEFAULT (''), [idioma] [char](3) NULL DEFAULT ('001'), [nombre2] [char](80) NULL DEFAULT (''), [f_alta] [datetime] NULL, CONSTRAINT [PK_clientes] PRIMARY KEY CLUSTERED ([codigo] ASC))
 INSERT INTO [dbo].[clientes] (codigo, nombre, email, cif, tarifa, direccion, poblacion, codpost, provincia, pais)
   VALUES ('4300000001', 'Cliente Contado', 'contado@example.com', '00000000T', '01', 'Calle Mayor 1', 'Lleida', '25001', 'Lleida', '034')
 INSERT INTO [dbo].[clientes] (codigo, nombre, email, cif, tarifa, direccion, poblacion, codpost, provincia, pais)
@@ -161,7 +160,7 @@ CREATE TABLE [dbo].[lin_desc] ([codigo] [char](2) NOT NULL, [articulo] [char](15
   [dto2] [numeric](6, 2) NULL DEFAULT ((0)), [dto3] [numeric](6, 2) NULL DEFAULT ((0)), [fecha_in] [datetime] NULL, [fecha_fin] [datetime] NULL,
   [uni_ini] [numeric](15, 6) NULL DEFAULT ((0)), [uni_fin] [numeric](15, 6) NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[ofertas] ([articulo] [char](15) NOT NULL, [pvp] [numeric](15, 6) NULL DEFAULT ((0)), [fecha_in] [datetime] NULL, [fecha_fin] [datetime] NULL,
-  [dto1] [numeric](6, 2) NULL DEFAULT ((0)), [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [desde] [numeric](15, 6) NULL DEFAULT ((0)), [hasta] [numeric](15, 6) NULL DEFAULT ((0)), [descuento] [numeric](6, 2) NULL DEFAULT ((0)))
+  [dto1] [numeric](6, 2) NULL DEFAULT ((0)), [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [desde] [numeric](15, 6) NULL DEFAULT ((0)), [hasta] [numeric](15, 6) NULL DEFAULT ((0)), [descuento] [numeric](6, 2) NULL DEFAULT ((0)), [tarifa] [char](2) NULL DEFAULT (''))
 INSERT INTO [dbo].[ofertas] (articulo, pvp, fecha_in, fecha_fin) VALUES ('TAZ001', 4.5, '20250101', '20251231')
 
 CREATE TABLE [dbo].[proveed] ([codigo] [char](10) NOT NULL, [nombre] [char](80) NULL DEFAULT (''), [cif] [char](15) NULL DEFAULT (''),
@@ -226,113 +225,4 @@ CREATE TABLE [dbo].[cuentas] ([codigo] [char](10) NOT NULL, [nombre] [char](80) 
 INSERT INTO [dbo].[cuentas] (codigo, nombre) VALUES ('4300000001', 'Cliente Contado')
 INSERT INTO [dbo].[cuentas] (codigo, nombre) VALUES ('4300000002', 'Marta Puig')
 CREATE TABLE [dbo].[lineas] ([codigo] [char](2) NOT NULL, [nombre] [char](30) NULL DEFAULT (''))
-
--- Columns the program adds to articulo (prepareCategoriesERP) and Eurowin's own.
-ALTER TABLE [dbo].[articulo] ADD [id_category] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[articulo] ADD [name_category] [char](400) NULL DEFAULT ('')
-ALTER TABLE [dbo].[articulo] ADD [level_depth] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[articulo] ADD [id_manufacturer] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[articulo] ADD [name_manufactur] [char](254) NULL DEFAULT ('')
-ALTER TABLE [dbo].[articulo] ADD [id_tax] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[articulo] ADD [id_product] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[articulo] ADD [descuen] [numeric](6, 2) NULL DEFAULT ((0))
--- Eurowin's actua_colo says how a size and colour article takes its prices (0, 1 or 2).
-ALTER TABLE [dbo].[articulo] ALTER COLUMN [actua_colo] [int] NULL
-ALTER TABLE [dbo].[ofertas] ADD [talla] [char](3) NULL DEFAULT ('')
-ALTER TABLE [dbo].[ofertas] ADD [color] [char](3) NULL DEFAULT ('')
-ALTER TABLE [dbo].[ofertas] ADD [tarifa] [char](2) NULL DEFAULT ('')
-UPDATE [dbo].[ofertas] SET talla='', color='', tarifa='01'
-UPDATE [dbo].[articulo] SET id_category=0, name_category='', level_depth=0, id_manufacturer=0, name_manufactur='', id_tax=0, id_product=0, descuen=0
-ALTER TABLE [dbo].[clientes] ADD [nombre2] [char](80) NULL DEFAULT ('')
-ALTER TABLE [dbo].[clientes] ADD [f_alta] [datetime] NULL
-ALTER TABLE [dbo].[clientes] ADD [tipo_iva] [char](2) NULL DEFAULT ('03')
-UPDATE [dbo].[clientes] SET tipo_iva='03'
-ALTER TABLE [dbo].[marcas] ADD [foto] [char](50) NULL DEFAULT ('')
-ALTER TABLE [dbo].[proveed] ADD [dias_ent] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[referpro] ADD [dto1] [numeric](6, 2) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[referpro] ADD [dto2] [numeric](6, 2) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[referpro] ADD [dto3] [numeric](6, 2) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[idioma] ADD [id_lang] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[idioma] ADD [name_lang] [char](50) NULL DEFAULT ('')
-ALTER TABLE [dbo].[idi_art] ADD [amplia] [text] NULL DEFAULT ('')
-ALTER TABLE [dbo].[idi_art] ADD [observa] [text] NULL DEFAULT ('')
-ALTER TABLE [dbo].[idi_art] ADD [MetaTitulo] [varchar](1000) NULL DEFAULT ('')
-ALTER TABLE [dbo].[idi_art] ADD [MetaDescription] [varchar](1000) NULL DEFAULT ('')
-ALTER TABLE [dbo].[idi_art] ADD [MetaKeywords] [varchar](1000) NULL DEFAULT ('')
-ALTER TABLE [dbo].[telf_cli] ADD [texto] [char](20) NULL DEFAULT ('')
-ALTER TABLE [dbo].[telf_cli] ADD [vista] [bit] NULL DEFAULT ((1))
-ALTER TABLE [dbo].[cont_cli] ADD [orden] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[cont_cli] ADD [vista] [bit] NULL DEFAULT ((0))
-
--- Order headers and lines as the order download fills them.
-ALTER TABLE [dbo].[c_pedive] ADD [usuario] [char](20) NULL DEFAULT ('')
-ALTER TABLE [dbo].[c_pedive] ADD [peso] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[c_pedive] ADD [pronto] [numeric](6, 2) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[c_pedive] ADD [vendedor] [char](2) NULL DEFAULT ('')
-ALTER TABLE [dbo].[c_pedive] ADD [operario] [char](2) NULL DEFAULT ('')
-ALTER TABLE [dbo].[c_pedive] ADD [tarifa] [char](2) NULL DEFAULT ('')
-ALTER TABLE [dbo].[d_pedive] ADD [usuario] [char](20) NULL DEFAULT ('')
-ALTER TABLE [dbo].[d_pedive] ADD [preciodiv] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_pedive] ADD [dto2] [numeric](6, 2) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_pedive] ADD [importediv] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_pedive] ADD [precioiva] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_pedive] ADD [prediviva] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_pedive] ADD [importeiva] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_pedive] ADD [impdiviva] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_pedive] ADD [cuenta] [char](10) NULL DEFAULT ('')
-ALTER TABLE [dbo].[d_pedive] ADD [familia] [char](4) NULL DEFAULT ('')
-ALTER TABLE [dbo].[d_pedive] ADD [peso] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_pedive] ADD [coste] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[portes_pdv] ADD [importe] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[portes_pdv] ADD [importediv] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[portes_pdv] ADD [tipo_porte] [int] NULL DEFAULT ((1))
-ALTER TABLE [dbo].[portes_pdv] ADD [tipo_iva] [char](2) NULL DEFAULT ('')
-ALTER TABLE [dbo].[portes_pdv] ADD [iva_inc] [bit] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[portes_pdv] ADD [inc_pp] [bit] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[portes_pdv] ADD [inc_fra] [bit] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[portes_pdv] ADD [manual] [bit] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[portes_pdv] ADD [agencia] [char](10) NULL DEFAULT ('')
-ALTER TABLE [dbo].[portes_pdv] ADD [c_ent] [char](10) NULL DEFAULT ('')
-ALTER TABLE [dbo].[contado] ADD [empresa] [char](2) NULL DEFAULT ('')
-ALTER TABLE [dbo].[contado] ADD [letra] [char](2) NULL DEFAULT ('')
-ALTER TABLE [dbo].[contado] ADD [numero] [char](10) NULL DEFAULT ('')
-ALTER TABLE [dbo].[contado] ADD [pais] [char](3) NULL DEFAULT ('')
-ALTER TABLE [dbo].[contado] ADD [telefono] [char](20) NULL DEFAULT ('')
-ALTER TABLE [dbo].[contado] ADD [email] [char](100) NULL DEFAULT ('')
-
--- Document columns the lot movements (getERP_articulo_lotes) read, joined with EWLOTES.
-ALTER TABLE [dbo].[regulari] ADD [documento] [char](20) NULL DEFAULT ('')
-ALTER TABLE [dbo].[regulari] ADD [linia] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[regulari] ADD [pmcom] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[regulari] ADD [unidades] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[stockini] ADD [linia] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[stockini] ADD [pmcom] [numeric](15, 6) NULL DEFAULT ((0))
-UPDATE [dbo].[stockini] SET linia=1, pmcom=coste
-ALTER TABLE [dbo].[d_albven] ADD [linia] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_albven] ADD [cliente] [char](10) NULL DEFAULT ('')
-ALTER TABLE [dbo].[d_albven] ADD [coste] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_albare] ADD [linia] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_albare] ADD [coste] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_albcom] ADD [linia] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_albcom] ADD [coste] [numeric](15, 6) NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_albatr] ADD [linia] [int] NULL DEFAULT ((0))
-ALTER TABLE [dbo].[d_albatr] ADD [pmcom] [numeric](15, 6) NULL DEFAULT ((0))
-
--- An assembly kit (extra field #A5) made of two cups, with its price and stock.
-INSERT INTO [dbo].[articulo] (codigo, nombre, familia, subfamilia, marca, tipo_iva, lcolor, stockultimo, peso, imagen, observacio, internet, fechaalta, cost_ult1, barras, desglose)
-  VALUES ('KIT001', 'Kit de dos tazas', 'HOGA', 'COCI', 'CASA', '02', 0, 0, 0.6, '', 'Dos tazas de cerámica', 1, '20250310', 3.6, '', 1)
-INSERT INTO [dbo].[escandal] (empresa, articulo, unidades, componente, linia) VALUES ('01', 'KIT001', 2, 'TAZ001', 1)
-INSERT INTO [dbo].[multicam] (fichero, codigo, campo, valor) VALUES ('ARTICULO', 'KIT001', '#A5', '.T.')
-INSERT INTO [dbo].[pvp] (articulo, tarifa, pvp, pvpiva) VALUES ('KIT001', '01', 9, 9.9)
-INSERT INTO [dbo].[pvp] (articulo, tarifa, pvp, pvpiva) VALUES ('KIT001', '02', 9.5, 10.45)
-
--- An open sales order (2 cups still to serve) and an open purchase order (4 trousers to receive).
-INSERT INTO [dbo].[c_pedive] (empresa, numero, letra, cliente, fecha, cancelado, traspasado) VALUES ('01', '       100', 'SA', '4300000002', '20250320', 0, 0)
-INSERT INTO [dbo].[d_pedive] (empresa, numero, letra, linia, articulo, definicion, unidades, servidas, almacen) VALUES ('01', '       100', 'SA', 1, 'TAZ001', 'Taza cerámica', 3, 1, '00')
-INSERT INTO [dbo].[c_pedico] (empresa, numero, letra, proveedor, fecha, cancelado, traspasado) VALUES ('01', '        50', '', '4000000001', '20250318', 0, 0)
-INSERT INTO [dbo].[d_pedico] (empresa, numero, letra, articulo, unidades, servidas, almacen) VALUES ('01', '        50', '', 'PAN001', 4, 0, '00')
-UPDATE [dbo].[articulo] SET minimo=1 WHERE codigo='PAN001'
-UPDATE [dbo].[proveed] SET dias_ent=7 WHERE codigo='4000000001'
-UPDATE [dbo].[referpro] SET predet=1 WHERE articulo='CAM001'
-UPDATE [dbo].[factucnf] SET dias_entre=2 WHERE empresa='01'
 GO
