@@ -160,7 +160,8 @@ CREATE TABLE [dbo].[lin_desc] ([codigo] [char](2) NOT NULL, [articulo] [char](15
   [dto2] [numeric](6, 2) NULL DEFAULT ((0)), [dto3] [numeric](6, 2) NULL DEFAULT ((0)), [fecha_in] [datetime] NULL, [fecha_fin] [datetime] NULL,
   [uni_ini] [numeric](15, 6) NULL DEFAULT ((0)), [uni_fin] [numeric](15, 6) NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[ofertas] ([articulo] [char](15) NOT NULL, [pvp] [numeric](15, 6) NULL DEFAULT ((0)), [fecha_in] [datetime] NULL, [fecha_fin] [datetime] NULL,
-  [dto1] [numeric](6, 2) NULL DEFAULT ((0)), [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [desde] [numeric](15, 6) NULL DEFAULT ((0)), [hasta] [numeric](15, 6) NULL DEFAULT ((0)), [descuento] [numeric](6, 2) NULL DEFAULT ((0)), [tarifa] [char](2) NULL DEFAULT (''))
+  [dto1] [numeric](6, 2) NULL DEFAULT ((0)), [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [desde] [numeric](15, 6) NULL DEFAULT ((0)), [hasta] [numeric](15, 6) NULL DEFAULT ((0)), [descuento] [numeric](6, 2) NULL DEFAULT ((0)), [tarifa] [char](2) NULL DEFAULT (''),
+  [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''))
 INSERT INTO [dbo].[ofertas] (articulo, pvp, fecha_in, fecha_fin) VALUES ('TAZ001', 4.5, '20250101', '20251231')
 
 CREATE TABLE [dbo].[proveed] ([codigo] [char](10) NOT NULL, [nombre] [char](80) NULL DEFAULT (''), [cif] [char](15) NULL DEFAULT (''),
