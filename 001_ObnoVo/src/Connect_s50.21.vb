@@ -201,7 +201,7 @@ Partial Public Class Connect_s50
     ''' Cabecera del pedido (o presupuesto, con DescargaPresup). Si ya existe no se toca.
     ''' </summary>
     Sub getERP_insertPedive(ByVal EmpresaPedidos As String, SeriePedidos As String, NumeroPedido As String, ClientePedido As String, FechaPedidoSinHora As String, FechaEntregaSinHora As String, TotalBasePedidoConPortes As String, Peso As String, Observacio As String, Fpag As String, Env_Cli As String, DtoPP As String, Nota As String, Cancelado As String)
-        Dim cabeceras As String = IIf(RecuperarValoresConfiguracion("DescargaPresup", False).ToString = "True", "c_presuv", "c_pedive")
+        Dim cabeceras As String = IIf(RecuperarValoresConfiguracion("DescargaPresup", False).ToString = "False", "c_pedive", "c_presuv")
         execERPParametros("if not exists (select numero from [" & gestionPedido & "].dbo." & cabeceras & " where empresa=@empresa and letra=@letra and numero=@numero) " &
                           "insert into [" & gestionPedido & "].dbo." & cabeceras & " (empresa,letra,numero,cliente,fecha,entrega,importe,totaldoc,peso,observacio,fpag,env_cli,pronto,vendedor,cancelado,traspasado) " &
                           "values (@empresa,@letra,@numero,@cliente,@fecha,@entrega,@importe,@importe,@peso,@observacio,@fpag,@env_cli,@pronto,@vendedor,@cancelado,0)",
