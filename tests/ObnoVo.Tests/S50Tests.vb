@@ -321,6 +321,45 @@ Public Class S50Tests
     End Sub
 
     <Fact>
+    Public Sub Pedidos_DescargaPedidosDeLaVentanaLosEscribeEnLaBaseDelEjercicio()
+        ' F1-04 from the window: the orders go to the database of the year (ComboBox6) followed by
+        ' the last two characters of Gestion, which the ERP names so that this is Gestion itself.
+        TiendaPropia()
+        For Each ajuste In {({"vendedorbase", "01"}), ({"almacenbase", "00"}), ({"LetraPedidos", "WB"}), ({"OperarioPedidos", "01"}), ({"AccionInsertarPortes", "1"}),
+                            ({"ArtPortes", "PORTES"}), ({"Iva_defecto", "03"}), ({"DescargaPresup", "False"}), ({"ClientePedido", ""}), ({"AltaCliente", "False"}),
+                            ({"AsociarCliente", "False"}), ({"EmailEnviar", "False"}), ({"EmailDescargaPed", "False"}), ({"EmpresaDocumentos", "01"}), ({"TarifaTienda", "02"})}
+            Guardar(ajuste(0), ajuste(1))
+        Next
+        Conservar(Gestion, "articulo", "barras", "c_pedive", "d_pedive", "contado", "env_cli", "fpag")
+        Conservar(Comunes, "art_tall")
+        Dim numeros As String = "'" & Space(LongitudCodigoPedido - 1) & "1','" & Space(LongitudCodigoPedido - 1) & "2'"
+        For Each tabla In {"c_pedive", "d_pedive", "contado"}
+            myERP.execERP("delete from [" & Gestion & "].dbo." & tabla & " where empresa='01' and letra='WB' and numero in (" & numeros & ")")
+        Next
+        Inicializar_todo()
+        Dim plantilla As String = Path.Combine(Application.StartupPath, "email.htm")
+        Dim plantillaPuesta As Boolean = Not File.Exists(plantilla)
+        If plantillaPuesta Then File.Copy(Path.Combine(Path.GetDirectoryName(New Uri(GetType(Form1).Assembly.CodeBase).LocalPath), "email.htm"), plantilla)
+        ' The window's start-up lists the years in ComboBox6 and takes the last.
+        modoConsola = False
+        Try
+            DB_details_save(False)
+            Pulsar(Formularios.Form1, "DescargaPedidos_Click")
+        Finally
+            modoConsola = True
+            If plantillaPuesta Then File.Delete(plantilla)
+        End Try
+
+        ' Each order for the cash customer, with the shop's customer on its cash document.
+        Assert.Equal({"1|4300000001|Juan García López", "2|4300000001|Maria Vila Puig"},
+                     FilasERP("select c.numero,c.cliente,t.nombre from [" & Gestion & "].dbo.c_pedive c join [" & Gestion & "].dbo.contado t on t.empresa=c.empresa and t.letra=c.letra and t.numero=c.numero " &
+                              "where c.empresa='01' and c.letra='WB' and c.numero in (" & numeros & ") order by c.numero"))
+        Assert.Equal({"1|CAM001|2", "1|PORTES|1", "2|ZAP001|2", "2|CAM001|1", "2|PORTES|1"},
+                     FilasERP("select numero,articulo,convert(int,unidades) from [" & Gestion & "].dbo.d_pedive where empresa='01' and letra='WB' and numero in (" & numeros & ") and articulo<>'' order by numero,linia"))
+        Assert.Equal("0", ValorTienda("select count(*) from {p}orders where id_order in (1,2) and fechasincronizacion_ew is null"))
+    End Sub
+
+    <Fact>
     Public Sub Clientes_ImportarClienteLoDaDeAltaYButton53LoListaConSuIdDeLaTienda()
         TiendaPropia()
         Conservar(Gestion, "clientes", "cuentas", "cont_cli", "telf_cli", "env_cli", "acti_cli", "activi", "mcampos", "multicam")
