@@ -86,7 +86,7 @@ Public Class MembersTests
         Conectar()
         Dim para As String = "listado" & Unico() & "@example.com"
         Dim nombre As String = "familias" & Unico()
-        Listado(9702, nombre, 3, 7, "select codigo,nombre from #GESTION#.dbo.familias where codigo in (''HOGA'',''ROPA'') order by codigo", para, 0)
+        Listado(9702, nombre, 3, 7, "select codigo,nombre from [#GESTION#].dbo.familias where codigo in (''HOGA'',''ROPA'') order by codigo", para, 0)
 
         ' Stage 7 is the end of the order download; TitulosListado 0 leaves out the header line.
         EjecutarListados(7)
