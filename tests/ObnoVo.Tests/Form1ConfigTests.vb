@@ -231,6 +231,29 @@ Public Class Form1ConfigTests
     End Sub
 
     <Fact>
+    Public Sub Arranque_UnGrupoS50EscribeSuCopiaEnLaRaizTambienCuandoUnArranqueAnteriorHizoLaCarpeta()
+        ' An s50 group's Servidor is "": the start-up backup goes to \BackupObnovo, /BackupObnovo here,
+        ' which the first start made.
+        Dim raiz As String = "/BackupObnovo"
+        Dim habia As Boolean = Directory.Exists(raiz)
+        Directory.CreateDirectory(raiz)
+        Dim antes As String() = Directory.GetFileSystemEntries(raiz, "*", SearchOption.AllDirectories)
+        limpiar.Add(Sub()
+                        If Not habia Then Directory.Delete(raiz, True) : Return
+                        For Each nuevo In Directory.GetFileSystemEntries(raiz, "*", SearchOption.AllDirectories).Except(antes).OrderByDescending(Function(r) r.Length)
+                            If File.Exists(nuevo) Then File.Delete(nuevo) Else Directory.Delete(nuevo)
+                        Next
+                    End Sub)
+        Servidor = ""
+        limpiar.Add(Sub() Servidor = arranque.Carpeta)
+
+        Pulsar("Form1_Load")
+
+        Dim copia As String = Directory.GetFiles(Path.Combine(raiz, "Tienda_0", "Abrir"), "*.csv").Except(antes).Single()
+        Assert.Contains("delete from [|..........|].dbo.[ewprestashop] where", File.ReadAllText(copia, Text.Encoding.GetEncoding(1252)), StringComparison.OrdinalIgnoreCase)
+    End Sub
+
+    <Fact>
     Public Sub MultiIdioma_AbreElEditorDeTraduccionesSobreElErpDelGrupo()
         Pulsar("MultiIdiomaToolStripMenuItem_Click", f.MultiIdiomaToolStripMenuItem)
         Dim editor = Application.OpenForms.OfType(Of PelviFen.Form_Main).Single()
