@@ -11,7 +11,8 @@
 #   web stand-in / proxy 127.0.0.1:8899 (stubs/web), keeps requests in $HOSTS_DIR/web
 # Usage (as root): hosts.sh start|stop|status|config
 #   config writes, for group 0, the Mono registry values under $HOME/.mono/registry and runs
-#   config.sql (the EWPrestaShop rows pointing the group at these hosts) in the SQL stand-in's data.
+#   config.sql (the EWPrestaShop rows pointing the group at these hosts) in the SQL stand-in's data,
+#   and links a folder's second spelling where the program names it in two (link_spellings).
 # State lives in $HOSTS_DIR (default /tmp/obnovo-hosts); remove it for a fresh start.
 # A host that cannot start is reported and skipped; the exit code counts them. MariaDB (3306) and
 # SFTP (127.0.0.2:22) have fixed addresses: one already listening there is reused as the shared one,
@@ -254,6 +255,19 @@ write_registry() {
     say "registry values for group 0 written to $dir/values.xml"
 }
 
+# Windows' file system ignores case, this one doesn't: where the program names one folder in two
+# spellings, the second is a link to the first. Icecat's pictures go to UCase(Servidor & "\imagenes\..")
+# (Form1.8.vb), which for an s50 group (Servidor "") is /IMAGENES at this machine's root (MONO_IOMAP
+# only turns the backslashes), beside the /imagenes the program makes; Crear Estructuras writes
+# %homedrive%\Obnovo\crearestructuras.control, beside the program's folder %homedrive%\obnovo.
+link_spellings() {
+    local drive=${homedrive:-$HOSTS_DIR/drive}
+    mkdir -p "$drive"
+    [ -e /IMAGENES ] || ln -sfn imagenes /IMAGENES
+    [ -e "$drive/Obnovo" ] || ln -sfn obnovo "$drive/Obnovo"
+    say "links /IMAGENES -> /imagenes and $drive/Obnovo -> obnovo"
+}
+
 config_sql() {
     if [ ! -f "$SQLDLL" ]; then
         say "SQL Server stand-in not built ($SQLDLL): EWPrestaShop rows (config.sql) not written"
@@ -296,6 +310,7 @@ case "${1:-}" in
         ;;
     config)
         write_registry
+        link_spellings
         config_sql
         ;;
     *)
