@@ -15,6 +15,7 @@ rm -rf "$HOSTS_DIR"
 stubs/prestashop/hosts.sh start
 HOME=$HOSTS_DIR/home stubs/prestashop/hosts.sh config
 export HOME=$HOSTS_DIR/home homedrive=$HOSTS_DIR/drive temp=$HOSTS_DIR/temp MONO_IOMAP=all
+export PATH=$ROOT/stubs/windows:$PATH
 export http_proxy=http://127.0.0.1:8899 https_proxy=http://127.0.0.1:8899 no_proxy=127.0.0.1,localhost,127.0.0.2
 mkdir -p "$HOME" "$homedrive" "$temp"
 [ -f "$HOSTS_DIR/web/ca.pem" ] && cert-sync --quiet --user "$HOSTS_DIR/web/ca.pem" >/dev/null
