@@ -73,7 +73,7 @@ Partial Public Class Connect_s50
             sql = "insert into [" & Module_CommonFunctions.Gestion & "].dbo.pvp (articulo,tarifa,pvp,pvpiva) select top 5000 t1.codigo as articulo,t2.codigo as tarifa,0 as pvp,0 as pvpiva from [" & Module_CommonFunctions.Gestion & "].dbo.articulo t1 left join [" & Module_CommonFunctions.Gestion & "].dbo.tarifas t2 on 1=1 left join [" & Module_CommonFunctions.Gestion & "].dbo.pvp t3 on t1.codigo=t3.articulo and t2.codigo=t3.tarifa where coalesce(t3.articulo,'')='' and coalesce(t3.tarifa,'')=''"
             execERP(sql, 4)
             sql = "select TOP 5000 t1.codigo as articulo,t2.codigo as tarifa,0 as pvp,0 as pvpiva from [" & Module_CommonFunctions.Gestion & "].dbo.articulo t1 left join [" & Module_CommonFunctions.Gestion & "].dbo.tarifas t2 on 1=1 left join [" & Module_CommonFunctions.Gestion & "].dbo.pvp t3 on t1.codigo=t3.articulo and t2.codigo=t3.tarifa where coalesce(t3.articulo,'')='' and coalesce(t3.tarifa,'')=''"
-            execERP(sql, 4)
+            data = getERPdata(sql, 0)
         End While
         data.Close()
     End Sub
