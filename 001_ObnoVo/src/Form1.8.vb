@@ -314,8 +314,8 @@ Partial Public Class Form1
                             Try
                                 getWebDownload(Subsecc, RutaImagen, "", "")
                                 myERP.actualizarImagenIceCat(dt.Rows(idx2).Item("articulo").ToString, RutaImagen)
-                                PictureBox7.Load(RutaImagen)
-                                PictureBox12.Load(RutaImagen)
+                                PictureBox7.Load(RutaImagen.Replace("\"c, IO.Path.DirectorySeparatorChar))
+                                PictureBox12.Load(RutaImagen.Replace("\"c, IO.Path.DirectorySeparatorChar))
                             Catch ex As Exception
                                 Exit Try
 
