@@ -1025,8 +1025,6 @@ Partial Public Class Form1
                     'Verificamos si existe el directorio para el backup; el algoritmo elimina los backups antiguos
                     If Dir(Servidor & "\BackupObnovo", vbDirectory) = "" Then MkDir(Servidor & "\BackupObnovo")
 
-                    ' This level is named from ComboBox10.SelectedIndex, while the Abrir and
-                    ' Cerrar subfolders below are built from Tienda_activa.
                     If Dir(Servidor & "\BackupObnovo\Tienda_" & ComboBox10.SelectedIndex, vbDirectory) = "" Then MkDir(Servidor & "\BackupObnovo\Tienda_" & ComboBox10.SelectedIndex)
 
                     If Dir(Servidor & "\BackupObnovo\Tienda_" & Tienda_activa & "\Abrir", vbDirectory) = "" Then MkDir(Servidor & "\BackupObnovo\Tienda_" & Tienda_activa & "\Abrir")

@@ -67,6 +67,8 @@ Partial Public Class Form1
             Form_espere.Show()
         End If
         TabControl3.TabPages.Remove(TabPageOpciones) 'eliminar la seccion multigrupo de las configuraciones
+        cargarTextosTiendas(ComboBox10)
+        ComboBox10.SelectedIndex = Tienda_activa
 
         Me.Top = 0
         Button5.Enabled = False 'deshabilitar buscar ficheros

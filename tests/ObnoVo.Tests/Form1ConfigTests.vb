@@ -245,6 +245,32 @@ Public Class Form1ConfigTests
     End Sub
 
     <Fact>
+    Public Sub Cambiar_ListaLasTiendasDelGrupoYRecargaLaVentanaEnLaEscogida()
+        ' A second shop in the group, with a setting of its own.
+        Dim nombre As Object = TablaGrupos.Rows(GrupoActual)("NombreTienda1")
+        TablaGrupos.Rows(GrupoActual)("NombreTienda1") = "http://tienda1.example"
+        limpiar.Add(Sub() TablaGrupos.Rows(GrupoActual)("NombreTienda1") = nombre)
+        Erp("insert into [COMUNES].dbo.EWPrestaShop (NumTienda,configuracion,valor) values (1,'EmailName',@p0)", "Tienda uno " & u)
+        limpiar.Add(Sub() Erp("delete from [COMUNES].dbo.EWPrestaShop where NumTienda=1"))
+        Assert.Equal(0, f.ComboBox10.SelectedIndex)
+
+        f.ComboBox10.SelectedIndex = 1
+        limpiar.Add(Sub()
+                        f.ComboBox10.SelectedIndex = 0
+                        Pulsar("ButtonMultigrupo_Click", f.ButtonMultigrupo)
+                    End Sub)
+        Pulsar("ButtonMultigrupo_Click", f.ButtonMultigrupo)
+
+        Assert.Equal("Tienda 1: tienda1.example", f.ComboBox10.Items(1))
+        Assert.Equal(1, f.ComboBox10.SelectedIndex)
+        Assert.Equal(1, Tienda_activa)
+        Assert.Equal("Tienda uno " & u, f.TextBox32.Text)
+        ' The start-up backup of each shop in its own folder.
+        Assert.NotEmpty(Directory.GetFiles(Path.Combine(arranque.Carpeta, "BackupObnovo", "Tienda_1", "Abrir"), "*.csv"))
+        Assert.False(Directory.Exists(Path.Combine(arranque.Carpeta, "BackupObnovo", "Tienda_-1")))
+    End Sub
+
+    <Fact>
     Public Sub LicenciaFree_DesactivaSusPaginasYLaCargaTermina()
         Dim licencia = Licencia_json
         Try
