@@ -197,6 +197,7 @@ Partial Class Form1
         Me.TabControl3.Controls.Add(Me.TabPageProgramacion)
         Me.TabControl3.Controls.Add(Me.TabPageImagenes)
         Me.TabControl3.Controls.Add(Me.TabPageOpciones)
+        Me.TabControl3.Controls.Add(Me.TabPageTextos)
         Me.TabControl3.Font = New System.Drawing.Font("Arial Unicode MS", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TabControl3.ItemSize = New System.Drawing.Size(83, 21)
         Me.TabControl3.Location = New System.Drawing.Point(11, 14)

@@ -385,6 +385,25 @@ Public Class Form1ConfigTests
     End Sub
 
     <Fact>
+    Public Sub Textos_LosParesDeLaPaginaSeGuardanYSeLeenAlIniciar()
+        Releer()
+        limpiar.Add(Sub() Erp("delete from [COMUNES].dbo.EWPrestaShopTextos where NumTienda=0"))
+        Editar()
+        f.TabControl3.SelectedTab = f.TabPageTextos
+        Assert.Same(f.TabPageTextos, f.TabControl3.SelectedTab)
+        f.DataGridView12.Rows.Clear()
+        For Each par In {({"Taza", "Jarra"}), ({"vaquero", "tejano"})}
+            Pulsar("Button123_Click", f.Button123)
+            f.DataGridView12.Rows(f.DataGridView12.Rows.Count - 2).SetValues(par(0), par(1))
+        Next
+        Ventana("GUARDAR_Click", f.GUARDAR)
+
+        f.DataGridView12.Rows.Clear()
+        f.inicio(False)
+        Assert.Equal({"Taza|Jarra", "vaquero|tejano"}, f.DataGridView12.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells("Texto").Value & "|" & r.Cells("NuevoTexto").Value).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub Correo_PruebaDelCorreoDePedidosYDeEkomi()
         Dim para As String = "prueba" & u & "@example.com"
         Conservar(f.TextBox33, f.TextBox69, f.TextBox73, f.TextBox74, f.TextBox75, f.CheckBox58)
