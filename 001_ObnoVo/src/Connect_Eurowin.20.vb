@@ -156,7 +156,7 @@ Partial Public Class Connect_Eurowin
 
     Public Function getCamposAdicionales() As SqlDataAdapter
         ' Only article fields (articulo=1); a null internet reads as 0.
-        Return New SqlDataAdapter("select codigo,nombre,coalesce(internet,0) as internet from [" & Gestion & "].dbo.mcampos where articulo=1 order by codigo", getConexioLliure(0))
+        Return New SqlDataAdapter("select codigo,nombre,isnull(internet,0) as internet from [" & Gestion & "].dbo.mcampos where articulo=1 order by codigo", getConexioLliure(0))
     End Function
 
     Public Function getIdiomasDatatable() As SqlDataAdapter

@@ -157,7 +157,7 @@ Partial Public Class Connect_s50
     ''' Campos adicionales de los articulos con su marca de subir a la tienda (DataGridView4).
     ''' </summary>
     Public Function getCamposAdicionales() As SqlDataAdapter
-        Return New SqlDataAdapter("select codigo,nombre,coalesce(internet,0) as internet from [" & Gestion & "].dbo.mcampos where articulo=1 order by codigo", getConexioLliure(0))
+        Return New SqlDataAdapter("select codigo,nombre,isnull(internet,0) as internet from [" & Gestion & "].dbo.mcampos where articulo=1 order by codigo", getConexioLliure(0))
     End Function
 
     ''' <summary>

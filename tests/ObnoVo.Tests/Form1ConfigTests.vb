@@ -372,6 +372,8 @@ Public Class Form1ConfigTests
         Editar()
         f.TabControl3.SelectedTab = f.TabPageAdicionales
         Dim linea As Integer = f.DataGridView4.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells("CodigoCampoAdicional").Value.ToString) = "001").Index
+        ' The tick shows the field's own value.
+        Assert.Equal(CBool(internet), f.DataGridView4.Rows(linea).Cells("SelCampoAdicional").FormattedValue)
 
         Pulsar("DataGridView4_CellContentClick", f.DataGridView4, New DataGridViewCellEventArgs(f.DataGridView4.Columns("SelCampoAdicional").Index, linea))
         Pulsar("DataGridView4_RowEnter", f.DataGridView4, New DataGridViewCellEventArgs(0, linea))
