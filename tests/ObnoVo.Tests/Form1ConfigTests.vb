@@ -253,6 +253,11 @@ Public Class Form1ConfigTests
         Erp("insert into [COMUNES].dbo.EWPrestaShop (NumTienda,configuracion,valor) values (1,'EmailName',@p0)", "Tienda uno " & u)
         limpiar.Add(Sub() Erp("delete from [COMUNES].dbo.EWPrestaShop where NumTienda=1"))
         Assert.Equal(0, f.ComboBox10.SelectedIndex)
+        ' Cambiar raises the stop flags of the running jobs; they are put back after the switch back to shop 0.
+        Dim paradas As Boolean() = {PararProceso, PararProcesoStock, PararProcesoPrecios, PararProcesoIcecat}
+        limpiar.Add(Sub()
+                        PararProceso = paradas(0) : PararProcesoStock = paradas(1) : PararProcesoPrecios = paradas(2) : PararProcesoIcecat = paradas(3)
+                    End Sub)
 
         f.ComboBox10.SelectedIndex = 1
         limpiar.Add(Sub()
