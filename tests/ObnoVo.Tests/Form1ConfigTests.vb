@@ -268,6 +268,37 @@ Public Class Form1ConfigTests
     End Sub
 
     <Fact>
+    Public Sub Cambiar_ListaLasTiendasDelGrupoYRecargaLaVentanaEnLaEscogida()
+        ' A second shop in the group, with a setting of its own.
+        Dim nombre As Object = TablaGrupos.Rows(GrupoActual)("NombreTienda1")
+        TablaGrupos.Rows(GrupoActual)("NombreTienda1") = "http://tienda1.example"
+        limpiar.Add(Sub() TablaGrupos.Rows(GrupoActual)("NombreTienda1") = nombre)
+        Erp("insert into [COMUNES].dbo.EWPrestaShop (NumTienda,configuracion,valor) values (1,'EmailName',@p0)", "Tienda uno " & u)
+        limpiar.Add(Sub() Erp("delete from [COMUNES].dbo.EWPrestaShop where NumTienda=1"))
+        Assert.Equal(0, f.ComboBox10.SelectedIndex)
+        ' Cambiar raises the stop flags of the running jobs; they are put back after the switch back to shop 0.
+        Dim paradas As Boolean() = {PararProceso, PararProcesoStock, PararProcesoPrecios, PararProcesoIcecat}
+        limpiar.Add(Sub()
+                        PararProceso = paradas(0) : PararProcesoStock = paradas(1) : PararProcesoPrecios = paradas(2) : PararProcesoIcecat = paradas(3)
+                    End Sub)
+
+        f.ComboBox10.SelectedIndex = 1
+        limpiar.Add(Sub()
+                        f.ComboBox10.SelectedIndex = 0
+                        Pulsar("ButtonMultigrupo_Click", f.ButtonMultigrupo)
+                    End Sub)
+        Pulsar("ButtonMultigrupo_Click", f.ButtonMultigrupo)
+
+        Assert.Equal("Tienda 1: tienda1.example", f.ComboBox10.Items(1))
+        Assert.Equal(1, f.ComboBox10.SelectedIndex)
+        Assert.Equal(1, Tienda_activa)
+        Assert.Equal("Tienda uno " & u, f.TextBox32.Text)
+        ' The start-up backup of each shop in its own folder.
+        Assert.NotEmpty(Directory.GetFiles(Path.Combine(arranque.Carpeta, "BackupObnovo", "Tienda_1", "Abrir"), "*.csv"))
+        Assert.False(Directory.Exists(Path.Combine(arranque.Carpeta, "BackupObnovo", "Tienda_-1")))
+    End Sub
+
+    <Fact>
     Public Sub LicenciaFree_DesactivaSusPaginasYLaCargaTermina()
         Dim licencia = Licencia_json
         Try
@@ -369,6 +400,8 @@ Public Class Form1ConfigTests
         Editar()
         f.TabControl3.SelectedTab = f.TabPageAdicionales
         Dim linea As Integer = f.DataGridView4.Rows.Cast(Of DataGridViewRow).First(Function(r) Trim(r.Cells("CodigoCampoAdicional").Value.ToString) = "001").Index
+        ' The tick shows the field's own value.
+        Assert.Equal(CBool(internet), f.DataGridView4.Rows(linea).Cells("SelCampoAdicional").FormattedValue)
 
         Pulsar("DataGridView4_CellContentClick", f.DataGridView4, New DataGridViewCellEventArgs(f.DataGridView4.Columns("SelCampoAdicional").Index, linea))
         Pulsar("DataGridView4_RowEnter", f.DataGridView4, New DataGridViewCellEventArgs(0, linea))
@@ -379,6 +412,25 @@ Public Class Form1ConfigTests
 
         Assert.Equal(Not CBool(internet), CBool(Erp("select internet from [#G#].dbo.mcampos where codigo='001'")))
         Assert.Equal("Material " & u, Trim(Erp("select traduccion from [COMUNES].dbo.EWPrestaShopAdiIdioma where campo='001' and idioma='002' and numtienda=0").ToString))
+    End Sub
+
+    <Fact>
+    Public Sub Textos_LosParesDeLaPaginaSeGuardanYSeLeenAlIniciar()
+        Releer()
+        limpiar.Add(Sub() Erp("delete from [COMUNES].dbo.EWPrestaShopTextos where NumTienda=0"))
+        Editar()
+        f.TabControl3.SelectedTab = f.TabPageTextos
+        Assert.Same(f.TabPageTextos, f.TabControl3.SelectedTab)
+        f.DataGridView12.Rows.Clear()
+        For Each par In {({"Taza", "Jarra"}), ({"vaquero", "tejano"})}
+            Pulsar("Button123_Click", f.Button123)
+            f.DataGridView12.Rows(f.DataGridView12.Rows.Count - 2).SetValues(par(0), par(1))
+        Next
+        Ventana("GUARDAR_Click", f.GUARDAR)
+
+        f.DataGridView12.Rows.Clear()
+        f.inicio(False)
+        Assert.Equal({"Taza|Jarra", "vaquero|tejano"}, f.DataGridView12.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells("Texto").Value & "|" & r.Cells("NuevoTexto").Value).ToArray())
     End Sub
 
     <Fact>
