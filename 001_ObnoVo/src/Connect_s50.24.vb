@@ -164,6 +164,13 @@ Partial Public Class Connect_s50
     End Function
 
     ''' <summary>
+    ''' Borra un valor predeterminado de una caracteristica (Button77).
+    ''' </summary>
+    Public Sub getErp_delIceCat(ByVal nodename As String, ByVal nodetext As String)
+        execERPParametros("delete from [" & Comunes & "].dbo.IcecatRestrictedValue where ID=@id and RestrictedValue=@valor", "@id", Val(nodename), "@valor", Trim(nodetext))
+    End Sub
+
+    ''' <summary>
     ''' Caracteristicas de un grupo de caracteristicas de categoria (TreeView5 y TreeView7).
     ''' </summary>
     Public Function IcecatFeatureCategoriasCaracteristicas(ByVal grupo As String) As SqlDataAdapter

@@ -288,6 +288,12 @@ Partial Public Class Form1
         TreeView5_AfterSelect(sender, Nothing)
     End Sub
 
+    Private Sub Button77_Click(sender As Object, e As EventArgs) Handles Button77.Click
+        If IsNothing(TreeView8.SelectedNode) Then Exit Sub
+        myERP.getErp_delIceCat(TreeView8.SelectedNode.Name, TreeView8.SelectedNode.Text)
+        TreeView5_AfterSelect(sender, Nothing)
+    End Sub
+
 #End Region
 
 #Region "Categorias"

@@ -437,7 +437,7 @@ Public Class Form1ConfigTests
     End Sub
 
     <Fact>
-    Public Sub Icecat_CatalogoDeCaracteristicasSeImportaYSeRecorre()
+    Public Sub Icecat_CatalogoDeCaracteristicasSeImportaSeRecorreYSusValoresSeAnadenYBorran()
         PaginaIcecat()
         Conservar(f.TextBox7, f.TextBox8)
         f.TextBox7.Text = "usuario"
@@ -461,6 +461,13 @@ Public Class Form1ConfigTests
         limpiar.Add(Sub() Erp("delete from [COMUNES].dbo.IcecatRestrictedValue where id=5 and RestrictedValue=@p0", "i3-" & u))
         Pulsar("Button35_Click", f.Button35)
         Assert.Contains(f.TreeView8.Nodes.Cast(Of TreeNode), Function(n) n.Text = "i3-" & u)
+
+        ' "Borrar valor predeterminado" takes the chosen value off the list and the table.
+        f.TreeView8.SelectedNode = f.TreeView8.Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "i3-" & u)
+        Pulsar("Button77_Click", f.Button77)
+        Assert.DoesNotContain(f.TreeView8.Nodes.Cast(Of TreeNode), Function(n) n.Text = "i3-" & u)
+        Assert.Equal(0, CInt(Erp("select count(*) from [COMUNES].dbo.IcecatRestrictedValue where id=5 and RestrictedValue=@p0", "i3-" & u)))
+        Assert.Contains("i5-1135G7", f.TreeView8.Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
     End Sub
 
     <Fact>
