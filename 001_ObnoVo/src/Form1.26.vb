@@ -374,9 +374,7 @@ Partial Public Class Form1
             DtCategoriasTreeview.Rows.Add(fila)
         Next
         ActualizarArbol(False)
-        Button17.Enabled = False
-        Button20.Enabled = True
-        Button105.Enabled = True
+        Button17_Click(sender, e)
     End Sub
 
     ' Ids nuevos como Button14: el mayor mas uno, nunca por debajo de 100.

@@ -272,6 +272,19 @@ Partial Public Class Form1
         Button105.Enabled = False
 
     End Sub
+    ''' <summary>
+    ''' Enters the edit mode that Button20 leaves: the editing tabs and menus and Button105.
+    ''' </summary>
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
+        EditarNodosToolStripMenuItem.Enabled = True
+        MoverNodosToolStripMenuItem.Enabled = True
+        TabPage31.Enabled = True
+        TabPage32.Enabled = True
+        TabPage35.Enabled = True
+        Button17.Enabled = False
+        Button20.Enabled = True
+        Button105.Enabled = True
+    End Sub
     Private Sub TabControl2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
         Button105_Click(sender, e)

@@ -212,6 +212,19 @@ Public Class Form1ConfigTests
         limpiar.Add(Sub() f.inicio(False))
     End Sub
 
+    ''' <summary>
+    ''' The shop's categories as they are, kept with "Hacer backup categorias" and put back after the test
+    ''' with "Recuperar backup categorias"; then Button20 leaves the edit mode and reads them again.
+    ''' </summary>
+    Private Sub CopiaDeCategorias()
+        Dim copia As String = Path.Combine(arranque.Carpeta, "categorias" & u & ".csv")
+        f.SaveFileDialog1.FileName = copia
+        Pulsar("Button43_Click", f.HacerBackupCategoriasToolStripMenuItem)
+        limpiar.Add(Sub() Pulsar("Button20_Click", f.Button20))
+        limpiar.Add(Sub() f.RecuperaBackup(copia, {"ewprestashopcategorias", "ewprestashopcatIdioma", "ewprestashopmultasign", "ewprestashopcatart"}))
+        f.TabControl1.SelectedTab = f.TabPageCategorias
+    End Sub
+
     <Fact>
     Public Sub VerTienda_AbreForm1ConLaConfiguracionYLasListasDelErp()
         Assert.True(f.Visible)
@@ -574,6 +587,36 @@ Public Class Form1ConfigTests
         f.TabPage32.Enabled = False
         Pulsar("ComboBox8_DropDown", f.ComboBox8)
         Assert.Contains(CType(f.ComboBox8.DataSource, DataTable).Rows.Cast(Of DataRow), Function(r) r("codigo").ToString = "##")
+    End Sub
+
+    <Fact>
+    Public Sub Categorias_EditarCategoriasAbreSusPaginasYTextosPorIdiomaYFiltrosSeGuardan()
+        CopiaDeCategorias()
+        Pulsar("Button17_Click", f.Button17)
+        Assert.True(f.TabPage31.Enabled And f.TabPage32.Enabled And f.TabPage35.Enabled And f.Button105.Enabled And f.Button20.Enabled And f.EditarNodosToolStripMenuItem.Enabled)
+        Assert.False(f.Button17.Enabled)
+
+        ' The root's English texts, and two ERP families ticked in Form4.
+        f.TreeView_Categorias.SelectedNode = f.TreeView_Categorias.Nodes(0)
+        f.ComboBox54.SelectedValue = "002"
+        f.TextBox80.Text = "Home " & u
+        f.TextBox81.Text = "All " & u
+        Pulsar("Button48_Click", f.Button48)
+        For Each fila As DataGridViewRow In Formularios.Form4.DataGridView1.Rows
+            fila.Cells(0).Value = {"HOGA", "ROPA"}.Contains(fila.Cells(1).Value.ToString)
+        Next
+        Ayudas.Pulsar(Formularios.Form4, "Button1_Click")
+        Pulsar("Button105_Click", f.Button105)
+
+        ' Read back from the ERP as at the start.
+        f.mybutton15()
+        f.TreeView_Categorias.SelectedNode = f.TreeView_Categorias.Nodes(0)
+        f.ComboBox54.SelectedValue = "003"
+        f.ComboBox54.SelectedValue = "002"
+        Assert.Equal({"Home " & u, "All " & u}, {f.TextBox80.Text, f.TextBox81.Text})
+        Pulsar("Button48_Click", f.Button48)
+        Assert.Equal({"HOGA", "ROPA"}, Formularios.Form4.DataGridView1.Rows.Cast(Of DataGridViewRow).Where(Function(r) CBool(r.Cells(0).Value)).Select(Function(r) r.Cells(1).Value.ToString).OrderBy(Function(c) c).ToArray())
+        Formularios.Form4.Close()
     End Sub
 
     <Fact>
