@@ -372,9 +372,10 @@ Partial Public Class Form1
             End If
 
 
-            ' Values must follow the column order of DtCategoriasTreeview; the parent id is the
-            ' selected node's Name. The label pads the id to 5 digits, e.g. 121 gives "00121".
-            DtCategoriasTreeview.Rows.Add(New Object() {nuevoid, TreeView_Categorias.SelectedNode.Name, "NUEVA CATEGORIA - " & Strings.Right("00000000" & nuevoid, 5), "", "", "", "", "", "", 0, 0, 0, "", 1, posicion, 0, 0, "", "", "", 0, 0, 0, "", 0, 0, "", "", 0})
+            ' Values must follow the column order of DtCategoriasTreeview, to its last column, menu,
+            ' which ActualizarArbol reads; the parent id is the selected node's Name. The label pads
+            ' the id to 5 digits, e.g. 121 gives "00121".
+            DtCategoriasTreeview.Rows.Add(New Object() {nuevoid, TreeView_Categorias.SelectedNode.Name, "NUEVA CATEGORIA - " & Strings.Right("00000000" & nuevoid, 5), "", "", "", "", "", "", 0, 0, 0, "", 1, posicion, 0, 0, "", "", "", 0, 0, 0, "", 0, 0, "", "", 0, 0})
 
         End If
 

@@ -36,10 +36,11 @@ Partial Public Class Form1
         If e.Node.Name > 0 And dr.Length > 0 Then
 
             'y cargamos los datos de la tabla
-            ComboBox5.SelectedValue = dr(0)("FamiliaEw").ToString
-            ComboBox11.SelectedValue = dr(0)("SubfamiliaEw").ToString
-            ComboBox7.SelectedValue = dr(0)("MarcaEw").ToString
-            ComboBox8.SelectedValue = dr(0)("CaracEw").ToString
+            ' Trimmed: the codes come from char(18) columns, padded, and the combos' codes are not.
+            ComboBox5.SelectedValue = Trim(dr(0)("FamiliaEw").ToString)
+            ComboBox11.SelectedValue = Trim(dr(0)("SubfamiliaEw").ToString)
+            ComboBox7.SelectedValue = Trim(dr(0)("MarcaEw").ToString)
+            ComboBox8.SelectedValue = Trim(dr(0)("CaracEw").ToString)
             TextBox23.Text = dr(0)("AdicionalesEw").ToString
 
             Dim drM As DataRow()

@@ -620,6 +620,33 @@ Public Class Form1ConfigTests
     End Sub
 
     <Fact>
+    Public Sub Categorias_NuevaCategoriaGuardadaDosVecesQuedaEnElArbolConSuFamilia()
+        CopiaDeCategorias()
+        Pulsar("Button17_Click", f.Button17)
+        f.TreeView_Categorias.SelectedNode = f.TreeView_Categorias.Nodes(0)
+        Pulsar("Button14_Click", f.AñadirToolStripMenuItem)
+        Dim id As Integer = CInt(f.TreeView_Categorias.SelectedNode.Name)
+        f.ComboBox5.SelectedValue = "HOGA"
+        Pulsar("Button105_Click", f.Button105)
+        Pulsar("Button17_Click", f.Button17)
+        Pulsar("Button105_Click", f.Button105)
+
+        Dim categoria = Function(n As Integer) ErpTabla("select padre,rtrim(familiaew) as familiaew,nleft,nright from [COMUNES].dbo.EWPrestaShopCategorias where abs(coalesce(NumTienda,0))=0 and id=@p0", n).Rows(0)
+        Dim nueva As DataRow = categoria(id), raiz As DataRow = categoria(1)
+        Assert.Equal({"1", "HOGA"}, {nueva("padre").ToString, nueva("familiaew").ToString})
+        Assert.True(CInt(raiz("nleft")) < CInt(nueva("nleft")) And CInt(nueva("nleft")) < CInt(nueva("nright")) And CInt(nueva("nright")) < CInt(raiz("nright")))
+        Assert.Single(f.TreeView_Categorias.Nodes(0).Nodes.Find(id.ToString, False))
+
+        ' After a new start the family stays when the category is chosen and left before a save.
+        f.mybutton15()
+        Pulsar("Button17_Click", f.Button17)
+        f.TreeView_Categorias.SelectedNode = f.TreeView_Categorias.Nodes.Find(id.ToString, True)(0)
+        f.TreeView_Categorias.SelectedNode = f.TreeView_Categorias.Nodes(0)
+        Pulsar("Button105_Click", f.Button105)
+        Assert.Equal("HOGA", categoria(id)("familiaew"))
+    End Sub
+
+    <Fact>
     Public Sub BackupMysql_ElScriptRehaceLasTablasDeLaTienda()
         Dim fichero As String = Path.Combine(arranque.Carpeta, "tienda" & u & ".sql")
         f.SaveFileDialog1.FileName = fichero
