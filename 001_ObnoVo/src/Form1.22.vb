@@ -277,6 +277,26 @@ Partial Public Class Form1
 
 #Region " pedidos"
     Private Sub DescargarPedidosEnCsvToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DescargarPedidosEnCsvToolStripMenuItem.Click
+        Try
+            Dim datas As New DataTable
+            myeShop.getOrders2().Fill(datas)
+            ' sel is the tick of the orders' grid (Button154), not a value of the order.
+            datas.Columns.Remove("sel")
+
+            ' As the stock file of Button122_Click: pedidos plus YYYYMMDDhhmmss in the temp folder.
+            Dim FICHERO_EXPORT = Environ("temp") & "\pedidos" & Format(Now, "yyyyMMddHHmmss") & ".csv"
+            Dim file As New IO.StreamWriter(FICHERO_EXPORT)
+            ' One line per order, newest first: numero;email;nombrecliente;direccionpedido;poblacionpedido;provinciapedido;fechapedido;FechaSincronizacion;valid.
+            For Each fila As DataRow In datas.Rows
+                file.WriteLine(String.Join(";", fila.ItemArray))
+                Application.DoEvents()
+            Next
+            file.Close()
+
+            Shell("Explorer.exe " & Chr(34) & FICHERO_EXPORT & Chr(34), AppWinStyle.NormalFocus)
+        Catch ex As Exception
+            myLog_msgBox("Error DescargarPedidosEnCsvToolStripMenuItem_Click:" & ex.ToString)
+        End Try
     End Sub
 #End Region
 

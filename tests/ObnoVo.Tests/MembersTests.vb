@@ -263,6 +263,29 @@ Public Class MembersTests
     End Sub
 
     <Fact>
+    Public Sub DescargarPedidosEnCsv_EscribeLosPedidosDeLaTienda()
+        Conectar()
+        ConectarTienda()
+        ' The download mark of the orders, which "Adaptar tablas" adds to the shop.
+        CampoTablaPedidos = "fechasincronizacion_ew"
+        myeShop.addCol("orders", CampoTablaPedidos, "datetime default null")
+        Dim temp As String = Environment.GetEnvironmentVariable("temp")
+        Dim antes = Directory.GetFiles(Path.GetDirectoryName(temp & "/x"), "*pedidos*.csv", SearchOption.AllDirectories)
+
+        Using formulario As New Form1
+            Pulsar(formulario, "DescargarPedidosEnCsvToolStripMenuItem_Click")
+        End Using
+
+        Dim nuevos = Directory.GetFiles(Path.GetDirectoryName(temp & "/x"), "*pedidos*.csv", SearchOption.AllDirectories).Except(antes).ToArray()
+        For Each f In nuevos
+            limpiar.Add(Sub() File.Delete(f))
+        Next
+        Dim lineas As String() = File.ReadAllLines(nuevos.Single())
+        Assert.Equal(CInt(myeShop.geteShopSingleValue("select count(*) from ps_orders")), lineas.Length)
+        Assert.StartsWith(myeShop.geteShopSingleValue("select concat(t1.id_order,';',t2.email,';') from ps_orders t1 join ps_customer t2 using (id_customer) order by t1.id_order desc limit 1"), lineas(0))
+    End Sub
+
+    <Fact>
     Public Sub ReindexarBusqueda_BorraLasPalabrasDeProductosQueYaNoEstan()
         Conectar()
         ConectarTienda()
