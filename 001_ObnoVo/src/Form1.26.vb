@@ -288,6 +288,12 @@ Partial Public Class Form1
         TreeView5_AfterSelect(sender, Nothing)
     End Sub
 
+    Private Sub Button77_Click(sender As Object, e As EventArgs) Handles Button77.Click
+        If IsNothing(TreeView8.SelectedNode) Then Exit Sub
+        myERP.getErp_delIceCat(TreeView8.SelectedNode.Name, TreeView8.SelectedNode.Text)
+        TreeView5_AfterSelect(sender, Nothing)
+    End Sub
+
 #End Region
 
 #Region "Categorias"
@@ -368,9 +374,7 @@ Partial Public Class Form1
             DtCategoriasTreeview.Rows.Add(fila)
         Next
         ActualizarArbol(False)
-        Button17.Enabled = False
-        Button20.Enabled = True
-        Button105.Enabled = True
+        Button17_Click(sender, e)
     End Sub
 
     ' Ids nuevos como Button14: el mayor mas uno, nunca por debajo de 100.

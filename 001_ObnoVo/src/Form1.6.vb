@@ -36,10 +36,11 @@ Partial Public Class Form1
         If e.Node.Name > 0 And dr.Length > 0 Then
 
             'y cargamos los datos de la tabla
-            ComboBox5.SelectedValue = dr(0)("FamiliaEw").ToString
-            ComboBox11.SelectedValue = dr(0)("SubfamiliaEw").ToString
-            ComboBox7.SelectedValue = dr(0)("MarcaEw").ToString
-            ComboBox8.SelectedValue = dr(0)("CaracEw").ToString
+            ' Trimmed: the codes come from char(18) columns, padded, and the combos' codes are not.
+            ComboBox5.SelectedValue = Trim(dr(0)("FamiliaEw").ToString)
+            ComboBox11.SelectedValue = Trim(dr(0)("SubfamiliaEw").ToString)
+            ComboBox7.SelectedValue = Trim(dr(0)("MarcaEw").ToString)
+            ComboBox8.SelectedValue = Trim(dr(0)("CaracEw").ToString)
             TextBox23.Text = dr(0)("AdicionalesEw").ToString
 
             Dim drM As DataRow()
@@ -271,6 +272,19 @@ Partial Public Class Form1
         Button20.Enabled = False
         Button105.Enabled = False
 
+    End Sub
+    ''' <summary>
+    ''' Enters the edit mode that Button20 leaves: the editing tabs and menus and Button105.
+    ''' </summary>
+    Private Sub Button17_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button17.Click
+        EditarNodosToolStripMenuItem.Enabled = True
+        MoverNodosToolStripMenuItem.Enabled = True
+        TabPage31.Enabled = True
+        TabPage32.Enabled = True
+        TabPage35.Enabled = True
+        Button17.Enabled = False
+        Button20.Enabled = True
+        Button105.Enabled = True
     End Sub
     Private Sub TabControl2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
 
