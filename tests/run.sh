@@ -16,6 +16,8 @@ stubs/prestashop/hosts.sh start
 HOME=$HOSTS_DIR/home stubs/prestashop/hosts.sh config
 export HOME=$HOSTS_DIR/home homedrive=$HOSTS_DIR/drive temp=$HOSTS_DIR/temp MONO_IOMAP=all
 export http_proxy=http://127.0.0.1:8899 https_proxy=http://127.0.0.1:8899 no_proxy=127.0.0.1,localhost,127.0.0.2
+# The Visual FoxPro ODBC driver's stand-in (stubs/foxpro): unixODBC's driver list and the PostgreSQL server.
+export ODBCSYSINI=$ROOT/stubs/foxpro PGHOST=127.0.0.1 PGPORT=5432 PGUSER=foxpro PGDATABASE=foxpro
 mkdir -p "$HOME" "$homedrive" "$temp"
 [ -f "$HOSTS_DIR/web/ca.pem" ] && cert-sync --quiet --user "$HOSTS_DIR/web/ca.pem" >/dev/null
 rm -rf "$HOSTS_DIR/results"

@@ -9,9 +9,12 @@
 #   SMTP 127.0.0.1:2525, each message kept as a file in $HOSTS_DIR/mail
 #   SQL Server stand-in 127.0.0.1,14330 (stubs/sqlserver), data in $HOSTS_DIR/sql
 #   web stand-in / proxy 127.0.0.1:8899 (stubs/web), keeps requests in $HOSTS_DIR/web
+#   PostgreSQL 127.0.0.1:5432 (Debian's postgresql, run as the user postgres), data in $HOSTS_DIR/pg,
+#     user and database foxpro loaded with stubs/foxpro/seed.sql: the Visual FoxPro ODBC driver's stand-in
 # Usage (as root): hosts.sh start|stop|status|config
 #   config writes, for group 0, the Mono registry values under $HOME/.mono/registry and runs
-#   config.sql (the EWPrestaShop rows pointing the group at these hosts) in the SQL stand-in's data.
+#   config.sql (the EWPrestaShop rows pointing the group at these hosts) in the SQL stand-in's data;
+#   for group 1 (Eurowin) the registry values and its terminal folder $HOSTS_DIR/terminal (config.ini).
 # State lives in $HOSTS_DIR (default /tmp/obnovo-hosts); remove it for a fresh start.
 # A host that cannot start is reported and skipped; the exit code counts them. MariaDB (3306) and
 # SFTP (127.0.0.2:22) have fixed addresses: one already listening there is reused as the shared one,
@@ -27,6 +30,8 @@ MYDATA=$HOSTS_DIR/mysql
 MYSOCK=$MYDATA/mysqld.sock
 SQLDLL=$ROOT/stubs/sqlserver/bin/Release/net10.0/SqlServerStandIn.dll
 WEBDLL=$ROOT/stubs/web/bin/Release/net10.0/WebStandIn.dll
+PGBIN=$(ls -d /usr/lib/postgresql/*/bin 2>/dev/null | sort -V | tail -1)
+PGDIR=$HOSTS_DIR/pg
 # sshd chroots only into a directory whose every path component is root-owned and not writable by
 # group or others, which /tmp is not. The docroot therefore lives there and $HOSTS_DIR/www links to it.
 WWWREAL=/var/lib/obnovo-hosts$(realpath -m "$HOSTS_DIR")/www
@@ -207,6 +212,36 @@ start_webstandin() {
     wait_port webstandin 127.0.0.1 8899 "$RUN/webstandin.pid"
 }
 
+# PostgreSQL refuses to run as root: initdb and the server run as the user postgres (setpriv execs,
+# so the pid kept is the server's). The socket goes in the data folder, the server on loopback only.
+start_postgres() {
+    if ours_running postgres; then say "postgres already running"; return; fi
+    if listening 127.0.0.1 5432; then say "127.0.0.1:5432 is taken: postgres skipped"; failed=$((failed + 1)); return; fi
+    if [ ! -x "$PGBIN/postgres" ]; then say "PostgreSQL not installed (postgresql): skipped"; failed=$((failed + 1)); return; fi
+    local as_pg="setpriv --reuid=postgres --regid=postgres --init-groups" fresh=0
+    if [ ! -f "$PGDIR/PG_VERSION" ]; then
+        rm -rf "$PGDIR"
+        mkdir -p "$PGDIR"
+        chown postgres:postgres "$PGDIR"
+        (cd / && $as_pg "$PGBIN/initdb" -D "$PGDIR" -U postgres --auth=trust -E UTF8) >"$LOG/postgres-install.log" 2>&1 \
+            || { say "initdb failed (see $LOG/postgres-install.log)"; failed=$((failed + 1)); return; }
+        fresh=1
+    fi
+    start_bg postgres $as_pg "$PGBIN/postgres" -D "$PGDIR" -c listen_addresses=127.0.0.1 -c port=5432 \
+        -c unix_socket_directories="$PGDIR"
+    wait_port postgres 127.0.0.1 5432 "$RUN/postgres.pid" || return
+    if [ $fresh = 1 ]; then
+        if "$PGBIN/psql" -h 127.0.0.1 -p 5432 -U postgres -d postgres -v ON_ERROR_STOP=1 -q \
+                -c "CREATE ROLE foxpro LOGIN" -c "CREATE DATABASE foxpro OWNER foxpro" >>"$LOG/postgres-install.log" 2>&1 \
+            && "$PGBIN/psql" -h 127.0.0.1 -p 5432 -U foxpro -d foxpro -v ON_ERROR_STOP=1 -q \
+                -f "$ROOT/stubs/foxpro/seed.sql" >>"$LOG/postgres-install.log" 2>&1; then
+            say "foxpro database created and loaded (stubs/foxpro/seed.sql)"
+        else
+            say "loading stubs/foxpro/seed.sql failed (see $LOG/postgres-install.log)"; failed=$((failed + 1))
+        fi
+    fi
+}
+
 status_one() { # name host port
     if listening "$2" "$3"; then
         if ours_running "$1"; then say "$1 $2:$3 up (pid $(cat "$RUN/$1.pid"))"; else say "$1 $2:$3 up (not started here)"; fi
@@ -216,8 +251,9 @@ status_one() { # name host port
 }
 
 # Group 0's values in Mono's file registry (HKCU\Software\EW-PrestaShop): every TablaGrupos column
-# (Module_CommonFunctions.10.vb Inicio), for groups 1-4 empty so that they read as "" and not as
-# Nothing, plus grupoactual and tienda_activa.
+# (Module_CommonFunctions.10.vb Inicio), for groups 2-4 empty so that they read as "" and not as
+# Nothing, plus grupoactual and tienda_activa. Group 1 is a Eurowin group on its terminal folder
+# (write_terminal), its SQL Server login found through stubs/foxpro, shop 0 on these hosts.
 write_registry() {
     local dir=$HOME/.mono/registry/CurrentUser/software/ew-prestashop g col val
     local cols="NombrePrestashop RutaTerminal PasswordSQL SyncFrom SyncTo GrupoEmpresa S50_ServerSQL S50_userSQL S50_pwdSQL S50_userwindows S50_catalog NumeroTiendas TiendaDefecto"
@@ -245,13 +281,33 @@ write_registry() {
                         NombreTienda0) val="http://127.0.0.1:8080" ;;
                     esac
                 fi
+                if [ $g = 1 ]; then
+                    case $col in
+                        NombrePrestashop) val="Eurowin de pruebas" ;;
+                        RutaTerminal) val="$HOSTS_DIR/terminal" ;;
+                        SyncFrom) val="Eurowin" ;;
+                        SyncTo) val="PrestaShop 1.7" ;;
+                        S50_userwindows) val="False" ;;
+                        NumeroTiendas) val="1" ;;
+                        TiendaDefecto) val="0" ;;
+                        NombreTienda0) val="http://127.0.0.1:8080" ;;
+                    esac
+                fi
                 if [ -z "$val" ]; then echo "<value name=\"$col$g\" type=\"string\"/>"
                 else echo "<value name=\"$col$g\" type=\"string\">$val</value>"; fi
             done
         done
         echo "</values>"
     } >"$dir/values.xml"
-    say "registry values for group 0 written to $dir/values.xml"
+    say "registry values for groups 0 and 1 written to $dir/values.xml"
+}
+
+# Group 1's terminal folder: Eurowin's config.ini, its common database and its server folder, where
+# the program looks up CFGCLISRV.DBF through the Visual FoxPro driver (stubs/foxpro).
+write_terminal() {
+    mkdir -p "$HOSTS_DIR/terminal"
+    printf '[COMUNES]\r\nEWCOMUNES\r\n[SERVIDOR]\r\n%s\r\n' "$HOSTS_DIR/terminal" >"$HOSTS_DIR/terminal/config.ini"
+    say "terminal folder of group 1 written to $HOSTS_DIR/terminal"
 }
 
 config_sql() {
@@ -281,9 +337,12 @@ case "${1:-}" in
         start_smtp
         start_sqlserver
         start_webstandin
+        start_postgres
         ;;
     stop)
-        for n in webstandin sqlserver smtp php sftp ftp mariadb; do stop_one "$n"; done
+        # SIGINT is PostgreSQL's fast shutdown (SIGTERM waits for its clients to leave).
+        ours_running postgres && kill -INT "$(cat "$RUN/postgres.pid")"
+        for n in postgres webstandin sqlserver smtp php sftp ftp mariadb; do stop_one "$n"; done
         ;;
     status)
         status_one mariadb 127.0.0.1 3306
@@ -293,9 +352,11 @@ case "${1:-}" in
         status_one smtp 127.0.0.1 2525
         status_one sqlserver 127.0.0.1 14330
         status_one webstandin 127.0.0.1 8899
+        status_one postgres 127.0.0.1 5432
         ;;
     config)
         write_registry
+        write_terminal
         config_sql
         ;;
     *)
