@@ -8,15 +8,13 @@ Imports Xunit
 ''' A Eurowin group (issue 15) through the program's own start and jobs, against the SQL Server
 ''' stand-in 127.0.0.1,14330 and the Eurowin databases of its seed (EWCOMUNES, EWGESTION2025,
 ''' EWLOTES), the shop's MariaDB and the FTP of stubs/prestashop/hosts.sh. The Eurowin credentials
-''' come from config.ini and the Visual FoxPro file CFGCLISRV.DBF, which has no driver here; as the
-''' program keeps them once found (Instancia, UsuarioSQL, PwdSQL, Servidor), getEurowinPwd2 connects
-''' without looking them up, so the tests set them that way.
+''' come from config.ini and the Visual FoxPro file CFGCLISRV.DBF, read through the driver's stand-in
+''' (stubs/foxpro, ODBCSYSINI and the PG* variables of the run).
 ''' </summary>
 <Collection("Miembros")>
 Public Class EurowinTests
     Implements IDisposable
 
-    Private Const ServidorSql As String = "127.0.0.1,14330"
     Private Shared ReadOnly HostsDir As String = If(Environment.GetEnvironmentVariable("HOSTS_DIR"), "/tmp/obnovo-hosts")
     Private Shared ReadOnly Formularios As Global.ObnoVo.My.MyProject.MyForms = Global.ObnoVo.My.MyProject.Forms
 
@@ -50,9 +48,9 @@ Public Class EurowinTests
     End Sub
 
     ''' <summary>
-    ''' Group 0 as Eurowin (its terminal folder holds config.ini naming EWCOMUNES) with the
-    ''' credentials the program keeps once it has found them, then the start form's test of the
-    ''' group (testERP): myERP a Connect_Eurowin, the shop settings of EWCOMUNES loaded.
+    ''' Group 0 as Eurowin (its terminal folder holds config.ini naming EWCOMUNES), none of its
+    ''' credentials found yet, then the start form's test of the group (testERP): the login looked
+    ''' up in CFGCLISRV.DBF, myERP a Connect_Eurowin, the shop settings of EWCOMUNES loaded.
     ''' </summary>
     Private Sub GrupoEurowin()
         Directory.CreateDirectory(carpeta)
@@ -65,7 +63,7 @@ Public Class EurowinTests
         TablaGrupos.Rows.Add("Eurowin de pruebas", carpeta, "", "eurowin", "PrestaShop 1.6", "", "", "", "", "False", "")
         GrupoActual = 0
         Tienda_activa = 0
-        Instancia = ServidorSql : UsuarioSQL = "sa" : PwdSQL = "sa" : Servidor = carpeta : Comunes = "EWCOMUNES"
+        Instancia = Nothing : UsuarioSQL = Nothing : PwdSQL = "" : Servidor = Nothing : Comunes = Nothing
         Gestion = Nothing : Ejercicio = Nothing : Lotes = Nothing : MultiIdi = Nothing
         ValoresConfiguracion.Clear()
         modoConsola = True

@@ -7,7 +7,8 @@ Imports ObnoVo
 ''' The start form Form_inicio2 and the automatic mode (issue 13), through the form's own handlers,
 ''' against the hosts of stubs/prestashop/hosts.sh after "hosts.sh config": group 0 in the registry
 ''' is S50 -> PrestaShop 1.6 on the SQL Server stand-in 127.0.0.1,14330 (COMUNES, sa/sa), shop 0 at
-''' http://127.0.0.1:8080; the licence server stand-in refuses every request.
+''' http://127.0.0.1:8080; group 1 is Eurowin -> PrestaShop 1.7 on the terminal folder $HOSTS_DIR/terminal;
+''' the licence server stand-in refuses every request.
 ''' </summary>
 Public Class InicioTests
 
@@ -119,6 +120,30 @@ Public Class InicioTests
             Assert.Contains("MsgBox=TEST OK", UltimoMensaje())
             Assert.IsType(Of Connect_s50)(myERP)
             Assert.Equal(ConnectionState.Open, Conexion.State)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Test_ElGrupoEurowinHallaSuLoginConElDriverDeFoxPro()
+        Using f = Abrir()
+            Dim servidorAntes As String = Servidor
+            Try
+                ' Group 1 is Eurowin on its terminal folder, whose config.ini names EWCOMUNES; the
+                ' SQL Server login comes from CFGCLISRV.DBF through the Visual FoxPro driver (stubs/foxpro).
+                f.ComboBox_Grupos.SelectedIndex = 1
+                Pulsar(f, "MetroButton1_Click")
+
+                Assert.Contains("MsgBox=TEST OK", UltimoMensaje())
+                Assert.IsType(Of Connect_Eurowin)(myERP)
+                Assert.Equal({"127.0.0.1,14330", "sa", "EWCOMUNES"}, {Instancia, UsuarioSQL, Comunes})
+                Assert.Equal(ConnectionState.Open, Conexion.State)
+            Finally
+                ' Group 0 again, as its own TEST leaves it; the default start form the lookup read goes.
+                f.ComboBox_Grupos.SelectedIndex = 0
+                Pulsar(f, "MetroButton1_Click")
+                Servidor = servidorAntes
+                Formularios.Form_inicio2 = Nothing
+            End Try
         End Using
     End Sub
 
