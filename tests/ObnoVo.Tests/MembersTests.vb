@@ -248,19 +248,25 @@ Public Class MembersTests
                             myeShop.execeShop("delete from ps_" & t & " where id_product=" & id)
                         Next
                     End Sub)
+
+        Assert.Contains(referencia & ";7;;;Taza de prueba", File.ReadAllLines(CsvEscrito("*stock*.csv", "Button122_Click")))
+    End Sub
+
+    ''' <summary>Runs a handler of a new Form1 and gives the one CSV file (name fitting patron) it wrote under the temp folder; the files go after the test.</summary>
+    Private Function CsvEscrito(patron As String, manejador As String) As String
         Dim temp As String = Environment.GetEnvironmentVariable("temp")
-        Dim antes = Directory.GetFiles(Path.GetDirectoryName(temp & "/x"), "*stock*.csv", SearchOption.AllDirectories)
+        Dim antes = Directory.GetFiles(Path.GetDirectoryName(temp & "/x"), patron, SearchOption.AllDirectories)
 
         Using formulario As New Form1
-            Pulsar(formulario, "Button122_Click")
+            Pulsar(formulario, manejador)
         End Using
 
-        Dim nuevos = Directory.GetFiles(Path.GetDirectoryName(temp & "/x"), "*stock*.csv", SearchOption.AllDirectories).Except(antes).ToArray()
+        Dim nuevos = Directory.GetFiles(Path.GetDirectoryName(temp & "/x"), patron, SearchOption.AllDirectories).Except(antes).ToArray()
         For Each f In nuevos
             limpiar.Add(Sub() File.Delete(f))
         Next
-        Assert.Contains(referencia & ";7;;;Taza de prueba", File.ReadAllLines(nuevos.Single()))
-    End Sub
+        Return nuevos.Single()
+    End Function
 
     <Fact>
     Public Sub DescargarPedidosEnCsv_EscribeLosPedidosDeLaTienda()
@@ -269,18 +275,8 @@ Public Class MembersTests
         ' The download mark of the orders, which "Adaptar tablas" adds to the shop.
         CampoTablaPedidos = "fechasincronizacion_ew"
         myeShop.addCol("orders", CampoTablaPedidos, "datetime default null")
-        Dim temp As String = Environment.GetEnvironmentVariable("temp")
-        Dim antes = Directory.GetFiles(Path.GetDirectoryName(temp & "/x"), "*pedidos*.csv", SearchOption.AllDirectories)
 
-        Using formulario As New Form1
-            Pulsar(formulario, "DescargarPedidosEnCsvToolStripMenuItem_Click")
-        End Using
-
-        Dim nuevos = Directory.GetFiles(Path.GetDirectoryName(temp & "/x"), "*pedidos*.csv", SearchOption.AllDirectories).Except(antes).ToArray()
-        For Each f In nuevos
-            limpiar.Add(Sub() File.Delete(f))
-        Next
-        Dim lineas As String() = File.ReadAllLines(nuevos.Single())
+        Dim lineas As String() = File.ReadAllLines(CsvEscrito("*pedidos*.csv", "DescargarPedidosEnCsvToolStripMenuItem_Click"))
         Assert.Equal(CInt(myeShop.geteShopSingleValue("select count(*) from ps_orders")), lineas.Length)
         Assert.StartsWith(myeShop.geteShopSingleValue("select concat(t1.id_order,';',t2.email,';') from ps_orders t1 join ps_customer t2 using (id_customer) order by t1.id_order desc limit 1"), lineas(0))
     End Sub

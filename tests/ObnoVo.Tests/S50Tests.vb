@@ -571,6 +571,26 @@ Public Class S50Tests
         Assert.Equal("False", ValorERP("select Activo from [" & Comunes & "].dbo.IcecatCategoryFeature where CategoryFeatureGroup_ID=71 and ID=502"))
     End Sub
 
+    ''' <summary>Form1's Button100 on a workbook whose sheet (Colores or Tallas) holds one line, old code and new.</summary>
+    Private Sub RecodificarConExcel(tipo As String, viejo As String, nuevo As String)
+        Dim fichero As String = Path.Combine(HostsDir, "temp", "s50-" & LCase(tipo) & "-" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".xlsx")
+        Using libro As New ClosedXML.Excel.XLWorkbook()
+            Dim hoja = libro.AddWorksheet(tipo)
+            hoja.Cell("A1").Value = viejo : hoja.Cell("B1").Value = nuevo
+            libro.SaveAs(fichero)
+        End Using
+        Dim f1 As Form1 = Formularios.Form1
+        Try
+            f1.TextBox68.Text = fichero
+            f1.ComboBox45.Items.Clear() : f1.ComboBox45.Items.Add(tipo) : f1.ComboBox45.SelectedItem = tipo
+            f1.ComboBox46.SelectedItem = tipo
+            f1.CheckBox55.Checked = False
+            Pulsar(f1, "Button100_Click", f1.Button100)
+        Finally
+            File.Delete(fichero)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Recodificar_Button100CambiaElColorYRehaceLasLineasDeTallasYColores()
         Conservar(Comunes, "colores", "art_colo")
@@ -579,22 +599,7 @@ Public Class S50Tests
         myERP.execERP("update [" & Comunes & "].dbo.art_colo set color='BLA' where articulo='CAM001' and color='BLN'")
         myERP.execERP("update [" & Gestion & "].dbo.pvpcol set color='BLA' where articulo='CAM001' and color='BLN'")
         myERP.execERP("if not exists (select codigo from [" & Comunes & "].dbo.colores where codigo='BLA') insert into [" & Comunes & "].dbo.colores (codigo,nombre) values ('BLA','Blanco')")
-        Dim fichero As String = Path.Combine(HostsDir, "temp", "s50-colores-" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".xlsx")
-        Using libro As New ClosedXML.Excel.XLWorkbook()
-            Dim hoja = libro.AddWorksheet("Colores")
-            hoja.Cell("A1").Value = "BLA" : hoja.Cell("B1").Value = "BLN"
-            libro.SaveAs(fichero)
-        End Using
-        Dim f1 As Form1 = Formularios.Form1
-        Try
-            f1.TextBox68.Text = fichero
-            f1.ComboBox45.Items.Clear() : f1.ComboBox45.Items.Add("Colores") : f1.ComboBox45.SelectedItem = "Colores"
-            f1.ComboBox46.SelectedItem = "Colores"
-            f1.CheckBox55.Checked = False
-            Pulsar(f1, "Button100_Click", f1.Button100)
-        Finally
-            File.Delete(fichero)
-        End Try
+        RecodificarConExcel("Colores", "BLA", "BLN")
 
         Dim g As String = "[" & Gestion & "].dbo."
         Dim codigo As String = ValorERP("select codigo from [" & Comunes & "].dbo.colores where nombre='Blanco'")
@@ -614,22 +619,7 @@ Public Class S50Tests
     Public Sub Recodificar_Button100CambiaLaTallaEnTallasArticulosYPrecios()
         Conservar(Comunes, "tallas", "tallgrup", "art_tall")
         Conservar(Gestion, "pvpcol")
-        Dim fichero As String = Path.Combine(HostsDir, "temp", "s50-tallas-" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".xlsx")
-        Using libro As New ClosedXML.Excel.XLWorkbook()
-            Dim hoja = libro.AddWorksheet("Tallas")
-            hoja.Cell("A1").Value = "S" : hoja.Cell("B1").Value = "P"
-            libro.SaveAs(fichero)
-        End Using
-        Dim f1 As Form1 = Formularios.Form1
-        Try
-            f1.TextBox68.Text = fichero
-            f1.ComboBox45.Items.Clear() : f1.ComboBox45.Items.Add("Tallas") : f1.ComboBox45.SelectedItem = "Tallas"
-            f1.ComboBox46.SelectedItem = "Tallas"
-            f1.CheckBox55.Checked = False
-            Pulsar(f1, "Button100_Click", f1.Button100)
-        Finally
-            File.Delete(fichero)
-        End Try
+        RecodificarConExcel("Tallas", "S", "P")
 
         Dim nombre As String = ValorERP("select nombre from [" & Comunes & "].dbo.tallas where codigo='P'")
         Dim tallas As String() = FilasERP("select talla from [" & Comunes & "].dbo.art_tall where articulo='CAM001' order by talla")
