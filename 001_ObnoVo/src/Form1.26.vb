@@ -207,8 +207,8 @@ Partial Public Class Form1
                 Dim RutaImagen As String = Servidor & "\imagenes\" & Trim(TextBox6.Text) & ".JPG"
                 If getWebDownload(Trim(SecCaract(1)), RutaImagen, "", "") Then
                     myERP.updateIcecatImgtoArt(RutaImagen)
-                    PictureBox7.Load(RutaImagen)
-                    PictureBox12.Load(RutaImagen)
+                    PictureBox7.Load(RutaImagen.Replace("\"c, IO.Path.DirectorySeparatorChar))
+                    PictureBox12.Load(RutaImagen.Replace("\"c, IO.Path.DirectorySeparatorChar))
                 End If
             End If
         Catch ex As Exception

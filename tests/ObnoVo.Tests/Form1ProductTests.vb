@@ -237,6 +237,7 @@ Public Class Form1ProductTests
 
         Assert.Equal({ruta}, ErpFilas("select imagen from [#G#].dbo.articulo where codigo=@p0", codigo))
         Assert.True(File.Exists(ruta))
+        Assert.NotNull(f1.PictureBox7.Image)
     End Sub
 
     ''' <summary>An ERP customer with rate 02 and, when enWeb, the shop's customer with its e-mail.</summary>
