@@ -357,7 +357,7 @@ Partial Public Class Form1
 
         ArchivoDescargar = "FeaturesList.xml.gz" '//or can be another name
 
-        getWebDownload(Url, Environ("temp") & "\" & ArchivoDescargar, Trim(TextBox7.Text), Trim(TextBox8.Text))
+        If getWebDownload(Url, Environ("temp") & "\" & ArchivoDescargar, Trim(TextBox7.Text), Trim(TextBox8.Text)) Then Button30_Click(sender, e)
 
     End Sub
 
