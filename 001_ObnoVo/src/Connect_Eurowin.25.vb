@@ -363,12 +363,12 @@ Partial Public Class Connect_Eurowin
     End Sub
 
     ''' <summary>
-    ''' Icecat's features become the article's observation and its title the article's name. The
+    ''' Icecat's features become the article's observation and its title the article's name (with IcecatCambNombre). The
     ''' features come prepared for a SQL literal.
     ''' </summary>
     Public Sub actualizarImagenDetallesIceCat(ByVal articulo, ByVal Observaciones, ByVal Nombre)
         execERPParametros("update [" & Gestion & "].dbo.articulo set observacio=@observacio where codigo=@codigo", "@observacio", textoParametro(Observaciones), "@codigo", Trim(articulo & ""))
-        If Trim(Nombre & "") <> "" Then getERP_setNombreArticulo(articulo, Nombre)
+        If Trim(Nombre & "") <> "" And RecuperarValoresConfiguracion("IcecatCambNombre", False).ToString = "True" Then getERP_setNombreArticulo(articulo, Nombre)
     End Sub
 
     ''' <summary>

@@ -133,11 +133,11 @@ Partial Public Class Connect_s50
     End Sub
 
     ''' <summary>
-    ''' Caracteristicas de Icecat como observacion del articulo y su titulo como nombre.
+    ''' Caracteristicas de Icecat como observacion del articulo y su titulo como nombre (con IcecatCambNombre).
     ''' </summary>
     Public Sub actualizarImagenDetallesIceCat(ByVal articulo, ByVal Observaciones, ByVal Nombre)
         Dim campos As String = "observacio=@observacio"
-        If Trim(Convert.ToString(Nombre)) <> "" Then campos &= ",nombre=@nombre"
+        If Trim(Convert.ToString(Nombre)) <> "" And RecuperarValoresConfiguracion("IcecatCambNombre", False).ToString = "True" Then campos &= ",nombre=@nombre"
         execERPParametros("update [" & Gestion & "].dbo.articulo set " & campos & " where codigo=@codigo", "@observacio", textoParametro(Observaciones),
                           "@nombre", Left(Trim(textoParametro(Nombre)), LongitudNombreArticulo), "@codigo", Trim(Convert.ToString(articulo)))
     End Sub

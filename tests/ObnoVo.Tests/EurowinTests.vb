@@ -504,6 +504,7 @@ Public Class EurowinTests
         myERP.execERP("insert into [2025EW].dbo.articulo (codigo,nombre,familia,baja) values ('NB14','Portatil',' ',0)", 4)
         myERP.execERP("insert into [2025EW].dbo.barras (articulo,barras,unidades) values ('NB14','8412345000010',1)", 4)
         limpiar.Add(Sub() myERP.execERP("delete from [2025EW].dbo.articulo where codigo='NB14'; delete from [2025EW].dbo.barras where articulo='NB14'", 4))
+        Configurar("IcecatCambNombre|True") ' "Reemplazar nombre del producto"
         ' The connection Form1's start-up opens for the queries the form runs itself.
         Conexion = getEurowinPwd()
 

@@ -530,8 +530,8 @@ Public Class Form1ConfigTests
         Conservar(f.TextBox7, f.TextBox8)
         f.TextBox7.Text = "usuario"
         f.TextBox8.Text = "clave"
+        ' "Descargar e importar tipos de características": the download, then the import.
         Pulsar("Button29_Click", f.Button29)
-        Pulsar("Button30_Click", f.Button30)
 
         Assert.Contains(f.TreeView3.Nodes.Cast(Of TreeNode), Function(n) n.Name = "151" And n.Text = "Portátiles")
         f.TreeView3.SelectedNode = f.TreeView3.Nodes("151")
@@ -563,11 +563,20 @@ Public Class Form1ConfigTests
         Dim codigo As String = Articulo("8412345000034")
         PaginaIcecat()
         ' No warehouse left out, so articles without stock rows count too.
-        Conservar(f.TextBox90)
+        Conservar(f.TextBox90, f.CheckBox46)
+        Dim cambNombre As String = RecuperarValoresConfiguracion("IcecatCambNombre", False).ToString
+        limpiar.Add(Sub() GuardarConfiguraciones("IcecatCambNombre", cambNombre))
         f.TextBox90.Text = ""
         Pulsar("Button82_Click", f.Button82)
         Assert.True(PararProcesoIcecat)
 
+        ' "Reemplazar nombre del producto" unticked and saved: the article keeps its name; ticked, Icecat's title replaces it.
+        f.CheckBox46.Checked = False
+        Pulsar("Button79_Click", f.Button79)
+        Pulsar("Button81_Click", f.Button81)
+        Assert.Equal("Articulo de prueba", Trim(Erp("select nombre from [#G#].dbo.articulo where codigo=@p0", codigo).ToString))
+        f.CheckBox46.Checked = True
+        Pulsar("Button79_Click", f.Button79)
         Pulsar("Button81_Click", f.Button81)
 
         Dim fila As DataRow = ErpTabla("select nombre,cast(observacio as varchar(8000)) as observacio from [#G#].dbo.articulo where codigo=@p0", codigo).Rows(0)
