@@ -228,6 +228,9 @@ Partial Public Class Form1
                 'nright
                 contador = contador + 1
                 myEU.updateTreeViewNodo(contador, "nright", TreeView_Categorias.SelectedNode.Name)
+                ' The walk ends on the root without loading it; with no selection, choosing the
+                ' root below loads its values into the fields that AsignarCambios saves.
+                TreeView_Categorias.SelectedNode = Nothing
                 NoRefrescarConSelect = False
                 If visible_espere = False Then If modoConsola = False Then Form_espere.Hide()
             End If

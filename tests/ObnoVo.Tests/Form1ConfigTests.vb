@@ -709,6 +709,8 @@ Public Class Form1ConfigTests
         Dim categoria = Function(n As Integer) ErpTabla("select padre,rtrim(familiaew) as familiaew,nleft,nright from [COMUNES].dbo.EWPrestaShopCategorias where abs(coalesce(NumTienda,0))=0 and id=@p0", n).Rows(0)
         Dim nueva As DataRow = categoria(id), raiz As DataRow = categoria(1)
         Assert.Equal({"1", "HOGA"}, {nueva("padre").ToString, nueva("familiaew").ToString})
+        ' The second save wrote the fields of the root it had selected, not those of the new category.
+        Assert.NotEqual("HOGA", raiz("familiaew").ToString)
         Assert.True(CInt(raiz("nleft")) < CInt(nueva("nleft")) And CInt(nueva("nleft")) < CInt(nueva("nright")) And CInt(nueva("nright")) < CInt(raiz("nright")))
         Assert.Single(f.TreeView_Categorias.Nodes(0).Nodes.Find(id.ToString, False))
 
