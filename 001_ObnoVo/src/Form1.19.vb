@@ -169,8 +169,8 @@ Partial Public Class Form1
         Next
 
 
-        ' Prices are treated as VAT-included whenever the ERP setting is not empty.
-        Dim VAT_included As Boolean = IIf(myERP.getErp_Iva_inc = "", False, True)
+        ' Prices are treated as VAT-included only when the shop tariff's iva_inc (a bit) reads True.
+        Dim VAT_included As Boolean = IIf(myERP.getErp_Iva_inc = "True", True, False)
 
         nombreImagen = myeShop.getNombreImagen
 

@@ -669,6 +669,29 @@ Public Class S50Tests
         Assert.Equal("Taza porcelana", ValorTienda("select l.name from {p}product p inner join {p}product_lang l on p.id_product=l.id_product where p.reference='TAZ001' limit 1"))
     End Sub
 
+    <Fact>
+    Public Sub Importar_Button124DejaElPrecioSinIvaDeLaTiendaEnUnaTarifaSinIva()
+        TiendaPropia()
+        For Each ajuste In {({"TarifaTienda", "01"}), ({"NoBorrarProducto", "True"}), ({"NoBorrarMarcas", "True"})}
+            Guardar(ajuste(0), ajuste(1))
+        Next
+        Conservar(Gestion, "articulo", "pvp", "marcas", "barras", "multicam", "art_foto")
+        Conservar(Comunes, "EWPrestaShopCategorias", "EWPrestaShopCatArt")
+        ' The password the handler asks for, typed into its InputBox.
+        Dim respuesta As New Timer With {.Interval = 100, .Enabled = True}
+        AddHandler respuesta.Tick, Sub()
+                                       For Each caja In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType() Is GetType(Form)).ToList()
+                                           caja.Controls.OfType(Of TextBox).Single().Text = "PASSWORD_PLACEHOLDER"
+                                           caja.DialogResult = DialogResult.OK
+                                       Next
+                                   End Sub
+        Pulsar(Formularios.Form1, "Button124_Click", Formularios.Form1.ImportarTiendaAERPCategoriasYWebToolStripMenuItem)
+        respuesta.Dispose()
+
+        ' ZAP001 is 49.586777 without VAT in the shop, and tariff 01 holds prices without VAT.
+        Assert.Equal(49.586777, Val(ValorERP("select pvp from [" & Gestion & "].dbo.pvp where articulo='ZAP001' and tarifa='01'")), 4)
+    End Sub
+
 End Class
 
 ''' <summary>
