@@ -252,9 +252,12 @@ Public Class EurowinTests
         myeShop.setOrderDownloaded("1", "now()")
         myeShop.setOrderDownloaded("3", "now()")
         Configurar("DescargaPresup|False", "AltaCliente|True", "AsociarCliente|False", "DescargaCodigoAmazon|True", "AccionInsertarPortes|2", "TipoIvaPortesPedidos|03",
-                   "TipoPortes_pedidos|1", "NoEstados|True", "ClientePedido|", "DiasEntrega|", "ImportarPeso|False", "Desc1Linea|False", "LongMaxLinPedido|50")
+                   "TipoPortes_pedidos|1", "NoEstados|False", "ClientePedido|", "DiasEntrega|", "ImportarPeso|False", "Desc1Linea|False", "LongMaxLinPedido|50")
         Dim donde As String = " where empresa='01' and letra='WB' and rtrim(ltrim(numero))='2'"
+        ' The seed's delivery note serves the shop's order 3, which the orders' states then reach.
+        myERP.execERP("update [2025EW].dbo.c_albven set pedido='3WB' where letra='SA'", 4)
         limpiar.Add(Sub()
+                        myERP.execERP("update [2025EW].dbo.c_albven set pedido='' where letra='SA'", 4)
                         For Each tabla In {"c_pedive", "d_pedive", "portes_pdv", "contado"}
                             myERP.execERP("delete from [2025EW].dbo." & tabla & donde, 4)
                         Next
@@ -305,6 +308,7 @@ Public Class EurowinTests
         ' The shipping of the order in portes_pdv, and the shop's order marked as downloaded.
         Assert.Equal(4.92D, Math.Round(CDec(ValorErp("select importe from [2025EW].dbo.portes_pdv" & donde)), 2))
         Assert.NotEqual("", myeShop.geteShopSingleValue("select coalesce(" & CampoTablaPedidos & ",'') from ew_orders where id_order=2"))
+        Assert.Equal("1", myeShop.geteShopSingleValue("select count(*) from ew_order_history h join ew_order_state_lang l on l.id_order_state=h.id_order_state where h.id_order=3 and l.name='Preparación en curso'").ToString)
     End Sub
 
     <Fact>

@@ -206,8 +206,19 @@ CREATE TABLE [dbo].[d_depcom] ([empresa] [char](2) NOT NULL, [numero] [char](10)
   [almacen] [char](2) NULL DEFAULT (''), [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''), [fecha] [datetime] NULL)
 CREATE TABLE [dbo].[d_precom] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [articulo] [char](15) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)),
   [almacen] [char](2) NULL DEFAULT (''), [fecha] [datetime] NULL, [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''))
-CREATE TABLE [dbo].[d_presuv] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [articulo] [char](15) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)),
-  [almacen] [char](2) NULL DEFAULT (''), [fecha] [datetime] NULL, [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''))
+-- Sales budgets: with "Descargar como presupuesto" the order download writes here what it writes to c_pedive and d_pedive.
+CREATE TABLE [dbo].[c_presuv] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [cliente] [char](10) NULL DEFAULT (''),
+  [fecha] [datetime] NULL, [entrega] [datetime] NULL, [almacen] [char](2) NULL DEFAULT ('00'), [fpag] [char](2) NULL DEFAULT ('00'), [importe] [numeric](15, 6) NULL DEFAULT ((0)),
+  [totaldoc] [numeric](15, 6) NULL DEFAULT ((0)), [observacio] [text] NULL DEFAULT (''), [env_cli] [int] NULL DEFAULT ((0)), [traspasado] [bit] NULL DEFAULT ((0)),
+  [hora] [char](8) NULL DEFAULT (''), [pedido] [char](30) NULL DEFAULT (''), [cancelado] [bit] NULL DEFAULT ((0)), [usuario] [char](25) NULL DEFAULT (''),
+  [peso] [numeric](15, 6) NULL DEFAULT ((0)), [pronto] [numeric](6, 2) NULL DEFAULT ((0)), [vendedor] [char](2) NULL DEFAULT (''), [operario] [char](2) NULL DEFAULT (''), [tarifa] [char](2) NULL DEFAULT (''))
+CREATE TABLE [dbo].[d_presuv] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [linia] [int] NULL DEFAULT ((0)),
+  [articulo] [char](15) NULL DEFAULT (''), [definicion] [char](80) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [servidas] [numeric](15, 6) NULL DEFAULT ((0)),
+  [precio] [numeric](15, 6) NULL DEFAULT ((0)), [dto1] [numeric](6, 2) NULL DEFAULT ((0)), [importe] [numeric](15, 6) NULL DEFAULT ((0)), [tipo_iva] [char](2) NULL DEFAULT (''),
+  [almacen] [char](2) NULL DEFAULT (''), [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''), [entrega] [datetime] NULL, [cliente] [char](10) NULL DEFAULT (''),
+  [fecha] [datetime] NULL, [libre1] [char](100) NULL DEFAULT (''), [usuario] [char](25) NULL DEFAULT (''), [preciodiv] [numeric](15, 6) NULL DEFAULT ((0)), [dto2] [numeric](6, 2) NULL DEFAULT ((0)),
+  [importediv] [numeric](15, 6) NULL DEFAULT ((0)), [precioiva] [numeric](15, 6) NULL DEFAULT ((0)), [prediviva] [numeric](15, 6) NULL DEFAULT ((0)), [importeiva] [numeric](15, 6) NULL DEFAULT ((0)),
+  [impdiviva] [numeric](15, 6) NULL DEFAULT ((0)), [cuenta] [char](10) NULL DEFAULT (''), [familia] [char](4) NULL DEFAULT (''), [peso] [numeric](15, 6) NULL DEFAULT ((0)), [coste] [numeric](15, 6) NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[regulari] ([empresa] [char](2) NOT NULL, [almacen] [char](2) NOT NULL, [articulo] [char](15) NOT NULL, [talla] [char](3) NULL DEFAULT (''),
   [color] [char](3) NULL DEFAULT (''), [fecha] [datetime] NULL, [final] [numeric](15, 6) NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[env_alb] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [linea] [int] NULL DEFAULT ((0)), [nombre] [char](80) NULL DEFAULT (''), [direccion] [char](80) NULL DEFAULT (''), [codpos] [char](10) NULL DEFAULT (''), [poblacion] [char](30) NULL DEFAULT (''), [provincia] [char](30) NULL DEFAULT (''), [telefono] [char](15) NULL DEFAULT (''))

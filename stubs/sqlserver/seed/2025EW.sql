@@ -186,7 +186,7 @@ CREATE TABLE [dbo].[c_pedico] ([empresa] [char](2) NOT NULL, [numero] [char](10)
 CREATE TABLE [dbo].[d_pedico] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [articulo] [char](15) NULL DEFAULT (''),
   [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [servidas] [numeric](15, 6) NULL DEFAULT ((0)), [almacen] [char](2) NULL DEFAULT ('00'), [talla] [char](3) NULL DEFAULT (''),
   [color] [char](3) NULL DEFAULT (''), [fecha] [datetime] NULL, [entrega] [datetime] NULL)
-CREATE TABLE [dbo].[c_albven] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [cliente] [char](10) NULL DEFAULT (''), [fecha] [datetime] NULL, [almacen] [char](2) NULL DEFAULT ('00'), [pedido] [char](30) NULL DEFAULT (''), [presup] [char](10) NULL DEFAULT (''), [factura] [char](10) NULL DEFAULT (''))
+CREATE TABLE [dbo].[c_albven] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [cliente] [char](10) NULL DEFAULT (''), [fecha] [datetime] NULL, [almacen] [char](2) NULL DEFAULT ('00'), [pedido] [char](30) NULL DEFAULT (''), [presup] [char](10) NULL DEFAULT (''), [factura] [char](10) NULL DEFAULT (''), [fecha_fac] [datetime] NULL)
 CREATE TABLE [dbo].[d_albven] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [articulo] [char](15) NULL DEFAULT (''),
   [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [almacen] [char](2) NULL DEFAULT ('00'), [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''), [fecha] [datetime] NULL)
 INSERT INTO [dbo].[c_albven] (empresa, numero, letra, cliente, fecha, almacen) VALUES ('01', '     1', 'SA', '4300000001', '20250305', '00')
@@ -206,11 +206,24 @@ CREATE TABLE [dbo].[d_depcom] ([empresa] [char](2) NOT NULL, [numero] [char](10)
   [almacen] [char](2) NULL DEFAULT (''), [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''), [fecha] [datetime] NULL)
 CREATE TABLE [dbo].[d_precom] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [articulo] [char](15) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)),
   [almacen] [char](2) NULL DEFAULT (''), [fecha] [datetime] NULL, [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''))
-CREATE TABLE [dbo].[d_presuv] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [articulo] [char](15) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)),
-  [almacen] [char](2) NULL DEFAULT (''), [fecha] [datetime] NULL, [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''))
+-- Sales budgets: with "Descargar como presupuesto" the order download writes here what it writes to c_pedive and d_pedive.
+CREATE TABLE [dbo].[c_presuv] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [cliente] [char](10) NULL DEFAULT (''),
+  [fecha] [datetime] NULL, [entrega] [datetime] NULL, [almacen] [char](2) NULL DEFAULT ('00'), [fpag] [char](2) NULL DEFAULT ('00'), [importe] [numeric](15, 6) NULL DEFAULT ((0)),
+  [totaldoc] [numeric](15, 6) NULL DEFAULT ((0)), [observacio] [text] NULL DEFAULT (''), [env_cli] [int] NULL DEFAULT ((0)), [traspasado] [bit] NULL DEFAULT ((0)),
+  [hora] [char](8) NULL DEFAULT (''), [pedido] [char](30) NULL DEFAULT (''), [cancelado] [bit] NULL DEFAULT ((0)), [usuario] [char](20) NULL DEFAULT (''),
+  [peso] [numeric](15, 6) NULL DEFAULT ((0)), [pronto] [numeric](6, 2) NULL DEFAULT ((0)), [vendedor] [char](2) NULL DEFAULT (''), [operario] [char](2) NULL DEFAULT (''), [tarifa] [char](2) NULL DEFAULT (''))
+CREATE TABLE [dbo].[d_presuv] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [linia] [int] NULL DEFAULT ((0)),
+  [articulo] [char](15) NULL DEFAULT (''), [definicion] [char](80) NULL DEFAULT (''), [unidades] [numeric](15, 6) NULL DEFAULT ((0)), [servidas] [numeric](15, 6) NULL DEFAULT ((0)),
+  [precio] [numeric](15, 6) NULL DEFAULT ((0)), [dto1] [numeric](6, 2) NULL DEFAULT ((0)), [importe] [numeric](15, 6) NULL DEFAULT ((0)), [tipo_iva] [char](2) NULL DEFAULT (''),
+  [almacen] [char](2) NULL DEFAULT (''), [talla] [char](3) NULL DEFAULT (''), [color] [char](3) NULL DEFAULT (''), [entrega] [datetime] NULL, [cliente] [char](10) NULL DEFAULT (''),
+  [fecha] [datetime] NULL, [libre1] [char](100) NULL DEFAULT (''), [usuario] [char](20) NULL DEFAULT (''), [preciodiv] [numeric](15, 6) NULL DEFAULT ((0)), [dto2] [numeric](6, 2) NULL DEFAULT ((0)),
+  [importediv] [numeric](15, 6) NULL DEFAULT ((0)), [precioiva] [numeric](15, 6) NULL DEFAULT ((0)), [prediviva] [numeric](15, 6) NULL DEFAULT ((0)), [importeiva] [numeric](15, 6) NULL DEFAULT ((0)),
+  [impdiviva] [numeric](15, 6) NULL DEFAULT ((0)), [cuenta] [char](10) NULL DEFAULT (''), [familia] [char](4) NULL DEFAULT (''), [peso] [numeric](15, 6) NULL DEFAULT ((0)), [coste] [numeric](15, 6) NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[regulari] ([empresa] [char](2) NOT NULL, [almacen] [char](2) NOT NULL, [articulo] [char](15) NOT NULL, [talla] [char](3) NULL DEFAULT (''),
   [color] [char](3) NULL DEFAULT (''), [fecha] [datetime] NULL, [final] [numeric](15, 6) NULL DEFAULT ((0)))
 CREATE TABLE [dbo].[env_alb] ([empresa] [char](2) NOT NULL, [numero] [char](10) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [linea] [int] NULL DEFAULT ((0)), [nombre] [char](80) NULL DEFAULT (''), [direccion] [char](80) NULL DEFAULT (''), [codpos] [char](10) NULL DEFAULT (''), [poblacion] [char](30) NULL DEFAULT (''), [provincia] [char](30) NULL DEFAULT (''), [telefono] [char](15) NULL DEFAULT (''))
+-- The labels of the delivery notes, which the order status (getERP_comprobarPedidoEstado) joins.
+CREATE TABLE [dbo].[envioeti] ([empresa] [char](2) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [numero] [char](10) NOT NULL, [codigocli] [char](30) NULL DEFAULT (''))
 CREATE TABLE [dbo].[portes_pdv] ([empresa] [char](2) NOT NULL, [letra] [char](2) NULL DEFAULT (''), [numero] [char](10) NOT NULL, [pedido] [char](30) NULL DEFAULT (''),
   [fecha] [datetime] NULL, [cliente] [char](10) NULL DEFAULT (''), [presup] [char](10) NULL DEFAULT (''), [factura] [char](10) NULL DEFAULT (''), [email] [char](100) NULL DEFAULT (''))
 CREATE TABLE [dbo].[factucnf] ([empresa] [char](2) NOT NULL, [serie] [char](2) NULL DEFAULT (''), [contador] [int] NULL DEFAULT ((0)), [pedidos] [int] NULL DEFAULT ((0)), [dias_entre] [int] NULL DEFAULT ((0)))
