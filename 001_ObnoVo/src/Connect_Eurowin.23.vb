@@ -172,13 +172,15 @@ Partial Public Class Connect_Eurowin
     End Function
 
     ''' <summary>
-    ''' The order header: customer, dates, payment method, delivery address, prompt payment
-    ''' discount, agent, the order's total before taxes and weight, and the observations with the
-    ''' shop's data. Borradores 1 makes it a cancelled order.
+    ''' The order header (c_pedive, or c_presuv with DescargaPresup): customer, dates, payment
+    ''' method, delivery address, prompt payment discount, agent, the order's total before taxes
+    ''' and weight, and the observations with the shop's data. Borradores 1 makes it a cancelled
+    ''' order.
     ''' </summary>
     Public Sub getERP_insertPedive(ByVal EmpresaPedidos As String, SeriePedidos As String, NumeroPedido As String, ClientePedido As String, FechaPedidoSinHora As String, FechaEntrega As String, TotalPedido As String, Peso As String, Observaciones As String, Fpag As String, Env_Cli As Integer, DtoPP As String, Agente As String, Borradores As Integer)
-        execERPParametros("if not exists (select numero from [" & gestionPedido & "].dbo.c_pedive where empresa=@empresa and letra=@letra and numero=@numero) " &
-            "insert into [" & gestionPedido & "].dbo.c_pedive (usuario,empresa,letra,numero,cliente,fecha,entrega,importe,peso,observacio,fpag,env_cli,pronto,vendedor,cancelado,traspasado) values ('PRESTASHOP',@empresa,@letra,@numero,@cliente,@fecha,@entrega,@importe,@peso,@observacio,@fpag,@env_cli,@pronto,@vendedor,@cancelado,0)",
+        Dim cabeceras As String = IIf(RecuperarValoresConfiguracion("DescargaPresup", False).ToString = "False", "c_pedive", "c_presuv")
+        execERPParametros("if not exists (select numero from [" & gestionPedido & "].dbo." & cabeceras & " where empresa=@empresa and letra=@letra and numero=@numero) " &
+            "insert into [" & gestionPedido & "].dbo." & cabeceras & " (usuario,empresa,letra,numero,cliente,fecha,entrega,importe,peso,observacio,fpag,env_cli,pronto,vendedor,cancelado,traspasado) values ('PRESTASHOP',@empresa,@letra,@numero,@cliente,@fecha,@entrega,@importe,@peso,@observacio,@fpag,@env_cli,@pronto,@vendedor,@cancelado,0)",
             "@empresa", EmpresaPedidos & "", "@letra", SeriePedidos & "", "@numero", NumeroPedido & "", "@cliente", ClientePedido & "", "@fecha", fechaParametro(FechaPedidoSinHora), "@entrega", fechaParametro(FechaEntrega),
             "@importe", Val(TotalPedido), "@peso", Val(Peso), "@observacio", textoParametro(Observaciones), "@fpag", Trim(Fpag & ""), "@env_cli", Val(Env_Cli), "@pronto", Val(DtoPP), "@vendedor", Trim(Agente & ""), "@cancelado", IIf(Val(Borradores) = 1, 1, 0))
     End Sub

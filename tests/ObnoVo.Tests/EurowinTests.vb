@@ -312,6 +312,32 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
+    Public Sub Pedidos_ComoPresupuestoLaCabeceraYSusLineasVanAPresuv()
+        GrupoEurowin()
+        Inicializar_todo()
+        TiendaPropia()
+        JuntoAlPrograma("email.htm")
+        ' "Descargar como presupuesto" (CheckBox87), for the shop's first order only.
+        myeShop.setOrderDownloaded("2", "now()")
+        myeShop.setOrderDownloaded("3", "now()")
+        Configurar("DescargaPresup|True", "AltaCliente|False", "AsociarCliente|False", "AccionInsertarPortes|2", "TipoIvaPortesPedidos|03", "TipoPortes_pedidos|1", "NoEstados|True", "ClientePedido|", "DiasEntrega|")
+        Dim donde As String = " where empresa='01' and letra='WB' and rtrim(ltrim(numero))='1'"
+        limpiar.Add(Sub()
+                        For Each tabla In {"c_presuv", "d_presuv", "portes_pdv", "contado"}
+                            myERP.execERP("delete from [2025EW].dbo." & tabla & donde, 4)
+                        Next
+                        myERP.execERP("delete from [2025EW].dbo.env_cli where cliente='4300000001'", 4)
+                        myERP.execERP("delete from [2025EW].dbo.fpag where nombre='TRANSFERENCIA BANCARIA'", 4)
+                    End Sub)
+
+        miDescargaPedidos()
+
+        Assert.Equal("4300000001", ValorErp("select cliente from [2025EW].dbo.c_presuv" & donde))
+        Assert.Equal("CAM001", ValorErp("select articulo from [2025EW].dbo.d_presuv" & donde & " and linia=1"))
+        Assert.Equal("0", ValorErp("select count(*) from [2025EW].dbo.c_pedive" & donde))
+    End Sub
+
+    <Fact>
     Public Sub Todo_ElCatalogoDeEurowinSubeALaTienda()
         GrupoEurowin()
         Inicializar_todo()
