@@ -166,9 +166,9 @@ Partial Public Class Connect_Eurowin
                     ' Each quote becomes '+char(39)+' so the code stays inside the SQL literal.
                     Dim codigo_articulo As String = myReader3("codigo").ToString.Trim.Replace("'", "'+char(39)+'")
 
-                    ' A path without '\' is taken as relative to the default image folder, e.g.
+                    ' A path without '\' or '/' is taken as relative to the default image folder, e.g.
                     ' "a.jpg" becomes CarpetaPredetImagenes + "\a.jpg".
-                    If InStr(rutaimagen, "\") = 0 Then rutaimagen = CarpetaPredetImagenes + "\" + rutaimagen.ToString.Trim
+                    If InStr(rutaimagen, "\") = 0 And InStr(rutaimagen, "/") = 0 Then rutaimagen = CarpetaPredetImagenes + "\" + rutaimagen.ToString.Trim
                     DisplayAndLog_label4("Comprobando imagen:  " + rutaimagen, False)
                     If Not IO.File.Exists(rutaimagen) Then
                         execERP("delete from [" + Gestion + "].dbo.TempPresta" + Tienda_activa.ToString + " where codigo='" + codigo_articulo + "'", 4)

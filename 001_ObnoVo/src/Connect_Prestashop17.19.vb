@@ -451,7 +451,7 @@ Partial Public Class Connect_Prestashop17
 
             ' A bare file name is resolved against CarpetaPredetImagenes. A missing file falls
             ' back to ImagenDefProducto when that is set.
-            If InStr(imagen, "\") = 0 Then
+            If InStr(imagen, "\") = 0 And InStr(imagen, "/") = 0 Then
                 imagen = CarpetaPredetImagenes & "\" & imagen
             End If
 
@@ -462,8 +462,8 @@ Partial Public Class Connect_Prestashop17
             l = 0
 
             If File.Exists(imagen) Then
-                If InStr(imagen, "\") > 0 Then
-                    cadenadimagen = Right(imagen, Len(imagen) - imagen.LastIndexOf("\") - 1)
+                If InStr(imagen, "\") > 0 Or InStr(imagen, "/") > 0 Then
+                    cadenadimagen = Right(imagen, Len(imagen) - imagen.LastIndexOfAny("\/".ToCharArray) - 1)
 
                     ' Legend is the product name, " - ", and the file name less its last 4
                     ' characters. For example, "C:\img\abc.jpg" gives "Name - abc".
@@ -480,7 +480,7 @@ Partial Public Class Connect_Prestashop17
             While myDataReader.Read
                 imagen = Trim(myDataReader("imagen").ToString)
 
-                If InStr(imagen, "\") = 0 Then
+                If InStr(imagen, "\") = 0 And InStr(imagen, "/") = 0 Then
                     imagen = CarpetaPredetImagenes & "\" & imagen
                 End If
 
@@ -488,8 +488,8 @@ Partial Public Class Connect_Prestashop17
                 ' compared before the folder is added.
                 If File.Exists(imagen) And Trim(myDataReader("imagen").ToString) <> Trim(data("imagen").ToString) Then
                     If File.Exists(imagen) Then
-                        If InStr(imagen, "\") > 0 Then
-                            cadenadimagen = Right(imagen, Len(imagen) - imagen.LastIndexOf("\") - 1)
+                        If InStr(imagen, "\") > 0 Or InStr(imagen, "/") > 0 Then
+                            cadenadimagen = Right(imagen, Len(imagen) - imagen.LastIndexOfAny("\/".ToCharArray) - 1)
                             cadenadimagen = Nombre_Producto & " - " & Left(cadenadimagen, Len(cadenadimagen) - 4)
                             l = l + 1
 
@@ -504,7 +504,7 @@ Partial Public Class Connect_Prestashop17
 
             For fila As Integer = 0 To Tabla_img.Rows.Count - 1
                 imagen = Trim(Tabla_img.Rows(fila).Item("imagen").ToString)
-                cadenadimagen = Right(imagen, Len(imagen) - imagen.LastIndexOf("\") - 1)
+                cadenadimagen = Right(imagen, Len(imagen) - imagen.LastIndexOfAny("\/".ToCharArray) - 1)
                 cadenadimagen = Nombre_Producto & " - " & Left(cadenadimagen, Len(cadenadimagen) - 4)
 
 

@@ -208,8 +208,8 @@ Partial Public Class Connect_s50
                     ' Quotes become '+char(39)+' so the code fits inside the delete's literal. The
                     ' log shows the code in this form.
                     codigoProducto = lector("codigo").ToString.Trim.Replace("'", "'+char(39)+'")
-                    ' Image names without a backslash are looked up under CarpetaPredetImagenes.
-                    If InStr(ImgMarca, "\") = 0 Then ImgMarca = CarpetaPredetImagenes & "\" & ImgMarca.ToString.Trim
+                    ' Image names without a backslash or slash are looked up under CarpetaPredetImagenes.
+                    If InStr(ImgMarca, "\") = 0 And InStr(ImgMarca, "/") = 0 Then ImgMarca = CarpetaPredetImagenes & "\" & ImgMarca.ToString.Trim
                     DisplayAndLog_label4("Comprobando imagen:  " & ImgMarca)
                     If Not File.Exists(ImgMarca) Then
                         execERP("delete from [" & Gestion & "].dbo.TempPresta" & Tienda_activa & " where codigo='" & codigoProducto & "'")

@@ -61,18 +61,18 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
         ' metemos el campo TEXTOIMAGEN01 para tratar la imagen primero
 
-        If InStr(imagen, "\") = 0 Then imagen = CarpetaPredetImagenes + "\" + imagen
+        If InStr(imagen, "\") = 0 And InStr(imagen, "/") = 0 Then imagen = CarpetaPredetImagenes + "\" + imagen
         ' Comprobamos que existe la imagen existe, sino se utiliza la imagen general por defecto
         If Not File.Exists(imagen) And RecuperarValoresConfiguracion("ImagenDefProducto", False).ToString.Trim <> "" Then
             imagen = RecuperarValoresConfiguracion("ImagenDefProducto", False).ToString.Trim
         End If
         PosImagen = 0
         If File.Exists(imagen) Then
-            If InStr(imagen, "\") > 0 Then
-                ' The file name is taken after the last "\", and its last four characters (a dot
+            If InStr(imagen, "\") > 0 Or InStr(imagen, "/") > 0 Then
+                ' The file name is taken after the last "\" or "/", and its last four characters (a dot
                 ' and a three-letter extension) are dropped. For example, "C:\img\abc.jpg" for the
                 ' article "Shoe" gives "Shoe - abc".
-                NombreImagen = Right(imagen, Len(imagen) - imagen.LastIndexOf("\") - 1)
+                NombreImagen = Right(imagen, Len(imagen) - imagen.LastIndexOfAny("\/".ToCharArray) - 1)
                 NombreImagen = nombrearticulo & " - " & Left(NombreImagen, Len(NombreImagen) - 4)
                 PosImagen = PosImagen + 1
                 ' The values follow the column order above: the main picture is position 1, the
@@ -92,12 +92,12 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
             imagen = Trim(myReaderERP.Item("imagen").ToString)
             ' consideramos q hay un directorio predeterminado en el cual se encuentran las imagenes existentes en eSHOP
             ' para no tener que especificar toda la ruta
-            If InStr(imagen, "\") = 0 Then imagen = CarpetaPredetImagenes + "\" + imagen
+            If InStr(imagen, "\") = 0 And InStr(imagen, "/") = 0 Then imagen = CarpetaPredetImagenes + "\" + imagen
             ' si en el registro de la tabla de multiimagen de eurowin no se especifica la ruta comleta del objeto imagen
             If File.Exists(imagen) And Trim(myReaderERP.Item("imagen").ToString) <> imagen Then
                 If File.Exists(imagen) Then
-                    If InStr(imagen, "\") > 0 Then
-                        NombreImagen = Right(imagen, Len(imagen) - imagen.LastIndexOf("\") - 1)
+                    If InStr(imagen, "\") > 0 Or InStr(imagen, "/") > 0 Then
+                        NombreImagen = Right(imagen, Len(imagen) - imagen.LastIndexOfAny("\/".ToCharArray) - 1)
                         NombreImagen = nombrearticulo & " - " & Left(NombreImagen, Len(NombreImagen) - 4)
                         PosImagen = PosImagen + 1
                         ' Numbering carries on after the main picture. A multi-image row becomes
@@ -124,7 +124,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
             'Registro actual y preparación del nombre (para referencia única)
             imagen = Trim(DtCacheImagenes.Rows(U).Item("imagen").ToString)
-            NombreImagen = Right(imagen, Len(imagen) - imagen.LastIndexOf("\") - 1)
+            NombreImagen = Right(imagen, Len(imagen) - imagen.LastIndexOfAny("\/".ToCharArray) - 1)
             NombreImagen = nombrearticulo & " - " & Left(NombreImagen, Len(NombreImagen) - 4)
             myLog("Subiendo imagen " & NombreImagen, True, True)
 

@@ -162,10 +162,13 @@ Public Class ShopJobsTests
 
     ' ------------------------------------------------------------------ issue 11
 
-    <Fact>
-    Public Sub ImportarImagenesDeArticulo_SubeLaImagenYCadaTamanoDeLaTienda()
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub ImportarImagenesDeArticulo_SubeLaImagenYCadaTamanoDeLaTienda(rutaCompleta As Boolean)
         ' The image step of the full sync for one article: its picture becomes a shop image, uploaded
-        ' as it is and drawn in each of the shop's product sizes.
+        ' as it is and drawn in each of the shop's product sizes. The picture is named bare (in the
+        ' pictures' folder) or by its full path with "/", as the file dialog gives it here.
         Conectar()
         Using formulario As New Form1
             AdaptarTablas(formulario)
@@ -204,7 +207,7 @@ Public Class ShopJobsTests
             listados.GetField(listado.Split("|"c)(0), BindingFlags.NonPublic Or BindingFlags.Static).SetValue(Nothing, tabla)
         Next
 
-        ImportarImagenesDeArticulo("Taza de prueba", "TAZ001", "taza.jpg")
+        ImportarImagenesDeArticulo("Taza de prueba", "TAZ001", If(rutaCompleta, Path.Combine(carpeta, "taza.jpg"), "taza.jpg"))
 
         Dim imagen As String = myeShop.geteShopSingleValue("select id_image from ps_image where id_product=" & producto & " and cover=1")
         Assert.Equal("Taza de prueba - taza", myeShop.geteShopSingleValue("select legend from ps_image_lang where id_lang=1 and id_image=" & imagen))
