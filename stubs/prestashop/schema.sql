@@ -920,16 +920,16 @@ INSERT INTO ps_attribute_group_lang (id_attribute_group, id_lang, name, public_n
  (1,1,'Talla','Talla'),(1,2,'Size','Size'),(1,3,'Talla','Talla'),(2,1,'Color','Color'),(2,2,'Colour','Colour'),(2,3,'Color','Color');
 INSERT INTO ps_attribute_group_shop (id_attribute_group, id_shop) VALUES (1,1),(2,1);
 INSERT INTO ps_attribute (id_attribute, id_attribute_group, color, position) VALUES
- (183571787, 1, '', 0), (177456533, 1, '', 1), (27650782464, 2, '#0000FF', 0);
+ (183571787, 1, '', 0), (177456533, 1, '', 1), (28522688000, 2, '#0000FF', 0);
 INSERT INTO ps_attribute_lang (id_attribute, id_lang, name) VALUES
  (183571787,1,'S'),(183571787,2,'S'),(183571787,3,'S'),(177456533,1,'M'),(177456533,2,'M'),(177456533,3,'M'),
- (27650782464,1,'AZUL'),(27650782464,2,'BLUE'),(27650782464,3,'BLAU');
-INSERT INTO ps_attribute_shop (id_attribute, id_shop) VALUES (183571787,1),(177456533,1),(27650782464,1);
+ (28522688000,1,'AZUL'),(28522688000,2,'BLUE'),(28522688000,3,'BLAU');
+INSERT INTO ps_attribute_shop (id_attribute, id_shop) VALUES (183571787,1),(177456533,1),(28522688000,1);
 INSERT INTO ps_product_attribute (id_product_attribute, id_product, reference, wholesale_price, price, quantity, weight, default_on, minimal_quantity, available_date) VALUES
- (1, 3, 'CAM002·#·S·#·AZUL', 0, 0, 4, 0, 1, 1, '2024-01-01'),
- (2, 3, 'CAM002·#·M·#·AZUL', 0, 0, 6, 0, 0, 1, '2024-01-01');
+ (1, 3, 'CAM002·#·S·#·AZU', 0, 0, 4, 0, 1, 1, '2024-01-01'),
+ (2, 3, 'CAM002·#·M·#·AZU', 0, 0, 6, 0, 0, 1, '2024-01-01');
 INSERT INTO ps_product_attribute_combination (id_attribute, id_product_attribute) VALUES
- (183571787,1),(27650782464,1),(177456533,2),(27650782464,2);
+ (183571787,1),(28522688000,1),(177456533,2),(28522688000,2);
 INSERT INTO ps_product_attribute_shop (id_product, id_product_attribute, id_shop, price, default_on, minimal_quantity, available_date) VALUES
  (3,1,1,0,1,1,'2024-01-01'),(3,2,1,0,NULL,1,'2024-01-01');
 
@@ -992,7 +992,7 @@ INSERT INTO ps_order_detail (id_order_detail, id_order, id_shop, product_id, pro
  (1, 1, 1, 1, 0, 'Camiseta básica', 2, 12.396694, 0, 0, '8412345000017', 'CAM001', 0.200000, 30.000000, 24.793388, 15.000000, 12.396694, 12.396694),
  (2, 2, 1, 2, 0, 'Zapatilla running', 2, 49.586777, 10.00, 0, '8412345000024', 'ZAP001', 0.900000, 108.000000, 89.256198, 54.000000, 44.628099, 49.586777),
  (3, 2, 1, 1, 0, 'Camiseta básica', 1, 12.396694, 0, 0, '8412345000017', 'CAM001', 0.200000, 15.000000, 12.396694, 15.000000, 12.396694, 12.396694),
- (4, 3, 1, 3, 2, 'Camiseta tallas y colores - Talla : M, Color : AZUL', 1, 16.528926, 0, 0, '8412345000031', 'CAM002·#·M·#·AZUL', 0.250000, 20.000000, 16.528926, 20.000000, 16.528926, 16.528926);
+ (4, 3, 1, 3, 2, 'Camiseta tallas y colores - Talla : M, Color : AZUL', 1, 16.528926, 0, 0, '8412345000031', 'CAM002·#·M·#·AZU', 0.250000, 20.000000, 16.528926, 20.000000, 16.528926, 16.528926);
 INSERT INTO ps_order_detail_tax (id_order_detail, id_tax, unit_amount, total_amount) VALUES
  (1, 1, 2.603306, 5.206612), (2, 1, 9.371901, 18.743802), (3, 1, 2.603306, 2.603306), (4, 1, 3.471074, 3.471074);
 INSERT INTO ps_order_history (id_order_history, id_employee, id_order, id_order_state, date_add) VALUES

@@ -276,7 +276,7 @@ Public Class S50Tests
             Guardar(ajuste(0), ajuste(1))
         Next
         Conservar(Gestion, "articulo", "barras", "c_pedive", "d_pedive", "contado", "env_cli", "fpag")
-        Conservar(Comunes, "art_tall")
+        Conservar(Comunes, "art_tall", "art_colo")
         Dim numero As String = Space(LongitudCodigoPedido - 1) & "1"
         For Each tabla In {"c_pedive", "d_pedive", "contado"}
             myERP.execERP("delete from [" & Gestion & "].dbo." & tabla & " where empresa='01' and letra='WB' and numero in ('" & numero & "','" & Space(LongitudCodigoPedido - 1) & "2')")
@@ -318,6 +318,8 @@ Public Class S50Tests
         ' Order 2 sells ZAP001, which the ERP did not have: it is created with the default VAT.
         Assert.Equal("03", ValorERP("select tipo_iva from [" & Gestion & "].dbo.articulo where codigo='ZAP001'"))
         Assert.Equal("ZAP001", ValorERP("select top 1 articulo from [" & Gestion & "].dbo.d_pedive where empresa='01' and letra='WB' and numero='" & Space(LongitudCodigoPedido - 1) & "2' order by linia"))
+        ' Order 3 sells CAM002 in size M and the ERP's colour AZU.
+        Assert.Equal("CAM002|M|AZU", ValorERP("select top 1 rtrim(articulo)+'|'+rtrim(talla)+'|'+rtrim(color) from [" & Gestion & "].dbo.d_pedive where empresa='01' and letra='WB' and numero='" & Space(LongitudCodigoPedido - 1) & "3' order by linia"))
     End Sub
 
     <Fact>
@@ -652,7 +654,7 @@ Public Class S50Tests
         TiendaPropia()
         Conservar(Gestion, "articulo", "multicam")
         For Each ajuste In {({"TarifaTienda", "02"}), ({"TarifaPVPR", "01"}), ({"SubirTarifas", "True"}), ({"TarifasExcluir", ""}), ({"SubirSinStock", "True"}),
-                            ({"SubirPreciosCero", "True"}), ({"NoSinImagen", "False"}), ({"OpcPublicar", "True"}), ({"ImportarTodoMinimo", "True"}), ({"EscandallosCero", "True"})}
+                            ({"SubirPreciosCero", "True"}), ({"NoSinImagen", "False"}), ({"OpcPublicar", "True"}), ({"ImportarTodoMinimo", "True"}), ({"EscandallosCero", "True"}), ({"TallasColores", "True"})}
             Guardar(ajuste(0), ajuste(1))
         Next
         ' A text the shop shows changed, as Form1's text table keeps it.
@@ -667,6 +669,8 @@ Public Class S50Tests
         End Try
 
         Assert.Equal("Taza porcelana", ValorTienda("select l.name from {p}product p inner join {p}product_lang l on p.id_product=l.id_product where p.reference='TAZ001' limit 1"))
+        ' With sizes and colours, CAM001's combinations of the ERP (its colours read with their rgb numbers).
+        Assert.Equal("CAM001·#·M·#·BLA|CAM001·#·M·#·NEG|CAM001·#·S·#·BLA|CAM001·#·S·#·NEG", ValorTienda("select group_concat(a.reference order by a.reference separator '|') from {p}product_attribute a join {p}product p on p.id_product=a.id_product where p.reference='CAM001'"))
     End Sub
 
 End Class

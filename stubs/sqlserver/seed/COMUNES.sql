@@ -14,9 +14,10 @@ INSERT INTO [dbo].[modulos] (nombre, tablas, activo) VALUES ('MULTIIDI', 'MULTII
 CREATE TABLE [dbo].[colores] ([codigo] [char](3) NOT NULL, [nombre] [char](30) NULL DEFAULT (''), [grupo] [char](3) NULL DEFAULT (''),
   [rgb] [char](10) NULL DEFAULT (''), [imagen] [char](150) NULL DEFAULT (''), [orden] [int] NULL DEFAULT ((0)),
   CONSTRAINT [PK_colores] PRIMARY KEY CLUSTERED ([codigo] ASC))
-INSERT INTO [dbo].[colores] (codigo, nombre, grupo, rgb) VALUES ('BLA', 'Blanco', '', '#FFFFFF')
-INSERT INTO [dbo].[colores] (codigo, nombre, grupo, rgb) VALUES ('NEG', 'Negro', '', '#000000')
-INSERT INTO [dbo].[colores] (codigo, nombre, grupo, rgb) VALUES ('ROJ', 'Rojo', '', '#FF0000')
+INSERT INTO [dbo].[colores] (codigo, nombre, grupo, rgb) VALUES ('BLA', 'Blanco', '', '16777215')
+INSERT INTO [dbo].[colores] (codigo, nombre, grupo, rgb) VALUES ('NEG', 'Negro', '', '0')
+INSERT INTO [dbo].[colores] (codigo, nombre, grupo, rgb) VALUES ('ROJ', 'Rojo', '', '255')
+INSERT INTO [dbo].[colores] (codigo, nombre, grupo, rgb) VALUES ('AZU', 'Azul', '', '16711680')
 
 CREATE TABLE [dbo].[tallas] ([codigo] [char](3) NOT NULL, [nombre] [char](30) NULL DEFAULT (''), [grupo] [char](3) NULL DEFAULT (''),
   [rgb] [char](10) NULL DEFAULT (''), [imagen] [char](150) NULL DEFAULT (''), [orden] [int] NULL DEFAULT ((0)),
