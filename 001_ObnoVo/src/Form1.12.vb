@@ -85,8 +85,8 @@ Partial Public Class Form1
             img = Trim(dr.Item("imagen").ToString)
             If img <> "" Then
                 ' A bare file name is resolved against the default image folder, and a name
-                ' containing "\" is used as given.
-                If InStr(img, "\") = 0 Then
+                ' containing "\" or "/" is used as given.
+                If InStr(img, "\") = 0 And InStr(img, "/") = 0 Then
                     img = CarpetaPredetImagenes & "\" & img
                 End If
                 If File.Exists(img) Then
@@ -194,7 +194,7 @@ Partial Public Class Form1
         DataGridView17.Columns("OtrasImagenes").Width = 149
         Do While dr.Read = True
             img = Trim(dr.Item("imagen").ToString)
-            If InStr(img, "\") = 0 Then
+            If InStr(img, "\") = 0 And InStr(img, "/") = 0 Then
                 img = CarpetaPredetImagenes & "\" & img
             End If
             ' Only jpg and jpeg entries are shown, and every other file is skipped.

@@ -188,6 +188,21 @@ Public Class Form1ProductTests
     End Sub
 
     <Fact>
+    Public Sub MostrarProducto_EnseñaLaImagenElegidaConSuRutaCompleta()
+        ' The file dialog gives a full path with "/" here: it is not put under the default folder.
+        Dim ruta As String = Path.Combine(Path.GetTempPath(), "f1p-" & u & ".jpg")
+        Using b As New Drawing.Bitmap(4, 3)
+            b.Save(ruta, Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        Dim codigo As String = Articulo("Jarra", "HOGA", "")
+        Erp("update [#G#].dbo.articulo set imagen=@p1 where codigo=@p0", codigo, ruta)
+
+        f.MostrarProducto(codigo)
+
+        Assert.NotNull(f.PictureBox10.Image)
+    End Sub
+
+    <Fact>
     Public Sub MostrarProducto_DescripcionesCortaYLargaSinElSaltoDeLineaDelSeparador()
         Dim codigo As String = Articulo("Jarra", "HOGA", "Jarra de vidrio" & vbCrLf & "###" & vbCrLf & "<p>Jarra de 1 l</p>")
 
