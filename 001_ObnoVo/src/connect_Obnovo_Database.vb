@@ -652,6 +652,8 @@ Public Class connect_Obnovo_Database
                         myEU.execERP("if not exists (Select column_name from [" & Gestion & "].Information_Schema.Columns where table_name='articulo' and column_name='Name_manufactur') alter table [" & Gestion & "].[dbo].articulo add Name_manufactur char(254) default '' null", 4)
                         myEU.execERP("if not exists (Select column_name from [" & Gestion & "].Information_Schema.Columns where table_name='articulo' and column_name='Id_product') alter table [" & Gestion & "].[dbo].articulo add Id_product integer default 0 null", 4)
                         myEU.execERP("if not exists (Select column_name from [" & Gestion & "].Information_Schema.Columns where table_name='articulo' and column_name='PesoCat') alter table [" & Gestion & "].[dbo].articulo add PesoCat numeric(10,2) default 0 null", 4)
+                        RsAUXX2.Close()
+                        If Not modoConsola Then Form1.mybutton15()
                     End If
                 Catch ex As Exception
                     myLog("Error en prepareCategoriesERP. Err1.  " & ex.ToString, True, True)

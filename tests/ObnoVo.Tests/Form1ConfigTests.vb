@@ -733,6 +733,27 @@ Public Class Form1ConfigTests
     End Sub
 
     <Fact>
+    Public Sub Categorias_LaAdaptacionA15DeUnArbolNuevoVuelveALlenarElArbolDeLaVentana()
+        CopiaDeCategorias()
+        ' A tree started in the program (INICIO is category 1), mapped and saved.
+        Erp("delete from [COMUNES].dbo.EWPrestaShopCategorias where abs(coalesce(NumTienda,0))=0")
+        f.mybutton15()
+        Pulsar("ImportarFamiliasERPToolStripMenuItem_Click", f.ImportarFamiliasERPToolStripMenuItem)
+        Pulsar("Button105_Click", f.Button105)
+
+        ' As the first "Todo" of the window does: Root becomes 1 and INICIO 2, and the run looks each category up in the tree.
+        myEU.prepareCategoriesERPejecutado = False
+        modoConsola = False
+        Try
+            myEU.prepareCategoriesERP()
+        Finally
+            modoConsola = True
+        End Try
+        Assert.Equal("Root", f.TreeView_Categorias.Nodes(0).Text)
+        Assert.Equal("INICIO", f.TreeView_Categorias.Nodes.Find("2", True).Single().Text)
+    End Sub
+
+    <Fact>
     Public Sub BackupMysql_ElScriptRehaceLasTablasDeLaTienda()
         Dim fichero As String = Path.Combine(arranque.Carpeta, "tienda" & u & ".sql")
         f.SaveFileDialog1.FileName = fichero
