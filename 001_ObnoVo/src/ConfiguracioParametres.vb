@@ -216,12 +216,12 @@ Public Class ConfiguracioParametres
     End Function
 
     ''' <summary>
-    ''' Looks only at non-public instance properties of Me and keeps the last one with a matching
-    ''' name. It returns "" when no such property exists.
+    ''' Looks only at public instance properties of Me, keeps the last one with a matching name and
+    ''' returns the second LinkedObject argument. It returns "" when no such property exists.
     ''' </summary>
     Public Function GetLinkedObjectType(ByVal PropName As String) As String
         Dim bValue
-        Dim Var_PropList = Me.GetType().GetProperties(System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
+        Dim Var_PropList = Me.GetType().GetProperties(System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.Public)
 
         Try
             For Each prop In Var_PropList
@@ -236,7 +236,11 @@ Public Class ConfiguracioParametres
         If IsNothing(bValue) Then Return ""
 
         Try
-            Return bValue.GetCustomAttributes(0)
+            For Each attribute In bValue.CustomAttributes
+                If attribute.AttributeType.Name = "LinkedObjectAttribute" Then
+                    Return attribute.ConstructorArguments(1).Value
+                End If
+            Next
         Catch ex As Exception
             myLog("Error in GetLinkedObject from ConfiguracioParametres: " & ex.ToString, True, True)
         End Try
