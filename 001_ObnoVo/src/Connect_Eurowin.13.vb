@@ -24,6 +24,7 @@ Partial Public Class Connect_Eurowin
         cn.ConnectionString = "data source=" & Instancia & "; initial catalog=" & Comunes &
                               ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=no"
         cn.Open()
+        Try
 
         cm = New SqlCommand
         cm.Connection = cn
@@ -131,6 +132,7 @@ Partial Public Class Connect_Eurowin
             myLog(Now() & " DEBUG QUERY: " + cm.CommandText, True, True)
         Catch ex As Exception
             myLog(Now() & " WAR2: " & cm.CommandText, True, True)
+            Throw
         End Try
 
         If dr.Read = True Then
@@ -215,12 +217,12 @@ Partial Public Class Connect_Eurowin
 
                 cadena = ""
                 While dr.Read()
-                    cadena = cadena & "Almacen='" & Trim(dr.Item("almacen").ToString()) & "'"
-                    cadena = cadena & " and Articulo='" & Trim(dr.Item("articulo").ToString()) & "'"
-                    cadena = cadena & " and Talla='" & Trim(dr.Item("talla").ToString()) & "'"
-                    cadena = cadena & " and Color='" & Trim(dr.Item("color").ToString()) & "'"
-                    cadena = cadena & " and Ubica='" & Trim(dr.Item("Ubica").ToString()) & "'"
-                    cadena = cadena & " and Lote='" & Trim(dr.Item("Lote").ToString()) & "'"
+                    cadena = cadena & "Almacen='" & Trim(dr.Item("almacen").ToString()).Replace("'", "''") & "'"
+                    cadena = cadena & " and Articulo='" & Trim(dr.Item("articulo").ToString()).Replace("'", "''") & "'"
+                    cadena = cadena & " and Talla='" & Trim(dr.Item("talla").ToString()).Replace("'", "''") & "'"
+                    cadena = cadena & " and Color='" & Trim(dr.Item("color").ToString()).Replace("'", "''") & "'"
+                    cadena = cadena & " and Ubica='" & Trim(dr.Item("Ubica").ToString()).Replace("'", "''") & "'"
+                    cadena = cadena & " and Lote='" & Trim(dr.Item("Lote").ToString()).Replace("'", "''") & "'"
 
                     ' A running total is kept per almacen, articulo, talla, color, ubica and lote.
                     ' The first row seen for a key starts the total with its own units, whatever
@@ -235,13 +237,13 @@ Partial Public Class Connect_Eurowin
                                 Case "1-COM"
                                     drArr(0).Item("Unidades") = (drArr(0).Item("Unidades") + dr.Item("Unidades")).ToString()
                                 Case "2-TR-"
-                                    drArr(0).Item("Unidades") = (drArr(0).Item("Unidades") - dr.Item("Unidades")).ToString()
+                                    drArr(0).Item("Unidades") = (drArr(0).Item("Unidades") + dr.Item("Unidades")).ToString()
                                 Case "3-TR+"
                                     drArr(0).Item("Unidades") = (drArr(0).Item("Unidades") + dr.Item("Unidades")).ToString()
                                 Case "4-VEN"
-                                    drArr(0).Item("Unidades") = (drArr(0).Item("Unidades") - dr.Item("Unidades")).ToString()
+                                    drArr(0).Item("Unidades") = (drArr(0).Item("Unidades") + dr.Item("Unidades")).ToString()
                                 Case "5-ALR"
-                                    drArr(0).Item("Unidades") = (drArr(0).Item("Unidades") - dr.Item("Unidades")).ToString()
+                                    drArr(0).Item("Unidades") = (drArr(0).Item("Unidades") + dr.Item("Unidades")).ToString()
                                 Case "6-INI"
                                     drArr(0).Item("Unidades") = dr.Item("Unidades").ToString()
                                 Case "7-REG"
@@ -268,10 +270,10 @@ Partial Public Class Connect_Eurowin
 
                 End While
                 dr.Close()
-                cadena = "Articulo='" & Trim(Articulo) & "'"
-                If Almacen <> "##" Then cadena = cadena & " and Almacen='" & Almacen & "'"
-                If Talla <> "" Then cadena = cadena & " and Talla='" & Trim(Talla) & "'"
-                If Color <> "" Then cadena = cadena & " and Color='" & Trim(Color) & "'"
+                cadena = "Articulo='" & Trim(Articulo).Replace("'", "''") & "'"
+                If Almacen <> "##" Then cadena = cadena & " and Almacen='" & Replace(Almacen, "'", "''") & "'"
+                If Talla <> "" Then cadena = cadena & " and Talla='" & Trim(Talla).Replace("'", "''") & "'"
+                If Color <> "" Then cadena = cadena & " and Color='" & Trim(Color).Replace("'", "''") & "'"
 
                 ' The batch totals replace the earlier figure. The rows already passed the
                 ' warehouse filters in SQL, so '##' needs no extra condition here.
@@ -291,7 +293,9 @@ Partial Public Class Connect_Eurowin
 
         End If
 
-        cn.Close()
+        Finally
+            cn.Close()
+        End Try
     End Function
 
     ''' <summary>
