@@ -154,7 +154,7 @@ Partial Public Class Connect_Eurowin
                 cmd.CommandText = "select max([any]) as ejercicio from [" & Comunes & "].dbo.ejercici" & IIf(GrupoEx.Trim = "", "", " where grupo='" & GrupoEx & "'")
                 Dim rd1 As SqlDataReader = cmd.ExecuteReader
 
-                If rd1.Read Then
+                If rd1.Read AndAlso Not IsDBNull(rd1("ejercicio")) Then
                     result = rd1("ejercicio")
                 End If
                 rd1.Close()
