@@ -43,7 +43,7 @@ Partial Public Class Connect_Eurowin
         Return getERPdata("select imagen from [" & Gestion & "].dbo.art_foto where articulo='" & Replace(articulo, "'", "''") & "' and replace(lower(left(imagen,7)),' ','')='http://'", 0)
     End Function
     Public Function getERP_multiImagen(ByVal articulo As String) As SqlDataReader
-        Return getERPdata("select * from [" & Gestion & "].dbo.art_foto where orden=0 and upper(right(rtrim(imagen),3)) in ('JPG','JPEG') and articulo='" & Replace(articulo, "'", "''") & "' " & IIf(RecuperarValoresConfiguracion("SubirQR", False).ToString = "False", " and not linea=100", "") & " order by linea", 0)
+        Return getERPdata("select * from [" & Gestion & "].dbo.art_foto where orden=0 and (upper(right(rtrim(imagen),3))='JPG' or upper(right(rtrim(imagen),4))='JPEG') and articulo='" & Replace(articulo, "'", "''") & "' " & IIf(RecuperarValoresConfiguracion("SubirQR", False).ToString = "False", " and not linea=100", "") & " order by linea", 0)
     End Function
 
     Public Function getERP_escandallos() As SqlDataReader
