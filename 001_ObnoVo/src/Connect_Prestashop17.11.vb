@@ -64,7 +64,7 @@ Partial Public Class Connect_Prestashop17
         execeShop("update " & PrefijoTablasBBDD & "category_lang set name='Descatalogados' where id_category=" & CategoriaDescatalogados & " and id_lang=" & idioma, 8)
     End Sub
     Public Sub insertCategoryPacks()
-        execeShop("insert into " & PrefijoTablasBBDD & "category (id_category,id_parent,position,nleft,nright,date_add,date_upd,active) values (" & CategoriaPacks & ",0,2,0,0,now(),now(),1)", 8)
+        execeShop("insert into " & PrefijoTablasBBDD & "category (id_category,id_parent,position,nleft,nright,date_add,date_upd,active) values (" & CategoriaPacks & ",0,2,0,0,'" & FechaActualizacion & "','" & FechaActualizacion & "',1)", 8)
         Dim mySQL As String
         If Left(Trim(VersionBBDD), 7) >= "1.6.1.0" Then
             mySQL = "insert into " & PrefijoTablasBBDD & "category_lang (id_category,id_shop,id_lang,name,link_rewrite) values (" & CategoriaPacks & "," & id_shop & "," & Id_lang_Principal & ",'Componentes packs','Componentes packs')"
