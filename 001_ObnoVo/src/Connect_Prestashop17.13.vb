@@ -107,7 +107,7 @@ Partial Public Class Connect_Prestashop17
         Me.execeShop("update " & PrefijoTablasBBDD & "product set cache_is_pack=1 where id_product in (select id_product_pack from " & PrefijoTablasBBDD & "pack group by id_product_pack)", 8)
         Me.execeShop("update " & PrefijoTablasBBDD & "product set cache_is_pack=0 where id_product not in (select id_product_pack from " & PrefijoTablasBBDD & "pack group by id_product_pack)", 8)
         Dim PS_PACK_FEATURE_ACTIVE As String = "null"
-        If Val(geteShopSingleValue("select count(*) as cantidad from " & PrefijoTablasBBDD & "pack")) > 0 Then PS_PACK_FEATURE_ACTIVE = "0"
+        If Val(geteShopSingleValue("select count(*) as cantidad from " & PrefijoTablasBBDD & "pack")) > 0 Then PS_PACK_FEATURE_ACTIVE = "1"
         Me.execeShop("update " & PrefijoTablasBBDD & "configuration set value=" & PS_PACK_FEATURE_ACTIVE & " where name='PS_PACK_FEATURE_ACTIVE'", 8)
     End Sub
     Public Sub postProductUpload()
@@ -160,7 +160,8 @@ Partial Public Class Connect_Prestashop17
         Me.execeShop("delete from " & PrefijoTablasBBDD & "image_lang where id_image=" & id_image & " and id_lang=" & id_lang, 8)
     End Sub
     Public Sub delImage(id_image, id_product, position, cover)
-        Me.execeShop("delete from " & PrefijoTablasBBDD & "image where id_image=" & id_image & " and id_product=" & id_product & " and position=" & position & " and cover=" & cover, 8)
+        Dim coverSQL As String = If(cover Is Nothing OrElse IsDBNull(cover) OrElse cover.ToString.Trim = "" OrElse cover.ToString.Trim.ToLower = "null", " and cover is null", " and cover=" & cover)
+        Me.execeShop("delete from " & PrefijoTablasBBDD & "image where id_image=" & id_image & " and id_product=" & id_product & " and position=" & position & coverSQL, 8)
     End Sub
     Public Sub delProductAttachment(id_product, id_attachment)
         Me.execeShop("delete from " & PrefijoTablasBBDD & "product_attachment where id_product=" & id_product & " and id_attachment=" & id_attachment, 8)
