@@ -227,7 +227,7 @@ Partial Public Class Connect_Prestashop17
             " left join " + Module_CommonFunctions.PrefijoTablasBBDD + "state t2 on t1.id_state=t2.id_state" & _
             " left join " + Module_CommonFunctions.PrefijoTablasBBDD + "country_lang t3 on t1.id_country=t3.id_country and t3.id_lang=" & Id_lang_Principal & _
             " left join " + Module_CommonFunctions.PrefijoTablasBBDD + "country t4 on t1.id_country=t4.id_country" & _
-            " where t1.deleted=0 and t1.active=1 and t1.id_customer=" & Id_Cliente & " union" & _
+            " where not (t1.deleted=0 and t1.active=1) and t1.id_customer=" & Id_Cliente & " union" & _
             " select t1.*,t2.name as provincia,t3.name as pais,t4.iso_code,1 as orden" & _
            " from " + Module_CommonFunctions.PrefijoTablasBBDD + "address t1" & _
            " left join " + Module_CommonFunctions.PrefijoTablasBBDD + "state t2 on t1.id_state=t2.id_state" & _
