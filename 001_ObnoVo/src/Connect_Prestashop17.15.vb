@@ -45,10 +45,18 @@ Partial Public Class Connect_Prestashop17
         Return geteShopSingleValue("select coalesce(max(id_customer),0)+1 as id_customer from " & PrefijoTablasBBDD & "customer")
     End Function
 
+    Private Function RandomPassword() As String
+        Dim bytes(11) As Byte
+        Using rng As New RNGCryptoServiceProvider()
+            rng.GetBytes(bytes)
+        End Using
+        Return BitConverter.ToString(bytes).Replace("-", "")
+    End Function
+
     Public Function insertNewClient(ByVal TarifaGrupo, ByVal NombreEurowin, ByVal Nombre2Eurowin, ByVal Email2, ByVal CookieKey, ByVal NombreComercial, ByVal idclienteerp) As String
         ' The insert below writes idclienteerp, so this column has to be added first.
         addCol("customer", "idclienteerp", "VARCHAR(50) default null")
-        Dim DefaultPassword As String = "<DEFAULT_PASSWORD>"
+        Dim DefaultPassword As String = RandomPassword()
         If RecuperarValoresConfiguracion("ClientDefPwd", False).ToString.Trim <> "" Then
             ' Single quotes are stripped because the password is concatenated into a quoted SQL
             ' literal without escaping.
@@ -113,16 +121,16 @@ Partial Public Class Connect_Prestashop17
 
 
     Public Function get_insertId_State(ByVal Provincia, ByVal IdCountry, ByVal Iso_code) As Integer
-        Dim strTmp As String = "select id_state from " & PrefijoTablasBBDD & "state where upper(name)=concat('" & UCase(EscapeSqlValue(Provincia)) & "')"
+        Dim strTmp As String = "select id_state from " & PrefijoTablasBBDD & "state where upper(name)=concat('" & UCase(EscapeSqlValue(Provincia)) & "') and id_country=" & SqlNumber(IdCountry)
         Dim IdState As Integer
         ' Val gives 0 for an empty or non-numeric result, so 0 means no state has this name. The
-        ' lookup spans all countries.
+        ' lookup is limited to the given country.
         IdState = Val(geteShopSingleValue(strTmp))
         If IdState = 0 Then
             strTmp = "insert into " & PrefijoTablasBBDD & "state  (id_country,id_zone,iso_code,name,active,tax_behavior) " &
                 " values (" & SqlNumber(IdCountry) & ",1,'" & EscapeSqlValue(Iso_code) & "',concat('" & UCase(EscapeSqlValue(Provincia)) & "'),1,0) "
             execeShop(strTmp, 8)
-            strTmp = "select id_state from " & PrefijoTablasBBDD & "state where upper(name)=concat('" & UCase(EscapeSqlValue(Provincia)) & "')"
+            strTmp = "select id_state from " & PrefijoTablasBBDD & "state where upper(name)=concat('" & UCase(EscapeSqlValue(Provincia)) & "') and id_country=" & SqlNumber(IdCountry)
             IdState = Val(geteShopSingleValue(strTmp))
             myLog("Se ha creado en Prestashop la provincia " & Provincia & " que corresponde al estado " & IdState & ". Comprueba si está relacionada con una zona para calcular correctamente los portes." & Chr(13) & Chr(10), True, True)
         End If
