@@ -92,7 +92,7 @@ Partial Public Class Connect_Prestashop17
             Nombre_Producto = Replace(Nombre_Producto, Chr(148), "'")
 
             'Unidad Medida
-            utm = data("Unicaja").ToString
+            utm = Val(data("Unicaja").ToString.Replace(",", "."))
 
             ' A zero or non-numeric units-per-box value becomes 1.
             If Val(utm) = 0 Then
@@ -121,24 +121,24 @@ Partial Public Class Connect_Prestashop17
 
             If Not Trim(data("pesoprestashop").ToString) = "" Then
                 ' Weight falls back from pesoprestashop to peso to PesoCat, then to 0. The "0"
-                ' prefix makes an empty value read as 0. Val only accepts a dot decimal, so "1.5"
-                ' gives 1.5 but "1,5" gives 1.
-                kilos_unidadmedida = Val(0 & Trim(data("pesoprestashop").ToString))
+                ' prefix makes an empty value read as 0. Val only accepts a dot decimal, so a
+                ' comma is turned into a dot first and "1,5" gives 1.5.
+                kilos_unidadmedida = Val(0 & Trim(data("pesoprestashop").ToString.Replace(",", ".")))
             Else
                 If Not Trim(data("peso").ToString) = "" Then
-                    kilos_unidadmedida = Val(0 & Trim(data("peso").ToString))
+                    kilos_unidadmedida = Val(0 & Trim(data("peso").ToString.Replace(",", ".")))
                 Else
                     If Not Trim(data("PesoCat").ToString) = "" Then
-                        kilos_unidadmedida = Val(0 & Trim(data("PesoCat").ToString))
+                        kilos_unidadmedida = Val(0 & Trim(data("PesoCat").ToString.Replace(",", ".")))
                     Else
                         kilos_unidadmedida = 0
                     End If
                 End If
             End If
 
-            ancho = Val(0 & Trim(data("ancho").ToString))
-            alto = Val(0 & Trim(data("alto").ToString))
-            fondo = Val(0 & Trim(data("fondo").ToString))
+            ancho = Val(0 & Trim(data("ancho").ToString.Replace(",", ".")))
+            alto = Val(0 & Trim(data("alto").ToString.Replace(",", ".")))
+            fondo = Val(0 & Trim(data("fondo").ToString.Replace(",", ".")))
 
             puntos = Val(0 & Trim(data("puntos").ToString))
 
@@ -661,6 +661,10 @@ Partial Public Class Connect_Prestashop17
                                 myFtp.UploadFile("/img/p/" & N_multimedia, Environ("temp") & "\ImagenTratada.jpg", True)
 
                             End If
+
+                            g.Dispose()
+                            bm.Dispose()
+                            bm2.Dispose()
 
                             ' Fin proceso de redim..
 
