@@ -144,8 +144,8 @@ left join " & PrefijoTablasBBDD & "tax t5 on t4.id_tax=t5.id_tax where t1.id_ord
             ' that it exists.
             If geteShopSingleValue("SELECT table_name FROM information_schema.tables WHERE table_name = '" & PrefijoTablasBBDD & "pf_show_features'") <> "" Then
 
+                Dim RstAux As MySqlDataReader = Nothing
                 Try
-                    Dim RstAux As MySqlDataReader
                     ' A failure here is logged, and it does not stop the outer method.
                     RstAux = geteShopdata("select feature_id from " & PrefijoTablasBBDD & "pf_show_features where feature_id not in (select id_feature from " & PrefijoTablasBBDD & "feature) ", 0)
 
@@ -156,6 +156,8 @@ left join " & PrefijoTablasBBDD & "tax t5 on t4.id_tax=t5.id_tax where t1.id_ord
                     End If
                 Catch ex As Exception
                     myLog("Error en redoFeatureTable " & ex.ToString, True, True)
+                Finally
+                    If Not IsNothing(RstAux) Then RstAux.Close()
                 End Try
             End If
         Catch ex As Exception
