@@ -9,8 +9,8 @@ Partial Public Class Connect_Prestashop17
 
         Dim sSQL As String
 
-        sSQL = "insert into " & PrefijoTablasBBDD & "product_lang (id_product,description,id_lang,name,meta_title,meta_keywords,meta_description,available_now,available_later,link_rewrite) "
-        sSQL = sSQL & "values (" & IdArticulo & ",concat('" & MySqlHelper.EscapeString(CStr(DescriptionIdiProd)) & "'),"
+        sSQL = "insert into " & PrefijoTablasBBDD & "product_lang (id_product,description,description_short,id_lang,name,meta_title,meta_keywords,meta_description,available_now,available_later,link_rewrite) "
+        sSQL = sSQL & "values (" & IdArticulo & ",concat('" & MySqlHelper.EscapeString(CStr(DescriptionIdiProd)) & "'),concat('" & MySqlHelper.EscapeString(CStr(Description_ShortIdiProd)) & "'),"
         sSQL = sSQL & id_lang_tabla & ",concat('" & MySqlHelper.EscapeString(CStr(NameIdiProd)) & "'),concat('" & MySqlHelper.EscapeString(CStr(meta_titleIdiProd)) & "'),concat('" & MySqlHelper.EscapeString(CStr(meta_keywordsIdiProd)) & "'),concat('" & MySqlHelper.EscapeString(CStr(meta_descriptionIdiProd)) & "'),concat('" & MySqlHelper.EscapeString(CStr(Available_nowIdiProd)) & "'),concat('" & MySqlHelper.EscapeString(CStr(Available_laterIdiProd)) & "'),concat('" & MySqlHelper.EscapeString(CStr(link_rewriteIdiProd)) & "')) "
 
         ' Relies on the table's unique key so a repeat call for the same product and language
@@ -69,7 +69,7 @@ Partial Public Class Connect_Prestashop17
 
         ' Str always writes a period as the decimal separator, whatever the culture, so stock and
         ' weight stay valid SQL numbers.
-        sSQL = "insert into " + PrefijoTablasBBDD + "product_attribute (id_product_attribute,id_product,reference,supplier_reference,location,ean13,upc,wholesale_price,price,ecotax,quantity,weight,unit_price_impact,default_on,minimal_quantity,CodigoCombinacionMontaje)  values (" & IdProductAttibuteMontaje & "," & IdArticulo & ",'·COMBINATION·#·" & IdProductAttibuteMontaje & "','','','','',0,0,0," & Str(Stock) & "," & Str(Peso) & ",0,0,1,'" & Codigo.Trim.Replace("'", "''") & "')"
+        sSQL = "insert into " + PrefijoTablasBBDD + "product_attribute (id_product_attribute,id_product,reference,supplier_reference,location,ean13,upc,wholesale_price,price,ecotax,quantity,weight,unit_price_impact,default_on,minimal_quantity,CodigoCombinacionMontaje)  values (" & IdProductAttibuteMontaje & "," & IdArticulo & ",'·COMBINATION·#·" & IdProductAttibuteMontaje & "','','','','',0,0,0," & Str(Stock) & "," & Str(Peso) & ",0,0,1,'" & MySqlHelper.EscapeString(CStr(Codigo).Trim) & "')"
         execeShop(sSQL, 8)
 
     End Sub
