@@ -17,8 +17,8 @@ Partial Public Class Connect_Prestashop17
     Public Sub updateAttributeGroupLang()
         Dim SQL As String
         ' Name and public_name come from the same setting, so they are always equal.
-        Dim name As String = Replace(Trim(RecuperarValoresConfiguracion("TextoCompraReserva", False).ToString), "'", "',char(39),'")
-        Dim public_name As String = Replace(Trim(RecuperarValoresConfiguracion("TextoCompraReserva", False).ToString), "'", "',char(39),'")
+        Dim name As String = MySqlHelper.EscapeString(Trim(RecuperarValoresConfiguracion("TextoCompraReserva", False).ToString))
+        Dim public_name As String = MySqlHelper.EscapeString(Trim(RecuperarValoresConfiguracion("TextoCompraReserva", False).ToString))
         SQL = "insert into " & PrefijoTablasBBDD & "attribute_group_lang (id_attribute_group,id_lang,name,public_name) values(3," & Id_lang_Principal & ",'" & name & "','" & public_name & "')"
         SQL = SQL & " on duplicate key update  name='" & name & "', public_name='" & public_name & "'  "
         execeShop(SQL, 8)
