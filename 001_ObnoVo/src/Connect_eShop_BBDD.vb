@@ -85,10 +85,11 @@ Public Class Connect_eShop_BBDD
                 dataReader.Read()
                 valor = dataReader(0)
             End If
-            dataReader.Close()
         Catch ex As Exception
             myLog("error reading " & theSql & vbCrLf & ex.ToString(), True, True)
             valor = ""
+        Finally
+            If dataReader IsNot Nothing Then dataReader.Close()
         End Try
 
         Return valor
@@ -253,7 +254,7 @@ Public Class Connect_eShop_BBDD
             ' The first column of any information_schema row is non-empty, so an empty result
             ' means the column was not found. A failed lookup also returns empty, so the add is
             ' attempted and any error is logged by execeShop.
-            If geteShopSingleValue("SELECT * FROM information_schema.COLUMNS WHERE TABLE_NAME = '" _
+            If geteShopSingleValue("SELECT * FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = '" _
            & MySqlHelper.EscapeString(PrefijoTablasBBDD & table) & "' AND COLUMN_NAME = '" _
            & MySqlHelper.EscapeString(colum) & "'") = "" Then
                 DisplayAndLog_label4("Insertando columna " & colum, False)
@@ -270,7 +271,7 @@ Public Class Connect_eShop_BBDD
     End Sub
     Friend Sub modCol(table, colum, data)
         Try
-            If geteShopSingleValue("SELECT * FROM information_schema.COLUMNS WHERE TABLE_NAME = '" _
+            If geteShopSingleValue("SELECT * FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = '" _
            & MySqlHelper.EscapeString(PrefijoTablasBBDD & table) & "' AND COLUMN_NAME = '" _
            & MySqlHelper.EscapeString(colum) & "'") <> "" Then
                 DisplayAndLog_label4("Insertando columna " & colum, False)
