@@ -103,7 +103,7 @@ Partial Public Class Connect_s50
                 CommandErp.CommandText = "update [" & Gestion & "].dbo.articulo set familia='" & Left(PrefijoFamiliasSubfamiliasMarcas, LongitudCodigoFamilia) & "' where rtrim(familia)=''"
                 CommandErp.ExecuteNonQuery()
 
-                CommandErp.CommandText = "update [" & Gestion & "].dbo.articulo set subfamilia='" & Left(PrefijoFamiliasSubfamiliasMarcas, LongitudCodigoSubFamilia) & "' where rtrim(familia)=''"
+                CommandErp.CommandText = "update [" & Gestion & "].dbo.articulo set subfamilia='" & Left(PrefijoFamiliasSubfamiliasMarcas, LongitudCodigoSubFamilia) & "' where rtrim(subfamilia)=''"
                 CommandErp.ExecuteNonQuery()
                 CommandErp.CommandText = "update [" & Gestion & "].dbo.familias  set nombre='Sin definir' where rtrim(nombre)=''"
                 CommandErp.ExecuteNonQuery()
@@ -188,7 +188,7 @@ Partial Public Class Connect_s50
         Dim NumeroLineaPedido As String
         Try
             'comprobar IVA es el mismo que en producto que en prestashop
-            Dim nuevoiva As String = getERPSingleValue("select iva  from [" & gestionPedido & "].dbo.tipo_iva where codigo = (select TIPO_IVA as codigo from [" & Gestion & "].[dbo].articulo where codigo = rtrim('" & EscaparLiteralSql(Articulo) & " '))")
+            Dim nuevoiva As String = getERPSingleValue("select iva  from [" & gestionPedido & "].dbo.tipo_iva where codigo = (select TIPO_IVA as codigo from [" & gestionPedido & "].[dbo].articulo where codigo = rtrim('" & EscaparLiteralSql(Articulo) & " '))")
 
             ' The comparison is textual, so "21" and "21.00" count as different.
             If IvaPrestashop <> nuevoiva Then
