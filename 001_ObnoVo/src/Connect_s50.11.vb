@@ -16,6 +16,7 @@ Partial Public Class Connect_s50
                                     Comunes & ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=no"
         Dim sqlconn As SqlConnection = sqlconexion
         sqlconn.Open()
+        Try
 
         Dim sqlcmd As New SqlClient.SqlCommand
         sqlcmd.Connection = sqlconn
@@ -48,6 +49,7 @@ Partial Public Class Connect_s50
                 sqlreader = sqlcmd.ExecuteReader
             Catch ex As Exception
                 myLog(Now & " WAR1: " & sqlcmd.CommandText, True, True)
+                Throw
             End Try
 
             If sqlreader.Read Then
@@ -98,6 +100,7 @@ Partial Public Class Connect_s50
             myLog(Now & " DEBUG QUERY: " & sqlcmd.CommandText, True, True)
         Catch ex As Exception
             myLog(Now & " WAR2: " & sqlcmd.CommandText, True, True)
+            Throw
         End Try
 
         ' coalesce makes the query return 0 instead of NULL when no stocks row matches, so the
@@ -162,13 +165,13 @@ Partial Public Class Connect_s50
                                 Case "1-COM"
                                     drow(0).Item("Unidades") = (drow(0).Item("Unidades") + sqlreader("Unidades")).ToString
                                 Case "2-TR-"
-                                    drow(0).Item("Unidades") = (drow(0).Item("Unidades") - sqlreader("Unidades")).ToString
+                                    drow(0).Item("Unidades") = (drow(0).Item("Unidades") + sqlreader("Unidades")).ToString
                                 Case "3-TR+"
                                     drow(0).Item("Unidades") = (drow(0).Item("Unidades") + sqlreader("Unidades")).ToString
                                 Case "4-VEN"
-                                    drow(0).Item("Unidades") = (drow(0).Item("Unidades") - sqlreader("Unidades")).ToString
+                                    drow(0).Item("Unidades") = (drow(0).Item("Unidades") + sqlreader("Unidades")).ToString
                                 Case "5-ALR"
-                                    drow(0).Item("Unidades") = (drow(0).Item("Unidades") - sqlreader("Unidades")).ToString
+                                    drow(0).Item("Unidades") = (drow(0).Item("Unidades") + sqlreader("Unidades")).ToString
                                 Case "6-INI"
                                     drow(0).Item("Unidades") = sqlreader("Unidades").ToString
                                 Case "7-REG"
@@ -211,6 +214,9 @@ Partial Public Class Connect_s50
         End If
         sqlconn.Close()
         Return resultado
+        Finally
+            sqlconn.Dispose()
+        End Try
     End Function
 
  
