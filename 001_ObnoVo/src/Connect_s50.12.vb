@@ -239,10 +239,10 @@ Partial Public Class Connect_s50
         Dim linea_pedido As String
         Dim articulo As String = ""
 
-        linea_pedido = getERPSingleValue("select COALESCE(max(linia),0)+1 as linia from [" & gestionPedido & "].dbo." & NombreTablaLineas & " where empresa='" & EmpresaPedidos & "' and letra='" & SeriePedidos & "' and numero='" & NumeroPedido & "'")
         If LongitudCodigoPedido > NumeroPedido.Length Then
             NumeroPedido = Space(LongitudCodigoPedido - NumeroPedido.Length) & NumeroPedido
         End If
+        linea_pedido = getERPSingleValue("select COALESCE(max(linia),0)+1 as linia from [" & gestionPedido & "].dbo." & NombreTablaLineas & " where empresa='" & EmpresaPedidos & "' and letra='" & SeriePedidos & "' and numero='" & NumeroPedido & "'")
         Try
             'No usar las series de facturacion de ordenes prestashop, 1R es para los pedidos exportados asi guardaremos el numero de order original
             execERP("if not exists (select numero from [" & gestionPedido & "].dbo." & NombreTablaLineas & " where empresa='" & EmpresaPedidos & "' and letra='" & SeriePedidos & "' and numero='" & NumeroPedido & "' and usuario='PRESTASHOP-RECARG') insert into [" & gestionPedido & "].dbo." & NombreTablaLineas & " (usuario,empresa,letra,numero,linia,articulo,talla,color,definicion,unidades,precio,preciodiv,dto1,importe,importediv,tipo_iva,precioiva," & NombreCampoPredivIva & ",importeiva," & NombreCampoImpdivIva & ",cliente,cuenta,familia,peso,entrega) values ('PRESTASHOP-RECARG','" & EmpresaPedidos & "','" & SeriePedidos & "','" & NumeroPedido & "'," & linea_pedido & ",'" & articulo & "','','','" & textoSql(Definicion) & "',1," & precio & "," & precio & "," & dto1 & "," & importediv & "," & importediv & ",'" & tipo_iva & "'," & precioiva & "," & precioiva & "," & importeiva & "," & importeiva & ",'" & textoSql(ClientePedido) & "','" & cuenta & "','" & familia & "',0,'" & FechaPedidoSinHora & "')", 4)
@@ -254,7 +254,7 @@ Partial Public Class Connect_s50
         'Devuelve el codigo de la forma de pago en eStock
         Dim codigoFpag As String = getERPSingleValue("select codigo from [" & Gestion & "].dbo.fpag where upper(rtrim(nombre))='" & textoSql(NombreFpag) & "'")
         If codigoFpag = "" Then
-            codigoFpag = getERPSingleValue(" Select top 1 [CODIGO]+1  FROM [" & Gestion & "].[dbo].[fpag]   where isnumeric(codigo)=1 And codigo Not In (Select codigo+1 from [" & Gestion & "].[dbo].[fpag]  where isnumeric(codigo)=1 )")
+            codigoFpag = getERPSingleValue(" Select top 1 [CODIGO]+1  FROM [" & Gestion & "].[dbo].[fpag]   where isnumeric(codigo)=1 And codigo+1 Not In (Select codigo from [" & Gestion & "].[dbo].[fpag]  where isnumeric(codigo)=1 )")
             execERP("insert into [" & Gestion & "].dbo.fpag (codigo,nombre) values ('" & textoSql(codigoFpag) & "','" & textoSql(NombreFpag) & "')", 4)
         End If
         Return codigoFpag
