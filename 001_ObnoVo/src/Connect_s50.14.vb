@@ -28,7 +28,7 @@ Partial Public Class Connect_s50
         Dim SQL As String
         If RecuperarValoresConfiguracion("EW_Campoadicional_multicam", False).ToString.Trim <> "" Then
             Try
-                Dim Valor As String = String.Format(RecuperarValoresConfiguracion("EW_Campoadicional_multicam", False).ToString.Trim)
+                Dim Valor As String = String.Format(RecuperarValoresConfiguracion("EW_Campoadicional_multicam", False).ToString.Trim, Trim(articulo))
                 SQL = "insert into [" & gestionPedido & "].dbo.multicam  "
                 SQL += "([FICHERO],[CODIGO],[CAMPO],[VALOR],[VISTA])"
                 SQL += "VALUES (" & Valor & ")"
@@ -53,7 +53,7 @@ Partial Public Class Connect_s50
 
         If RecuperarValoresConfiguracion("EW_Campoadicional_multica3", False).ToString.Trim <> "" Then
             Try
-                Dim Valor As String = String.Format(RecuperarValoresConfiguracion("EW_Campoadicional_multica3", False).ToString.Trim)
+                Dim Valor As String = String.Format(RecuperarValoresConfiguracion("EW_Campoadicional_multica3", False).ToString.Trim, empresapedidos)
                 SQL = "insert into [" & gestionPedido & "].dbo.multica3  "
                 SQL += "([EMPRESA],[NUMERO],[FICHERO],[CAMPO],[VALOR],[VISTA],[PROVEEDOR])"
                 SQL += "VALUES (" & Valor & ")"
