@@ -8,7 +8,7 @@ Partial Public Class Connect_s50
         Dim sWhere As String
         ' Two chained discounts combine as a fraction, not a percent: descu1=10, descu2=5 gives
         ' 1-0.90*0.95 = 0.145.
-        sWhere = "SELECT  min(1-(1-descu1/100) * (1-descu2/100)) as dto, descu1,descu2,codigo,'' as id_cliente   FROM [" & Gestion & "].[dbo].[clientes] where  descu1 >0 or descu2>0 "
+        sWhere = "SELECT  min(1-(1-descu1/100) * (1-descu2/100)) as dto, descu1,descu2,codigo,'' as id_cliente   FROM [" & Gestion & "].[dbo].[clientes] where  (descu1 >0 or descu2>0) "
 
         If client <> "" Then sWhere &= String.Format(" and codigo='{0}' ", Replace(client, "'", "''"))
 
@@ -201,13 +201,14 @@ Partial Public Class Connect_s50
 
                 cmdu.CommandText = "select max([any]) as ejercicio from [" & Comunes & "].dbo.ejercici" &
                  IIf(gr.Trim() = "", "", " where grupo='" & gr & "'")
-                Dim readeru As SqlDataReader = cmdu.ExecuteReader()
+                Using readeru As SqlDataReader = cmdu.ExecuteReader()
                 If readeru.Read() Then
                     ' With no rows max() is null, the assignment throws, and the catch leaves the
                     ' current year.
                     Ejercicio = readeru.Item("ejercicio")
                 End If
                 readeru.Close()
+                End Using
 
 
             End If
