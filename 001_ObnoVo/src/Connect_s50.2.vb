@@ -40,14 +40,17 @@ Partial Public Class Connect_s50
     Function getERP_StockTallaColores_Count() As Integer
         Dim q As String = "select 1"
         Try
-            q = "select count(*) as num from [" & Gestion & "].[dbo].stocks where empresa='" & EmpresaStock & "' " _
+            Dim conTalla As Boolean = getERPSingleValue("Select column_name from [" & Gestion & "].Information_Schema.Columns where table_name='stocks' and column_name='talla'") <> ""
+            Dim tc As String = If(conTalla, "+talla+color", "")
+            Dim gtc As String = If(conTalla, ",talla,color", "")
+            q = "select count(*) as num from (select articulo" & gtc & " from [" & Gestion & "].[dbo].stocks where empresa='" & EmpresaStock & "' " _
                     & IIf(RecuperarValoresConfiguracion("AlmacenTienda", False).ToString = "##",
                         " and almacen not in (" & IIf(Trim(RecuperarValoresConfiguracion("AlmacenesExcluir", False).ToString) = "", "''", RecuperarValoresConfiguracion("AlmacenesExcluir", False).ToString) & ") ",
                         " and almacen='" & RecuperarValoresConfiguracion("AlmacenTienda", False).ToString & "' ") _
-                    & " and articulo+empresa+almacen+str(year(fecha))+str(month(fecha))+str(day(fecha)) in  "
+                    & " and articulo" & tc & "+empresa+almacen+str(year(fecha))+str(month(fecha))+str(day(fecha)) in  "
 
 
-            q = q & "(select articulo+empresa+almacen+max(str(year(fecha))+str(month(fecha))+str(day(fecha))) from [" & Gestion & "].[dbo].stocks group by articulo,empresa,almacen)   "
+            q = q & "(select articulo" & tc & "+empresa+almacen+max(str(year(fecha))+str(month(fecha))+str(day(fecha))) from [" & Gestion & "].[dbo].stocks group by articulo" & gtc & ",empresa,almacen) group by articulo" & gtc & " having sum(final)<>0) x "
 
         Catch ex As Exception
             myLog("error getERP_StockTallaColores" & ex.ToString, True, True)
