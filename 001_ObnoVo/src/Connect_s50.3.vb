@@ -76,7 +76,7 @@ Partial Public Class Connect_s50
 
     Public Function getERP_multiImagen(ByVal articulo As String) As SqlClient.SqlDataReader
         ' Only rows with orden 0 are taken, in linea order.
-        Return getERPdata("select * from [" & Gestion & "].dbo.art_foto where orden=0 and upper(right(rtrim(imagen),3)) in (" & "'JPG','JPEG'" & ") and articulo='" & Replace(articulo, "'", "''") & "' " & IIf(RecuperarValoresConfiguracion("SubirQR", False).ToString = "False", " and not linea=100", "") & " order by linea", 0)
+        Return getERPdata("select * from [" & Gestion & "].dbo.art_foto where orden=0 and (upper(right(rtrim(imagen),3))='JPG' or upper(right(rtrim(imagen),4))='JPEG') and articulo='" & Replace(articulo, "'", "''") & "' " & IIf(RecuperarValoresConfiguracion("SubirQR", False).ToString = "False", " and not linea=100", "") & " order by linea", 0)
     End Function
 
     Public Function getERP_escandallos() As SqlClient.SqlDataReader
@@ -127,7 +127,7 @@ Partial Public Class Connect_s50
     Public Function getERP_preciostallasycolores(ByVal articulo As String, ByVal tarifa As String) As SqlClient.SqlDataReader
         ' The reference joins article, size and colour with '·#·', for example 'A1·#·M·#·RED'.
         ' Rows with a blank size or colour are left out.
-        Return getERPdata("select t1.articulo,t1.talla,t1.color,rtrim(ltrim(t1.articulo))+'·#·'+rtrim(ltrim(t1.talla))+'·#·'+rtrim(ltrim(t1.color)) as reference,coalesce(t1.pvp,0) as pvp,coalesce(t2.pvp,0) as pvpr, t1.tarifa from [" & Gestion & "].dbo.pvpcol t1 left join [" & Gestion & "].dbo.pvpcol t2 on t1.articulo=t2.articulo and t1.talla=t2.talla and t1.color=t2.color and t1.tarifa=t2.tarifa  where t1.articulo='" & Replace(articulo, "'", "''") & "' and t1.tarifa='" & Replace(tarifa, "'", "''") & "' and not rtrim(t1.talla)='' and not rtrim(t1.color)=''", 0)
+        Return getERPdata("select t1.articulo,t1.talla,t1.color,rtrim(ltrim(t1.articulo))+'·#·'+rtrim(ltrim(t1.talla))+'·#·'+rtrim(ltrim(t1.color)) as reference,coalesce(t1.pvp,0) as pvp,coalesce(t2.pvp,0) as pvpr, t1.tarifa from [" & Gestion & "].dbo.pvpcol t1 left join [" & Gestion & "].dbo.pvpcol t2 on t1.articulo=t2.articulo and t1.talla=t2.talla and t1.color=t2.color and t2.tarifa='" & RecuperarValoresConfiguracion("TarifaPVPR", False).ToString & "'  where t1.articulo='" & Replace(articulo, "'", "''") & "' and t1.tarifa='" & Replace(tarifa, "'", "''") & "' and not rtrim(t1.talla)='' and not rtrim(t1.color)=''", 0)
     End Function
 
     Public Function getERP_tieneReservas() As SqlClient.SqlDataReader
