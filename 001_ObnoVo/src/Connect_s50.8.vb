@@ -109,7 +109,7 @@ Partial Public Class Connect_s50
     End Function
 
     Function getERP_tarifas(ByVal codigo As String) As SqlDataReader
-        Return getERPdata("select t1.codigo as codigotarifa,t1.codigo+'-'+t1.nombre as tarifa,coalesce(t2.pvp,0) as precio from [" & Gestion & "].dbo.tarifas t1 left join [" & Gestion & "].dbo.pvp t2 on t1.codigo=t2.tarifa where t2.articulo='" & Replace(codigo, "'", "'+char(39)+'") & "'", 0)
+        Return getERPdata("select t1.codigo as codigotarifa,t1.codigo+'-'+t1.nombre as tarifa,coalesce(t2.pvp,0) as precio from [" & Gestion & "].dbo.tarifas t1 left join [" & Gestion & "].dbo.pvp t2 on t1.codigo=t2.tarifa and t2.articulo='" & Replace(codigo, "'", "'+char(39)+'") & "'", 0)
 
     End Function
 
