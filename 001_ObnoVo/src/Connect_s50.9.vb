@@ -234,6 +234,8 @@ Partial Public Class Connect_s50
             End If
         Catch ex As Exception
             myLog("error leyento TempPresta despues de rellenar la tabla" & ex.ToString)
+        Finally
+            If lector IsNot Nothing Then lector.Close()
         End Try
         Return CantidadRegistros
     End Function
