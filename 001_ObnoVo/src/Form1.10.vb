@@ -236,7 +236,7 @@ Partial Public Class Form1
 
     Private Sub DataGridView1_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView1.CellContentClick
 
-        If UCase(Me.DataGridView1.Columns(e.ColumnIndex).Name) = "SEL" Then
+        If e.RowIndex >= 0 AndAlso UCase(Me.DataGridView1.Columns(e.ColumnIndex).Name) = "SEL" Then
             ' This toggles the selection checkbox by hand on each content click.
             If Me.DataGridView1.Rows(e.RowIndex).Cells("sel").Value = True Then
                 Me.DataGridView1.Rows(e.RowIndex).Cells("sel").Value = False
