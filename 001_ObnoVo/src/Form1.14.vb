@@ -62,6 +62,7 @@ Partial Public Class Form1
         End If
 
         oExcelApplication = New Microsoft.Office.Interop.Excel.Application
+        Try
         oExcelWorkbook = oExcelApplication.Workbooks.Open(TextBox60.Text)
 
         ' The loop stops with oExcelWorksheet on the sheet chosen in ComboBox39, and the rows are
@@ -162,11 +163,11 @@ Partial Public Class Form1
             ' Val reads digits up to the first non-numeric character and takes only "." as the
             ' decimal mark. Str then adds a leading space, so "12 uds" becomes " 12" and an empty
             ' cell becomes " 0". These fields are never empty.
-            provinciaCli = Str("0" & Val(Trim(oExcelWorksheet.Range("G" & linea).Value)))
-            tipoportes = Str("0" & Val(Trim(oExcelWorksheet.Range("H" & linea).Value)))
-            tipoIVACli = Str("0" & Val(Trim(oExcelWorksheet.Range("I" & linea).Value)))
-            precio = Str("0" & Val(Trim(oExcelWorksheet.Range("J" & linea).Value)))
-            gastosMantenimiento = Str("0" & Val(Trim(oExcelWorksheet.Range("K" & linea).Value)))
+            provinciaCli = Str("0" & Val(Trim(Convert.ToString(oExcelWorksheet.Range("G" & linea).Value, System.Globalization.CultureInfo.InvariantCulture))))
+            tipoportes = Str("0" & Val(Trim(Convert.ToString(oExcelWorksheet.Range("H" & linea).Value, System.Globalization.CultureInfo.InvariantCulture))))
+            tipoIVACli = Str("0" & Val(Trim(Convert.ToString(oExcelWorksheet.Range("I" & linea).Value, System.Globalization.CultureInfo.InvariantCulture))))
+            precio = Str("0" & Val(Trim(Convert.ToString(oExcelWorksheet.Range("J" & linea).Value, System.Globalization.CultureInfo.InvariantCulture))))
+            gastosMantenimiento = Str("0" & Val(Trim(Convert.ToString(oExcelWorksheet.Range("K" & linea).Value, System.Globalization.CultureInfo.InvariantCulture))))
             ' Brand, family and subfamily names are cut to 50 characters before being looked up or
             ' created.
             marcaArticulo = Microsoft.VisualBasic.Left(Trim(oExcelWorksheet.Range("L" & linea).Value), 50)
@@ -349,12 +350,22 @@ Partial Public Class Form1
         Call myERP.cleanupPostExport()
 
         Conexion.Close()
+        Finally
         ' The workbook is closed without saving, then Excel is quit, so the source file is never
         ' changed.
-        oExcelWorkbook.Close(False)
+        If oExcelWorksheet IsNot Nothing AndAlso System.Runtime.InteropServices.Marshal.IsComObject(oExcelWorksheet) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcelWorksheet)
+        oExcelWorksheet = Nothing
+        If oExcelWorkbook IsNot Nothing Then
+            oExcelWorkbook.Close(False)
+            If System.Runtime.InteropServices.Marshal.IsComObject(oExcelWorkbook) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcelWorkbook)
+        End If
         oExcelWorkbook = Nothing
-        oExcelApplication.Quit()
+        If oExcelApplication IsNot Nothing Then
+            oExcelApplication.Quit()
+            If System.Runtime.InteropServices.Marshal.IsComObject(oExcelApplication) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(oExcelApplication)
+        End If
         oExcelApplication = Nothing
+        End Try
         System.Windows.Forms.Application.DoEvents()
         ' Stock is not recalculated here. The message reminds the user to do it in the ERP.
         myLog_msgBox("Importación finalizada." & vbCrLf & "Recuerda que si importaste stock debes hacer un recalculo de stocks en Eurowin.")
