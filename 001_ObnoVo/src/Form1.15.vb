@@ -10,7 +10,7 @@ Partial Public Class Form1
     Private Sub Button3_Click(sender As Object, e As EventArgs) Handles BackupConfiguracionObnovoToolStripMenuItem.Click
         If myLog_msgBox("Deseas realizar la copia de seguridad de las configuraciones de esta tienda?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 
-        SaveFileDialog1.ShowDialog()
+        If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         If SaveFileDialog1.FileName <> "" Then
             Backup(SaveFileDialog1.FileName, ListadoTablasConfiguraciones)
         Else
@@ -115,7 +115,7 @@ Partial Public Class Form1
         Dim Bytes As Double
 
         FolderBrowserDialog1.SelectedPath = Servidor
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         If FolderBrowserDialog1.SelectedPath = "" Then Exit Sub
 
         ' The SFTP flag is compared as the text "True". Any other value uses plain FTP. SFTP
@@ -229,8 +229,8 @@ Partial Public Class Form1
 
         Catch ex As Exception
             ' Any failure stops the whole copy. Files already downloaded stay on disk, and the
-            ' exception detail is not logged.
-            myLog("Error realizando la copia de la FTP", True, True)
+            ' exception detail is logged.
+            myLog("Error realizando la copia de la FTP: " & ex.ToString, True, True)
             Application.DoEvents()
             Exit Sub
         End Try
