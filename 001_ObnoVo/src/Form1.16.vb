@@ -50,8 +50,8 @@ Partial Public Class Form1
             ' nothing is loaded.
             If IO.File.Exists(Microsoft.VisualBasic.Left(OpenFileDialog3.FileName.ToString, 250)) Then
                 Try
-                    TextBox61.Text = Microsoft.VisualBasic.Left(OpenFileDialog3.FileName.ToString, 250) : PictureBox8.Load(Microsoft.VisualBasic.Left(OpenFileDialog3.FileName.ToString, 250))
-                Catch ex As Exception : End Try
+                    PictureBox8.Load(Microsoft.VisualBasic.Left(OpenFileDialog3.FileName.ToString, 250)) : TextBox61.Text = Microsoft.VisualBasic.Left(OpenFileDialog3.FileName.ToString, 250)
+                Catch ex As Exception : myLog(ex.ToString, True, True) : End Try
             End If
         End If
     End Sub
@@ -144,6 +144,8 @@ Partial Public Class Form1
         If myLog_msgBox("Has elegido recodificar: " & Trim(ComboBox46.SelectedItem), MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 
         oExcelApplication = CType(CreateObject("Excel.Application"), Microsoft.Office.Interop.Excel.Application)
+        oExcelWorkbook = Nothing
+        Try
         oExcelWorkbook = oExcelApplication.Workbooks.Open(TextBox68.Text)
 
         ' Each sheet is scanned until the chosen one is found, so after Exit For oExcelWorksheet
@@ -207,10 +209,12 @@ Partial Public Class Form1
             myERP.geterp_insertarlineastalla_color() : Application.DoEvents()
         End If
 
+        Finally
         ' Passing False closes the workbook without saving it, and Quit ends the Excel instance
         ' this method created.
-        oExcelWorkbook.Close(False) : oExcelWorkbook = Nothing
+        If oExcelWorkbook IsNot Nothing Then oExcelWorkbook.Close(False) : oExcelWorkbook = Nothing
         oExcelApplication.Quit() : oExcelApplication = Nothing
+        End Try
         myLog_msgBox("Finalizado")
 
     End Sub
