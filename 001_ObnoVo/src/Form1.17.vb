@@ -13,6 +13,8 @@ Partial Public Class Form1
         TextBox88.Text = Trim(OpenFileDialog4.FileName)
         Application.DoEvents()
 
+        Dim myExcelError As Exception = Nothing
+        On Error GoTo ErrorExcel
         oExcelApplication = New Excel.Application
         oExcelWorkbook = oExcelApplication.Workbooks.Open(OpenFileDialog4.FileName) 'workbook
         ComboBox60.Items.Clear()
@@ -23,7 +25,7 @@ Partial Public Class Form1
                 On Error Resume Next
                 myLastRow = .Cells.Find(What:="*", After:=.Cells(1), LookIn:=Excel.XlFindLookIn.xlFormulas, LookAt:=Excel.XlLookAt.xlWhole, SearchOrder:=Excel.XlSearchOrder.xlByRows, SearchDirection:=Excel.XlSearchDirection.xlPrevious).Row
                 myLastCol = .Cells.Find(What:="*", After:=.Cells(1), LookIn:=Excel.XlFindLookIn.xlFormulas, LookAt:=Excel.XlLookAt.xlWhole, SearchOrder:=Excel.XlSearchOrder.xlByColumns, SearchDirection:=Excel.XlSearchDirection.xlPrevious).Column
-                On Error GoTo 0
+                On Error GoTo ErrorExcel
 
                 If (myLastRow * myLastCol) = 0 Then
                     .Columns.Delete()
@@ -35,10 +37,18 @@ Partial Public Class Form1
             End With
         Next oExcelWorksheet
 
-        oExcelWorkbook.Close(False)
+Limpiar:
+        On Error Resume Next
+        If oExcelWorkbook IsNot Nothing Then oExcelWorkbook.Close(False)
         oExcelWorkbook = Nothing
-        oExcelApplication.Quit()
+        If oExcelApplication IsNot Nothing Then oExcelApplication.Quit()
         oExcelApplication = Nothing
+        On Error GoTo 0
+        If myExcelError IsNot Nothing Then Throw myExcelError
+        Exit Sub
+ErrorExcel:
+        myExcelError = Err.GetException()
+        Resume Limpiar
 
     End Sub
 
@@ -75,13 +85,17 @@ Partial Public Class Form1
                 If LCase(Strings.Right(Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen), 3)) = "jpg" Or LCase(Strings.Right(Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen), 4)) = "jpeg" Then
                     Dim Imagen As Image
                     If File.Exists(Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen)) Then
-                        Imagen = Image.FromFile(Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen))
+                        Using myImagenArchivo As Image = Image.FromFile(Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen))
+                            Imagen = New Bitmap(myImagenArchivo)
+                        End Using
                     Else
                         Imagen = Nothing
                     End If
 
 
+                    Dim myImagenAnterior As Image = TryCast(DataGridView17.Rows(e.RowIndex).Cells("OtrasImagenes").Value, Image)
                     DataGridView17.Rows(e.RowIndex).Cells("OtrasImagenes").Value = Imagen
+                    If myImagenAnterior IsNot Nothing Then myImagenAnterior.Dispose()
 
                     Dim myAlto As Integer = (DataGridView17.Columns("OtrasImagenes").Width * Imagen.Height) / Imagen.Width
                     DataGridView17.Rows(e.RowIndex).Height = myAlto
@@ -103,7 +117,9 @@ Partial Public Class Form1
         If DataGridView17.Rows.Count = 0 Then Exit Sub
         If IsNumeric(Button118.Text.Replace("Borrar: ", "")) Then
             If myLog_msgBox("Deseas borrar la imagen número: " & Button118.Text.Replace("Borrar: ", ""), MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
+            Dim myImagenBorrada As Image = TryCast(DataGridView17.Rows(Val(Button118.Text.Replace("Borrar: ", "")) - 1).Cells("OtrasImagenes").Value, Image)
             DataGridView17.Rows.RemoveAt(Val(Button118.Text.Replace("Borrar: ", "")) - 1)
+            If myImagenBorrada IsNot Nothing Then myImagenBorrada.Dispose()
         End If
     End Sub
 
@@ -129,7 +145,7 @@ Partial Public Class Form1
                     PictureBox10.Load(Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen))
                     ToolTip1.SetToolTip(PictureBox10, Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen))
                 Catch ex As Exception
-
+                    myLog_msgBox("No se pudo cargar la imagen '" & Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen) & "': " & ex.Message)
                 End Try
             Else
                 myLog_msgBox("No se encontró el archivo '" & Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen) & "'. Comprueba si la ruta es demasiado larga")
@@ -150,7 +166,9 @@ Partial Public Class Form1
                 If LCase(Strings.Right(Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen), 3)) = "jpg" Or LCase(Strings.Right(Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen), 4)) = "jpeg" Then
                     Dim Imagen As Image
                     If File.Exists(Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen)) Then
-                        Imagen = Image.FromFile(Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen))
+                        Using myImagenArchivo As Image = Image.FromFile(Strings.Left(OpenFileDialog3.FileName.ToString, LongitudImagen))
+                            Imagen = New Bitmap(myImagenArchivo)
+                        End Using
                     Else
                         Imagen = Nothing
                     End If
