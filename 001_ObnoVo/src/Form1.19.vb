@@ -121,8 +121,8 @@ Partial Public Class Form1
                     End If
 
                 Catch ex2 As Exception
-                    imLocal = ""
                     myLog("ErrorToString downloading files." & imLocal & " no tiene imagen", True, True)
+                    imLocal = ""
 
                 End Try
 
@@ -306,7 +306,7 @@ Partial Public Class Form1
             Next
             myEU.borrarCatNoExistentedelArticulo(refArticulo)
 
-            If RecuperarValoresConfiguracion("noBorrarImagenes", False) = "True" Then
+            If RecuperarValoresConfiguracion("noBorrarImagenes", False) <> "True" Then
                 myERP.borrarimagendelArticulo(refArticulo)
             End If
 
