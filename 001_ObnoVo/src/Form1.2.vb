@@ -159,13 +159,16 @@ Partial Public Class Form1
                 PrimeraEntradatextos = False
                 DataGridView12.Rows.Clear()
                 Dim drr As SqlDataReader = myEU.getTextosSubstituir
-                While drr.Read
-                    ' In stored texts, "·#·" stands for a space. Trim runs before Replace, so real
-                    ' edge spaces are dropped while a placeholder at an edge becomes a space. For
-                    ' example, "a·#·b" is shown as "a b".
-                    DataGridView12.Rows.Add(Replace(Trim(drr("texto")), "·#·", " "), Replace(Trim(drr("nuevotexto")), "·#·", " "))
-                End While
-                drr.Close()
+                Try
+                    While drr.Read
+                        ' In stored texts, "·#·" stands for a space. Trim runs before Replace, so real
+                        ' edge spaces are dropped while a placeholder at an edge becomes a space. For
+                        ' example, "a·#·b" is shown as "a b".
+                        DataGridView12.Rows.Add(Replace(Trim(drr("texto")), "·#·", " "), Replace(Trim(drr("nuevotexto")), "·#·", " "))
+                    End While
+                Finally
+                    drr.Close()
+                End Try
             Catch ex As Exception
                 myLog("Error en carga de DataGridView12: " + ex.Message, True, True)
             End Try
