@@ -74,9 +74,9 @@ Partial Public Class Form1
         ' categorias treeview
         myLog("rellenamos categorias treeview", True, True)
 
+        Dim mostrar_form As Boolean = True
         Try
             myERP.CargarCombosCategorias(ComboBox11, ComboBox5, ComboBox7, ComboBox8, ComboBox49, ComboBox52)
-            Dim mostrar_form As Boolean
             ' If the wait form is already visible, whoever showed it also hides it. This method
             ' hides it only when it showed it itself.
             If Form_espere.Visible Then
@@ -172,6 +172,9 @@ Partial Public Class Form1
 
         Catch ex As Exception
             myLog(Now & " Error cargando categorías." & ex.ToString, True, True)
+            If mostrar_form = False Then
+                If Not modoConsola Then Form_espere.Hide()
+            End If
         End Try
 
     End Sub
@@ -198,11 +201,10 @@ Partial Public Class Form1
 
         Try
             myeShop.recrearPacks()
+            myLog_msgBox("Tabla packs recreada")
         Catch ex As Exception
             myLog("Error intentando recrear la tabla packs en base a atributos", True, True)
         End Try
-
-        myLog_msgBox("Tabla packs recreada")
 
     End Sub
 
@@ -238,6 +240,7 @@ Partial Public Class Form1
     Private Sub ActivarDesactivarMenuToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ActivarDesactivarMenuToolStripMenuItem.Click
 
         Dim nodo As TreeNode = TreeView_Categorias.SelectedNode
+        If nodo Is Nothing Then Exit Sub
 
         ' The "[M] " prefix on the node text is the only state this toggle reads. For example,
         ' "[M] Shoes" becomes "Shoes" and the flag is set to False. A node must be selected.
