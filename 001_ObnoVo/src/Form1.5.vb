@@ -302,8 +302,8 @@ Partial Public Class Form1
         ' Order download is re-enabled only for ComboBox30 indexes 0 and 2.
         If ComboBox30.SelectedIndex = 0 Or ComboBox30.SelectedIndex = 2 Then DescargaPedidos.Enabled = True
         Button2.Enabled = True
-        DescargarPedidos.Enabled = False
-        PararProcesos.Enabled = True
+        If ComboBox30.SelectedIndex = 0 Or ComboBox30.SelectedIndex = 2 Then DescargarPedidos.Enabled = True
+        PararProcesos.Enabled = False
         Button4.Enabled = True
         Button25.Enabled = True
         Button_ImportarDropShip.Enabled = True
@@ -342,6 +342,10 @@ Partial Public Class Form1
         If TreeView_Categorias.Nodes.Count = 0 Then
             nuevoid = 1
             DtCategoriasTreeview.Rows.Add(New Object() {1, 0, "INICIO"})
+            TreeView_Categorias.Nodes.Add(nuevoid, "INICIO")
+            TreeView_Categorias.SelectedNode = TreeView_Categorias.Nodes(0)
+            TreeView_Categorias.Focus()
+            Exit Sub
         Else
             If DtCategoriasTreeview.Rows.Count = 0 Then
                 nuevoid = 2
@@ -434,6 +438,11 @@ Partial Public Class Form1
         DtCategoriasIdiomas.AcceptChanges()
 
 
+        If TreeView_Categorias.SelectedNode.Parent Is Nothing Then
+            TreeView_Categorias.SelectedNode.Remove()
+            TreeView_Categorias.Focus()
+            Exit Sub
+        End If
         ' Read before Remove, because a removed node no longer has a Parent.
         Dim nodoPadre As String = TreeView_Categorias.SelectedNode.Parent.Name
         TreeView_Categorias.SelectedNode.Remove()
