@@ -173,6 +173,20 @@ Partial Public Class Form1
             ComboBox5.SelectedValue = ""
             ComboBox11.SelectedValue = ""
             ComboBox7.SelectedValue = ""
+            ComboBox8.SelectedValue = ""
+            TextBox23.Text = ""
+            TextBox45.Text = ""
+            TextBox49.Text = ""
+            Button48.BackColor = Color.Transparent
+            Button48.Text = "..."
+            Button49.BackColor = Color.Transparent
+            Button49.Text = "..."
+            Button50.BackColor = Color.Transparent
+            Button50.Text = "..."
+            Button51.BackColor = Color.Transparent
+            Button51.Text = "..."
+            Button125.BackColor = Color.Transparent
+            Button125.Text = "..."
             TextBox5.Text = ""
 
             TextBox25.Text = ""
@@ -203,7 +217,7 @@ Partial Public Class Form1
                 PictureBox5.Image = Nothing
                 Label25.Text = ""
             Else
-                If Dir(ImagenCategoriaTemp.ToString) <> "" Then PictureBox5.Load(ImagenCategoriaTemp)
+                If Dir(ImagenCategoriaTemp.ToString) <> "" Then PictureBox5.Load(ImagenCategoriaTemp) Else PictureBox5.Image = Nothing
                 Label25.Text = ImagenCategoriaTemp
             End If
         Catch ex As Exception
@@ -226,7 +240,7 @@ Partial Public Class Form1
         ' The root is locked only while its node text and its description are both "Root" and its
         ' id is 1. Changing the description unlocks it.
         If UCase(e.Node.Text.Trim) = "ROOT" And e.Node.Name = 1 And UCase(descLocal) = "ROOT" Then
-            e.Node.EndEdit(True)
+            e.CancelEdit = True
             myLog_msgBox("No se puede editar esta categoría, para poder hacerlo, se debe quitar el texto 'Root' de la descripción de la categoria en la pestaña 'Presentación en la tienda'")
         End If
     End Sub
