@@ -364,16 +364,20 @@ Partial Public Class Form1
     Public Sub DescomprimirGzip(ByVal RutaArchivoOrigen As String, ByVal RutaArchivoDestino As String)
 
         Dim MyFileInfo As IO.FileInfo = New IO.FileInfo(RutaArchivoOrigen)
-        Dim FileStream As IO.FileStream = MyFileInfo.OpenRead()
+        Using FileStream As IO.FileStream = MyFileInfo.OpenRead()
 
-        Dim Decompress As IO.Stream = New IO.Compression.GZipStream(FileStream, IO.Compression.CompressionMode.Decompress)
-        Dim DestinationFile As IO.FileStream = IO.File.Create(RutaArchivoDestino)
+            Using Decompress As IO.Stream = New IO.Compression.GZipStream(FileStream, IO.Compression.CompressionMode.Decompress)
+                Using DestinationFile As IO.FileStream = IO.File.Create(RutaArchivoDestino)
 
-        Dim winRAR As New IO.Compression.GZipStream(FileStream, IO.Compression.CompressionMode.Decompress)
-        winRAR.CopyTo(DestinationFile)
+                    Using winRAR As New IO.Compression.GZipStream(FileStream, IO.Compression.CompressionMode.Decompress)
+                        winRAR.CopyTo(DestinationFile)
 
-        DestinationFile.Close()
-        FileStream.Close()
+                        DestinationFile.Close()
+                        FileStream.Close()
+                    End Using
+                End Using
+            End Using
+        End Using
 
     End Sub
 
