@@ -5,6 +5,11 @@ Partial Public Class Form1
         Dim iTemp As Integer
         Dim myImageList As New ImageList
         TreeView8.Nodes.Clear()
+        If TreeView8.ImageList IsNot Nothing Then
+            Dim oldImageList As ImageList = TreeView8.ImageList
+            TreeView8.ImageList = Nothing
+            oldImageList.Dispose()
+        End If
         ' Reset here; TreeView8_AfterSelect later sets it to the selected node's own ImageIndex,
         ' so selecting a node does not change its picture.
         TreeView8.SelectedImageIndex = 0
@@ -14,14 +19,17 @@ Partial Public Class Form1
         dts_restrictedValueIceCat.Fill(dt_restrictedValueIceCat)
         Dim sImagen As String = ""
         Dim iIndice As Integer = 0
+        ' Index 0 is a blank picture, the one of the values without an image file.
+        myImageList.Images.Add(New Bitmap(16, 16))
         For iTemp = 0 To dt_restrictedValueIceCat.Rows.Count - 1
             ' Reset for every row, so a value whose image file is missing gets index 0 and not the
             ' previous row's image.
             iIndice = 0
             sImagen = Trim(dt_restrictedValueIceCat.Rows(iTemp).Item("Imagen").ToString)
             If IO.File.Exists(sImagen) Then
-                Dim MyImage As Image = Image.FromFile(sImagen)
-                myImageList.Images.Add(MyImage)
+                Using MyImage As Image = Image.FromFile(sImagen)
+                    myImageList.Images.Add(New Bitmap(MyImage))
+                End Using
                 iIndice = myImageList.Images.Count - 1
             End If
             ' The node key is the value Id and the text is the trimmed RestrictedValue.
@@ -29,6 +37,8 @@ Partial Public Class Form1
             TreeView8.Nodes.Add(dt_restrictedValueIceCat.Rows(iTemp).Item("Id").ToString, Trim(dt_restrictedValueIceCat.Rows(iTemp).Item("RestrictedValue").ToString), iIndice)
 
         Next
+
+        TreeView8.ImageList = myImageList
 
         ' TreeView7 and TreeView5 select each other by node Name. The (0) throws if TreeView7 has
         ' no node with this Name. The loop between the two AfterSelect handlers stops because
@@ -206,6 +216,7 @@ Partial Public Class Form1
                     Dim colorTemp As Color = Color.DarkGreen
                     Dim mensajeTemp As String = ""
                     ListView1.BeginUpdate()
+                    Try
                     ListView1.Clear()
                     itemTemp = 0
                     Dim lastUpdate As Integer
@@ -221,7 +232,7 @@ Partial Public Class Form1
                             colorTemp = Color.DarkOrange
                             mensajeTemp = mensajeTemp & "No Stock "
                         End If
-                        If RecuperarValoresConfiguracion("SubirPreciosCero", False).ToString = "True" And myReader_Articulos.Item("pvp") <= 0 Then
+                        If RecuperarValoresConfiguracion("SubirPreciosCero", False).ToString <> "True" And myReader_Articulos.Item("pvp") <= 0 Then
                             colorTemp = Color.DarkKhaki
                             mensajeTemp = mensajeTemp & "No pvp "
                         End If
@@ -272,9 +283,11 @@ Partial Public Class Form1
                     ListView1.Columns.Add("Subira", 20, HorizontalAlignment.Left)
                     ListView1.Columns.Add("Razon", -2, HorizontalAlignment.Left)
                     ListView1.View = View.Details
+                    Finally
                     ListView1.EndUpdate()
-                    Application.DoEvents()
                     myReader_Articulos.Close()
+                    End Try
+                    Application.DoEvents()
                 End If
             End If
 
