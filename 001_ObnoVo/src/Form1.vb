@@ -81,8 +81,8 @@ Partial Public Class Form1
         TabPage31.Enabled = False
         TabPage32.Enabled = False
         TabPage35.Enabled = False
-        ' The window stays disabled until the Try block after inicio; if anything in that block
-        ' throws first, it is left disabled.
+        ' The window stays disabled until the Try block after inicio, which re-enables it even
+        ' if that block throws.
         Me.Enabled = False ' bloquear la app antes de cargar 
 
         RecuperarTodosValoresConfiguracionEurowin(True)
@@ -124,6 +124,8 @@ Partial Public Class Form1
 
         Catch ex As Exception
             myLog(ex.ToString, True, True)
+        Finally
+            Me.Enabled = True
         End Try
 
         ' Only the licence type "free" disables these; any other type leaves every tab and button
