@@ -700,7 +700,7 @@ Partial Class Form_Eurowin_Amazon
     Me.TabControl15.Controls.Add(Me.TabPage_Techdata)
     Me.TabControl15.Controls.Add(Me.TabPage_IngramMicro)
     Me.TabControl15.Controls.Add(Me.TabPage_Filtros)
-    Me.TabControl15.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.ObnoVo.My.MySettings.Default, "Amazon_Activo_TechData", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
+    Me.ComboBox_Activo_TechData.DataBindings.Add(New System.Windows.Forms.Binding("Text", Global.ObnoVo.My.MySettings.Default, "Amazon_Activo_TechData", True, System.Windows.Forms.DataSourceUpdateMode.OnPropertyChanged))
     Me.TabControl15.Dock = System.Windows.Forms.DockStyle.Fill
     Me.TabControl15.Font = New System.Drawing.Font("Arial Unicode MS", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
     Me.TabControl15.ItemSize = New System.Drawing.Size(83, 21)
@@ -1128,7 +1128,7 @@ Partial Class Form_Eurowin_Amazon
     Me.ComboBox_Activo_TechData.Name = "ComboBox_Activo_TechData"
     Me.ComboBox_Activo_TechData.Size = New System.Drawing.Size(75, 31)
     Me.ComboBox_Activo_TechData.TabIndex = 33
-    Me.ComboBox_Activo_TechData.Text = "Activo"
+    Me.ComboBox_Activo_TechData.Text = Global.ObnoVo.My.MySettings.Default.Amazon_Activo_TechData
     '
     'Button8
     '
