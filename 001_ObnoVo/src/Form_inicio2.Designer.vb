@@ -541,7 +541,7 @@ Partial Class Form_inicio2
         Me.TextboxGrupoEmpresa.Location = New System.Drawing.Point(185, 55)
         Me.TextboxGrupoEmpresa.Margin = New System.Windows.Forms.Padding(4)
         Me.TextboxGrupoEmpresa.Name = "TextboxGrupoEmpresa"
-        Me.TextboxGrupoEmpresa.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
+        Me.TextboxGrupoEmpresa.PasswordChar = Global.Microsoft.VisualBasic.ChrW(0)
         Me.TextboxGrupoEmpresa.Size = New System.Drawing.Size(250, 22)
         Me.TextboxGrupoEmpresa.TabIndex = 83
         '
