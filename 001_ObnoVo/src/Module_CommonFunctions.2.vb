@@ -254,6 +254,7 @@ Partial Public Module Module_CommonFunctions
                         Exit Do
                     End If
                     If modoConsola = False Then
+                        If cont > Form1.SyncProgressBar.Maximum Then Form1.SyncProgressBar.Maximum = cont
                         Form1.SyncProgressBar.Value = cont
                     End If
                     If modoConsola = False Then
@@ -667,6 +668,7 @@ Partial Public Module Module_CommonFunctions
                         Try
                             drReserva = productosEnWebDesfasados(X)
                             reader2 = myERP.getERP_productoReservas(drReserva("reference"))
+                            If reader2 IsNot Nothing Then reader2.Close()
                             myeShop.updateProductQtyRef(drReserva("reference").ToString, drReserva("CantidadEW"))
                         Catch ex As Exception
                             myLog("Error en calcular stock para producto " & productosEnWebDesfasados(X)("reference") & " donde no se puede mirar los productos de reservas" & ex.ToString, True, True)
