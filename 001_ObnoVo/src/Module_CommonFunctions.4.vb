@@ -226,6 +226,7 @@ Public Module Module_CommonFunctions
             Next
             doc.Save(RutaArchivo)
         End If
+        Return LCase(Tipo) = "csv" Or LCase(Tipo) = "xml"
     End Function
 
     ''' <summary>
@@ -319,13 +320,16 @@ Public Module Module_CommonFunctions
         ' Unlike execEWSQL, errors from the query are not caught here and reach the caller.
         rdr = cmd.ExecuteReader
 
-        If rdr.Read Then
-            ' Only the first column of the first row is returned.
-            getEWSQL_Value = CType(rdr(0), String)
-        Else
-            getEWSQL_Value = ""
-        End If
-        rdr.Close()
+        Try
+            If rdr.Read AndAlso Not rdr.IsDBNull(0) Then
+                ' Only the first column of the first row is returned.
+                getEWSQL_Value = CType(rdr(0), String)
+            Else
+                getEWSQL_Value = ""
+            End If
+        Finally
+            rdr.Close()
+        End Try
     End Function
 
 End Module
