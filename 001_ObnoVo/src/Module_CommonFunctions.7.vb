@@ -613,6 +613,7 @@ Partial Public Module Module_CommonFunctions
 
                             Catch ex As Exception
                                 myLog("ERROR en actualizando precios. Articulo: " & TablaTarifasERP.Rows(TarifaWebId)("codigo").ToString & ex.ToString, True, True)
+                                If myReader IsNot Nothing AndAlso Not myReader.IsClosed Then myReader.Close()
                             End Try
                         Next
                     Catch ex As Exception
@@ -923,7 +924,7 @@ Partial Public Module Module_CommonFunctions
                 Next
                 tablaDescuentos.AcceptChanges()
 
-                RowsDtos = tablaDescuentos.Select("Precio_Tarifa_predeterminada=Precio_Descuento and Precio_Tarifa_cliente=+dto=0")
+                RowsDtos = tablaDescuentos.Select("Precio_Tarifa_predeterminada=Precio_Descuento and Precio_Tarifa_cliente=0 and dto=0")
 
                 For i = RowsDtos.Count - 1 To 0 Step -1
                     myLog("Borrando precios idénticos según tarifa predeterminada de : " & Trim(RowsDtos(i)("linea").ToString) & "+" & Trim(RowsDtos(i)("cliente").ToString) & "+" & Trim(RowsDtos(i)("articulo").ToString), True, True)
@@ -1035,6 +1036,7 @@ Partial Public Module Module_CommonFunctions
                                     PVPDtosTmp = Math.Round(tablaDescuentos.DefaultView(i)("Precio_Tarifa_Predeterminada") / (1 + tablaDescuentos.DefaultView(i)("iva") / 100), 6)
                                 Catch ex As Exception
                                     DisplayAndLog_listbox3(Now & ex.ToString)
+                                    Continue For
                                 End Try
                             Else
                                 PVPDtosTmp = Math.Round(tablaDescuentos.DefaultView(i)("Precio_Tarifa_Predeterminada"), 6)
@@ -1137,7 +1139,8 @@ Partial Public Module Module_CommonFunctions
                             ' The lookup repeats only when the client code changes. One ERP code
                             ' can map to several web accounts, and each gets its own row.
                             If Not Cliente = tablaDescuentos.DefaultView(i)("cliente").ToString.Trim Then
-                                Rows_cli_no_authentificat = tablaClientes.Select("CodigoClienteEW='" & tablaDescuentos.DefaultView(i)("cliente").ToString.Trim & "'")
+                                Rows_cli_no_authentificat = tablaClientes.Select("CodigoClienteEW='" & tablaDescuentos.DefaultView(i)("cliente").ToString.Trim.Replace("'", "''") & "'")
+                                Cliente = tablaDescuentos.DefaultView(i)("cliente").ToString.Trim
                             End If
                             For z = 0 To Rows_cli_no_authentificat.Count - 1
                                 id_customer = Rows_cli_no_authentificat(z)("Id_Customer")
@@ -1149,7 +1152,6 @@ Partial Public Module Module_CommonFunctions
                     End If
 
 
-                    Cliente = tablaDescuentos.DefaultView(i)("cliente").ToString.Trim
                     Linea = tablaDescuentos.DefaultView(i)("linea").ToString.Trim
                 Next
 
@@ -1288,7 +1290,7 @@ Partial Public Module Module_CommonFunctions
                         DTO_Oferta = Fila("reduction").ToString
 
                         ' Val gives 0 for rows with no web id_specific_price.
-                        myeShop.insertarProductSpecificPrice(Val(Fila("id_specific_price")), PVPDtosTmp, Fila("id_specific_price").ToString, Id_Product_Tmp, PvpOferta_tarifa, id_product_attribute, rowscount, OfertaDesde, ofertaFecha_in, ofertaFecha_fin, DTO_Oferta, tipoDescuento, 0, 0)
+                        myeShop.insertarProductSpecificPrice(Val(Fila("id_specific_price")), PVPDtosTmp, Fila("id_specific_price").ToString, Id_Product_Tmp, PvpOferta_tarifa, id_product_attribute, id_linea, OfertaDesde, ofertaFecha_in, ofertaFecha_fin, DTO_Oferta, tipoDescuento, id_customer, 0)
 
                     Next
                 End If
@@ -1445,10 +1447,9 @@ Partial Public Module Module_CommonFunctions
 
                                 If rowcliente("id_cliente") = "" Then
                                     myLog("cargados" & rowcliente("codigo"), True, True)
-                                    ' The filter puts no quotes round codigo, so it parses only
-                                    ' for numeric codes.
-                                    Dim rowbusquedaCliente() As DataRow = dtoClienteLinea.Select("codigo=" & rowcliente("codigo"))
-                                    Dim rowbusquedaArticulo() As DataRow = dtoArticulosWeb.Select(String.Format("reference = '{0}'", Trim(rowcliente("articulo"))))
+                                    ' The filter quotes codigo and doubles its apostrophes.
+                                    Dim rowbusquedaCliente() As DataRow = dtoClienteLinea.Select("codigo='" & rowcliente("codigo").ToString.Replace("'", "''") & "'")
+                                    Dim rowbusquedaArticulo() As DataRow = dtoArticulosWeb.Select(String.Format("reference = '{0}'", Trim(rowcliente("articulo")).Replace("'", "''")))
 
                                     If (rowbusquedaCliente.Length = 0 Or rowbusquedaArticulo.Length = 0) Then
                                         myLog(String.Format("borrado itm={0} por no tener producto o cliente relacionado en eshop", rowcliente("lin_des")), True, True)
@@ -1456,7 +1457,7 @@ Partial Public Module Module_CommonFunctions
                                         ' after the loop removes these rows.
                                         rowcliente.Delete()
                                     Else
-                                        rowcliente("id_cliente") = rowbusquedaCliente(0)("codigo")
+                                        rowcliente("id_cliente") = myeShop.getEshopClientID(rowcliente("codigo"))
                                         myLog(String.Format("ok  itm={0}  cli={1} ", rowcliente("lin_des"), rowcliente("id_cliente")), True, True)
                                     End If
                                 End If
