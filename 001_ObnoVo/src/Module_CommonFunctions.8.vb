@@ -85,7 +85,7 @@ Partial Public Module Module_CommonFunctions
                             For i = 1 To theData.Columns.Count - 1
                                 ' y counts only exported rows, so ticked rows are packed from row
                                 ' 2 with no gaps.
-                                .Cells(y + 2, i + 1) = theData.Item(i, j).Value.ToString
+                                .Cells(y + 2, i + 1) = Convert.ToString(theData.Item(i, j).Value)
                             Next i
                             y = y + 1
                         End If
@@ -99,16 +99,16 @@ Partial Public Module Module_CommonFunctions
                     .Cells(1, 1).Select()
                     .SaveAs(exportFilename)
                 End With
-
-                xlsWB.Close()
-
-                xlsAPP.Quit()
             Catch ex As Exception
                 myLog("Error ExportToExcel in " & ex.ToString(), True, True)
+            Finally
+                xlsWB.Close(False)
+
+                xlsAPP.Quit()
             End Try
-            CObj(xlsAPP).dispose()
-            CObj(xlsWB).dispose()
-            CObj(xlsSH).dispose()
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlsSH) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlsSH)
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlsWB) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlsWB)
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlsAPP) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlsAPP)
 
         Catch ex As Exception
             myLog("Error ExportToExcel ext " & ex.ToString(), True, True)

@@ -26,10 +26,6 @@ Namespace Microsoft.Office.Interop.Excel
             Next
         End Sub
 
-        Public Sub Dispose()
-            Quit()
-        End Sub
-
     End Class
 
     Public Class Workbooks

@@ -42,10 +42,6 @@ Namespace Microsoft.Office.Interop.Excel
             _coleccion.Abiertos.Remove(Me)
         End Sub
 
-        Public Sub Dispose()
-            Close(False)
-        End Sub
-
         Friend Function XL() As XLWorkbook
             If Libro Is Nothing Then Throw New InvalidOperationException("El libro está cerrado.")
             Return Libro

@@ -62,10 +62,6 @@ Namespace Microsoft.Office.Interop.Excel
             Libro.Ruta = Filename
         End Sub
 
-        Public Sub Dispose()
-            _hoja = Nothing
-        End Sub
-
     End Class
 
 End Namespace
