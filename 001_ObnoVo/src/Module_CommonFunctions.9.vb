@@ -79,6 +79,7 @@ Partial Public Module Module_CommonFunctions
                 End If
             Catch ex As Exception
                 myLog("Error ResultadoComandos." & ex.ToString, True, True)
+                Exit Sub
             End Try
 
             ' These checks run after the Catch, so a partly parsed command still stops here if any
@@ -161,6 +162,7 @@ Partial Public Module Module_CommonFunctions
                                 RecuperarTodosValoresConfiguracionEurowin(False)
                                 If IsNothing(Parametres) Then
                                     myLog("Error carregant Parametres en la execucio automatica de obnovo. revisar configuracio de grup i botiga", True, True)
+                                    End
                                 End If
 
                                 myLog("Executo tasca automatica per amazonDropship. DescarregarFitxerTechdataFTP", True, True)
