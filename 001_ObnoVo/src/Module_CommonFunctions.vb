@@ -47,12 +47,18 @@ Partial Public Module Module_CommonFunctions
             qrCode.QRCodeForegroundColor = Color.FromArgb(foreColor)
 
             pic.Image = qrCode.Encode(Texto, System.Text.Encoding.UTF8)
-            If Not modoConsola Then Form1.PictureBox1.Image = qrCode.Encode(Texto, System.Text.Encoding.UTF8)
+            If Not modoConsola Then
+                Dim anterior As Image = Form1.PictureBox1.Image
+                Form1.PictureBox1.Image = New Bitmap(pic.Image)
+                If anterior IsNot Nothing Then anterior.Dispose()
+            End If
 
             Dim ep As New EncoderParameters(2)
             ep.Param(0) = New EncoderParameter(System.Drawing.Imaging.Encoder.Compression, 2L)
             ep.Param(1) = New EncoderParameter(System.Drawing.Imaging.Encoder.Quality, CLng(80))
             pic.Image.Save(RutaArchivoDestino, GetCodecInfo("image/jpeg"), ep)
+            pic.Image.Dispose()
+            pic.Dispose()
 
         Catch ex As Exception
             myLog("ERROR GenerarQR. " & ex.ToString, True)
@@ -155,7 +161,7 @@ Partial Public Module Module_CommonFunctions
         myLog("ListBox3=" & message, False)
         If Not modoConsola Then
             Try
-                Form1.ListBox1.Text = message
+                Form1.ListBox1.Items.Add(message)
                 Form1.ListBox1.SelectedIndex = Form1.ListBox1.Items.Count() - 1
                 Application.DoEvents()
             Catch ex As Exception
@@ -166,7 +172,7 @@ Partial Public Module Module_CommonFunctions
         myLog("ListBox8=" & message, False)
         If Not modoConsola Then
             Try
-                Form1.ListBox8.Text = message
+                Form1.ListBox8.Items.Add(message)
                 Form1.ListBox8.SelectedIndex = Form1.ListBox8.Items.Count() - 1
                 Application.DoEvents()
             Catch ex As Exception
@@ -410,6 +416,7 @@ Partial Public Module Module_CommonFunctions
                 .From = New MailAddress(EmailEnvio, EmailNameEnvio ),
                 .Subject = Asunto
                 }
+            Using msg
             msg.To.Add(Para )
             msg.Body = Contenido
             Dim VV() As String = Split(EmailRespuesta, ";", -1, CompareMethod.Binary)
@@ -422,8 +429,7 @@ Partial Public Module Module_CommonFunctions
                 msg.Attachments.Add(AdjuntEnviar)
             End If
 
-            Dim clienteEmail As SmtpClient
-            clienteEmail = New SmtpClient
+            Using clienteEmail As New SmtpClient
             If RecuperarValoresConfiguracion("EmailSSL", False).ToString = "True" Then
                 clienteEmail.EnableSsl = True
                 clienteEmail.Host = EmailServerEnvio
@@ -439,9 +445,11 @@ Partial Public Module Module_CommonFunctions
                 clienteEmail.Credentials = New NetworkCredential(EmailUserEnvio, EmailPwdEnvio)
             End If
             clienteEmail.Send(msg)
+            End Using
             myLog("Correo enviado ok a " & Para, True)
             If Not modoConsola Then Form1.Label61.Text = "Envio Correcto a " & Para
             If Not modoConsola Then Form1.Label134.Text = "Envio Correcto a " & Para
+            End Using
 
         Catch ex As Exception
             myLog("Error enviando correo. Error " & ex.Message, True)
