@@ -60,7 +60,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
             If RecuperarValoresConfiguracion("FechaEurowin", False).ToString = "True" Then
                 ' With FechaEurowin set, the creation date is built from fechaalta with each part
                 ' zero-padded to two digits. Otherwise the run's FechaActualizacion is used.
-                FechaActua = Year(RsSubir.Item("fechaalta").ToString) & "-" & Right("0" & Month(RsSubir.Item("fechaalta").ToString), 2) & "-" & Right("0" & Day(RsSubir.Item("fechaalta").ToString), 2) & " " & Right("0" & Hour(RsSubir.Item("fechaalta").ToString), 2) & ": " & Right("0" & Minute(RsSubir.Item("fechaalta").ToString), 2) & ":" & Right("0" & Second(RsSubir.Item("fechaalta").ToString), 2)
+                FechaActua = Year(RsSubir.Item("fechaalta").ToString) & "-" & Right("0" & Month(RsSubir.Item("fechaalta").ToString), 2) & "-" & Right("0" & Day(RsSubir.Item("fechaalta").ToString), 2) & " " & Right("0" & Hour(RsSubir.Item("fechaalta").ToString), 2) & ":" & Right("0" & Minute(RsSubir.Item("fechaalta").ToString), 2) & ":" & Right("0" & Second(RsSubir.Item("fechaalta").ToString), 2)
             Else
                 FechaActua = FechaActualizacion
             End If
@@ -109,7 +109,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
             ' DisponibleVenta feeds available_for_order, both in the comparison below and in the
             ' upload.
-            If Trim(UCase(RsSubir.Item("No_Boton_Venta").ToString)) = ".T." Or Trim(UCase(RsSubir.Item("No_Boton_Venta").ToString)) = "True" Then
+            If Trim(UCase(RsSubir.Item("No_Boton_Venta").ToString)) = ".T." Or Trim(UCase(RsSubir.Item("No_Boton_Venta").ToString)) = "TRUE" Then
                 DisponibleVenta = 1
             Else
                 DisponibleVenta = 0
@@ -864,10 +864,10 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                                 IdAtributo = 1
 
                                 RowsReservas = DtTarifasReservas.Select("reference='" & Trim(RsSubir.Item("codigo").ToString) & "·#·COMPRA' and id_product=" & IdArticulo)
-                                myeShop.insertarProductAtributeCompra(RowsReservas.Count, RowsReservas(0).Item("id_product_attribute"), IdArticulo, Trim(RsSubir.Item("codigo").ToString), StockSubirArticulo)
+                                myeShop.insertarProductAtributeCompra(RowsReservas.Count, If(RowsReservas.Count > 0, RowsReservas(0).Item("id_product_attribute"), Nothing), IdArticulo, Trim(RsSubir.Item("codigo").ToString), StockSubirArticulo)
 
                                 RowsReservas = DtTarifasReservas.Select("reference='" & Trim(RsSubir.Item("codigo").ToString) & "·#·RESERVA' and id_product=" & IdArticulo)
-                                myeShop.insertarProductAtributeReserva(RowsReservas.Count, IdAtributo, IdArticulo, Trim(RsSubir.Item("codigo").ToString), StockSubirArticulo, PvpPromoSumar, PesoArticulo, RowsReservas(0).Item("price"), RowsReservas(0).Item("weight"))
+                                myeShop.insertarProductAtributeReserva(RowsReservas.Count, IdAtributo, IdArticulo, Trim(RsSubir.Item("codigo").ToString), StockSubirArticulo, PvpPromoSumar, PesoArticulo, If(RowsReservas.Count > 0, RowsReservas(0).Item("price"), Nothing), If(RowsReservas.Count > 0, RowsReservas(0).Item("weight"), Nothing))
                                 'PASO 13-preciopartiolares
 
                                 If Left(Trim(VersionBBDD), 3) >= "1.5" Then
@@ -885,7 +885,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                                         If RowsOfertas.Count > 0 Then
                                             RowsOfertas(0).Item("existe") = 1
                                         End If
-                                        myeShop.insertarProductSpecificPrice(RowsOfertas.Count, RowsOfertas(0).Item("price"), RowsOfertas(0).Item("id_specific_price"), IdArticulo, PvpPromo1_5, IdAtributo, IdGrupoTarifaReserva, DescuentoOFerta, Oferta_Fecha_in, Oferta_Fecha_fin, 0, "amount", 0, 0)
+                                        myeShop.insertarProductSpecificPrice(RowsOfertas.Count, If(RowsOfertas.Count > 0, RowsOfertas(0).Item("price"), 0), If(RowsOfertas.Count > 0, RowsOfertas(0).Item("id_specific_price"), Nothing), IdArticulo, PvpPromo1_5, IdAtributo, IdGrupoTarifaReserva, DescuentoOFerta, Oferta_Fecha_in, Oferta_Fecha_fin, 0, "amount", 0, 0)
                                     Next
                                 End If
                             End If
@@ -1017,7 +1017,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
             DisplayAndLog_listbox3("*****************************************************")
 
             'comprobamos si se ha de trabajar con escandallos con montaje marcado
-            If RecuperarValoresConfiguracion("EscandallosCero", False).ToString = "True" And (UCase(RsSubir.Item("montaje").ToString.Trim) = ".T." Or UCase(RsSubir.Item("montaje").ToString.Trim) = "True") Then
+            If RecuperarValoresConfiguracion("EscandallosCero", False).ToString = "True" And (UCase(RsSubir.Item("montaje").ToString.Trim) = ".T." Or UCase(RsSubir.Item("montaje").ToString.Trim) = "TRUE") Then
                 'subimos los escandallos en formato ATTRIBUT DE MONTAJE
                 Dim DtMontajes As DataTable
                 Dim DaMontajes As SqlDataAdapter
@@ -1226,6 +1226,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                                 myeShop.updateProductAttribute2(id_product_attributeSUBIR, Combinacion(X).Stock, Combinacion(X).Peso)
                             End If
                         Else
+                            id_product_attributeSUBIR = myeShop.getProductAttributeID()
                             myeShop.insertProductAttribute(id_product_attributeSUBIR, IdArticulo, Combinacion(X).Codigo, Combinacion(X).Stock, Combinacion(X).Peso)
                         End If
 
@@ -1245,7 +1246,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                             DescuentoAplicado = "0"
                             TipoDescuento = "amount"
                             Oferta_Fecha_in = "01/01/2001"
-                            Oferta_Fecha_fin = "01/01/2025"
+                            Oferta_Fecha_fin = "01/01/2099"
                             ' An existing price row is rewritten only when its price differs from
                             ' the summed net price.
                             AtributosVarios = DtMysqlPreciosAtributosMontaje.Select("id_product_attribute=" & id_product_attributeSUBIR & " and id_group=" & IdGrupoTarifa)
@@ -1476,7 +1477,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                             RowsValoresCaract = DtFeaturesValue.Select("value='" & Replace(ValorCaracteristica, "'", "''") & "'")
                             If RowsValoresCaract.Count = 0 Then
                                 'No Existe
-                                myeShop.insertFeatureValue(Trim(RsLibre.Item("feature_id")), ValorCaracteristica, Right(Trim(RsLibre.Item("imagen")), 3), 0, 0)
+                                Nuevo_id_feature_value = myeShop.insertFeatureValue(Trim(RsLibre.Item("feature_id")), ValorCaracteristica, Right(Trim(RsLibre.Item("imagen")), 3), 0, 0)
                                 DtFeaturesValue.Rows.Add(Nuevo_id_feature_value, Trim(RsLibre.Item("feature_id")), 0, Id_lang_Principal, ValorCaracteristica, Right(Trim(RsLibre.Item("imagen")), 3), 1)
                             Else
                                 RowsValoresCaract(0).Item("existe") = 1
@@ -1501,7 +1502,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                                 If RowsValoresCaract.Count = 0 Then
                                     'No Existe
                                     myLog("No existe valor caracteristica" & valorArr(i2).ToString, True, True)
-                                    Nuevo_id_feature_value = myeShop.insertFeatureValue(Trim(RsLibre.Item("feature_id")), ValorCaracteristica, Right(Trim(RsLibre.Item("imagen")), 3), 0, 0)
+                                    Nuevo_id_feature_value = myeShop.insertFeatureValue(Trim(RsLibre.Item("feature_id")), valorArr(i2).ToString, Right(Trim(RsLibre.Item("imagen")), 3), 0, 0)
                                     DtFeaturesValue.Rows.Add(Nuevo_id_feature_value, Trim(RsLibre.Item("feature_id")), 0, Id_lang_Principal, valorArr(i2).ToString, Right(Trim(RsLibre.Item("imagen")), 3), 1)
                                 Else
                                     myLog("Ya existe el valor caracteristica " & valorArr(i2).ToString, True, True)
@@ -1616,9 +1617,9 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
                 If RecuperarValoresConfiguracion("ListasCaract", False).ToString = "False" Then
                     If CantidadTDHtmlFeatures Then
-                        For X As Integer = CantidadTDHtmlFeatures To 4
+                        For X As Integer = CantidadTDHtmlFeatures To 3
                             TextoHtmlLogosFeatures = TextoHtmlLogosFeatures & "<td style='border-width: 0px; width: 40px; height: 1px;'></td>"
-                            If CantidadTDHtmlFeatures = 4 Then
+                            If X = 3 Then
                                 TextoHtmlLogosFeatures = TextoHtmlLogosFeatures & "</tr>"
                                 CantidadTDHtmlFeatures = 0
                             End If
@@ -1655,6 +1656,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
             '-----------------------------------------------------------------------------
             '------resets
+            Dim LogosFeaturesIdiomas As String = TextoHtmlLogosFeatures
             TextoHtmlLogosFeatures = ""
             CantidadTDHtmlFeatures = 0
 
@@ -1733,7 +1735,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                                 ObservacionCor1_5 = "Ref: " & Trim(RsSubir.Item("codigo").ToString) & ".<br/> " & ObservacionCor1_5
                             End If
                         End If
-                        ObservacionCor1_5 = Trim(TextoHtmlLogosFeatures) & "<p>" & Trim(ObservacionCor1_5) & "</p>"
+                        ObservacionCor1_5 = Trim(LogosFeaturesIdiomas) & "<p>" & Trim(ObservacionCor1_5) & "</p>"
                         '--------------------------------------SEO METAS-------------------------------------
                         If Trim(RsLibre.Item("meta_descripcion").ToString) <> "" Then
                             Meta_Descripcion1_5 = Trim(RsLibre.Item("meta_descripcion").ToString)
