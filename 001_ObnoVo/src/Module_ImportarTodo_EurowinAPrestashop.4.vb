@@ -412,6 +412,9 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                                     Else
                                         myFtp.UploadFile("/img/p/" & NombreSubirPS, Environ("temp") & "\" & "ImagenTratada.jpg", True)
                                     End If
+                                    ProcesarImagen.Dispose()
+                                    ImagenTratada.Dispose()
+                                    ImagenOriginal.Dispose()
 
                                 Else
                                     myLog("Ya existe imagen:" & NombreSubirPS, True, True)
@@ -433,8 +436,8 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                                 ' Codigo#NombreColor or Codigo#Color. For example, the caption
                                 ' "Shirt - ABC#RED front" matches Codigo ABC with NombreColor or
                                 ' Color RED. Chr(37) is the % wildcard.
-                                RowsImagenColor = DtTallasColoresEurowin.Select("'" & NombreImagen & "' like ('%'+trim(Codigo)+'#'+trim(NombreColor)+'%') or '" &
-                                        NombreImagen & "' like ('" & Chr(37) & "' +trim(Codigo)+'#'+trim(Color)+'" & Chr(37) & "')")
+                                RowsImagenColor = DtTallasColoresEurowin.Select("'" & NombreImagen.Replace("'", "''") & "' like ('%'+trim(Codigo)+'#'+trim(NombreColor)+'%') or '" &
+                                        NombreImagen.Replace("'", "''") & "' like ('" & Chr(37) & "' +trim(Codigo)+'#'+trim(Color)+'" & Chr(37) & "')")
 
                                 If RowsImagenColor.Count = 0 Then
                                     myLog("No es imagen de color ('" & UCase(NombreImagen) & "')", True, True)
@@ -466,11 +469,11 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                             End If
 
                             'Quitamos imágenes relacionadas con atributo de productos que no se correspondan con ninguna imagen importada.
-                            RowsColor = DtImagenesTallasColores.Select("id_product=" & IdArticulo & " and existe=0")
+                            RowsColor = DtImagenesTallasColores.Select("id_product=" & IdArticulo & " and id_image=" & IdImagen & " and existe=0")
                             If RowsColor.Count > 0 Then
                                 For B = 0 To RowsColor.Count - 1
                                     Dim myIdProductoAtributo As Integer = RowsColor(B).Item("id_product_attribute")
-                                    If RowsColor(B).Item("existe") = 1 Then
+                                    If RowsColor(B).Item("existe") = 0 Then
                                         myLog("Borrando imagen de atributo. id_product_attribute=" & myIdProductoAtributo & " and id_image=" & RowsColor(B).Item("id_image"), True, True)
                                         myeShop.deleteProductAttributeImage(myIdProductoAtributo, RowsColor(B).Item("id_image"))
                                     End If
