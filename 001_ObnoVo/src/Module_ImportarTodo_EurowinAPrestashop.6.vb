@@ -97,7 +97,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
 
         'comprobar si existe el cliente en el ERP
-        Codigocliente = myERP.ObtenerClienteGestion(Email, GetPrestashopClientsList_ByCIF(Email)).Codigocliente
+        Codigocliente = myERP.ObtenerClienteGestion(Email, GetPrestashopClientsList_ByCIF(Replace(Email, "'+char(39)+'", "'"))).Codigocliente
         Codigocliente = Trim(Codigocliente)
         DisplayAndLog_listbox4("Dar alta cliente. Paso 2. ObtenerClienteGestion=" + Codigocliente)
 
