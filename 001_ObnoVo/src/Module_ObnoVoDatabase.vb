@@ -125,6 +125,8 @@ Public Class Connect_ERP_BBDD
         Catch ex As Exception
             myLog("error reading " & theSql & vbCrLf & ex.ToString)
             getERPSingleValue = ""
+        Finally
+            If odr IsNot Nothing AndAlso Not odr.IsClosed Then odr.Close()
         End Try
 
     End Function
@@ -169,7 +171,7 @@ Public Class Connect_ERP_BBDD
                 If ConexionERPDDBB(connectionId).State = ConnectionState.Closed Then
                     ConexionERPDDBB(connectionId).ConnectionString = "data source=" & _
                     Instancia & "; initial catalog=" & BBDD & _
-                    ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=no"
+                    ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=" & If(IntegratedSecurity, "yes", "no")
                     ConexionERPDDBB(connectionId).Open()
 
                     '*****************************************
@@ -190,6 +192,8 @@ Public Class Connect_ERP_BBDD
                     ' it. Until then, getConexioLliure and getERPdata skip that slot.
                     getERPdata = ComandoERP.ExecuteReader()
                     If My.Settings.EU_LogSQLActivado Then myLog("getERPdata INFO: " & theSql)
+                Catch ex As SqlException
+                    myLog("ERROR getERPdata:" & theSql & vbCrLf & ex.ToString)
                 Catch
                     ' A failed ExecuteReader, typically because this slot still has an open
                     ' reader, retries the same SQL on the next slot. With 18 slots (0 to 17) the
@@ -208,7 +212,7 @@ Public Class Connect_ERP_BBDD
         If My.Settings.EU_SQLPerformance Then
             Try
                 myLog("getERPdata EXEC STATS INFO: ", False)
-                For Each valor In ConexionERPDDBB_B.RetrieveStatistics()
+                For Each valor In ConexionERPDDBB(connectionId).RetrieveStatistics()
                     myLog(valor.key & "=" & valor.value, False)
                 Next
             Catch
@@ -351,7 +355,7 @@ Public Class Connect_ERP_BBDD
                 Else
                     ' Slots in states other than Closed or Open, such as Connecting or Broken, are
                     ' skipped rather than reopened.
-                    getConexioLliure = getConexioLliure(connectionID + 1)
+                    getConexioLliure = If(connectionID < UBound(ConexionERPDDBB), getConexioLliure(connectionID + 1), ConexionERPDDBB_B)
                 End If
 
             End If
@@ -404,10 +408,10 @@ Public Class Connect_ERP_BBDD
             Dim createTableSQL As String = String.Format("CREATE TABLE  [{0}].dbo.[{1}] (", Gestion, TableName)
             For Each column As DataColumn In dt.Columns
                 Dim tipe As String = (NETtoSQL_datatypeConvert(column.DataType.ToString))
-                createTableSQL += String.Format(" {0} {1} ,", column.ColumnName, tipe)
+                createTableSQL += String.Format(" [{0}] {1} ,", column.ColumnName.Replace("]", "]]"), tipe)
             Next
-            ' This drops the trailing comma after the last column, e.g. "( a int , b text ,"
-            ' becomes "( a int , b text ".
+            ' This drops the trailing comma after the last column, e.g. "( [a] int , [b] text ,"
+            ' becomes "( [a] int , [b] text ".
             createTableSQL = createTableSQL.Substring(0, createTableSQL.Length - 1)
             createTableSQL += ")"
             execERP(createTableSQL)
