@@ -135,11 +135,11 @@ Partial Public Class connect_Obnovo_middleDB
             strSQL += " where t1.baja<>1 "
 
             ' With PorDefectoNoPublicar set to exactly "True", only rows whose multicam value is
-            ' '0' are counted. When there is no multicam row, the article's internet bit must be
-            ' 0. The multicam value wins over the bit, and a NULL bit converts to NULL, so that
+            ' '1' are counted. When there is no multicam row, the article's internet bit must be
+            ' 1. The multicam value wins over the bit, and a NULL bit converts to NULL, so that
             ' row is left out.
             If RecuperarValoresConfiguracion("PorDefectoNoPublicar", False).ToString = "True" Then
-                strSQL += " and coalesce(t3.valor, Convert(varchar(1), t1.internet)) = '0' "
+                strSQL += " and coalesce(t3.valor, Convert(varchar(1), t1.internet)) = '1' "
             End If
             ' Any value other than exactly "True", including "true" or an empty setting, keeps the
             ' stock > 0 condition.
@@ -267,8 +267,8 @@ Partial Public Class connect_Obnovo_middleDB
         myLog("getErp_stock no implementado", True, True)
     End Function
     ''' <summary>
-    ''' A String argument binds to the String overload of getErp_colores further down. This query
-    ''' version is picked only for arguments of other types.
+    ''' A String argument binds to the String overload of getErp_colores further down, which
+    ''' passes it on to this query version.
     ''' </summary>
     Public Function getErp_colores(ByVal color) As SqlDataReader
 
@@ -291,7 +291,7 @@ Partial Public Class connect_Obnovo_middleDB
         myLog("getErp_tallas no implementado", True, True)
     End Function
     Public Function getErp_colores(ByVal codigo As String) As SqlDataReader
-        myLog("getErp_colores no implementado", True, True)
+        Return getErp_colores(CObj(codigo))
     End Function
     Public Sub guardarMantenimientos(ByVal nombre As String, ByVal imagen As String, ByVal codigo As String)
         myLog("guardarMantenimientos no implementado", True, True)
