@@ -416,7 +416,7 @@ Partial Public Class connect_Obnovo_middleDB
         Try
             ' Only a user table (type U) named TempPresta plus the active store number is dropped,
             ' so each store has its own table.
-            command.CommandText = "IF  EXISTS (SELECT * FROM [" & Gestion & "].sys.objects WHERE object_id = OBJECT_ID(N'[dbo].[TempPresta" & Tienda_activa & "]') AND type in (N'U')) " &
+            command.CommandText = "IF  EXISTS (SELECT * FROM [" & Gestion & "].sys.objects WHERE object_id = OBJECT_ID(N'[" & Gestion & "].[dbo].[TempPresta" & Tienda_activa & "]') AND type in (N'U')) " &
                 "DROP TABLE [" & Gestion & "].[dbo].[TempPresta" & Tienda_activa & "]"
             command.ExecuteNonQuery()
 
@@ -447,9 +447,9 @@ Partial Public Class connect_Obnovo_middleDB
         Try
             myLog("Preparamos familias de Eurowin", True, True)
             'Asignamos una familia y subfamilia con el prefijo a los articulos sin familia
-            command.CommandText = "update [" & Gestion & "].dbo.articulo set familia='" & Left(PrefijoFamiliasSubfamiliasMarcas, LongitudCodigoFamilia) & "' where rtrim(familia)=''"
-            command.ExecuteNonQuery()
             command.CommandText = "update [" & Gestion & "].dbo.articulo set subfamilia='" & Left(PrefijoFamiliasSubfamiliasMarcas, LongitudCodigoSubFamilia) & "' where rtrim(familia)=''"
+            command.ExecuteNonQuery()
+            command.CommandText = "update [" & Gestion & "].dbo.articulo set familia='" & Left(PrefijoFamiliasSubfamiliasMarcas, LongitudCodigoFamilia) & "' where rtrim(familia)=''"
             command.ExecuteNonQuery()
 
             command.CommandText = "update [" & Gestion & "].dbo.familias  set nombre='Sin definir' where rtrim(nombre)=''"
