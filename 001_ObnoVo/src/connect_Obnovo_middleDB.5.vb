@@ -320,10 +320,13 @@ Partial Public Class connect_Obnovo_middleDB
                     .CommandText = "alter table [" + Comunes + "].[dbo].[EWPrestaShop] alter column NumTienda [integer] not null"
                     myLog(.CommandText, True, True)
                     .ExecuteNonQuery()
-                    .CommandText = "alter table [" + Comunes + "].[dbo].[EWPrestaShopCategorias] alter column NumTienda [integer] not null"
+                    .CommandText = "if exists (Select column_name from [" + Comunes + "].Information_Schema.Columns where table_name='EWPrestaShopCategorias' and column_name='NumTienda' and is_nullable='YES') alter table [" + Comunes + "].[dbo].[EWPrestaShopCategorias] alter column NumTienda [integer] not null"
                     myLog(.CommandText, True, True)
                     .ExecuteNonQuery()
-                    .CommandText = "alter table [" + Comunes + "].[dbo].[EWPrestaShopTextos] alter column NumTienda [integer] not null"
+                    .CommandText = "if exists (Select column_name from [" + Comunes + "].Information_Schema.Columns where table_name='EWPrestaShopMultAsign' and column_name='NumTienda' and is_nullable='YES') alter table [" + Comunes + "].[dbo].[EWPrestaShopMultAsign] alter column NumTienda [integer] not null"
+                    myLog(.CommandText, True, True)
+                    .ExecuteNonQuery()
+                    .CommandText = "if exists (Select column_name from [" + Comunes + "].Information_Schema.Columns where table_name='EWPrestaShopTextos' and column_name='NumTienda' and is_nullable='YES') alter table [" + Comunes + "].[dbo].[EWPrestaShopTextos] alter column NumTienda [integer] not null"
                     myLog(.CommandText, True, True)
                     .ExecuteNonQuery()
 
@@ -727,11 +730,11 @@ Partial Public Class connect_Obnovo_middleDB
                             .CommandText = "IF  EXISTS (SELECT * FROM [" + Gestion + "].sys.indexes WHERE object_id = OBJECT_ID(N'[" + Gestion + "].[dbo].[multicam]') AND name = N'primary2') DROP INDEX [primary2] ON [" + Gestion + "].[dbo].[multicam] WITH ( ONLINE = OFF )"
                             myLog(.CommandText, True, True)
                             .ExecuteNonQuery()
-                            ' codigo is only widened when articulo.codigo is wider than 20. For
-                            ' example, articulo.codigo char(28) makes multicam.codigo char(28).
-                            ' With articulo at char(18) and multicam at char(15), the rebuild
-                            ' still runs but codigo keeps its width.
-                            If LargoCampoCodigoArticulo > 20 Then
+                            ' codigo is only widened when articulo.codigo is wider than
+                            ' multicam.codigo. For example, articulo.codigo char(28) makes
+                            ' multicam.codigo char(28). When only valor needs resizing, the
+                            ' rebuild still runs but codigo keeps its width.
+                            If LargoCampoCodigoArticulo > LargoCampoCodigoMulticam Then
                                 myLog(.CommandText, True, True)
                                 .CommandText = "alter table [" + Gestion + "].dbo.multicam ALTER column [CODIGO] [char](" & LargoCampoCodigoArticulo & ") COLLATE Modern_Spanish_CS_AI NOT NULL"
                                 .ExecuteNonQuery()
@@ -886,6 +889,7 @@ Partial Public Class connect_Obnovo_middleDB
                     cmd_obnovo = Nothing
                     oRdr = Nothing
                 End With
+                cn_Obnovo.Close()
             Catch ex As Exception
                 myLog(ex.ToString, True, True)
             End Try
