@@ -116,12 +116,15 @@ Partial Public Class connect_Obnovo_middleDB
                 ' means no group filter, so the result is the highest year across all groups.
                 mcmd.CommandText = "select max([any]) as ejercicio from [" & Comunes & "].dbo.ejercici" & IIf(myGrupoEmpresa.Trim = "", "", " where grupo='" & myGrupoEmpresa & "'")
                 Dim mdr As SqlDataReader = mcmd.ExecuteReader
-                If mdr.Read Then
-                    ' If ejercici has no matching rows, max returns NULL. Assigning that value
-                    ' throws, and the catch then keeps the calendar year.
-                    myEjer = mdr.Item("ejercicio")
-                End If
-                mdr.Close()
+                Try
+                    If mdr.Read Then
+                        ' If ejercici has no matching rows, max returns NULL. Assigning that value
+                        ' throws, and the catch then keeps the calendar year.
+                        myEjer = mdr.Item("ejercicio")
+                    End If
+                Finally
+                    mdr.Close()
+                End Try
             End If
         Catch ex As Exception
             ' Errors are only logged, and the fallback year is still returned.
