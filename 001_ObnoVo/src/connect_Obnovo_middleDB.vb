@@ -138,7 +138,13 @@ Partial Public Class connect_Obnovo_middleDB
         ' This stays the query if building the real one throws, so the count then comes back as 1
         ' instead of an error.
         Dim qry As String = "select 1"
+        Dim conTalla As Boolean = False
         Try
+            ' The key holds talla and color when the stocks table has a talla column, as in
+            ' getERP_StockTallaColores.
+            Dim rs As System.Data.SqlClient.SqlDataReader = getERPdata("Select column_name from [" & Gestion & "].Information_Schema.Columns where table_name='stocks' and column_name='talla'", 0)
+            conTalla = rs.Read
+            rs.Close()
 
             ' With AlmacenTienda set to "##", every warehouse is used except those in
             ' AlmacenesExcluir; otherwise only the AlmacenTienda warehouse is used.
@@ -149,17 +155,18 @@ Partial Public Class connect_Obnovo_middleDB
                                  IIf(RecuperarValoresConfiguracion("AlmacenTienda", False).ToString = "##",
                                     " and almacen not in (" & IIf(Trim(RecuperarValoresConfiguracion("AlmacenesExcluir", False).ToString) = "", "''", RecuperarValoresConfiguracion("AlmacenesExcluir", False).ToString) & ") ",
                                     " and almacen='" & RecuperarValoresConfiguracion("AlmacenTienda", False).ToString & "' ") &
-                                 " and articulo+empresa+almacen+str(year(fecha))+str(month(fecha))+str(day(fecha)) in  "
+                                 " and articulo+" & IIf(conTalla, "talla+color+", "") & "empresa+almacen+str(year(fecha))+str(month(fecha))+str(day(fecha)) in  "
 
 
             ' SQL Server's str() right-aligns a number in ten characters. Each date part therefore
             ' has a fixed width and sorts like a number: str(5) is nine spaces and a 5, str(12) is
             ' eight spaces and 12, and the space sorts before the 1. The max of the joined key is
-            ' thus the latest day for each article, company and warehouse, and only rows from that
+            ' thus the latest day for each article (and size and colour when present), company and
+            ' warehouse, and only rows from that
             ' day pass the filter. Time of day is ignored, so several rows on that day all pass.
             ' The subquery groups across all companies, while the outer filter keeps only
             ' EmpresaStock.
-            qry &= "(select articulo+empresa+almacen+max(str(year(fecha))+str(month(fecha))+str(day(fecha))) from [" & Gestion & "].[dbo].stocks group by articulo,empresa,almacen)   "
+            qry &= "(select articulo+" & IIf(conTalla, "talla+color+", "") & "empresa+almacen+max(str(year(fecha))+str(month(fecha))+str(day(fecha))) from [" & Gestion & "].[dbo].stocks group by articulo," & IIf(conTalla, "talla,color,", "") & "empresa,almacen)   "
         Catch ex As Exception
             myLog("error getERP_StockTallaColores" & ex.ToString, True, True)
         End Try
