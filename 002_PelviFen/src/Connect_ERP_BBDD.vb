@@ -53,10 +53,10 @@ Public Class Connect_ERP_BBDD
 
         Try
             If ConexionERPDDBB(0).State = ConnectionState.Closed Then
-                ' This opens on the comunes catalog, not on tabla. Later calls only set a
+                ' This opens on the tabla catalog. Later calls only set a
                 ' connection string on a closed connection, so while this one stays open it
                 ' keeps this catalog.
-                ConexionERPDDBB(0).ConnectionString = "data source=" & Instancia & "; initial catalog=" & comunes & ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=no"
+                ConexionERPDDBB(0).ConnectionString = "data source=" & Instancia & "; initial catalog=" & BBDD & ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=" & If(IntegratedSecurity, "yes", "no")
                 ' A failed open is swallowed and leaves the connection closed. The next call
                 ' that finds it closed tries to open it again.
                 ConexionERPDDBB(0).Open()
@@ -67,7 +67,7 @@ Public Class Connect_ERP_BBDD
 
         Try
             If ConexionERPDDBB_B.State = ConnectionState.Closed Then
-                ConexionERPDDBB_B.ConnectionString = "data source=" & Instancia & "; initial catalog=" & comunes & ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=no"
+                ConexionERPDDBB_B.ConnectionString = "data source=" & Instancia & "; initial catalog=" & BBDD & ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=" & If(IntegratedSecurity, "yes", "no")
                 ConexionERPDDBB_B.Open()
             End If
 
@@ -96,6 +96,7 @@ Public Class Connect_ERP_BBDD
 
         Catch ex As Exception
             myLog("error reading " & theSql & vbCrLf & ex.ToString, True, True)
+            If Not IsNothing(dr) AndAlso Not dr.IsClosed Then dr.Close()
             theValue = ""
 
         End Try
@@ -136,7 +137,7 @@ Public Class Connect_ERP_BBDD
         Using (cmd)
             Try
                 If ConexionERPDDBB(connectionId).State = ConnectionState.Closed Then
-                    ConexionERPDDBB(connectionId).ConnectionString = "data source=" & Instancia & "; initial catalog=" & BBDD & ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=no"
+                    ConexionERPDDBB(connectionId).ConnectionString = "data source=" & Instancia & "; initial catalog=" & BBDD & ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=" & If(IntegratedSecurity, "yes", "no")
                     ConexionERPDDBB(connectionId).Open()
                     If My.Settings.EU_SQLPerformance = True Then
                         ConexionERPDDBB(connectionId).StatisticsEnabled = True
@@ -206,7 +207,7 @@ Public Class Connect_ERP_BBDD
 
         Try
             If ConexionERPDDBB_B.State = ConnectionState.Closed Then
-                ConexionERPDDBB_B.ConnectionString = "data source=" & Instancia & "; initial catalog=" & BBDD & ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=no"
+                ConexionERPDDBB_B.ConnectionString = "data source=" & Instancia & "; initial catalog=" & BBDD & ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=" & If(IntegratedSecurity, "yes", "no")
                 ConexionERPDDBB_B.Open()
             End If
 
@@ -254,7 +255,7 @@ Public Class Connect_ERP_BBDD
             ' Closed connections are opened and returned. Open ones are probed. Any other
             ' state (connecting, executing, fetching, broken) passes on to the next index.
             If ConexionERPDDBB(connectionID).State = ConnectionState.Closed Then
-                ConexionERPDDBB(connectionID).ConnectionString = "data source=" & Instancia & "; initial catalog=" & BBDD & ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=no"
+                ConexionERPDDBB(connectionID).ConnectionString = "data source=" & Instancia & "; initial catalog=" & BBDD & ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=" & If(IntegratedSecurity, "yes", "no")
                 If My.Settings.EU_SQLPerformance = True Then
                     ConexionERPDDBB(connectionID).StatisticsEnabled = True
                 Else
@@ -340,8 +341,13 @@ Public Class Connect_ERP_BBDD
             ElseIf action = "restore" Then
                 ' SQL Server won't restore a database that has open connections, and that
                 ' includes this object's own connections to it.
-                execERP("RESTORE DATABASE [" & gestion & "] FROM disk=N'" & filenameGestion & "'")
-                execERP("RESTORE DATABASE [" & comunes & "] FROM disk=N'" & filenameComunes & "'")
+                For Each conexio As SqlClient.SqlConnection In ConexionERPDDBB
+                    If Not IsNothing(conexio) Then conexio.Close()
+                Next
+                SqlConnection.ClearAllPools()
+                execERP("USE [master]; RESTORE DATABASE [" & gestion & "] FROM disk=N'" & filenameGestion & "'")
+                execERP("USE [master]; RESTORE DATABASE [" & comunes & "] FROM disk=N'" & filenameComunes & "'")
+                ConexionERPDDBB_B.Close()
 
             End If
 
@@ -360,7 +366,7 @@ Public Class Connect_ERP_BBDD
         Dim cmd As SqlCommand = New SqlCommand
 
         Try
-            ConexioActual.ConnectionString = "data source=" & Instancia & "; initial catalog=" & comunes & ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=no"
+            ConexioActual.ConnectionString = "data source=" & Instancia & "; initial catalog=" & comunes & ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=" & If(IntegratedSecurity, "yes", "no")
             cmd.Connection = ConexioActual
             ConexioActual.Open()
             cmd.CommandText = theSql
