@@ -39,7 +39,7 @@ Partial Public Class Connect_Eurowin
 
     Function getERP_getArticuloMultipleImagen2(codigo As String, a As Boolean) As SqlClient.SqlDataReader
         Dim strQ As String
-        strQ = "select * from [" & Gestion & "].dbo.art_foto where orden=0 and upper(right(rtrim(imagen),3)) in ('JPG','JPEG') and articulo='" & Trim(codigo) & "' " & IIf(a = False, " and not linea=100", "") & " order by linea"
+        strQ = "select * from [" & Gestion & "].dbo.art_foto where orden=0 and (upper(right(rtrim(imagen),3))='JPG' or upper(right(rtrim(imagen),4))='JPEG') and articulo='" & Trim(codigo) & "' " & IIf(a = False, " and not linea=100", "") & " order by linea"
         Return getERPdata(strQ, 0)
     End Function
 

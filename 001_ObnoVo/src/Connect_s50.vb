@@ -140,7 +140,7 @@ Partial Public Class Connect_s50
         Return getERPdata(sql, 0)
     End Function
     Function getERP_getArticuloMultipleImagen2(codigo As String, a As Boolean) As SqlClient.SqlDataReader
-        Dim sql As String = "select * from [" & Module_CommonFunctions.Gestion & "].dbo.art_foto where orden=0 and upper(right(rtrim(imagen),3)) in ('JPG','JPEG') and articulo='" & Replace(Trim(codigo), "'", "'+char(39)+'") & "' " &
+        Dim sql As String = "select * from [" & Module_CommonFunctions.Gestion & "].dbo.art_foto where orden=0 and (upper(right(rtrim(imagen),3))='JPG' or upper(right(rtrim(imagen),4))='JPEG') and articulo='" & Replace(Trim(codigo), "'", "'+char(39)+'") & "' " &
                             IIf(a = False, " and not linea=100", "") &
                             " order by linea"
         Return getERPdata(sql, 0)
