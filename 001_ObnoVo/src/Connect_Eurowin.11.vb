@@ -197,6 +197,8 @@ Partial Public Class Connect_Eurowin
 
         Catch ex As Exception
             myLog("error leyento TempPresta despues de rellenar la tabla" + ex.ToString, True, True)
+        Finally
+            If myReader3 IsNot Nothing Then myReader3.Close()
         End Try
 
         Return i
