@@ -39,9 +39,9 @@ Partial Public Class Connect_Eurowin
             ' Each extra-field insert has its own Try, so one failure is logged and the others
             ' still run. Errors are never passed to the caller.
             Try
-                ' The configured text is the whole VALUES list. With no arguments, a {n}
-                ' placeholder in it makes String.Format throw, and the Catch logs that.
-                Dim sCampos = String.Format(RecuperarValoresConfiguracion("EW_Campoadicional_multicam", False).ToString().Trim())
+                ' The configured text is the whole VALUES list. Here {0} in it is replaced by
+                ' the article code.
+                Dim sCampos = String.Format(RecuperarValoresConfiguracion("EW_Campoadicional_multicam", False).ToString().Trim(), sArticulo)
                 strSql = "insert into [" & gestionPedido & "].dbo.multicam  "
                 strSql = strSql + "([FICHERO],[CODIGO],[CAMPO],[VALOR],[VISTA])"
                 strSql = strSql + "VALUES (" + sCampos + ")"
@@ -66,7 +66,7 @@ Partial Public Class Connect_Eurowin
         'el del proveedor
         If RecuperarValoresConfiguracion("EW_Campoadicional_multica3", False).ToString().Trim() <> "" Then
             Try
-                Dim sCampos = String.Format(RecuperarValoresConfiguracion("EW_Campoadicional_multica3", False).ToString().Trim())
+                Dim sCampos = String.Format(RecuperarValoresConfiguracion("EW_Campoadicional_multica3", False).ToString().Trim(), empresapedidos)
                 strSql = "insert into [" & gestionPedido & "].dbo.multica3  "
                 strSql = strSql + "([EMPRESA],[NUMERO],[FICHERO],[CAMPO],[VALOR],[VISTA],[PROVEEDOR])"
                 strSql = strSql + "VALUES (" + sCampos + ")"
