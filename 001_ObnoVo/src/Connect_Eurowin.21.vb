@@ -28,14 +28,16 @@ Partial Public Class Connect_Eurowin
     End Function
 
     ''' <summary>
-    ''' Counts the stocks rows getERP_StockTallaColores sums: the latest day of each article in each
-    ''' allowed warehouse of the stock company.
+    ''' Counts the rows getERP_StockTallaColores returns: one for each article (or size and colour)
+    ''' with a non-zero total over the latest days of the allowed warehouses of the stock company.
     ''' </summary>
     Public Function getERP_StockTallaColores_Count() As Integer
         Dim pares As New List(Of Object) From {"@empresa", EmpresaStock}
-        Dim sql As String = "select count(*) as num from [" & Gestion & "].[dbo].stocks where empresa=@empresa " & filtroAlmacenStock(pares) &
-            " and articulo+empresa+almacen+str(year(fecha))+str(month(fecha))+str(day(fecha)) in " &
-            "(select articulo+empresa+almacen+max(str(year(fecha))+str(month(fecha))+str(day(fecha))) from [" & Gestion & "].[dbo].stocks group by articulo,empresa,almacen)"
+        Dim tc As String = If(existeColumna(Gestion, "stocks", "talla"), "+talla+color", "")
+        Dim gtc As String = If(tc = "", "", ",talla,color")
+        Dim sql As String = "select count(*) as num from (select articulo" & gtc & " from [" & Gestion & "].[dbo].stocks where empresa=@empresa " & filtroAlmacenStock(pares) &
+            " and articulo" & tc & "+empresa+almacen+str(year(fecha))+str(month(fecha))+str(day(fecha)) in " &
+            "(select articulo" & tc & "+empresa+almacen+max(str(year(fecha))+str(month(fecha))+str(day(fecha))) from [" & Gestion & "].[dbo].stocks group by articulo" & gtc & ",empresa,almacen) group by articulo" & gtc & " having sum(final)<>0) x"
         Return Val(getERPSingleValueParametros(sql, pares.ToArray))
     End Function
 
