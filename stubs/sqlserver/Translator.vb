@@ -415,6 +415,11 @@ Public Class Translator
                 If tq.Columns.Count <> 1 Then Throw New TSqlError(116, "Only one expression can be specified in the select list when the subquery is not introduced with EXISTS.")
                 items = tq.Sql
                 rightType = tq.Columns(0).Type
+                ' As in Compare, a number against strings compares as numbers (int outranks char).
+                If left.Type IsNot Nothing AndAlso left.Type.IsNumeric AndAlso rightType IsNot Nothing AndAlso rightType.IsString Then
+                    items = "SELECT tsql_tonum(" & QN(tq.Columns(0).SqlName) & ") FROM (" & items & ")"
+                    rightType = New SqlType("float")
+                End If
             Else
                 Dim vals As New List(Of String)
                 For Each v In p.Values
