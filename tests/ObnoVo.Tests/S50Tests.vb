@@ -267,6 +267,18 @@ Public Class S50Tests
     End Sub
 
     <Fact>
+    Public Sub Stock_ElRecuentoEsElDeLasFilasQueLeeElCalculo()
+        ' CalcularSubirStock sets the progress bar's maximum to the count, then moves it once for
+        ' each row of the reader: one per article, size and colour with stock.
+        Dim filas As Integer = 0
+        Dim lector As SqlDataReader = myERP.getERP_StockTallaColores()
+        While lector.Read() : filas += 1 : End While
+        lector.Close()
+        Assert.Equal(5, filas)
+        Assert.Equal(filas, myERP.getERP_StockTallaColores_Count())
+    End Sub
+
+    <Fact>
     Public Sub Pedidos_miDescargaPedidosEscribeCabeceraLineasYDireccionEnElERP()
         TiendaPropia()
         For Each ajuste In {({"vendedorbase", "01"}), ({"almacenbase", "00"}), ({"LetraPedidos", "WB"}), ({"OperarioPedidos", "01"}), ({"AccionInsertarPortes", "1"}),
