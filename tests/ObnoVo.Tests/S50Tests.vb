@@ -374,6 +374,22 @@ Public Class S50Tests
     End Sub
 
     <Fact>
+    Public Sub Pedidos_ElRecargoVaEnLaLineaQueSigueALasDelPedido()
+        ' The download passes the order number without its padding; the lines are stored padded.
+        Conservar(Gestion, "d_pedive")
+        Dim numero As String = Space(LongitudCodigoPedido - 2) & "77"
+        Dim lineas As String = "[" & Gestion & "].dbo.d_pedive where empresa='01' and letra='WB' and numero='" & numero & "'"
+        myERP.execERP("delete from " & lineas)
+        myERP.execERP("insert into [" & Gestion & "].dbo.d_pedive (empresa,letra,numero,linia,articulo,unidades) values ('01','WB','" & numero & "',1,'CAM001',2)")
+        myERP.execERP("insert into [" & Gestion & "].dbo.d_pedive (empresa,letra,numero,linia,articulo,unidades) values ('01','WB','" & numero & "',2,'PORTES',1)")
+        myERP.getErp_TablagestionPedidos(Ejercicio)
+
+        myERP.getERP_insertarRecargoPedido(" 2.5", "Envolver para regalo", "d_pedive", "01", "WB", "77", "prediviva", "impdiviva", "4300000001", "20250301")
+
+        Assert.Equal({"1|CAM001|", "2|PORTES|", "3||Envolver para regalo"}, FilasERP("select linia,articulo,definicion from " & lineas & " order by linia"))
+    End Sub
+
+    <Fact>
     Public Sub Clientes_ImportarClienteLoDaDeAltaYButton53LoListaConSuIdDeLaTienda()
         TiendaPropia()
         Conservar(Gestion, "clientes", "cuentas", "cont_cli", "telf_cli", "env_cli", "acti_cli", "activi", "mcampos", "multicam")
