@@ -390,6 +390,14 @@ Public Class S50Tests
     End Sub
 
     <Fact>
+    Public Sub Pedidos_UnaFormaDePagoNuevaTomaUnCodigoLibre()
+        ' The seed's payment methods are 00 and 01.
+        Conservar(Gestion, "fpag")
+        Assert.Equal("2", myERP.updateFpag("BIZUM").ToString.Trim)
+        Assert.Equal({"0", "1", "2"}, FilasERP("select cast(codigo as int) from [" & Gestion & "].dbo.fpag order by 1"))
+    End Sub
+
+    <Fact>
     Public Sub Clientes_ImportarClienteLoDaDeAltaYButton53LoListaConSuIdDeLaTienda()
         TiendaPropia()
         Conservar(Gestion, "clientes", "cuentas", "cont_cli", "telf_cli", "env_cli", "acti_cli", "activi", "mcampos", "multicam")
