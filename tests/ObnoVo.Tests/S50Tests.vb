@@ -422,6 +422,17 @@ Public Class S50Tests
     End Sub
 
     <Fact>
+    Public Sub Descuentos_ElDescuentoGeneralDeUnClienteEsSoloElSuyo()
+        ' The order download splits a line's discount in dto1 and dto2 from the customer's own.
+        Conservar(Gestion, "clientes")
+        myERP.execERP("update [" & Gestion & "].dbo.clientes set descu1=10, descu2=0 where codigo='4300000001'")
+        myERP.execERP("update [" & Gestion & "].dbo.clientes set descu1=5, descu2=2 where codigo='4300000002'")
+        Dim descuentos As New DataTable
+        myERP.DescuentosClienteGeneral("4300000002").Fill(descuentos)
+        Assert.Equal({"4300000002|5|2"}, descuentos.Rows.Cast(Of DataRow).Select(Function(r) Trim(r("codigo")) & "|" & CDbl(r("descu1")) & "|" & CDbl(r("descu2"))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub Copias_BackupEscribeLasTablasDeConfiguracionDeLaTienda()
         Dim fichero As String = Path.Combine(HostsDir, "temp", "s50-backup-" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".sql")
         Try
