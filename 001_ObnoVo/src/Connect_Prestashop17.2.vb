@@ -142,7 +142,7 @@ left join " & PrefijoTablasBBDD & "tax t5 on t4.id_tax=t5.id_tax where t1.id_ord
 
             ' pf_show_features is optional and is cleaned only when information_schema reports
             ' that it exists.
-            If geteShopSingleValue("SELECT table_name FROM information_schema.tables WHERE table_name = '" & PrefijoTablasBBDD & "pf_show_features'") <> "" Then
+            If geteShopSingleValue("SELECT table_name FROM information_schema.tables WHERE table_schema = DATABASE() AND table_name = '" & PrefijoTablasBBDD & "pf_show_features'") <> "" Then
 
                 Dim RstAux As MySqlDataReader = Nothing
                 Try

@@ -151,9 +151,8 @@ Partial Public Class Connect_Prestashop17
         End Try
 
         Try
-            ' The lookup matches the table name in any schema that information_schema shows, not
-            ' only the store's.
-            If geteShopSingleValue("SELECT * FROM information_schema.statistics  WHERE TABLE_NAME = '" & PrefijoTablasBBDD & "product_attribute' AND COLUMN_NAME = 'product_default'") <> "" Then
+            ' The lookup is limited to the store's own schema.
+            If geteShopSingleValue("SELECT * FROM information_schema.statistics  WHERE TABLE_SCHEMA = DATABASE() AND TABLE_NAME = '" & PrefijoTablasBBDD & "product_attribute' AND COLUMN_NAME = 'product_default'") <> "" Then
                 ' si existe el indice se borra, en caso contrario a la siguente llamada a crear tablas se va a crear duplicado y da error al ejecutar el SQL
                 myLog("product_attribute:: se elimina indice product_default", True, True)
                 execeShop("ALTER TABLE `" & PrefijoTablasBBDD & "product_attribute` DROP INDEX `product_default`", 8)
@@ -289,9 +288,8 @@ Partial Public Class Connect_Prestashop17
         Else
             Try
                 execeShop("insert into " & PrefijoTablasBBDD & "feature_lang (id_feature,id_lang,name) values (" & idCaracteristica & "," & Id_lang_Principal & ",concat('" & Replace(NombreCaracteristica, "'", "',char(39),'") & "'))", 8)
-                ' The table is looked up by name alone, without a schema filter, so the check
-                ' passes if any database has a table with that name.
-                If geteShopSingleValue("SELECT table_name FROM information_schema.tables WHERE table_name = '" & PrefijoTablasBBDD & "pf_show_features'") <> "" Then
+                ' The table is looked up in the store's own schema only.
+                If geteShopSingleValue("SELECT table_name FROM information_schema.tables WHERE table_schema = DATABASE() AND table_name = '" & PrefijoTablasBBDD & "pf_show_features'") <> "" Then
                     Try
                         Dim dr As MySqlDataReader = geteShopdata("select * from " & PrefijoTablasBBDD & "pf_show_features where feature_id=" & idCaracteristica, 0)
                         ' A show=0 row is inserted only when the feature has none yet, so existing
