@@ -160,6 +160,18 @@ Public Class ShopJobsTests
         Assert.Equal(5, CInt(camiseta("id_category")))
     End Sub
 
+    <Fact>
+    Public Sub IdiomasDeArticulo_ElIdiomaNuevoDelProductoLlevaSuDescripcionCorta()
+        ' The full sync writes each language of a product with insertIdiomasArticulos; a language the
+        ' product has no row for yet gets it there.
+        Conectar()
+        limpiar.Add(Sub() myeShop.execeShop("delete from ps_product_lang where id_product=999901"))
+
+        myeShop.insertIdiomasArticulos(999901, "Mug", "<p>White ceramic mug</p>", "<p>White mug</p>", 2, "Mug", "mug", "White mug", "", "", "mug")
+
+        Assert.Equal("<p>White mug</p>", myeShop.geteShopSingleValue("select description_short from ps_product_lang where id_product=999901 and id_lang=2"))
+    End Sub
+
     ' ------------------------------------------------------------------ issue 11
 
     <Theory>
