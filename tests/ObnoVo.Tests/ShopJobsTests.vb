@@ -172,6 +172,22 @@ Public Class ShopJobsTests
         Assert.Equal("<p>White mug</p>", myeShop.geteShopSingleValue("select description_short from ps_product_lang where id_product=999901 and id_lang=2"))
     End Sub
 
+    <Fact>
+    Public Sub DireccionesDelCliente_CadaDireccionActivaSaleUnaVez()
+        ' Dar de alta un cliente (ImportarCliente) writes each address read here as one address line
+        ' of the customer in the ERP.
+        Conectar()
+        Dim direcciones As New List(Of String)
+
+        Dim lector = myeShop.getClientAdresses(2)
+        While lector.Read()
+            direcciones.Add(lector("alias").ToString)
+        End While
+        lector.Close()
+
+        Assert.Equal({"Almacén", "Tienda"}, direcciones.ToArray())
+    End Sub
+
     ' ------------------------------------------------------------------ issue 11
 
     <Theory>
