@@ -188,6 +188,18 @@ Public Class ShopJobsTests
         Assert.Equal({"Almacén", "Tienda"}, direcciones.ToArray())
     End Sub
 
+    <Fact>
+    Public Sub GrupoCompraReserva_ElTextoConApostrofoEsSuNombre()
+        ' The full sync names the buy or reserve group (3) after the setting TextoCompraReserva.
+        Conectar()
+        updateValorConfiguracion("TextoCompraReserva", "Compra o reserva d'estoc")
+        limpiar.Add(Sub() myeShop.execeShop("delete from ps_attribute_group_lang where id_attribute_group=3"))
+
+        myeShop.updateAttributeGroupLang()
+
+        Assert.Equal("Compra o reserva d'estoc", myeShop.geteShopSingleValue("select name from ps_attribute_group_lang where id_attribute_group=3 and id_lang=" & Id_lang_Principal))
+    End Sub
+
     ' ------------------------------------------------------------------ issue 11
 
     <Theory>
