@@ -279,7 +279,7 @@ Partial Public Class Form1
         End If
     End Sub
     Private Sub DataGridView3_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridView3.CellContentClick
-        If UCase(DataGridView3.Columns(e.ColumnIndex).Name) = "SEL2" Then
+        If e.RowIndex >= 0 AndAlso UCase(DataGridView3.Columns(e.ColumnIndex).Name) = "SEL2" Then
             ' An empty cell compares as False, so the first click sets it to True.
             If DataGridView3.Rows(e.RowIndex).Cells("sel2").Value = True Then
                 DataGridView3.Rows(e.RowIndex).Cells("sel2").Value = False
