@@ -509,6 +509,26 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
+    Public Sub Categorias_ConPreciosCeroLaListaDeArticulosSubeElArticuloSinPrecio()
+        GrupoEurowin()
+        Configurar("TarifaTienda|01", "AlmacenTienda|00", "SubirSinStock|True", "SubirPreciosCero|True", "NoSinImagen|False", "PorDefectoNoPublicar|False")
+        CategoriaHogar()
+        ' A glass of the family without a price on tariff 01.
+        myERP.execERP("insert into [2025EW].dbo.articulo (codigo,nombre,familia,subfamilia,marca,tipo_iva,baja) values ('VAS001','Vaso','HOGA','COCI','CASA','02',0)", 4)
+        limpiar.Add(Sub() myERP.execERP("delete from [2025EW].dbo.articulo where codigo='VAS001'", 4))
+
+        Using f As New Form1()
+            f.mybutton15()
+            Assert.NotEqual(IntPtr.Zero, f.TreeView_CategoriasArticulos.Handle)
+            Pulsar(f, "Button59_Click")
+            f.TreeView_CategoriasArticulos.SelectedNode = f.TreeView_CategoriasArticulos.Nodes.Find("901", True).Single()
+            ' Zero prices allowed: the glass goes up with no reason against it.
+            Dim vaso As ListViewItem = f.ListView1.Items.Cast(Of ListViewItem).Single(Function(i) i.Text.Trim = "VAS001")
+            Assert.Equal("SI|", vaso.SubItems(3).Text & "|" & vaso.SubItems(4).Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Familias_LaComprobacionListaLosArticulosDeFamiliaOSubfamiliaInexistente()
         GrupoEurowin()
         ' A jug filed under the T-shirts' subfamily, and one under a family that does not exist.
