@@ -294,6 +294,13 @@ Public Class Form1ProductTests
     End Sub
 
     <Fact>
+    Public Sub Clientes_UnClicEnLaCabeceraDeLaColumnaDeMarcaNoFalla()
+        ' The header's text of the tick column of both customer lists: its row index is -1.
+        Pulsar("DataGridView1_CellContentClick", New DataGridViewCellEventArgs(f.DataGridView1.Columns("Sel").Index, -1))
+        Pulsar("DataGridView3_CellContentClick", New DataGridViewCellEventArgs(f.DataGridView3.Columns("Sel2").Index, -1))
+    End Sub
+
+    <Fact>
     Public Sub Clientes_LosDelErpMarcadosSeDanDeAltaEnLaWeb()
         ConectarTienda()
         Dim email As String = Cliente(False)
