@@ -89,7 +89,7 @@ Public Class Connect_ERP_BBDD
             If ConexionERPDDBB(0).State = ConnectionState.Closed Then
                 ConexionERPDDBB(0).ConnectionString = "data source=" & _
                 Instancia & "; initial catalog=" & Comunes & _
-                ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=no"
+                ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=" & If(IntegratedSecurity, "yes", "no")
                 ConexionERPDDBB(0).Open()
             End If
         Catch
@@ -99,7 +99,7 @@ Public Class Connect_ERP_BBDD
             If ConexionERPDDBB_B.State = ConnectionState.Closed Then
                 ConexionERPDDBB_B.ConnectionString = "data source=" & _
                 Instancia & "; initial catalog=" & Comunes & _
-                ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=no"
+                ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=" & If(IntegratedSecurity, "yes", "no")
                 ConexionERPDDBB_B.Open()
             End If
         Catch
@@ -237,7 +237,7 @@ Public Class Connect_ERP_BBDD
             If ConexionERPDDBB_B.State = ConnectionState.Closed Then
                 ConexionERPDDBB_B.ConnectionString = "data source=" & _
                 Instancia & "; initial catalog=" & BBDD & _
-                ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=no"
+                ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=" & If(IntegratedSecurity, "yes", "no")
                 ConexionERPDDBB_B.Open()
             End If
 
@@ -310,7 +310,7 @@ Public Class Connect_ERP_BBDD
 
                 ConexionERPDDBB(connectionID).ConnectionString = "data source=" & _
                 Instancia & "; initial catalog=" & BBDD & _
-                ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=no"
+                ";uid=" & UsuarioSQL & "; pwd=" & PwdSQL & "; integrated security=" & If(IntegratedSecurity, "yes", "no")
 
                 If My.Settings.EU_SQLPerformance Then
                     ConexionERPDDBB(connectionID).StatisticsEnabled = True
