@@ -1047,6 +1047,7 @@ Partial Public Module Module_CommonFunctions
                                     PVPDtosTmp = Math.Round(tablaDescuentos.DefaultView(i)("Precio_Tarifa_cliente") / (1 + tablaDescuentos.DefaultView(i)("iva") / 100), 6)
                                 Catch ex As Exception
                                     DisplayAndLog_listbox3(Now & ex.ToString)
+                                    Continue For
                                 End Try
                             Else '  sin iva
                                 PVPDtosTmp = Math.Round(tablaDescuentos.DefaultView(i)("Precio_Tarifa_cliente"), 6)
@@ -1060,6 +1061,7 @@ Partial Public Module Module_CommonFunctions
                                     PVPDtosTmp = Math.Round(tablaDescuentos.DefaultView(i)("Precio_descuento") / (1 + tablaDescuentos.DefaultView(i)("iva") / 100), 6)
                                 Catch ex As Exception
                                     DisplayAndLog_listbox3(Now & ex.ToString)
+                                    Continue For
                                 End Try
                             Else
                                 PVPDtosTmp = Math.Round(tablaDescuentos.DefaultView(i)("Precio_descuento"), 6)
@@ -1070,6 +1072,7 @@ Partial Public Module Module_CommonFunctions
                                     PVPDtosTmp = Math.Round(tablaDescuentos.DefaultView(i)("Precio_descuento") / (1 + tablaDescuentos.DefaultView(i)("iva") / 100), 6)
                                 Catch ex As Exception
                                     DisplayAndLog_listbox3(Now & ex.ToString)
+                                    Continue For
                                 End Try
                             Else
                                 PVPDtosTmp = Math.Round(tablaDescuentos.DefaultView(i)("Precio_descuento"), 6)
