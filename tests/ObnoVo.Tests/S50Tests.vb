@@ -239,6 +239,19 @@ Public Class S50Tests
         Assert.Equal({" 1", " 2", " 3", "01", "02"}, tarifas.Rows.Cast(Of DataRow).Select(Function(r) r("codigo").ToString).OrderBy(Function(c) c, StringComparer.Ordinal).ToArray())
     End Sub
 
+    <Fact>
+    Public Sub Consultas_getERPSingleValueDeUnNuloDejaLibreSuConexion()
+        ' A maximum over no rows is NULL: the value is "" and the reader is closed, so more such
+        ' look-ups than the connector's 18 connections still leave the ERP answering. A connector of its
+        ' own, as testERP builds it, so the shared one keeps its connections.
+        Dim g As DataRow = TablaGrupos.Rows(GrupoActual)
+        Dim erp As New Connect_s50(g("S50_ServerSQL"), g("S50_catalog"), g("S50_userSQL"), g("S50_pwdSQL"), False)
+        For i = 1 To 20
+            Assert.Equal("", erp.getERPSingleValue("select max(nombre) from [" & Gestion & "].dbo.articulo where codigo='NOEXISTE'"))
+        Next
+        Assert.Equal("CAM001", erp.getERPSingleValue("select codigo from [" & Gestion & "].dbo.articulo where codigo='CAM001'").Trim)
+    End Sub
+
     Private Shared Function ValorConfig(clave As String) As String
         Return RecuperarValoresConfiguracion(clave, False).ToString
     End Function
