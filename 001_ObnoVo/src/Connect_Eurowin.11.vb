@@ -23,7 +23,7 @@ Partial Public Class Connect_Eurowin
 
         'Borramos la anterior tabla temporal
 
-        execERP("IF  EXISTS (SELECT * FROM [" + Gestion + "].sys.objects WHERE object_id = OBJECT_ID(N'[dbo].[TempPresta" + Tienda_activa.ToString + "]') AND type in (N'U')) DROP TABLE [" + Gestion + "].[dbo].[TempPresta" + Tienda_activa.ToString + "]", 4)
+        execERP("IF  EXISTS (SELECT * FROM [" + Gestion + "].sys.objects WHERE object_id = OBJECT_ID(N'[" + Gestion + "].[dbo].[TempPresta" + Tienda_activa.ToString + "]') AND type in (N'U')) DROP TABLE [" + Gestion + "].[dbo].[TempPresta" + Tienda_activa.ToString + "]", 4)
         Try
             ' A failure here is only logged, but the SELECT INTO below fails if the table still
             ' exists.
@@ -271,7 +271,7 @@ Partial Public Class Connect_Eurowin
         'Borramos la anterior tabla temporal
 
         Try
-            cmd.CommandText = "IF  EXISTS (SELECT * FROM [" + Gestion + "].sys.objects WHERE object_id = OBJECT_ID(N'[dbo].[TempPresta" + Tienda_activa.ToString + "]') AND type in (N'U')) DROP TABLE [" + Gestion + "].[dbo].[TempPresta" + Tienda_activa.ToString + "]"
+            cmd.CommandText = "IF  EXISTS (SELECT * FROM [" + Gestion + "].sys.objects WHERE object_id = OBJECT_ID(N'[" + Gestion + "].[dbo].[TempPresta" + Tienda_activa.ToString + "]') AND type in (N'U')) DROP TABLE [" + Gestion + "].[dbo].[TempPresta" + Tienda_activa.ToString + "]"
             cmd.ExecuteNonQuery()
         Catch ex As Exception
             myLog(ex.ToString, True, True)
