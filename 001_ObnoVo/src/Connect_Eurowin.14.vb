@@ -296,10 +296,13 @@ Partial Public Class Connect_Eurowin
             comm.CommandText = "alter table [" & Comunes & "].[dbo].[EWPrestaShop] alter column NumTienda [integer] not null"
             myLog(comm.CommandText, True, True)
             comm.ExecuteNonQuery()
-            comm.CommandText = "alter table [" & Comunes & "].[dbo].[EWPrestaShopCategorias] alter column NumTienda [integer] not null"
+            comm.CommandText = "if exists (Select column_name from [" & Comunes & "].Information_Schema.Columns where table_name='EWPrestaShopCategorias' and column_name='NumTienda' and is_nullable='YES') alter table [" & Comunes & "].[dbo].[EWPrestaShopCategorias] alter column NumTienda [integer] not null"
             myLog(comm.CommandText, True, True)
             comm.ExecuteNonQuery()
-            comm.CommandText = "alter table [" & Comunes & "].[dbo].[EWPrestaShopTextos] alter column NumTienda [integer] not null"
+            comm.CommandText = "if exists (Select column_name from [" & Comunes & "].Information_Schema.Columns where table_name='EWPrestaShopMultAsign' and column_name='NumTienda' and is_nullable='YES') alter table [" & Comunes & "].[dbo].[EWPrestaShopMultAsign] alter column NumTienda [integer] not null"
+            myLog(comm.CommandText, True, True)
+            comm.ExecuteNonQuery()
+            comm.CommandText = "if exists (Select column_name from [" & Comunes & "].Information_Schema.Columns where table_name='EWPrestaShopTextos' and column_name='NumTienda' and is_nullable='YES') alter table [" & Comunes & "].[dbo].[EWPrestaShopTextos] alter column NumTienda [integer] not null"
             myLog(comm.CommandText, True, True)
             comm.ExecuteNonQuery()
 
@@ -730,9 +733,9 @@ Partial Public Class Connect_Eurowin
                     cmd.CommandText = "IF  EXISTS (SELECT * FROM [" & Gestion & "].sys.indexes WHERE object_id = OBJECT_ID(N'[" & Gestion & "].[dbo].[multicam]') AND name = N'primary2') DROP INDEX [primary2] ON [" & Gestion & "].[dbo].[multicam] WITH ( ONLINE = OFF )"
                     myLog(cmd.CommandText, True, True)
                     cmd.ExecuteNonQuery()
-                    ' multicam.codigo is only widened when tam1 is over 20. With tam1 at 20 or
-                    ' less, only valor changes before the indexes come back.
-                    If tam1 > 20 Then
+                    ' multicam.codigo is only widened when tam1 is over tam2. Otherwise only
+                    ' valor changes before the indexes come back.
+                    If tam1 > tam2 Then
                         myLog(cmd.CommandText, True, True)
                         cmd.CommandText = "alter table [" & Gestion & "].dbo.multicam ALTER column [CODIGO] [char](" & tam1 & ") COLLATE Modern_Spanish_CS_AI NOT NULL"
                         cmd.ExecuteNonQuery()
@@ -888,6 +891,7 @@ Partial Public Class Connect_Eurowin
             cmd = Nothing
             cmd = Nothing
             Reader2 = Nothing
+            conn2.Close()
 
         Catch ex As Exception
             myLog(ex.ToString, True, True)

@@ -345,11 +345,15 @@ Partial Public Class Connect_s50
                 myLog(cmdWeb.CommandText, True, True)
                 cmdWeb.ExecuteNonQuery()
 
-                cmdWeb.CommandText = "alter table [" & comunes & "].[dbo].[EWPrestaShopCategorias] alter column NumTienda [integer] not null"
+                cmdWeb.CommandText = "if exists (Select column_name from [" & comunes & "].Information_Schema.Columns where table_name='EWPrestaShopCategorias' and column_name='NumTienda' and is_nullable='YES') alter table [" & comunes & "].[dbo].[EWPrestaShopCategorias] alter column NumTienda [integer] not null"
                 myLog(cmdWeb.CommandText, True, True)
                 cmdWeb.ExecuteNonQuery()
 
-                cmdWeb.CommandText = "alter table [" & comunes & "].[dbo].[EWPrestaShopTextos] alter column NumTienda [integer] not null"
+                cmdWeb.CommandText = "if exists (Select column_name from [" & comunes & "].Information_Schema.Columns where table_name='EWPrestaShopMultAsign' and column_name='NumTienda' and is_nullable='YES') alter table [" & comunes & "].[dbo].[EWPrestaShopMultAsign] alter column NumTienda [integer] not null"
+                myLog(cmdWeb.CommandText, True, True)
+                cmdWeb.ExecuteNonQuery()
+
+                cmdWeb.CommandText = "if exists (Select column_name from [" & comunes & "].Information_Schema.Columns where table_name='EWPrestaShopTextos' and column_name='NumTienda' and is_nullable='YES') alter table [" & comunes & "].[dbo].[EWPrestaShopTextos] alter column NumTienda [integer] not null"
                 myLog(cmdWeb.CommandText, True, True)
                 cmdWeb.ExecuteNonQuery()
 
@@ -799,9 +803,9 @@ Partial Public Class Connect_s50
                         myLog(scm.CommandText, True, True)
                         scm.ExecuteNonQuery()
 
-                        ' CODIGO is widened only when article codes are longer than 20 characters.
+                        ' CODIGO is widened only when article codes are wider than multicam's.
                         ' It takes exactly the width of articulo.codigo.
-                        If longcodigo_art > 20 Then
+                        If longcodigo_art > longcodigo_multicam Then
                             myLog(scm.CommandText, True, True)
                             scm.CommandText = "alter table [" & Gestion & "].dbo.multicam ALTER column [CODIGO] [char](" & longcodigo_art & ") COLLATE Modern_Spanish_CS_AI NOT NULL"
                             scm.ExecuteNonQuery()
@@ -964,6 +968,7 @@ Partial Public Class Connect_s50
 
                 scm = Nothing
                 reader = Nothing
+                scn.Close()
 
             Catch ex As Exception
                 myLog(ex.ToString, True, True)
