@@ -138,6 +138,23 @@ Public Class MembersTests
     End Sub
 
     <Fact>
+    Public Sub CrearEstructuras_DeMiddleDBOtraVezDaPreciosAUnArticuloNuevo()
+        ' Conectar's run has already put NumTienda into the keys of the Obnovo tables.
+        Conectar()
+        Dim articulo As String = "PV" & Unico()
+        limpiar.Add(Sub() myEU.execERP("delete from [" & Gestion & "].dbo.articulo where codigo='" & articulo & "'"))
+        limpiar.Add(Sub() myEU.execERP("delete from [" & Gestion & "].dbo.pvp where articulo='" & articulo & "'"))
+        limpiar.Add(Sub() myEU.execERP("delete from [" & Gestion & "].dbo.multicam where codigo='" & articulo & "'"))
+        Assert.True(myEU.execERP("insert into [" & Gestion & "].dbo.articulo (codigo,nombre) values ('" & articulo & "','Articulo nuevo')"))
+        myERP = New connect_Obnovo_middleDB(Instancia, Comunes, UsuarioSQL, PwdSQL, False)
+
+        myERP.crearEstructuras(True)
+
+        ' One price row for each tariff.
+        Assert.Equal(myEU.getERPSingleValue("select count(*) from [" & Gestion & "].dbo.tarifas"), myEU.getERPSingleValue("select count(*) from [" & Gestion & "].dbo.pvp where articulo='" & articulo & "'"))
+    End Sub
+
+    <Fact>
     Public Sub InsertarNotaPedido_ElRestoDeUnaLineaLargaVaEnLineasDeNota()
         Conectar()
         Dim eurowin As New Connect_Eurowin(Instancia, Comunes, UsuarioSQL, PwdSQL, False)
