@@ -155,6 +155,27 @@ Public Class MembersTests
     End Sub
 
     <Fact>
+    Public Sub StockTallaColoresCount_DeMiddleDBCuentaCadaTallaDesdeSuUltimoDia()
+        Conectar()
+        Dim empresa As String = EmpresaStock
+        Dim almacen As String = RecuperarValoresConfiguracion("AlmacenTienda", False).ToString
+        limpiar.Add(Sub() EmpresaStock = empresa)
+        limpiar.Add(Sub() updateValorConfiguracion("AlmacenTienda", almacen))
+        EmpresaStock = "01"
+        updateValorConfiguracion("AlmacenTienda", "00")
+        Dim articulo As String = "TC" & Unico()
+        limpiar.Add(Sub() myEU.execERP("delete from [" & Gestion & "].dbo.stocks where articulo='" & articulo & "'"))
+        myERP = New connect_Obnovo_middleDB(Instancia, Comunes, UsuarioSQL, PwdSQL, False)
+        Dim antes As Integer = myERP.getERP_StockTallaColores_Count()
+        ' Size S was last counted in March and size M in April, in the same warehouse.
+        Assert.True(myEU.execERP("insert into [" & Gestion & "].dbo.stocks (empresa,almacen,articulo,talla,color,fecha,final) values ('01','00','" & articulo & "','S','BLA','20250301',4)"))
+        Assert.True(myEU.execERP("insert into [" & Gestion & "].dbo.stocks (empresa,almacen,articulo,talla,color,fecha,final) values ('01','00','" & articulo & "','M','BLA','20250401',5)"))
+
+        ' The stock reader gives both sizes, so the count that sizes its progress bar takes both.
+        Assert.Equal(antes + 2, myERP.getERP_StockTallaColores_Count())
+    End Sub
+
+    <Fact>
     Public Sub InsertarNotaPedido_ElRestoDeUnaLineaLargaVaEnLineasDeNota()
         Conectar()
         Dim eurowin As New Connect_Eurowin(Instancia, Comunes, UsuarioSQL, PwdSQL, False)
