@@ -257,6 +257,19 @@ Public Class S50Tests
     End Function
 
     <Fact>
+    Public Sub Estructuras_CrearEstructurasOtraVezDaPreciosAUnArticuloNuevo()
+        ' The class's first run has already put NumTienda into the keys of the Obnovo tables.
+        Conservar(Gestion, "articulo", "pvp", "multicam")
+        Dim articulo As String = "PV" & Guid.NewGuid().ToString("N").Substring(0, 6)
+        Assert.True(myERP.execERP("insert into [" & Gestion & "].dbo.articulo (codigo,nombre) values ('" & articulo & "','Articulo nuevo')"))
+
+        myERP.crearEstructuras(True)
+
+        ' One price row for each tariff.
+        Assert.Equal(ValorERP("select count(*) from [" & Gestion & "].dbo.tarifas"), ValorERP("select count(*) from [" & Gestion & "].dbo.pvp where articulo='" & articulo & "'"))
+    End Sub
+
+    <Fact>
     Public Sub Stock_CalcularSubirStockRecalculaElStockDelERPDesdeSusAlmacenes()
         TiendaPropia()
         For Each ajuste In {({"AlmacenTienda", "##"}), ({"AlmacenesExcluir", ""}), ({"EmpresaDocumentos", "01"}), ({"TarifaTienda", "02"}), ({"TallasColores", "True"}), ({"NoRestarPedive", "True"}), ({"NoSumarPedico", "True"})}
