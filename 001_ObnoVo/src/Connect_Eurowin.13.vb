@@ -68,6 +68,7 @@ Partial Public Class Connect_Eurowin
                 dr = cm.ExecuteReader
             Catch ex As Exception
                 myLog(Now() & " WAR1: " & cm.CommandText, True, True)
+                Throw
             End Try
 
             If dr.Read = True Then
