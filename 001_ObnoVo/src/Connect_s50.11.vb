@@ -142,12 +142,12 @@ Partial Public Class Connect_s50
                 Do While sqlreader.Read
                     ' Builds a DataTable.Select filter over the six fields that identify one lot
                     ' in one location, so each key has at most one row in dt.
-                    WS = WS & "Almacen='" & Trim(sqlreader("almacen").ToString) & "'"
-                    WS = WS & " and Articulo='" & Trim(sqlreader("articulo").ToString) & "'"
-                    WS = WS & " and Talla='" & Trim(sqlreader("talla").ToString) & "'"
-                    WS = WS & " and Color='" & Trim(sqlreader("color").ToString) & "'"
-                    WS = WS & " and Ubica='" & Trim(sqlreader("Ubica").ToString) & "'"
-                    WS = WS & " and Lote='" & Trim(sqlreader("Lote").ToString) & "'"
+                    WS = WS & "Almacen='" & Trim(sqlreader("almacen").ToString).Replace("'", "''") & "'"
+                    WS = WS & " and Articulo='" & Trim(sqlreader("articulo").ToString).Replace("'", "''") & "'"
+                    WS = WS & " and Talla='" & Trim(sqlreader("talla").ToString).Replace("'", "''") & "'"
+                    WS = WS & " and Color='" & Trim(sqlreader("color").ToString).Replace("'", "''") & "'"
+                    WS = WS & " and Ubica='" & Trim(sqlreader("Ubica").ToString).Replace("'", "''") & "'"
+                    WS = WS & " and Lote='" & Trim(sqlreader("Lote").ToString).Replace("'", "''") & "'"
                     drow = dt.Select(WS)
                     WS = ""
                     ' The first movement seen for a warehouse/item/size/colour/location/lot key is
@@ -195,10 +195,10 @@ Partial Public Class Connect_s50
 
                 ' The final sum uses the same warehouse, size and colour rules as the caller's
                 ' request and adds up every lot and location that matches.
-                WS = "Articulo='" & Trim(Articulo) & "'"
-                If Almacen <> "##" Then WS = WS + " and Almacen='" & Almacen & "'"
-                If Talla <> "" Then WS = WS + " and Talla='" & Trim(Talla) & "'"
-                If Color <> "" Then WS = WS + " and Color='" & Trim(Color) & "'"
+                WS = "Articulo='" & Trim(Articulo).Replace("'", "''") & "'"
+                If Almacen <> "##" Then WS = WS + " and Almacen='" & Replace(Almacen, "'", "''") & "'"
+                If Talla <> "" Then WS = WS + " and Talla='" & Trim(Talla).Replace("'", "''") & "'"
+                If Color <> "" Then WS = WS + " and Color='" & Trim(Color).Replace("'", "''") & "'"
 
                 resultado = 0
                 drow = dt.Select(WS)
