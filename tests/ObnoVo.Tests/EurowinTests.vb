@@ -241,6 +241,29 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
+    Public Sub Stock_ComprobarStockRestaLaVentaDeUnLoteDeSuStockInicial()
+        GrupoEurowin()
+        ' An article of its own with a lot: 10 at the opening stock of warehouse 00, then a delivery
+        ' note that sells 3 of that lot.
+        Dim articulo As String = "LOT" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper()
+        limpiar.Add(Sub()
+                        myERP.execERP("delete from [2025EW].dbo.stockini where articulo='" & articulo & "'", 4)
+                        myERP.execERP("delete from [EWLOTES].dbo.ltstini where linia=901", 4)
+                        myERP.execERP("delete from [2025EW].dbo.d_albven where articulo='" & articulo & "'", 4)
+                        myERP.execERP("delete from [2025EW].dbo.c_albven where numero='       901'", 4)
+                        myERP.execERP("delete from [EWLOTES].dbo.ltalbve where numero='       901'", 4)
+                    End Sub)
+        myERP.execERP("insert into [2025EW].dbo.stockini (empresa,almacen,articulo,fecha,unidades,coste,linia,pmcom) values ('01','00','" & articulo & "','20250101',10,1,901,1)", 4)
+        myERP.execERP("insert into [EWLOTES].dbo.ltstini (empresa,fecha,almacen,linia,lote,caducidad,ubica,unidades) values ('01','20250101','00',901,'L901','20271231','A-01',10)", 4)
+        myERP.execERP("insert into [2025EW].dbo.c_albven (empresa,numero,letra,cliente,fecha,almacen) values ('01','       901','SA','4300000001','20250305','00')", 4)
+        myERP.execERP("insert into [2025EW].dbo.d_albven (empresa,numero,letra,linia,articulo,unidades,cliente,coste) values ('01','       901','SA',1,'" & articulo & "',3,'4300000001',1)", 4)
+        myERP.execERP("insert into [EWLOTES].dbo.ltalbve (empresa,letra,numero,linia,periodo,lote,caducidad,ubica,unidades) values ('01','SA','       901',1," & Year(Now) & ",'L901','20271231','A-01',3)", 4)
+
+        ' The sale's units come negated from the query and take 3 off the lot's 10.
+        Assert.Equal(7D, CDec(myERP.ComprobarStock(articulo, "", "", "00")))
+    End Sub
+
+    <Fact>
     Public Sub Pedidos_ElPedidoDeLaTiendaEntraEnEurowinConSuCliente()
         GrupoEurowin()
         ' The automatic orders option, in console mode: Inicializar_todo, then the download.
