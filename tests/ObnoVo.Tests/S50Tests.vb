@@ -305,6 +305,23 @@ Public Class S50Tests
     End Sub
 
     <Fact>
+    Public Sub Stock_ComprobarStockRestaLaVentaDeUnLoteDeSuStockInicial()
+        Conservar(Gestion, "stockini", "c_albven", "d_albven")
+        Conservar(Lotes, "ltstini", "ltalbve")
+        ' An article of its own with a lot: 10 at the opening stock of warehouse 00, then a delivery
+        ' note that sells 3 of that lot.
+        Dim articulo As String = "LOT" & Guid.NewGuid().ToString("N").Substring(0, 6).ToUpper()
+        myERP.execERP("insert into [" & Gestion & "].dbo.stockini (empresa,almacen,articulo,fecha,unidades,coste,linia,pmcom) values ('01','00','" & articulo & "','20250101',10,1,901,1)")
+        myERP.execERP("insert into [" & Lotes & "].dbo.ltstini (empresa,articulo,fecha,almacen,linia,lote,caducidad,ubica,unidades) values ('01','" & articulo & "','20250101','00',901,'L901','20271231','A-01',10)")
+        myERP.execERP("insert into [" & Gestion & "].dbo.c_albven (empresa,numero,letra,cliente,fecha,almacen) values ('01','       901','SA','4300000001','20250305','00')")
+        myERP.execERP("insert into [" & Gestion & "].dbo.d_albven (empresa,numero,letra,linia,articulo,unidades,cliente,coste) values ('01','       901','SA',1,'" & articulo & "',3,'4300000001',1)")
+        myERP.execERP("insert into [" & Lotes & "].dbo.ltalbve (empresa,letra,numero,linia,periodo,articulo,lote,caducidad,ubica,unidades) values ('01','SA','       901',1," & Year(Now) & ",'" & articulo & "','L901','20271231','A-01',3)")
+
+        ' The sale's units come negated from the query and take 3 off the lot's 10.
+        Assert.Equal(7D, CDec(myERP.ComprobarStock(articulo, "", "", "00")))
+    End Sub
+
+    <Fact>
     Public Sub Pedidos_miDescargaPedidosEscribeCabeceraLineasYDireccionEnElERP()
         TiendaPropia()
         For Each ajuste In {({"vendedorbase", "01"}), ({"almacenbase", "00"}), ({"LetraPedidos", "WB"}), ({"OperarioPedidos", "01"}), ({"AccionInsertarPortes", "1"}),
