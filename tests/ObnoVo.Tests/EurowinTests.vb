@@ -264,6 +264,24 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
+    Public Sub Imagenes_LasFotosJpegDelArticuloVanConLasJpg()
+        GrupoEurowin()
+        ' The cup's extra pictures, one saved as .jpg and one as .jpeg.
+        limpiar.Add(Sub() myERP.execERP("delete from [2025EW].dbo.art_foto where articulo='TAZ001' and linea in (901,902)", 4))
+        myERP.execERP("insert into [2025EW].dbo.art_foto (articulo,linea,imagen,orden,vista) values ('TAZ001',901,'taza-lado.jpg',0,1)", 4)
+        myERP.execERP("insert into [2025EW].dbo.art_foto (articulo,linea,imagen,orden,vista) values ('TAZ001',902,'taza-fondo.jpeg',0,1)", 4)
+
+        ' What the image upload reads for the article's extra pictures.
+        Dim fotos As New List(Of String)
+        Dim lector = myERP.getERP_multiImagen("TAZ001")
+        While lector.Read()
+            fotos.Add(Trim(lector("imagen").ToString))
+        End While
+        lector.Close()
+        Assert.Equal({"taza-lado.jpg", "taza-fondo.jpeg"}, fotos.ToArray())
+    End Sub
+
+    <Fact>
     Public Sub Pedidos_ElPedidoDeLaTiendaEntraEnEurowinConSuCliente()
         GrupoEurowin()
         ' The automatic orders option, in console mode: Inicializar_todo, then the download.
