@@ -176,7 +176,7 @@ Partial Public Class Form1
             observacionExcelIdioma = Trim(oExcelWorksheet.Range("O" & linea).Value)
             observacionExcelHTML = Trim(oExcelWorksheet.Range("P" & linea).Value)
             rutaImagen = Microsoft.VisualBasic.Left(Trim(oExcelWorksheet.Range("Q" & linea).Value), LongitudImagen)
-            tipoconversion = Str("0" & Val(Trim(oExcelWorksheet.Range("R" & linea).Value)))
+            tipoconversion = Str("0" & Val(Trim(Convert.ToString(oExcelWorksheet.Range("R" & linea).Value, System.Globalization.CultureInfo.InvariantCulture))))
             tarifaArticulo = Trim(oExcelWorksheet.Range("S" & linea).Value)
 
             codigoInterno = Microsoft.VisualBasic.Left(Trim(oExcelWorksheet.Range("T" & linea).Value), 50)
