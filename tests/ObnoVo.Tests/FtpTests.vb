@@ -141,13 +141,13 @@ Public Class FtpTests
         Dim destino As String = Path.Combine(HostsDir, "temp", tienda)
         Configurar(False, "ftp://127.0.0.1:2121/" & tienda)
 
-        ' The handler opens the folder dialog on Servidor; the dialog is closed as soon as it opens,
-        ' so it keeps that folder.
+        ' The handler opens the folder dialog on Servidor; the dialog is accepted (OK) as soon as it
+        ' opens, so it keeps that folder.
         Servidor = destino
         Using formulario As New Form1, cerrarDialogo As New System.Windows.Forms.Timer With {.Interval = 100}
             AddHandler cerrarDialogo.Tick, Sub()
                                                For Each abierto In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Namespace = "System.Windows.Forms").ToList()
-                                                   abierto.Close()
+                                                   abierto.DialogResult = DialogResult.OK
                                                Next
                                            End Sub
             cerrarDialogo.Start()
