@@ -53,7 +53,7 @@ Public Class Form1Arrancado
 
     Private Sub ResponderDialogos(sender As Object, e As EventArgs)
         For Each abierto In Application.OpenForms.Cast(Of Form).Where(Function(x) x.GetType().Namespace = "System.Windows.Forms").ToList()
-            If abierto.Text = "Open" AndAlso FicheroAbrir <> "" Then
+            If (abierto.Text = "Open" AndAlso FicheroAbrir <> "") OrElse abierto.Text = "Save As" Then
                 Dim controles As New List(Of Control)
                 Dim pendientes As New Stack(Of Control)(abierto.Controls.Cast(Of Control))
                 While pendientes.Count > 0
@@ -63,6 +63,11 @@ Public Class Form1Arrancado
                         pendientes.Push(hijo)
                     Next
                 End While
+                ' A save dialog is accepted with the file name the test put in it.
+                If abierto.Text = "Save As" Then
+                    controles.OfType(Of Button).First(Function(b) b.Text = "Save").PerformClick()
+                    Continue For
+                End If
                 controles.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FicheroAbrir
                 controles.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
             Else
