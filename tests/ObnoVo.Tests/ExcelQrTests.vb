@@ -134,4 +134,42 @@ Public Class ExcelQrTests
         Assert.Contains(erp.Llamadas, Function(l) l.Item1 = "cleanupPostExport")
     End Sub
 
+    <Fact>
+    Public Sub ImportarExcel_Button89GuardaLosDecimalesEnUnSistemaConComaDecimal()
+        Dim fichero As String = Path.Combine(carpeta, "precios.xlsx")
+        Using libro As New XLWorkbook()
+            Dim hoja = libro.AddWorksheet("Articulos")
+            hoja.Cell("A1").Value = "Codigo"
+            hoja.Cell("A2").Value = "BOTA-42" : hoja.Cell("B2").Value = "Bota de agua" : hoja.Cell("J2").Value = 20.5 : hoja.Cell("R2").Value = 12.75
+            libro.SaveAs(fichero)
+        End Using
+        Dim erp As New ErpAnotado()
+        Dim erpAntes As Object = myERP, culturaAntes As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        myERP = erp
+        ' A Spanish system writes numbers with a decimal comma.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("es-ES")
+
+        Try
+            Using f As New Form1()
+                f.TextBox60.Text = fichero
+                f.ComboBox39.Items.Add("Articulos") : f.ComboBox39.SelectedItem = "Articulos"
+                For Each combo In {f.ComboBox36, f.ComboBox37, f.ComboBox38, f.ComboBox41, f.ComboBox15}
+                    Dim opciones As New DataTable
+                    opciones.Columns.Add("codigo") : opciones.Rows.Add("01")
+                    combo.DisplayMember = "codigo" : combo.ValueMember = "codigo" : combo.DataSource = opciones
+                Next
+                f.Button89_Click(f.Button89, EventArgs.Empty)
+                f.Button89_Click(f.Button89, EventArgs.Empty)
+            End Using
+        Finally
+            myERP = erpAntes
+            Threading.Thread.CurrentThread.CurrentCulture = culturaAntes
+        End Try
+
+        ' The sale price (column R) and the price of column J keep their decimals.
+        Dim datos = erp.Llamadas.First(Function(l) l.Item1 = "getERP_importardatos2").Item2
+        Assert.Equal(" 12.75", datos(5))
+        Assert.Equal(" 20.5", datos(19))
+    End Sub
+
 End Class
