@@ -290,6 +290,29 @@ Public Class AmazonTests
     End Sub
 
     <Fact>
+    Public Sub ActivoTechdata_ElegirInactivoEnElComboQuedaEnElAjuste()
+        Conectar()
+        Licencia_json = json_decode("")
+        Global.ObnoVo.My.MySettings.Default.Amazon_Activo_TechData = "Activo"
+        Dim f As New Form_Eurowin_Amazon
+        Try
+            f.Show()
+            ' The tabs that hold the combo are opened, as the user does to reach it.
+            Dim c As Control = f.ComboBox_Activo_TechData
+            Do Until c Is f
+                If TypeOf c Is TabPage Then CType(c.Parent, TabControl).SelectedTab = CType(c, TabPage)
+                c = c.Parent
+            Loop
+            Assert.Equal("Activo", f.ComboBox_Activo_TechData.Text)
+            f.ComboBox_Activo_TechData.SelectedItem = "Inactivo"
+            Assert.Equal("Inactivo", Global.ObnoVo.My.MySettings.Default.Amazon_Activo_TechData)
+        Finally
+            f.Hide()
+            f.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TablaProductos_FiltrosSeleccionarTodoYZoom()
         Conectar()
         ProductosDePrueba()
