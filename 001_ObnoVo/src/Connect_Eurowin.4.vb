@@ -82,7 +82,7 @@ Partial Public Class Connect_Eurowin
     Public Function getERP_preciostallasycolores(ByVal articulo As String, ByVal tarifa As String) As SqlDataReader
         ' Rows with a blank size or colour are skipped. The reference joins article, size and
         ' colour with '·#·', as 'A1·#·M·#·RED'.
-        Return getERPdata("select t1.articulo,t1.talla,t1.color,rtrim(ltrim(t1.articulo))+'·#·'+rtrim(ltrim(t1.talla))+'·#·'+rtrim(ltrim(t1.color)) as reference,coalesce(t1.pvp,0) as pvp,coalesce(t2.pvp,0) as pvpr, t1.tarifa from [" & Gestion & "].dbo.pvpcol t1 left join [" & Gestion & "].dbo.pvpcol t2 on t1.articulo=t2.articulo and t1.talla=t2.talla and t1.color=t2.color and t1.tarifa=t2.tarifa  where t1.articulo='" & Replace(articulo, "'", "''") & "' and t1.tarifa='" & Replace(tarifa, "'", "''") & "' and not rtrim(t1.talla)='' and not rtrim(t1.color)=''", 0)
+        Return getERPdata("select t1.articulo,t1.talla,t1.color,rtrim(ltrim(t1.articulo))+'·#·'+rtrim(ltrim(t1.talla))+'·#·'+rtrim(ltrim(t1.color)) as reference,coalesce(t1.pvp,0) as pvp,coalesce(t2.pvp,0) as pvpr, t1.tarifa from [" & Gestion & "].dbo.pvpcol t1 left join [" & Gestion & "].dbo.pvpcol t2 on t1.articulo=t2.articulo and t1.talla=t2.talla and t1.color=t2.color and t2.tarifa='" & RecuperarValoresConfiguracion("TarifaPVPR", False).ToString & "'  where t1.articulo='" & Replace(articulo, "'", "''") & "' and t1.tarifa='" & Replace(tarifa, "'", "''") & "' and not rtrim(t1.talla)='' and not rtrim(t1.color)=''", 0)
     End Function
     Public Function getERP_tieneReservas() As SqlDataReader
         ' No row comes back when TarifaReserva names no tariff.
