@@ -132,7 +132,7 @@ Partial Public Class connect_Obnovo_middleDB
     End Function
     ''' <summary>
     ''' Counts the stock rows that getERP_StockTallaColores would read, using the same warehouse and
-    ''' latest-date filter. It counts raw rows, before any grouping or removal of zero totals.
+    ''' latest-date filter, one for each article (or size and colour) with a non-zero total.
     ''' </summary>
     Function getERP_StockTallaColores_Count() As Integer
         ' This stays the query if building the real one throws, so the count then comes back as 1
@@ -151,7 +151,7 @@ Partial Public Class connect_Obnovo_middleDB
             ' AlmacenesExcluir goes into the IN list as written, so it must already be quoted and
             ' comma-separated, for example '01','02'. An empty setting becomes '' because SQL
             ' Server rejects an empty IN list.
-            qry = "select count(*) as num from [" & Gestion & "].[dbo].stocks where empresa='" & EmpresaStock & "' " &
+            qry = "select count(*) as num from (select articulo" & IIf(conTalla, ",talla,color", "") & " from [" & Gestion & "].[dbo].stocks where empresa='" & EmpresaStock & "' " &
                                  IIf(RecuperarValoresConfiguracion("AlmacenTienda", False).ToString = "##",
                                     " and almacen not in (" & IIf(Trim(RecuperarValoresConfiguracion("AlmacenesExcluir", False).ToString) = "", "''", RecuperarValoresConfiguracion("AlmacenesExcluir", False).ToString) & ") ",
                                     " and almacen='" & RecuperarValoresConfiguracion("AlmacenTienda", False).ToString & "' ") &
@@ -166,7 +166,7 @@ Partial Public Class connect_Obnovo_middleDB
             ' day pass the filter. Time of day is ignored, so several rows on that day all pass.
             ' The subquery groups across all companies, while the outer filter keeps only
             ' EmpresaStock.
-            qry &= "(select articulo+" & IIf(conTalla, "talla+color+", "") & "empresa+almacen+max(str(year(fecha))+str(month(fecha))+str(day(fecha))) from [" & Gestion & "].[dbo].stocks group by articulo," & IIf(conTalla, "talla,color,", "") & "empresa,almacen)   "
+            qry &= "(select articulo+" & IIf(conTalla, "talla+color+", "") & "empresa+almacen+max(str(year(fecha))+str(month(fecha))+str(day(fecha))) from [" & Gestion & "].[dbo].stocks group by articulo," & IIf(conTalla, "talla,color,", "") & "empresa,almacen) group by articulo" & IIf(conTalla, ",talla,color", "") & " having sum(final)<>0) x "
         Catch ex As Exception
             myLog("error getERP_StockTallaColores" & ex.ToString, True, True)
         End Try
