@@ -155,7 +155,7 @@ Public Class MembersTests
     End Sub
 
     <Fact>
-    Public Sub StockTallaColoresCount_DeMiddleDBCuentaCadaTallaDesdeSuUltimoDia()
+    Public Sub StockTallaColoresCount_DeMiddleDBCuentaLasFilasQueLeeElCalculo()
         Conectar()
         Dim empresa As String = EmpresaStock
         Dim almacen As String = RecuperarValoresConfiguracion("AlmacenTienda", False).ToString
@@ -163,15 +163,19 @@ Public Class MembersTests
         limpiar.Add(Sub() updateValorConfiguracion("AlmacenTienda", almacen))
         EmpresaStock = "01"
         updateValorConfiguracion("AlmacenTienda", "00")
-        Dim articulo As String = "TC" & Unico()
+        Dim articulo As String = "TZ" & Unico()
         limpiar.Add(Sub() myEU.execERP("delete from [" & Gestion & "].dbo.stocks where articulo='" & articulo & "'"))
         myERP = New connect_Obnovo_middleDB(Instancia, Comunes, UsuarioSQL, PwdSQL, False)
         Dim antes As Integer = myERP.getERP_StockTallaColores_Count()
-        ' Size S was last counted in March and size M in April, in the same warehouse.
-        Assert.True(myEU.execERP("insert into [" & Gestion & "].dbo.stocks (empresa,almacen,articulo,talla,color,fecha,final) values ('01','00','" & articulo & "','S','BLA','20250301',4)"))
-        Assert.True(myEU.execERP("insert into [" & Gestion & "].dbo.stocks (empresa,almacen,articulo,talla,color,fecha,final) values ('01','00','" & articulo & "','M','BLA','20250401',5)"))
+        ' Size S has two rows on its last day, size M was last counted a month before, size L has a
+        ' zero stock.
+        Assert.True(myEU.execERP("insert into [" & Gestion & "].dbo.stocks (empresa,almacen,articulo,talla,color,fecha,final) values ('01','00','" & articulo & "','S','BLA','20250401',2)"))
+        Assert.True(myEU.execERP("insert into [" & Gestion & "].dbo.stocks (empresa,almacen,articulo,talla,color,fecha,final) values ('01','00','" & articulo & "','S','BLA','20250401',3)"))
+        Assert.True(myEU.execERP("insert into [" & Gestion & "].dbo.stocks (empresa,almacen,articulo,talla,color,fecha,final) values ('01','00','" & articulo & "','M','BLA','20250301',5)"))
+        Assert.True(myEU.execERP("insert into [" & Gestion & "].dbo.stocks (empresa,almacen,articulo,talla,color,fecha,final) values ('01','00','" & articulo & "','L','BLA','20250401',0)"))
 
-        ' The stock reader gives both sizes, so the count that sizes its progress bar takes both.
+        ' The stock reader gives two rows, size S with 5 and size M with 5, so the progress bar's
+        ' maximum grows by two.
         Assert.Equal(antes + 2, myERP.getERP_StockTallaColores_Count())
     End Sub
 
