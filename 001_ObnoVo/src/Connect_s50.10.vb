@@ -65,7 +65,7 @@ Partial Public Class Connect_s50
             End Try
 
             Try
-                CommandErp.CommandText = "IF  EXISTS (SELECT * FROM [" & Gestion & "].sys.objects WHERE object_id = OBJECT_ID(N'[dbo].[TempPresta" & Tienda_activa & "]') AND type in (N'U')) DROP TABLE [" & Gestion & "].[dbo].[TempPresta" & Tienda_activa & "]"
+                CommandErp.CommandText = "IF  EXISTS (SELECT * FROM [" & Gestion & "].sys.objects WHERE object_id = OBJECT_ID(N'[" & Gestion & "].[dbo].[TempPresta" & Tienda_activa & "]') AND type in (N'U')) DROP TABLE [" & Gestion & "].[dbo].[TempPresta" & Tienda_activa & "]"
                 CommandErp.ExecuteNonQuery()
             Catch ex As Exception
                 myLog(ex.ToString, True, True)
