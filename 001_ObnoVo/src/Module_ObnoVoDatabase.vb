@@ -385,8 +385,15 @@ Public Class Connect_ERP_BBDD
                 ' These calls go through execERP, which logs and swallows SQL errors. A failed
                 ' restore does not reach this Catch. Any action other than "backup" or "restore"
                 ' does nothing.
-                execERP("RESTORE DATABASE [" & Gestion & "] FROM disk=N'" & Backupgestion & "'")
-                execERP("RESTORE DATABASE [" & Comunes & "] FROM disk=N'" & Backupcomunes & "'")
+                ' SQL Server won't restore a database that has open connections, and that
+                ' includes this object's own connections to it.
+                For Each conexio As SqlConnection In ConexionERPDDBB
+                    If Not IsNothing(conexio) Then conexio.Close()
+                Next
+                SqlConnection.ClearAllPools()
+                execERP("USE [master]; RESTORE DATABASE [" & Gestion & "] FROM disk=N'" & Backupgestion & "'")
+                execERP("USE [master]; RESTORE DATABASE [" & Comunes & "] FROM disk=N'" & Backupcomunes & "'")
+                ConexionERPDDBB_B.Close()
             End If
 
         Catch ex As Exception
