@@ -159,6 +159,8 @@ Public Class Connect_ERP_BBDD
                     dr = cmd.ExecuteReader
                     If My.Settings.EU_LogSQLActivado Then myLog("getERPdata INFO: " & theSql, True, True)
 
+                Catch ex As SqlException
+                    myLog("ERROR getERPdata:" & theSql & vbCrLf & ex.ToString, True, True)
                 Catch
                     ' The retry chain stops at index 17. If that one also fails, the method
                     ' returns Nothing.
@@ -177,7 +179,7 @@ Public Class Connect_ERP_BBDD
         If My.Settings.EU_SQLPerformance = True Then
             Try
                 myLog("getERPdata EXEC STATS INFO: ", False, False)
-                For Each key In ConexionERPDDBB_B.RetrieveStatistics()
+                For Each key In ConexionERPDDBB(connectionId).RetrieveStatistics()
                     myLog(key.key & "=" & key.value, False, False)
                 Next
 
@@ -305,7 +307,7 @@ Public Class Connect_ERP_BBDD
 
             Else
                 ' hem de buscar en la seguent connexio d'aquest objecte
-                objReturn = getConexioLliure(connectionID + 1)
+                objReturn = If(connectionID < UBound(ConexionERPDDBB), getConexioLliure(connectionID + 1), ConexionERPDDBB_B)
 
             End If
         Catch ex As Exception
