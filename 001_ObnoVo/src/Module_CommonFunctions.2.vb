@@ -196,6 +196,7 @@ Partial Public Module Module_CommonFunctions
                     Exit Do
                 End If
                 If modoConsola = False Then
+                    If cont > Form1.SyncProgressBar.Maximum Then Form1.SyncProgressBar.Maximum = cont
                     Form1.SyncProgressBar.Value = cont
                 End If
                 If PararProcesoStock Then
