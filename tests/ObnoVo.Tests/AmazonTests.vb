@@ -5,7 +5,7 @@ Imports System.Text
 Imports ObnoVo
 
 ''' <summary>
-''' The Amazon window and ErpToAmazon (issue 8), against the hosts of stubs/prestashop/hosts.sh: the
+''' The Amazon window and ErpToAmazon, against the hosts of stubs/prestashop/hosts.sh: the
 ''' SQL Server stand-in 127.0.0.1,14330 (seed databases COMUNES and 2025AA), the FTP server
 ''' 127.0.0.1:2121 (folder techdata/ of $HOSTS_DIR/www: the files of stubs/techdata) and the web
 ''' stand-in through http(s)_proxy (Amazon feeds, Rainforest, the Infortisa list).

@@ -5,7 +5,7 @@ Imports ObnoVo
 Imports Xunit
 
 ''' <summary>
-''' A Eurowin group (issue 15) through the program's own start and jobs, against the SQL Server
+''' A Eurowin group through the program's own start and jobs, against the SQL Server
 ''' stand-in 127.0.0.1,14330 and the Eurowin databases of its seed (EWCOMUNES, 2025EW,
 ''' EWLOTES), the shop's MariaDB and the FTP of stubs/prestashop/hosts.sh. The Eurowin credentials
 ''' come from config.ini and the Visual FoxPro file CFGCLISRV.DBF, read through the driver's stand-in

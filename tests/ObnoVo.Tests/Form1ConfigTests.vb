@@ -95,8 +95,8 @@ Public Class Form1Arrancado
 End Class
 
 ''' <summary>
-''' Form1's start-up and its configuration, Icecat, cron, language, e-mail and category events (issue
-''' 14), through the form's handlers on the window the start form opened (Form1Arrancado). Each test
+''' Form1's start-up and its configuration, Icecat, cron, language, e-mail and category events,
+''' through the form's handlers on the window the start form opened (Form1Arrancado). Each test
 ''' makes the rows it needs and puts back what it changed.
 ''' </summary>
 Public Class Form1ConfigTests

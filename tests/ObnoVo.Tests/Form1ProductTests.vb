@@ -7,7 +7,7 @@ Imports ObnoVo
 
 ''' <summary>
 ''' Form1's product record, brands, batch customer processes, text substitution and the Excel export and
-''' import of product data (issue 14), through the form's own handlers, against the hosts that
+''' import of product data, through the form's own handlers, against the hosts that
 ''' stubs/prestashop/hosts.sh starts: group 0 (s50 on the SQL Server stand-in 127.0.0.1,14330, user sa)
 ''' and the shop's MariaDB (prefix ps_). Each test makes the rows it needs and removes them afterwards.
 ''' </summary>

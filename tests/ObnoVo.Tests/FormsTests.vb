@@ -7,7 +7,7 @@ Imports ObnoVo
 <Assembly: TestCollectionOrderer("ObnoVo.Tests.OrdenDeClases", "ObnoVo.Tests")>
 
 ''' <summary>
-''' The forms other code opens (issue 4), each doing the job its caller hands it: the user's
+''' The forms other code opens, each doing the job its caller hands it: the user's
 ''' choices on the form come back to the caller's tables and controls.
 ''' </summary>
 Public Class FormsTests

@@ -4,7 +4,7 @@ Imports ObnoVo
 Imports Xunit
 
 ''' <summary>
-''' Transfers with the shop through the program's own routines (issue 6), against the hosts that
+''' Transfers with the shop through the program's own routines, against the hosts that
 ''' stubs/prestashop/hosts.sh starts: FTP 127.0.0.1:2121 and SFTP 127.0.0.2:22 (user shop/shop), both
 ''' rooted at $HOSTS_DIR/www, whose config/settings.inc.php names database prestashop, user shop/shop,
 ''' prefix ps_ on 127.0.0.1.

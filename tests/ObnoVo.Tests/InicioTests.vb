@@ -4,7 +4,7 @@ Imports System.Reflection
 Imports ObnoVo
 
 ''' <summary>
-''' The start form Form_inicio2 and the automatic mode (issue 13), through the form's own handlers,
+''' The start form Form_inicio2 and the automatic mode, through the form's own handlers,
 ''' against the hosts of stubs/prestashop/hosts.sh after "hosts.sh config": group 0 in the registry
 ''' is S50 -> PrestaShop 1.6 on the SQL Server stand-in 127.0.0.1,14330 (COMUNES, sa/sa), shop 0 at
 ''' http://127.0.0.1:8080; group 1 is Eurowin -> PrestaShop 1.7 on the terminal folder $HOSTS_DIR/terminal;

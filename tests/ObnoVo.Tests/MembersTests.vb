@@ -5,7 +5,7 @@ Imports ObnoVo
 Imports Xunit
 
 ''' <summary>
-''' The program's own members that issue 7 adds (export listings, backup restore, order note lines,
+''' The program's own members (export listings, backup restore, order note lines,
 ''' the shop lists and writes), through the routines and handlers that call them, against the hosts
 ''' stubs/prestashop/hosts.sh starts: the SQL Server stand-in 127.0.0.1,14330 (user sa), the shop's
 ''' MariaDB (prefix ps_), FTP 127.0.0.1:2121 at $HOSTS_DIR/www and SMTP 127.0.0.1:2525 into

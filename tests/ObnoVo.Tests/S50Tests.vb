@@ -5,7 +5,7 @@ Imports MySql.Data.MySqlClient
 Imports ObnoVo
 
 ''' <summary>
-''' The jobs that reach the members of the s50 connector (issue 16), run as the program runs them for
+''' The jobs that reach the members of the s50 connector, run as the program runs them for
 ''' a group whose ERP is Sage 50: group 0 of the registry that "hosts.sh config" writes (SyncFrom s50,
 ''' the SQL Server stand-in), myERP built by testERP as "Ver Tienda" does, the ERP structures by
 ''' crearEstructuras. Data: the stand-in's seed (stubs/sqlserver/seed, S50_EXTRA.sql for the s50

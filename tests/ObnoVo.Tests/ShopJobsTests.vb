@@ -5,7 +5,7 @@ Imports ObnoVo
 Imports Xunit
 
 ''' <summary>
-''' The jobs that reach the shop (issues 10 and 11) through the program's own handlers and routines,
+''' The jobs that reach the shop through the program's own handlers and routines,
 ''' against the hosts stubs/prestashop/hosts.sh starts and configures for group 0: the SQL Server
 ''' stand-in (the EWPrestaShop rows of config.sql), the shop's MariaDB, FTP 127.0.0.1:2121 and the
 ''' shop's web server http://127.0.0.1:8080 over $HOSTS_DIR/www, SMTP into $HOSTS_DIR/mail. The
@@ -106,7 +106,7 @@ Public Class ShopJobsTests
         Return grid.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) r.Cells(nombre).Value.ToString).ToArray()
     End Function
 
-    ' ------------------------------------------------------------------ issue 10
+    ' ------------------------------------------------------------------ reading the shop
 
     <Fact>
     Public Sub TestConexion_LeeLosDatosDeLaBaseDeDatosDeLaTiendaPorFtp()
@@ -200,7 +200,7 @@ Public Class ShopJobsTests
         Assert.Equal("Compra o reserva d'estoc", myeShop.geteShopSingleValue("select name from ps_attribute_group_lang where id_attribute_group=3 and id_lang=" & Id_lang_Principal))
     End Sub
 
-    ' ------------------------------------------------------------------ issue 11
+    ' ------------------------------------------------------------------ uploads and scripts on the shop
 
     <Theory>
     <InlineData(False)>
