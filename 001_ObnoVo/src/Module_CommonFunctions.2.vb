@@ -546,8 +546,8 @@ Partial Public Module Module_CommonFunctions
                                 ' -2.
                                 Dim productosWeb = DtProductosePrestaShop_TallasYColores.Select("ReferenceArticulo='" & reader("articulo") & "'")
                                 If productosWeb.Count > 0 Then
-                                    For cmsdi = 0 To productosWeb.Count - 1
-                                        productosWeb(cmsdi).Item("CantidadEW") = productosWeb(cmsdi).Item("CantidadEW") - reader("minimo")
+                                    For i = 0 To productosWeb.Count - 1
+                                        productosWeb(i).Item("CantidadEW") = productosWeb(i).Item("CantidadEW") - reader("minimo")
                                     Next
                                 End If
                             End If

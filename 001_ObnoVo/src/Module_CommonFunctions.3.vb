@@ -42,8 +42,8 @@ Partial Public Module Module_CommonFunctions
         Exit Sub
       End If
       ' Only the first selected row runs, even when several rows are selected.
-      Dim Axym As Integer = MyTablaTemporal.SelectedRows(0).Index
-      If MyTablaTemporal.Rows(Axym).Cells("TipoCron").Value.ToString = 0 Then haycomandosMysql = True
+      Dim fila As Integer = MyTablaTemporal.SelectedRows(0).Index
+      If MyTablaTemporal.Rows(fila).Cells("TipoCron").Value.ToString = 0 Then haycomandosMysql = True
 
     Else
       'Tenemos que mirar si hay comandos en MySqladresc
@@ -77,39 +77,39 @@ Partial Public Module Module_CommonFunctions
 
     If Momento = 0 Then
       'Ejecutamos sólo la que han pedido (Boton de la columna en crons)
-      Dim Axym As Integer = MyTablaTemporal.SelectedRows(0).Index
-      Dim AAA As String = MyTablaTemporal.Rows(Axym).Cells("tipocron").Value.ToString
-      If AAA = "0" Then
+      Dim fila As Integer = MyTablaTemporal.SelectedRows(0).Index
+      Dim tipoCron As String = MyTablaTemporal.Rows(fila).Cells("tipocron").Value.ToString
+      If tipoCron = "0" Then
         Try
-          command.CommandText = SustituirVariablesInstruccion(MyTablaTemporal.Rows(Axym).Cells("instruccioncron").Value.ToString)
+          command.CommandText = SustituirVariablesInstruccion(MyTablaTemporal.Rows(fila).Cells("instruccioncron").Value.ToString)
           command.ExecuteNonQuery()
         Catch ex As Exception
           myLog(ex.ToString, True, True)
         End Try
-      ElseIf AAA = "1" Then
+      ElseIf tipoCron = "1" Then
         Try
-          getWeb(SustituirVariablesInstruccion(MyTablaTemporal.Rows(Axym).Cells("instruccioncron").Value.ToString), "", "")
+          getWeb(SustituirVariablesInstruccion(MyTablaTemporal.Rows(fila).Cells("instruccioncron").Value.ToString), "", "")
         Catch ex As Exception
           myLog(ex.ToString, True, True)
         End Try
-      ElseIf AAA = "2" Then
+      ElseIf tipoCron = "2" Then
         Try
-          myEU.execERP(SustituirVariablesInstruccion(MyTablaTemporal.Rows(Axym).Cells("instruccioncron").Value.ToString), 4)
+          myEU.execERP(SustituirVariablesInstruccion(MyTablaTemporal.Rows(fila).Cells("instruccioncron").Value.ToString), 4)
         Catch ex As Exception
           myLog(ex.ToString, True, True)
         End Try
-      ElseIf AAA = "3" Then
+      ElseIf tipoCron = "3" Then
         Try
           ' Wait False returns as soon as the program starts; the timeout only applies when
           ' waiting.
-          Shell(SustituirVariablesInstruccion(MyTablaTemporal.Rows(Axym).Cells("instruccioncron").Value.ToString), AppWinStyle.NormalFocus, False, -1)
+          Shell(SustituirVariablesInstruccion(MyTablaTemporal.Rows(fila).Cells("instruccioncron").Value.ToString), AppWinStyle.NormalFocus, False, -1)
         Catch ex As Exception
           myLog(ex.ToString, True, True)
         End Try
-      ElseIf AAA = "4" Then
+      ElseIf tipoCron = "4" Then
         Try
           ' Wait True with timeout -1 blocks this thread until the started program exits.
-          Shell(SustituirVariablesInstruccion(MyTablaTemporal.Rows(Axym).Cells("instruccioncron").Value.ToString), AppWinStyle.NormalFocus, True, -1)
+          Shell(SustituirVariablesInstruccion(MyTablaTemporal.Rows(fila).Cells("instruccioncron").Value.ToString), AppWinStyle.NormalFocus, True, -1)
         Catch ex As Exception
           myLog(ex.ToString, True, True)
         End Try
