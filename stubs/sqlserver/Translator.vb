@@ -437,8 +437,8 @@ Public Class Translator
         If TypeOf b Is LikePredicate Then
             Dim p = DirectCast(b, LikePredicate)
             Dim a = Expression(p.FirstExpression, sc), pat = Expression(p.SecondExpression, sc)
-            Dim call1 = "tsql_like(" & a.Sql & ", " & pat.Sql & If(p.EscapeExpression IsNot Nothing, ", " & Expression(p.EscapeExpression, sc).Sql, "") & ")"
-            Return "(" & call1 & If(p.NotDefined, " = 0)", " = 1)")
+            Dim likeCall = "tsql_like(" & a.Sql & ", " & pat.Sql & If(p.EscapeExpression IsNot Nothing, ", " & Expression(p.EscapeExpression, sc).Sql, "") & ")"
+            Return "(" & likeCall & If(p.NotDefined, " = 0)", " = 1)")
         End If
         If TypeOf b Is BooleanTernaryExpression Then
             Dim t = DirectCast(b, BooleanTernaryExpression)
@@ -718,11 +718,11 @@ Public Class Translator
         End Select
         Dim ta = If(a.Type IsNot Nothing AndAlso a.Type.IsString, Nothing, a.Type)
         Dim tc = If(c.Type IsNot Nothing AndAlso c.Type.IsString, Nothing, c.Type)
-        Dim sa = If(a.Type IsNot Nothing AndAlso a.Type.IsString, "tsql_tonum(" & a.Sql & ")", a.Sql)
-        Dim sc2 = If(c.Type IsNot Nothing AndAlso c.Type.IsString, "tsql_tonum(" & c.Sql & ")", c.Sql)
+        Dim sqlA = If(a.Type IsNot Nothing AndAlso a.Type.IsString, "tsql_tonum(" & a.Sql & ")", a.Sql)
+        Dim sqlC = If(c.Type IsNot Nothing AndAlso c.Type.IsString, "tsql_tonum(" & c.Sql & ")", c.Sql)
         Dim rtype As SqlType = Nothing
         If ta IsNot Nothing AndAlso tc IsNot Nothing AndAlso ta.IsNumeric AndAlso tc.IsNumeric Then rtype = NumericResult(ta, tc) Else rtype = If(ta, tc)
-        Return New Expr("(" & sa & " " & op & " " & sc2 & ")", rtype)
+        Return New Expr("(" & sqlA & " " & op & " " & sqlC & ")", rtype)
     End Function
 
     Private Function LeftRight(fn As String, ps As IList(Of ScalarExpression), sc As Scope) As Expr
