@@ -40,7 +40,7 @@ Partial Public Class Connect_s50
     Function getERP_StockTallaColores_Count() As Integer
         Dim q As String = "select 1"
         Try
-            Dim conTalla As Boolean = getERPSingleValue("Select column_name from [" & Gestion & "].Information_Schema.Columns where table_name='stocks' and column_name='talla'") <> ""
+            Dim conTalla As Boolean = existeColumna("stocks", "talla")
             Dim tc As String = If(conTalla, "+talla+color", "")
             Dim gtc As String = If(conTalla, ",talla,color", "")
             q = "select count(*) as num from (select articulo" & gtc & " from [" & Gestion & "].[dbo].stocks where empresa='" & EmpresaStock & "' " _
