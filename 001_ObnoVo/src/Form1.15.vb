@@ -23,7 +23,7 @@ Partial Public Class Form1
     Private Sub Button43_Click(sender As Object, e As EventArgs) Handles HacerBackupCategoriasToolStripMenuItem.Click
         If myLog_msgBox("Deseas realizar la copia de seguridad de las categorias y asignaciones de esta tienda?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 
-        If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         If SaveFileDialog1.FileName <> "" Then
             Backup(SaveFileDialog1.FileName, ListadoTablasCategorias)
         Else

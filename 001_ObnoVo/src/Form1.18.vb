@@ -197,7 +197,7 @@ Partial Public Class Form1
         myLog(Now & " Copia de seguridad recuperada" & IIf(Errores > 0, " con " & Errores & " errores (ver log)", ""))
     End Sub
     Private Sub Button45_Click(sender As Object, e As EventArgs) Handles BackupConfiguracionYCategoriasToolStripMenuItem.Click
-        If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         If SaveFileDialog1.FileName <> "" Then
             Backup(SaveFileDialog1.FileName, ListadoTablasObnovo)
             myLog_msgBox("Copia finalizada")

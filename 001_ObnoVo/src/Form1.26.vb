@@ -422,7 +422,7 @@ Partial Public Class Form1
     Private Sub BackupServidorMysqlToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BackupServidorMysqlToolStripMenuItem.Click
         If myLog_msgBox("Deseas realizar la copia de seguridad de la base de datos Mysql de la tienda?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 
-        If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If SaveFileDialog1.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then Exit Sub
         If SaveFileDialog1.FileName <> "" Then
             BackupMysql(SaveFileDialog1.FileName)
         Else
