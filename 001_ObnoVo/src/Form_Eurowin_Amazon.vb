@@ -510,19 +510,18 @@ Partial Public Class Form_Eurowin_Amazon
 
             End If
 
-
-            ' The checkbox column is unbound, so its value is toggled by hand on each click.
-            If e.ColumnIndex = 0 Then
-                If DataGridView_products.Item(0, e.RowIndex).Value Then
-                    DataGridView_products.Item(0, e.RowIndex).Value = False
-                Else
-                    DataGridView_products.Item(0, e.RowIndex).Value = True
-                End If
-            End If
-
-        Catch
-
+        Catch ex As Exception
+            myLog("Error en DataGridView_products_CellClick " & ex.ToString, True, True)
         End Try
+
+        ' The checkbox column is unbound, so its value is toggled by hand on each click.
+        If e.ColumnIndex = 0 Then
+            If DataGridView_products.Item(0, e.RowIndex).Value Then
+                DataGridView_products.Item(0, e.RowIndex).Value = False
+            Else
+                DataGridView_products.Item(0, e.RowIndex).Value = True
+            End If
+        End If
     End Sub
 
 

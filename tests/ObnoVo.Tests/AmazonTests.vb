@@ -331,6 +331,14 @@ Public Class AmazonTests
             f.categoryFIlter.SelectedIndex = 0
             Assert.Equal(4, rejilla.Rows.Count)
 
+            ' The check box of a product without Rainforest data turns on and off with each click.
+            Ejecutar("delete from [COMUNES].[dbo].[EU_rainforestData] where productid='8400000000035'")
+            Dim taza As DataGridViewRow = rejilla.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("sku").Value).Trim = "TAZ001")
+            Pulsar(f, "DataGridView_products_CellClick", rejilla, New DataGridViewCellEventArgs(0, taza.Index))
+            Assert.True(CBool(taza.Cells("checkBoxColumn").Value))
+            Pulsar(f, "DataGridView_products_CellClick", rejilla, New DataGridViewCellEventArgs(0, taza.Index))
+            Assert.False(CBool(taza.Cells("checkBoxColumn").Value))
+
             f.selectedFilterBox.SelectedIndex = 4 ' Més de 6 unitats
             Assert.True(3 = rejilla.Rows.Count, "filas con mas de 6: " & rejilla.Rows.Count)
             Assert.Equal("3", f.totalProductes.Text)
