@@ -781,7 +781,7 @@ Public Class connect_Obnovo_Database
                 Rs.Close()
                 If Trim(DtCat.Rows(0)("marcaew").ToString) <> Nothing Then
                     If Trim(DtCat.Rows(0)("marcaew").ToString) <> "" And Trim(DtCat.Rows(0)("marcaew").ToString) <> "##" Then
-                        If Trim(DtCat.Rows(0)("marcaew").ToString) = "@#" Then
+                        If Trim(DtCat.Rows(0)("marcaew").ToString) = "#@" Then
                             WhereEven3 = WhereEven3 & ",''"
                         Else
                             WhereEven3 = WhereEven3 & ",'" & TextoSQL(Trim(DtCat.Rows(0)("marcaew").ToString)) & "'"

@@ -550,6 +550,17 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
+    Public Sub Categorias_LaMarcaEnBlancoFiltraLosArticulosSinMarca()
+        GrupoEurowin()
+        CategoriaHogar()
+        ' "...Marca en blanco" of the category's brand list, and a Hogar article without a brand.
+        myEU.execERP("update [EWCOMUNES].dbo.EWPrestaShopCategorias set MarcaEw='#@' where Id=901", 4)
+        myERP.execERP("insert into [2025EW].dbo.articulo (codigo,nombre,familia,subfamilia,marca,tipo_iva,baja) values ('VAS001','Vaso','HOGA','COCI','','02',0)", 4)
+        limpiar.Add(Sub() myERP.execERP("delete from [2025EW].dbo.articulo where codigo='VAS001'", 4))
+        Assert.Equal("VAS001", ValorErp("select codigo from [2025EW].dbo.articulo where 1=1 " & myEU.EncontrarFiltrados(901, 0)))
+    End Sub
+
+    <Fact>
     Public Sub Categorias_ConPreciosCeroLaListaDeArticulosSubeElArticuloSinPrecio()
         GrupoEurowin()
         Configurar("TarifaTienda|01", "AlmacenTienda|00", "SubirSinStock|True", "SubirPreciosCero|True", "NoSinImagen|False", "PorDefectoNoPublicar|False")
