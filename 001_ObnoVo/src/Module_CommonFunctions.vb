@@ -389,7 +389,7 @@ Partial Public Module Module_CommonFunctions
             Dim SFTP_Password As String = "<SFTP_PASSWORD>"
             Dim SFTP_HostName As String = "sftp.example"
             Dim SFTP_RemoteDir As String = "/"
-            Dim secureTransfer As New SFTP(SFTP_HostName, SFTP_Username, SFTP_Password, 21, Protocol.Ftp, "")
+            Dim secureTransfer As New SFTP(SFTP_HostName, SFTP_Username, SFTP_Password, 22, Protocol.Sftp, "")
             secureTransfer.uploadFiles(SFTP_RemoteDir, NomComprimit)
         Catch ex As Exception
             myLog("Error CopiaBackupAlCloud: " & ex.ToString, True)

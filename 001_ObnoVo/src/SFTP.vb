@@ -2,8 +2,8 @@ Imports System.IO
 Imports Renci.SshNet
 
 ''' <summary>
-''' Conexion SFTP con el servidor web de la tienda (SSH.NET), o FTP plano con Protocol.Ftp (la copia
-''' al cloud). Las rutas remotas empiezan por "/" y cuelgan de la carpeta que lleve el servidor
+''' Conexion SFTP con el servidor web de la tienda o el de la copia al cloud (SSH.NET), o FTP plano
+''' con Protocol.Ftp. Las rutas remotas empiezan por "/" y cuelgan de la carpeta que lleve el servidor
 ''' ("servidor:puerto/carpeta"). Cada llamada abre y cierra su propia sesion.
 ''' </summary>
 Public Class SFTP
