@@ -485,7 +485,7 @@ Partial Public Module Module_CommonFunctions
             With New SmtpClient
                 .Host = EmailServerEnvio
                 .Port = EmailPuertoEnvio
-                .EnableSsl = False
+                .EnableSsl = Form1.CheckBox84.Checked
                 .Credentials = New NetworkCredential(EmailUserEnvio, EmailPwdEnvio)
                 .Send(msg)
                 If Not modoConsola Then Form1.Label61.Text = "Envio Correcto"

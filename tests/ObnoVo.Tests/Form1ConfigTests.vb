@@ -454,7 +454,7 @@ Public Class Form1ConfigTests
     <Fact>
     Public Sub Correo_PruebaDelCorreoDePedidosYDeEkomi()
         Dim para As String = "prueba" & u & "@example.com"
-        Conservar(f.TextBox33, f.TextBox69, f.TextBox73, f.TextBox74, f.TextBox75, f.CheckBox58)
+        Conservar(f.TextBox33, f.TextBox69, f.TextBox73, f.TextBox74, f.TextBox75, f.CheckBox58, f.CheckBox84)
         f.TextBox33.Text = para
         Ventana("Button52_Click", f.Button52)
         Assert.Contains("Subject: Prueba", Correo(para))
@@ -470,6 +470,10 @@ Public Class Form1ConfigTests
         Ventana("Button104_Click", f.Button104)
         Assert.Contains("Subject: Prueba", Correo("ekomi" & u & "@example.com"))
         Assert.Equal("Envio Correcto", f.Label134.Text)
+        ' "Usar SSL" asks the server for TLS before the login; the stand-in offers none, so nothing is sent.
+        f.CheckBox84.Checked = True
+        Ventana("Button104_Click", f.Button104)
+        Assert.Equal("Error al enviar el correo", f.Label134.Text)
         f.CheckBox58.Checked = False
         Assert.False(f.TextBox69.Enabled)
     End Sub
