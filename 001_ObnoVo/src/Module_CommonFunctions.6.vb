@@ -44,13 +44,13 @@ Partial Public Module Module_CommonFunctions
             Dim valor As Object
 
             Try
-                If Not IsDBNull(ClaveRegistro.GetValue("NombrePrestashop")) And IsDBNull(ClaveRegistro.GetValue("NombrePrestashop0")) Then
+                If Not IsNothing(ClaveRegistro.GetValue("NombrePrestashop")) And IsNothing(ClaveRegistro.GetValue("NombrePrestashop0")) Then
                     ClaveRegistro.SetValue("NombrePrestashop0", ClaveRegistro.GetValue("NombrePrestashop"))
                 End If
-                If Not IsDBNull(ClaveRegistro.GetValue("Rutaterminal")) And IsDBNull(ClaveRegistro.GetValue("Rutaterminal0")) Then
+                If Not IsNothing(ClaveRegistro.GetValue("Rutaterminal")) And IsNothing(ClaveRegistro.GetValue("Rutaterminal0")) Then
                     ClaveRegistro.SetValue("Rutaterminal0", ClaveRegistro.GetValue("Rutaterminal"))
                 End If
-                If Not IsDBNull(ClaveRegistro.GetValue("PasswordSQL")) And IsDBNull(ClaveRegistro.GetValue("PasswordSQL0")) Then
+                If Not IsNothing(ClaveRegistro.GetValue("PasswordSQL")) And IsNothing(ClaveRegistro.GetValue("PasswordSQL0")) Then
                     ClaveRegistro.SetValue("PasswordSQL0", ClaveRegistro.GetValue("PasswordSQL"))
                 End If
             Catch ex As Exception

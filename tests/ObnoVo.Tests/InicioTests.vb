@@ -88,6 +88,27 @@ Public Class InicioTests
     End Sub
 
     <Fact>
+    Public Sub LeerGrupos_ElNombreSinNumeroPasaAlGrupo0()
+        Using f = Abrir()
+            Dim clave = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\EW-PrestaShop", True)
+            Dim antes As Object = clave.GetValue("NombrePrestashop0")
+            Try
+                ' The value of a version that kept one group, without its number.
+                clave.DeleteValue("NombrePrestashop0")
+                clave.SetValue("NombrePrestashop", "Grupo antiguo")
+                TablaGrupos.Rows.Clear()
+                leerConfiguracionGrupos("registry")
+                Assert.Equal("Grupo antiguo", TablaGrupos.Rows(0)("NombrePrestashop"))
+            Finally
+                clave.DeleteValue("NombrePrestashop", False)
+                clave.SetValue("NombrePrestashop0", antes)
+                TablaGrupos.Rows.Clear()
+                leerConfiguracionGrupos("registry")
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub GuardarConfig_EnXml_SeReleeDeGruposXml()
         Using f = Abrir()
             Try
