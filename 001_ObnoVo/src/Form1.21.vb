@@ -229,7 +229,7 @@ Partial Public Class Form1
         End Try
 
         ' An upload failure is only logged. The browser is opened in either case.
-        Process.Start(RecuperarValoresConfiguracion("UrlInicialWeb", False).ToString() & "/eu_adminer.php?server=" & TextBox10.Text & "&password=" & TextBox12.Text & "&username=" & TextBox11.Text & "&db=" & TextBox16.Text & " ")
+        Process.Start(RecuperarValoresConfiguracion("UrlInicialWeb", False).ToString() & "/eu_adminer.php?server=" & Uri.EscapeDataString(TextBox10.Text) & "&password=" & Uri.EscapeDataString(TextBox12.Text) & "&username=" & Uri.EscapeDataString(TextBox11.Text) & "&db=" & Uri.EscapeDataString(TextBox16.Text) & " ")
     End Sub
     Private Sub ListView1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListView1.SelectedIndexChanged
         If ListView1.SelectedItems.Count > 0 Then
