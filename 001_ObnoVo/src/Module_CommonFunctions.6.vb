@@ -149,7 +149,9 @@ Partial Public Module Module_CommonFunctions
             End If
 
             If u <> "" And p <> "" Then
-                mywebClient.Credentials = New NetworkCredential(u, p)
+                Using clienteConUsuario As New System.Net.Http.HttpClient(New System.Net.Http.HttpClientHandler With {.Credentials = New NetworkCredential(u, p)})
+                    Return clienteConUsuario.GetStringAsync(url).Result
+                End Using
             End If
 
             Dim awaiter = myhttpClient.GetStringAsync(url)

@@ -344,6 +344,14 @@ Public Class ShopJobsTests
     End Sub
 
     <Fact>
+    Public Sub GetWeb_ConUsuarioYContrasenaLeeUnaPaginaProtegida()
+        Dim pagina As String = EnLaTienda("protegida" & Guid.NewGuid().ToString("N").Substring(0, 6) & ".php")
+        File.WriteAllText(pagina, "<?php if (($_SERVER['PHP_AUTH_USER'] ?? '') !== 'shop' || ($_SERVER['PHP_AUTH_PW'] ?? '') !== 'clave') {" &
+                          " header('WWW-Authenticate: Basic realm=""tienda""'); http_response_code(401); exit; } echo 'dentro';")
+        Assert.Equal("dentro", getWeb("http://127.0.0.1:8080/" & Path.GetFileName(pagina), "shop", "clave"))
+    End Sub
+
+    <Fact>
     Public Sub BorrarCacheSmarty_ApartaLaCacheDeLaTiendaYLaBorraLaVezSiguiente()
         Conectar()
         JuntoAlPrograma("cacheAnteriorborrar.txt", "cacherenombrar.txt")
