@@ -326,7 +326,7 @@ Partial Public Class Connect_Eurowin
             comm.CommandText = "if not exists (Select column_name from [" & Comunes & "].Information_Schema.Columns where table_name='EWPrestaShopAdiIdioma' and column_name='Traduccion') alter table [" & Comunes & "].[dbo].[EWPrestaShopAdiIdioma] add [Traduccion] char(50) default '' null"
             myLog(comm.CommandText, True, True)
             comm.ExecuteNonQuery()
-            comm.CommandText = "if not exists (Select column_name from [" & Comunes & "].Information_Schema.Columns where table_name='EWPrestaShopAdiIdioma' and column_name='NumTienda') alter table [" & Comunes & "].[dbo].[EWPrestaShopAdiIdioma] add [NumTienda] [int] NOT NULL"
+            comm.CommandText = "if not exists (Select column_name from [" & Comunes & "].Information_Schema.Columns where table_name='EWPrestaShopAdiIdioma' and column_name='NumTienda') alter table [" & Comunes & "].[dbo].[EWPrestaShopAdiIdioma] add [NumTienda] [int] default 0 NOT NULL"
             myLog(comm.CommandText, True, True)
             comm.ExecuteNonQuery()
 

@@ -380,7 +380,7 @@ Partial Public Class Connect_s50
                 cmdWeb.CommandText = "if not exists (Select column_name from [" & comunes & "].Information_Schema.Columns where table_name='EWPrestaShopAdiIdioma' and column_name='Traduccion') alter table [" & comunes & "].[dbo].[EWPrestaShopAdiIdioma] add [Traduccion] char(50) default '' null"
                 myLog(cmdWeb.CommandText, True, True)
                 cmdWeb.ExecuteNonQuery()
-                cmdWeb.CommandText = "if not exists (Select column_name from [" & comunes & "].Information_Schema.Columns where table_name='EWPrestaShopAdiIdioma' and column_name='NumTienda') alter table [" & comunes & "].[dbo].[EWPrestaShopAdiIdioma] add [NumTienda] [int] NOT NULL"
+                cmdWeb.CommandText = "if not exists (Select column_name from [" & comunes & "].Information_Schema.Columns where table_name='EWPrestaShopAdiIdioma' and column_name='NumTienda') alter table [" & comunes & "].[dbo].[EWPrestaShopAdiIdioma] add [NumTienda] [int] default 0 NOT NULL"
                 myLog(cmdWeb.CommandText, True, True)
                 cmdWeb.ExecuteNonQuery()
 

@@ -351,7 +351,7 @@ Partial Public Class connect_Obnovo_middleDB
                     .CommandText = "if not exists (Select column_name from [" + Comunes + "].Information_Schema.Columns where table_name='EWPrestaShopAdiIdioma' and column_name='Traduccion') alter table [" + Comunes + "].[dbo].[EWPrestaShopAdiIdioma] add [Traduccion] char(50) default '' null"
                     myLog(.CommandText, True, True)
                     .ExecuteNonQuery()
-                    .CommandText = "if not exists (Select column_name from [" + Comunes + "].Information_Schema.Columns where table_name='EWPrestaShopAdiIdioma' and column_name='NumTienda') alter table [" + Comunes + "].[dbo].[EWPrestaShopAdiIdioma] add [NumTienda] [int] NOT NULL"
+                    .CommandText = "if not exists (Select column_name from [" + Comunes + "].Information_Schema.Columns where table_name='EWPrestaShopAdiIdioma' and column_name='NumTienda') alter table [" + Comunes + "].[dbo].[EWPrestaShopAdiIdioma] add [NumTienda] [int] default 0 NOT NULL"
                     myLog(.CommandText, True, True)
                     .ExecuteNonQuery()
                     .CommandText = "if not exists (Select column_name from [" + Gestion + "].Information_Schema.Columns where table_name='idi_art' and column_name='MetaTitulo') alter table [" + Gestion + "].[dbo].[idi_art] add MetaTitulo varchar(1000) default '' null"

@@ -733,4 +733,17 @@ Public Class EurowinTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub Estructuras_LaTablaAntiguaDeIdiomasAdicionalesConFilasRecibeLaTienda()
+        GrupoEurowin()
+        ' EWPrestaShopAdiIdioma as older versions made it: one row and no store column.
+        Assert.True(myERP.execERP("exec [EWCOMUNES].dbo.sp_rename 'EWPrestaShopAdiIdioma', 'EWPrestaShopAdiIdiomaActual'", 4))
+        limpiar.Add(Sub() myERP.execERP("drop table [EWCOMUNES].dbo.EWPrestaShopAdiIdioma; exec [EWCOMUNES].dbo.sp_rename 'EWPrestaShopAdiIdiomaActual', 'EWPrestaShopAdiIdioma'", 4))
+        Assert.True(myERP.execERP("create table [EWCOMUNES].dbo.EWPrestaShopAdiIdioma ([Campo] [char](3),[Idioma] [char](3),[OtroCampo] [char](3)); insert into [EWCOMUNES].dbo.EWPrestaShopAdiIdioma (Campo,Idioma,OtroCampo) values ('#A0','ENG','#B0')", 4))
+
+        myERP.crearEstructuras(True)
+
+        Assert.Equal("0", ValorErp("select NumTienda from [EWCOMUNES].dbo.EWPrestaShopAdiIdioma where Campo='#A0'"))
+    End Sub
+
 End Class
