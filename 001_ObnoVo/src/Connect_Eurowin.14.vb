@@ -57,11 +57,6 @@ Partial Public Class Connect_Eurowin
                     End If
                 End If
             End If
-
-            ' The marker is written before any schema work. A run that fails partway therefore
-            ' still counts as done for this version, and only force=True repeats it. If the check
-            ' or the write throws, the error is logged and the work still runs.
-            My.Computer.FileSystem.WriteAllText(carpeta, version, False)
         Catch ex As Exception
             myLog(ex.ToString, True, True)
         End Try
@@ -893,6 +888,10 @@ Partial Public Class Connect_Eurowin
             Reader2 = Nothing
             conn2.Close()
 
+            ' The marker is written once the schema work has run to here. A run that stops
+            ' earlier leaves it as it was, so the next call runs it again. If the write throws,
+            ' the error is logged.
+            My.Computer.FileSystem.WriteAllText(carpeta, version, False)
         Catch ex As Exception
             myLog(ex.ToString, True, True)
         End Try

@@ -62,12 +62,6 @@ Partial Public Class Connect_s50
                         End If
                     End If
                 End If
-
-                ' The version is written before any structure work is done. If a later step fails,
-                ' the next start with the same version still skips the work unless force is True.
-                ' If the folder does not exist, the write throws; the error is logged and the
-                ' structures are still built, which happens again on every start.
-                My.Computer.FileSystem.WriteAllText(archControl, versionActual, False)
             Catch ex As Exception
                 myLog(ex.ToString, True, True)
             End Try
@@ -95,8 +89,8 @@ Partial Public Class Connect_s50
                 Catch ex As Exception
                     myLog("Error estableciendo variables Gestion en crearEstructuras " & ex.ToString, True, True)
                     ' Every statement below builds database names from Gestion, so the run stops
-                    ' here when it cannot be set. The control file already holds the current
-                    ' version at this point.
+                    ' here when it cannot be set. The control file is not written, so the next
+                    ' start runs it again.
                     Exit Sub
 
                 End Try
@@ -970,6 +964,10 @@ Partial Public Class Connect_s50
                 reader = Nothing
                 scn.Close()
 
+                ' The version is written once the structure work has run to here. A run that
+                ' stops earlier leaves the file as it was, so the next start runs it again. If the
+                ' folder does not exist, the write throws and the error is logged.
+                My.Computer.FileSystem.WriteAllText(archControl, versionActual, False)
             Catch ex As Exception
                 myLog(ex.ToString, True, True)
             End Try
@@ -981,8 +979,7 @@ Partial Public Class Connect_s50
             ' The Amazon tables (filters, Rainforest data, products) of Comunes.
             ErpToAmazon.crearTaulesAmazon()
         Catch ex As Exception
-            ' Any error not caught above ends the run here and is logged. The control file already
-            ' holds the current version at this point.
+            ' Any error not caught above ends the run here and is logged.
             myLog("Error general en crearEstructuras " & ex.ToString, True, True)
         End Try
 

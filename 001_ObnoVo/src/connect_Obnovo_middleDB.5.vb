@@ -69,10 +69,6 @@ Partial Public Class connect_Obnovo_middleDB
                         End If
                     End If
                 End If
-                ' The control file is written before any structure below is created. A run that
-                ' fails later still counts as done for this version, and only force=True or a new
-                ' assembly version runs it again.
-                My.Computer.FileSystem.WriteAllText(ficheroControlVersionCrearEstructuras, txtversionCE, False)
 
             Catch ex As Exception
                 Module_CommonFunctions.myLog(ex.ToString, True, True)
@@ -890,6 +886,9 @@ Partial Public Class connect_Obnovo_middleDB
                     oRdr = Nothing
                 End With
                 cn_Obnovo.Close()
+                ' The control file is written once the structures have run to here. A run that
+                ' stops earlier leaves it as it was, so the next call runs it again.
+                My.Computer.FileSystem.WriteAllText(ficheroControlVersionCrearEstructuras, txtversionCE, False)
             Catch ex As Exception
                 myLog(ex.ToString, True, True)
             End Try

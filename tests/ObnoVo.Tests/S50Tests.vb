@@ -270,6 +270,27 @@ Public Class S50Tests
     End Sub
 
     <Fact>
+    Public Sub Estructuras_UnaCreacionQueNoPuedeConectarNoSeDaPorHecha()
+        ' The program's folder, as its start makes it, without the control file.
+        Directory.CreateDirectory(Path.Combine(Environ("homedrive"), "obnovo"))
+        Dim control As String = Environ("homedrive") & "\Obnovo\crearestructuras.control"
+        If My.Computer.FileSystem.FileExists(control) Then My.Computer.FileSystem.DeleteFile(control)
+        ' A Comunes database the server does not have: the connection fails, no structure is made.
+        Dim anterior As String = Comunes
+        Comunes = "SINCOMUNES"
+        Try
+            myERP.crearEstructuras(False)
+        Finally
+            Comunes = anterior
+        End Try
+
+        Assert.False(My.Computer.FileSystem.FileExists(control))
+        ' Run to its end, it is.
+        myERP.crearEstructuras(False)
+        Assert.True(My.Computer.FileSystem.FileExists(control))
+    End Sub
+
+    <Fact>
     Public Sub Stock_CalcularSubirStockRecalculaElStockDelERPDesdeSusAlmacenes()
         TiendaPropia()
         For Each ajuste In {({"AlmacenTienda", "##"}), ({"AlmacenesExcluir", ""}), ({"EmpresaDocumentos", "01"}), ({"TarifaTienda", "02"}), ({"TallasColores", "True"}), ({"NoRestarPedive", "True"}), ({"NoSumarPedico", "True"})}
