@@ -756,7 +756,7 @@ Public Class ConfiguracioParametres
 
     <Category("ImportarTodo"), Description("Se salta validacion que hay muchos menos productos de carga que antes, para subidas mas restringuidas")> Public Property NoValidarArticulosQueSubiran As Boolean
     <Category("ImportarTodo"), Description("Se salta todo lo posible para importar solo articulos")> Public Property ImportarTodoMinimo As Boolean
-    <Category("ImportarTodo"), Description("Se importan los campos descritos en esta variable desde el ERP al eShop. Si no se quiere importar nada poner el valor '0'. Por defecto, si el campo esta vacio, el valor es #A0:meta_titulo;#A1:meta_keywords;#A1:meta_descripcion;@#@:destacado;#@#:TextoDisponible;##@:TextoNoDisponible;#@@:pesoprestashop;##$:No_Boton_Venta;#A5:montaje ")> Public Property ImportarCamposAdicionales As String
+    <Category("ImportarTodo"), Description("Se importan los campos descritos en esta variable desde el ERP al eShop. Si no se quiere importar nada poner el valor '0'. Por defecto, si el campo esta vacio, el valor es #A0:meta_titulo;#A1:meta_keywords;#A2:meta_descripcion;@#@:destacado;#@#:TextoDisponible;##@:TextoNoDisponible;#@@:pesoprestashop;##$:No_Boton_Venta;#A5:montaje ")> Public Property ImportarCamposAdicionales As String
     <Category("ImportarTodo"), Description("Directorio donde se guardan las imagenes por defecto. Se busca la imagen en directorio dado y si no tiene en el directorio por defecto. Se necesita si es un S50 que no guarda el path con el archivo. opcional en otros ERP")> Public Property CarpetaPredetImagenes As String
     ''' <summary>
     ''' Kept as text holding a fraction: 0.25 means that a 25 % discount or more marks the product

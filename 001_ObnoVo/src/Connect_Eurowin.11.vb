@@ -111,7 +111,7 @@ Partial Public Class Connect_Eurowin
         execERP(Sentencia, 4)
 
         ' antiguo esquema, se usaba la tabla de preferencias
-        Dim coleccion_campos As String = "#A0:meta_titulo;#A1:meta_keywords;#A1:meta_descripcion;@#@:destacado;#@#:TextoDisponible;##@:TextoNoDisponible;#@@:pesoprestashop;##$:No_Boton_Venta;#A5:montaje"
+        Dim coleccion_campos As String = "#A0:meta_titulo;#A1:meta_keywords;#A2:meta_descripcion;@#@:destacado;#@#:TextoDisponible;##@:TextoNoDisponible;#@@:pesoprestashop;##$:No_Boton_Venta;#A5:montaje"
 
         'nuevo esquema, se toma de la configuracion ImportarCamposAdicionales
         If Trim(RecuperarValoresConfiguracion("ImportarCamposAdicionales", False).ToString()) <> "" Then

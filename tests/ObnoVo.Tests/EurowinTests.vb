@@ -734,6 +734,20 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
+    Public Sub Todo_LaMetaDescripcionDelArticuloVieneDeSuCampoAdicional()
+        GrupoEurowin()
+        ' No list of extra fields set: the default one.
+        Configurar("ImportarCamposAdicionales|", "OpcPublicar|True", "SubirSinStock|True", "NoSinImagen|False")
+        ' Crear Estructuras gives every article an empty row for these fields.
+        limpiar.Add(Sub() myERP.execERP("update [2025EW].dbo.multicam set valor='' where codigo='TAZ001' and campo in ('#A1','#A2')", 4))
+        Assert.True(myERP.execERP("delete from [2025EW].dbo.multicam where codigo='TAZ001' and campo in ('#A1','#A2'); insert into [2025EW].dbo.multicam (fichero,codigo,campo,valor) values ('ARTICULO','TAZ001','#A1','taza, cafe'),('ARTICULO','TAZ001','#A2','Taza blanca de 33 cl')", 4))
+
+        myERP.prepararTablaArticulosaSubir()
+
+        Assert.Equal("taza, cafe|Taza blanca de 33 cl", ValorErp("select rtrim(meta_keywords)+'|'+rtrim(meta_descripcion) from [2025EW].dbo.TempPresta0 where codigo='TAZ001'"))
+    End Sub
+
+    <Fact>
     Public Sub Estructuras_LaTablaAntiguaDeIdiomasAdicionalesConFilasRecibeLaTienda()
         GrupoEurowin()
         ' EWPrestaShopAdiIdioma as older versions made it: one row and no store column.
