@@ -104,8 +104,8 @@ Partial Public Class Connect_Eurowin
         Dim strQ As String
         strQ = "if not exists (select codigo from [" & Gestion & "].dbo.multicam where codigo='" & codigo.Replace("'", "'+char(39)+'") & "' and [fichero]='ARTICULO' and campo='###' ) " &
             "insert into [" & Gestion & "].dbo.multicam ([codigo],[fichero],[campo],[valor]) values " &
-                "('" & codigo.Replace("'", "'+char(39)+'") & "','ARTICULO','###','" & ValorMulticam & "' ) " &
-            " else update [" & Gestion & "].dbo.multicam set valor='" & ValorMulticam & "' where codigo='" & codigo.Replace("'", "'+char(39)+'") & "' and [fichero]='ARTICULO' and campo='###' "
+                "('" & codigo.Replace("'", "'+char(39)+'") & "','ARTICULO','###','" & ValorMulticam.Replace("'", "'+char(39)+'") & "' ) " &
+            " else update [" & Gestion & "].dbo.multicam set valor='" & ValorMulticam.Replace("'", "'+char(39)+'") & "' where codigo='" & codigo.Replace("'", "'+char(39)+'") & "' and [fichero]='ARTICULO' and campo='###' "
 
         execERP(strQ, 4)
     End Sub

@@ -748,6 +748,14 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
+    Public Sub Publicar_ElValorDelCampoDePublicacionSeGuardaConSuApostrofo()
+        GrupoEurowin()
+        limpiar.Add(Sub() myERP.execERP("delete from [2025EW].dbo.multicam where codigo='TAZ001' and campo='###'", 4))
+        myERP.update_ArticleMulticamEurowin("TAZ001", "l'oferta")
+        Assert.Equal("l'oferta", ValorErp("select valor from [2025EW].dbo.multicam where codigo='TAZ001' and campo='###'"))
+    End Sub
+
+    <Fact>
     Public Sub Estructuras_LaTablaAntiguaDeIdiomasAdicionalesConFilasRecibeLaTienda()
         GrupoEurowin()
         ' EWPrestaShopAdiIdioma as older versions made it: one row and no store column.
