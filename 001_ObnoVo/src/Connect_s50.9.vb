@@ -161,7 +161,7 @@ Partial Public Class Connect_s50
         If Trim(RecuperarValoresConfiguracion("ImportarCamposAdicionales", False).ToString) <> "" Then
             ' A non-empty ImportarCamposAdicionales replaces the whole default list; it is not
             ' merged. The value "0" disables all entries. Entries are "field:column" separated by
-            ' ';'. #A1 feeds two columns.
+            ' ';'.
             camposOpcionales = Trim(RecuperarValoresConfiguracion("ImportarCamposAdicionales", False).ToString)
         End If
         'Lanzamos la actualización sobre la tabla TempPresta con todos los campos opcionales
