@@ -278,16 +278,15 @@ Partial Public Class Connect_Prestashop17
             Try
                 RowCaracteristicas(0)("Existe") = 1
                 If Trim(RowCaracteristicas(0)("name").ToString) <> NombreCaracteristica Then
-                    ' Single quotes are spliced out through char(39). For example, O'Neil becomes
-                    ' concat('O',char(39),'Neil'), so the name never closes the SQL literal.
-                    execeShop("update " & PrefijoTablasBBDD & "feature_lang set name=concat('" & Replace(NombreCaracteristica, "'", "',char(39),'") & "') where id_feature=" & idCaracteristica & " and id_lang=" & Id_lang_Principal & "", 8)
+                    ' The name goes as a parameter, so a quote or a backslash in it is stored as written.
+                    execeShopParametros("update " & PrefijoTablasBBDD & "feature_lang set name=@name where id_feature=" & idCaracteristica & " and id_lang=" & Id_lang_Principal & "", New MySqlParameter("@name", NombreCaracteristica))
                 End If
             Catch ex As Exception
                 myLog("Error actualizando la caracteristica de producto. " & ex.ToString, True, True)
             End Try
         Else
             Try
-                execeShop("insert into " & PrefijoTablasBBDD & "feature_lang (id_feature,id_lang,name) values (" & idCaracteristica & "," & Id_lang_Principal & ",concat('" & Replace(NombreCaracteristica, "'", "',char(39),'") & "'))", 8)
+                execeShopParametros("insert into " & PrefijoTablasBBDD & "feature_lang (id_feature,id_lang,name) values (" & idCaracteristica & "," & Id_lang_Principal & ",@name)", New MySqlParameter("@name", NombreCaracteristica))
                 ' The table is looked up in the store's own schema only.
                 If geteShopSingleValue("SELECT table_name FROM information_schema.tables WHERE table_schema = DATABASE() AND table_name = '" & PrefijoTablasBBDD & "pf_show_features'") <> "" Then
                     Try
@@ -319,11 +318,11 @@ Partial Public Class Connect_Prestashop17
     Public Sub updateIdiomaCaracteristica(ByVal idCaracteristica As String, ByVal id_lang As String, ByVal NombreCaracteristica As String, ByVal RowsTablaIdiomasfeature() As DataRow)
         ' There is no Try here, so a failed insert or update reaches the caller.
         If RowsTablaIdiomasfeature.Count = 0 Then
-            execeShop("insert into " & PrefijoTablasBBDD & "feature_lang (id_feature,id_lang,name) values (" & idCaracteristica & "," & id_lang & ",concat('" & Replace(NombreCaracteristica, "'", "',char(39),'") & "'))", 8)
+            execeShopParametros("insert into " & PrefijoTablasBBDD & "feature_lang (id_feature,id_lang,name) values (" & idCaracteristica & "," & id_lang & ",@name)", New MySqlParameter("@name", NombreCaracteristica))
         Else
             RowsTablaIdiomasfeature(0)("existe") = 1
             If Trim(RowsTablaIdiomasfeature(0)("name").ToString) <> NombreCaracteristica Then
-                execeShop("update " & PrefijoTablasBBDD & "feature_lang set name=concat('" & Replace(NombreCaracteristica, "'", "',char(39),'") & "') where id_feature=" & idCaracteristica & " and id_lang=" & id_lang & "", 8)
+                execeShopParametros("update " & PrefijoTablasBBDD & "feature_lang set name=@name where id_feature=" & idCaracteristica & " and id_lang=" & id_lang & "", New MySqlParameter("@name", NombreCaracteristica))
             End If
         End If
     End Sub

@@ -379,6 +379,20 @@ Public Class MembersTests
         Assert.Equal(iva.ToString, myeShop.geteShopSingleValue("select id_tax from ps_tax_rule where id_tax_rules_group=" & iva))
     End Sub
 
+    <Fact>
+    Public Sub Caracteristicas_ElNombreConBarraInvertidaSeGuardaComoSeEscribe()
+        Conectar()
+        ConectarTienda()
+        Dim id As String = (900000 + New Random().Next(99999)).ToString
+        limpiar.Add(Sub() myeShop.execeShop("delete from ps_feature_lang where id_feature=" & id))
+
+        myeShop.updateCaracteristiques(id, "Alto\Ancho", New DataRow() {})
+        myeShop.updateIdiomaCaracteristica(id, "2", "Height\Width", New DataRow() {})
+
+        Assert.Equal("Alto\Ancho", myeShop.geteShopSingleValue("select name from ps_feature_lang where id_feature=" & id & " and id_lang=" & Id_lang_Principal))
+        Assert.Equal("Height\Width", myeShop.geteShopSingleValue("select name from ps_feature_lang where id_feature=" & id & " and id_lang=2"))
+    End Sub
+
 End Class
 
 <CollectionDefinition("Miembros", DisableParallelization:=True)>
