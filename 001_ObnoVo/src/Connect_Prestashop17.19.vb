@@ -106,6 +106,8 @@ Partial Public Class Connect_Prestashop17
                 Disponibilidad = data("stockultimo").ToString
             End If
 
+            precio = Val("0" & Trim(data("pvp").ToString.Replace(",", ".")))
+            precio_espannol = Val("0" & Trim(data("pvpr").ToString.Replace(",", ".")))
             If precio = 0 Then
                 visibilitat = 0
             Else
