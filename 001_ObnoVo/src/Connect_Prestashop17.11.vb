@@ -160,13 +160,13 @@ Partial Public Class Connect_Prestashop17
         End If
 
 
-        ' Every version except 1.3 gets fixed dates on special prices. Only rows whose from or to
-        ' date evaluates to zero, such as an all-zero datetime, are changed.
+        ' Every version except 1.3 gets fixed dates on special prices. Only a from or to date that
+        ' evaluates to zero, such as an all-zero datetime, is changed; the row's other date stays.
         If Left(Trim(VersionBBDD), 3) <> "1.3" Then
             ' actualmente hay que marcar precios habituales con fechas>2001 porque sino no se mostrará el precio antes del descuento en la portada,ficha de producto y listados de productos.
             ' marcamos como fecha inicio desde 01-01-2001 a final indefinido para que se muestren
             ' con el cambio que  hay que marcar también fechas en el PrestaCreate en el precio de venta, si no, el producto NO aparecerá en todas esas pantallas
-            execeShop("update " & PrefijoTablasBBDD & "specific_price set `from`='2001-01-01',`to`='2025-01-01 23:59:59' where not date(`from`) or not date(`to`)", 8)
+            execeShop("update " & PrefijoTablasBBDD & "specific_price set `from`=if(date(`from`),`from`,'2001-01-01'),`to`=if(date(`to`),`to`,'2099-01-01 23:59:59') where not date(`from`) or not date(`to`)", 8)
         End If
 
     End Sub

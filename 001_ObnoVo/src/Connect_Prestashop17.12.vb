@@ -129,7 +129,7 @@ Partial Public Class Connect_Prestashop17
         ' Invalid `from` and `to` values are replaced with fixed defaults before the rows are
         ' read.
         execeShop("update " & PrefijoTablasBBDD & "specific_price set `from`='2020-01-01' where not date(`from`)", 8)
-        execeShop("update " & PrefijoTablasBBDD & "specific_price set `to`='2025-01-01 23:59:59' where  not date(`to`)", 8)
+        execeShop("update " & PrefijoTablasBBDD & "specific_price set `to`='2099-01-01 23:59:59' where  not date(`to`)", 8)
         Return getDataAdapter("select *,0 as existe from " & PrefijoTablasBBDD & "specific_price where  id_customer=0 and not (id_group between 2000000 and 2999999) and  id_product in (select id_product from " & PrefijoTablasBBDD & "product where not id_category_default=" & CategoriaDescatalogadosDefault & ")", 0)
     End Function
 

@@ -393,6 +393,33 @@ Public Class MembersTests
         Assert.Equal("Height\Width", myeShop.geteShopSingleValue("select name from ps_feature_lang where id_feature=" & id & " and id_lang=2"))
     End Sub
 
+    <Fact>
+    Public Sub PreciosEspecificos_UnaFechaCeroQuedaSinFinYLaOtraSeConserva()
+        Conectar()
+        ConectarTienda()
+        Dim producto As String = (900000 + New Random().Next(99999)).ToString
+        limpiar.Add(Sub() myeShop.execeShop("delete from ps_specific_price where id_product=" & producto))
+        Dim fechas As String = "select group_concat(date_format(`from`,'%Y-%m-%d'),'|',date_format(`to`,'%Y-%m-%d') order by id_group) from ps_specific_price where id_product=" & producto
+
+        ' A price with neither date, as the shop leaves one that never ends.
+        myeShop.execeShop("insert into ps_specific_price (id_product,id_group,`from`,`to`) values (" & producto & ",1,'0000-00-00','0000-00-00')")
+        myeShop.getOfertasArticulos2()
+        Assert.Equal("2020-01-01|2099-01-01", myeShop.geteShopSingleValue(fechas))
+
+        ' The category cleanup fills in the zero date alone: an end or a start already set stays.
+        myeShop.execeShop("update ps_specific_price set `from`='0000-00-00',`to`='0000-00-00' where id_product=" & producto)
+        myeShop.execeShop("insert into ps_specific_price (id_product,id_group,`from`,`to`) values (" & producto & ",2,'0000-00-00','2030-06-30 23:59:59'),(" & producto & ",3,'2030-01-01','0000-00-00')")
+        ' With languages uploaded, the cleanup keeps every category's other languages.
+        Dim idiomas As String = RecuperarValoresConfiguracion("IdiomasSubir", False).ToString, multi As String = MultiIdi
+        updateValorConfiguracion("IdiomasSubir", "True") : MultiIdi = "MULTIII1"
+        Try
+            myeShop.cleanupCategoryObsolete(New DataTable, New DataTable)
+        Finally
+            updateValorConfiguracion("IdiomasSubir", idiomas) : MultiIdi = multi
+        End Try
+        Assert.Equal("2001-01-01|2099-01-01,2001-01-01|2030-06-30,2030-01-01|2099-01-01", myeShop.geteShopSingleValue(fechas))
+    End Sub
+
 End Class
 
 <CollectionDefinition("Miembros", DisableParallelization:=True)>
