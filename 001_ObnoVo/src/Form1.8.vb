@@ -350,9 +350,9 @@ Partial Public Class Form1
     Private Sub Button29_Click(sender As Object, e As System.EventArgs) Handles Button29.Click
 
         If RadioButton3.Checked Then '//FreeFeaturesList
-            Url = "http://data.icecat.biz/export/freexml/ES/"
+            Url = "http://data.icecat.biz/export/freexml/refs/FeaturesList.xml.gz"
         Else
-            Url = "http://data.icecat.biz/export/level4/ES/"
+            Url = "http://data.icecat.biz/export/level4/refs/FeaturesList.xml.gz"
         End If
 
         ArchivoDescargar = "FeaturesList.xml.gz" '//or can be another name
