@@ -2,9 +2,10 @@
 ' - /xml_s3/xml_server3.cgi?ean_upc=EAN;lang=xx;output=productxml (Form1.7.vb Button26, Form1.8.vb
 '   ImportarIcecatEurowin) with the product sheet data/icecat/<EAN>.xml, or, for an EAN it does not
 '   hold, Icecat's "not found" sheet (Product Code="-1");
-' - /export/freexml/<LANG>/ and /export/level4/<LANG>/ (also .../FeaturesList.xml.gz there and
-'   under refs/), Form1.8.vb Button29, with the feature catalogue data/icecat/FeaturesList.xml,
-'   gzipped on the way out, to a client that sends HTTP basic credentials (else 401 asking for them).
+' - /export/freexml/refs/FeaturesList.xml.gz and /export/level4/refs/FeaturesList.xml.gz, Form1.8.vb
+'   Button29, with the feature catalogue data/icecat/FeaturesList.xml, gzipped on the way out, and a
+'   folder there (ending in /) with its HTML listing, to a client that sends HTTP basic credentials
+'   (else 401 asking for them).
 
 Imports System.IO.Compression
 
@@ -16,12 +17,13 @@ Public Module ServidorIcecat
         If ruta = "/xml_s3/xml_server3.cgi" Then Return FichaProducto(p, carpeta)
 
         If ruta.StartsWith("/export/freexml/") OrElse ruta.StartsWith("/export/level4/") Then
-            If Not (ruta.EndsWith("/") OrElse ruta.EndsWith("/featureslist.xml.gz")) Then Return Respuesta.NoEncontrado(p)
+            If Not (ruta.EndsWith("/") OrElse ruta.EndsWith("/refs/featureslist.xml.gz")) Then Return Respuesta.NoEncontrado(p)
             If Not CredencialesPresentes(p) Then
                 Dim r = Respuesta.Texto(401, "text/html; charset=utf-8", "<html><body>401 Authorization Required</body></html>")
                 r.AnadirCabecera("WWW-Authenticate", "Basic realm=""Icecat""")
                 Return r
             End If
+            If ruta.EndsWith("/") Then Return Respuesta.Texto(200, "text/html; charset=utf-8", "<html><body><h1>Index of " & p.Ruta & "</h1><a href=""refs/"">refs/</a></body></html>")
             Dim xml = File.ReadAllBytes(Path.Combine(carpeta, "FeaturesList.xml"))
             Dim comprimido As New MemoryStream()
             Using gz As New GZipStream(comprimido, CompressionLevel.Optimal, True)
