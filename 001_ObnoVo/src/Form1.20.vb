@@ -69,7 +69,7 @@ Partial Public Class Form1
         If ComboBox6.Items.Count = 0 Then Exit Sub
         Ejercicio = CStr(ComboBox6.SelectedItem)
         ' The first selection only records the index as the baseline; later changes ask for
-        ' confirmation.
+        ' confirmation, and a confirmed change becomes the baseline.
         If IndiceAnteriorEjercicioPedido = "" Then
             IndiceAnteriorEjercicioPedido = CStr(ComboBox6.SelectedIndex)
         Else
@@ -78,6 +78,7 @@ Partial Public Class Form1
                 ' the stored one, so no second prompt appears.
                 Dim respuesta As MsgBoxResult = CInt(myLog_msgBox("¿seguro que deseas cambiar el ejercicio donde se importaran los pedidos?", vbYesNoCancel))
                 If respuesta = vbNo Or respuesta = vbCancel Then ComboBox6.SelectedIndex = IndiceAnteriorEjercicioPedido
+                IndiceAnteriorEjercicioPedido = CStr(ComboBox6.SelectedIndex)
                 Ejercicio = CStr(ComboBox6.SelectedItem)
             End If
             Ejercicio = CStr(ComboBox6.SelectedItem)

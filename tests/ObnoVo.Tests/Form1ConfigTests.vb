@@ -9,7 +9,7 @@ Imports ObnoVo
 ''' "stubs/prestashop/hosts.sh config" writes (s50 on the SQL Server stand-in, the shop on the local
 ''' hosts), after Crear Estructuras where the Obnovo tables are missing. As in the other test classes the
 ''' program runs with modoConsola (no wait window, messages to the log); a test turns it off with
-''' Ventana only where the job needs the window's answers. Message boxes are answered Yes and file
+''' Ventana only where the job needs the window's answers. Message boxes are answered Respuesta (Yes) and file
 ''' dialogs keep the name set before them (an Open dialog gets FicheroAbrir typed in). The automatic
 ''' backup of the start-up goes to a folder of its own (Servidor).
 ''' </summary>
@@ -20,6 +20,7 @@ Public Class Form1Arrancado
     Public ReadOnly F1 As Form1
     Public ReadOnly Carpeta As String = Path.Combine(If(Environment.GetEnvironmentVariable("HOSTS_DIR"), "/tmp/obnovo-hosts"), "temp", "form1config-" & Guid.NewGuid().ToString("N").Substring(0, 6))
     Public FicheroAbrir As String = ""
+    Public Respuesta As DialogResult = DialogResult.Yes
     Private ReadOnly dialogos As New Timer With {.Interval = 100}
 
     Public Sub New()
@@ -71,7 +72,7 @@ Public Class Form1Arrancado
                 controles.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = FicheroAbrir
                 controles.OfType(Of Button).First(Function(b) b.Text = "Open").PerformClick()
             Else
-                abierto.DialogResult = DialogResult.Yes
+                abierto.DialogResult = Respuesta
             End If
         Next
     End Sub
@@ -476,6 +477,30 @@ Public Class Form1ConfigTests
         Assert.Equal("Error al enviar el correo", f.Label134.Text)
         f.CheckBox58.Checked = False
         Assert.False(f.TextBox69.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub Pedidos_UnCambioDeEjercicioCanceladoVuelveAlUltimoConfirmado()
+        Dim ejercicioAntes As String = Ejercicio, indiceAntes As String = IndiceAnteriorEjercicioPedido
+        limpiar.Add(Sub()
+                        Ejercicio = ejercicioAntes
+                        IndiceAnteriorEjercicioPedido = indiceAntes
+                        arranque.Respuesta = DialogResult.Yes
+                    End Sub)
+        Conservar(f.ComboBox6)
+        f.ComboBox6.SelectedIndex = 1
+        IndiceAnteriorEjercicioPedido = "1"
+        modoConsola = False
+        Try
+            ' Year 0 confirmed, then year 1 asked for and answered No: year 0 stays.
+            f.ComboBox6.SelectedIndex = 0
+            arranque.Respuesta = DialogResult.No
+            f.ComboBox6.SelectedIndex = 1
+        Finally
+            modoConsola = True
+        End Try
+        Assert.Equal(0, f.ComboBox6.SelectedIndex)
+        Assert.Equal(f.ComboBox6.Items(0).ToString, Ejercicio)
     End Sub
 
     <Fact>
