@@ -82,7 +82,7 @@ Partial Public Class Form1
                     Else
 
                         'En función del tipo de dato obtendré un valor com0 o sin comillas.
-                        If LCase(Tipodato) = "varchar" Or LCase(Tipodato) = "text" Or LCase(Tipodato) = "longtext" Or LCase(Tipodato) = "float" Or LCase(Tipodato) = "Enum" Or LCase(Tipodato) = "char" Then ' varchar
+                        If LCase(Tipodato) = "varchar" Or LCase(Tipodato) = "text" Or LCase(Tipodato) = "longtext" Or LCase(Tipodato) = "float" Or LCase(Tipodato) = "enum" Or LCase(Tipodato) = "char" Then ' varchar
                             If IsDBNull(valor(NombreCampo)) Then
                                 String_add = "null"
                             Else
