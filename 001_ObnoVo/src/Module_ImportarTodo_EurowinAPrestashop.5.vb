@@ -756,7 +756,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                 Try
                     myData = myeShop.getOrderHistory(myData_cabecera_ped("id_order").ToString)
                     Do While myData.Read
-                        observaciones = Replace(observaciones & vbCrLf & myData("date_add").ToString & " - " & Trim(myData("name").ToString), "'", "'+char(39)+'")
+                        observaciones &= vbCrLf & myData("date_add").ToString & " - " & Trim(myData("name").ToString)
                     Loop
                     myData.Close()
                 Catch ex As Exception
@@ -768,7 +768,8 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                 observaciones = observaciones.Replace(Chr(146), "'")
                 observaciones = observaciones.Replace(Chr(147), "'")
                 observaciones = observaciones.Replace(Chr(148), "'")
-                observaciones = observaciones.Replace("'", "'+char(39)+'")
+                ' The shipping data (ing_*) come escaped already: undone first, so every quote is escaped once.
+                observaciones = observaciones.Replace("'+char(39)+'", "'").Replace("'", "'+char(39)+'")
 
                 observaciones &= vbCrLf & vbCrLf & "***Mensajes del pedido***"
                 Try

@@ -379,6 +379,33 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
+    Public Sub Pedidos_LaObservacionGuardaElApostrofoDelAliasUnaVez()
+        GrupoEurowin()
+        Inicializar_todo()
+        TiendaPropia()
+        JuntoAlPrograma("email.htm")
+        ' The first order, with its two states, to an address whose alias has an apostrophe.
+        myeShop.setOrderDownloaded("2", "now()")
+        myeShop.setOrderDownloaded("3", "now()")
+        myeShop.execeShop("update ew_address set alias='Casa d''en Juan' where id_address=1", 8)
+        Configurar("DescargaPresup|True", "AltaCliente|False", "AsociarCliente|False", "AccionInsertarPortes|2", "TipoIvaPortesPedidos|03", "TipoPortes_pedidos|1", "NoEstados|True", "ClientePedido|", "DiasEntrega|")
+        Dim donde As String = " where empresa='01' and letra='WB' and rtrim(ltrim(numero))='1'"
+        limpiar.Add(Sub()
+                        For Each tabla In {"c_presuv", "d_presuv", "portes_pdv", "contado"}
+                            myERP.execERP("delete from [2025EW].dbo." & tabla & donde, 4)
+                        Next
+                        myERP.execERP("delete from [2025EW].dbo.env_cli where cliente='4300000001'", 4)
+                        myERP.execERP("delete from [2025EW].dbo.fpag where nombre='TRANSFERENCIA BANCARIA'", 4)
+                    End Sub)
+
+        miDescargaPedidos()
+
+        Dim observacio As String = ValorErp("select convert(varchar(8000),observacio) from [2025EW].dbo.c_presuv" & donde)
+        Assert.Contains("Alias: Casa d'en Juan" & vbCrLf, observacio)
+        Assert.DoesNotContain("char(39)", observacio)
+    End Sub
+
+    <Fact>
     Public Sub Todo_ElCatalogoDeEurowinSubeALaTienda()
         GrupoEurowin()
         Inicializar_todo()
