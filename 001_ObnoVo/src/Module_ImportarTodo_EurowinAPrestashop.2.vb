@@ -1473,6 +1473,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                 SubirItem = False
                 If DrGrupos.Count = 0 Then
                     SubirItem = True
+                    IdMarca = 0
                 Else
                     DrGrupos(0)("date_upd") = FechaActualizacion
                     If Trim(DrGrupos(0)("name").ToString) <> Trim(My_DR_SQL("nombre")) Then

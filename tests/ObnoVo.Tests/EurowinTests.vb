@@ -433,6 +433,33 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
+    Public Sub Todo_ElLogoDeUnaMarcaNuevaNoVaAOtraMarca()
+        GrupoEurowin()
+        Inicializar_todo()
+        TiendaPropia()
+        StockDeLaSemilla()
+        Configurar("TallasColores|True", "SubirSinStock|True", "SubirPreciosCero|False", "OpcPublicar|True", "EscandallosCero|True", "NoMostrarBarras|False", "ComprobarEAN|False")
+        ' In the category Hogar the kit is of Acme, already the shop's brand 1, and the cup of Casa
+        ' Nostra, after it, new and with a logo.
+        CategoriaHogar()
+        myERP.execERP("update [2025EW].dbo.articulo set marca='ACME' where codigo='KIT001'", 4)
+        limpiar.Add(Sub() myERP.execERP("update [2025EW].dbo.articulo set marca='CASA' where codigo='KIT001'", 4))
+        myeShop.execeShop("update ew_manufacturer set codigoew='ACME' where id_manufacturer=1", 8)
+        ' The path fills marcas.foto's 50 characters: a shorter one comes back padded with blanks.
+        Dim logo As String = Path.Combine(carpeta, "casa".PadRight(45 - carpeta.Length, "x"c) & ".jpg")
+        Using imagen As New System.Drawing.Bitmap(40, 20)
+            imagen.Save(logo, System.Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        myERP.execERP("update [2025EW].dbo.marcas set foto='" & logo & "' where codigo='CASA'", 4)
+        limpiar.Add(Sub() myERP.execERP("update [2025EW].dbo.marcas set foto='' where codigo='CASA'", 4))
+
+        ImportarCategoriasPrestashop()
+
+        ' Casa Nostra's logo waits for its own id; brand 1 gets no logo date.
+        Assert.Equal("0", myeShop.geteShopSingleValue("select count(*) from ew_manufacturer where fechaimagen is not null").ToString)
+    End Sub
+
+    <Fact>
     Public Sub Productos_LaBusquedaLlevaALaFichaConSuStockYLaFichaSeGuarda()
         GrupoEurowin()
         ' The connection Form1's start-up opens for the queries the form runs itself.
