@@ -224,7 +224,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                     Else
                         'Actualizar cliente y dejarlo con el flag = 0
 
-                        myERP.getERP_updateClientNewsletter(Codigocliente, Email, nomcliente)
+                        myERP.actualizarClienteERPNewsletter(0, Codigocliente, nomcliente, Email)
 
                     End If
 

@@ -379,6 +379,21 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
+    Public Sub Clientes_LaNewsletterQuitaElContactoDelClienteQueSeDaDeBaja()
+        GrupoEurowin()
+        TiendaPropia()
+        ' Marta, the ERP's customer 4300000002, is in the shop without the newsletter, and in the ERP still with it.
+        myeShop.execeShop("update ew_customer set email='marta@example.com',newsletter=0 where id_customer=2", 8)
+        myERP.execERP("insert into [2025EW].dbo.cont_cli (cliente,linea,persona,cargo,email) values ('4300000002',901,'Marta Puig','NEWSLETTER','marta@example.com')", 4)
+        limpiar.Add(Sub() myERP.execERP("delete from [2025EW].dbo.cont_cli where cliente='4300000002' and cargo='NEWSLETTER'", 4))
+
+        ' Clientes' process "newsletter" (ComboBox13, index 4).
+        ImportarTodosNewletter()
+
+        Assert.Equal("0", ValorErp("select count(*) from [2025EW].dbo.cont_cli where cliente='4300000002' and cargo='NEWSLETTER'"))
+    End Sub
+
+    <Fact>
     Public Sub Pedidos_LaObservacionGuardaElApostrofoDelAliasUnaVez()
         GrupoEurowin()
         Inicializar_todo()
