@@ -361,6 +361,8 @@ Public Class EurowinTests
         ' "Descargar como presupuesto" (CheckBox87), for the shop's first order only.
         myeShop.setOrderDownloaded("2", "now()")
         myeShop.setOrderDownloaded("3", "now()")
+        ' Its delivery address's alias has an apostrophe, which reaches the notes once.
+        myeShop.execeShop("update ew_address set alias='Casa d''en Juan' where id_address=1", 8)
         Configurar("DescargaPresup|True", "AltaCliente|False", "AsociarCliente|False", "AccionInsertarPortes|2", "TipoIvaPortesPedidos|03", "TipoPortes_pedidos|1", "NoEstados|True", "ClientePedido|", "DiasEntrega|")
         Dim donde As String = " where empresa='01' and letra='WB' and rtrim(ltrim(numero))='1'"
         limpiar.Add(Sub()
@@ -376,6 +378,9 @@ Public Class EurowinTests
         Assert.Equal("4300000001", ValorErp("select cliente from [2025EW].dbo.c_presuv" & donde))
         Assert.Equal("CAM001", ValorErp("select articulo from [2025EW].dbo.d_presuv" & donde & " and linia=1"))
         Assert.Equal("0", ValorErp("select count(*) from [2025EW].dbo.c_pedive" & donde))
+        Dim observacio As String = ValorErp("select convert(varchar(8000),observacio) from [2025EW].dbo.c_presuv" & donde)
+        Assert.Contains("Alias: Casa d'en Juan" & vbCrLf, observacio)
+        Assert.DoesNotContain("char(39)", observacio)
     End Sub
 
     <Fact>
@@ -391,33 +396,6 @@ Public Class EurowinTests
         ImportarTodosNewletter()
 
         Assert.Equal("0", ValorErp("select count(*) from [2025EW].dbo.cont_cli where cliente='4300000002' and cargo='NEWSLETTER'"))
-    End Sub
-
-    <Fact>
-    Public Sub Pedidos_LaObservacionGuardaElApostrofoDelAliasUnaVez()
-        GrupoEurowin()
-        Inicializar_todo()
-        TiendaPropia()
-        JuntoAlPrograma("email.htm")
-        ' The first order, with its two states, to an address whose alias has an apostrophe.
-        myeShop.setOrderDownloaded("2", "now()")
-        myeShop.setOrderDownloaded("3", "now()")
-        myeShop.execeShop("update ew_address set alias='Casa d''en Juan' where id_address=1", 8)
-        Configurar("DescargaPresup|True", "AltaCliente|False", "AsociarCliente|False", "AccionInsertarPortes|2", "TipoIvaPortesPedidos|03", "TipoPortes_pedidos|1", "NoEstados|True", "ClientePedido|", "DiasEntrega|")
-        Dim donde As String = " where empresa='01' and letra='WB' and rtrim(ltrim(numero))='1'"
-        limpiar.Add(Sub()
-                        For Each tabla In {"c_presuv", "d_presuv", "portes_pdv", "contado"}
-                            myERP.execERP("delete from [2025EW].dbo." & tabla & donde, 4)
-                        Next
-                        myERP.execERP("delete from [2025EW].dbo.env_cli where cliente='4300000001'", 4)
-                        myERP.execERP("delete from [2025EW].dbo.fpag where nombre='TRANSFERENCIA BANCARIA'", 4)
-                    End Sub)
-
-        miDescargaPedidos()
-
-        Dim observacio As String = ValorErp("select convert(varchar(8000),observacio) from [2025EW].dbo.c_presuv" & donde)
-        Assert.Contains("Alias: Casa d'en Juan" & vbCrLf, observacio)
-        Assert.DoesNotContain("char(39)", observacio)
     End Sub
 
     <Fact>
