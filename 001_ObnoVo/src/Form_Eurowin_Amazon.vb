@@ -269,6 +269,7 @@ Partial Public Class Form_Eurowin_Amazon
                 Catch ex As Exception
 
                 End Try
+                reader.Close()
             End If
 
         End If

@@ -131,6 +131,20 @@ Public Class AmazonTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub PestanaERP_ListaLosAlmacenesCadaVezQueSeAbre()
+        Conectar()
+        Dim almacenes As Integer = CInt(myEU.getERPSingleValue("select count(*) from [" & Gestion & "].dbo.almacen"))
+        Using f As New Form_Eurowin_Amazon
+            ' More openings than the ERP connection has slots for readers.
+            For i = 1 To 20
+                Pulsar(f, "TabControl15_SelectedIndexChanged")
+            Next
+            Assert.NotEqual(0, almacenes)
+            Assert.Equal(almacenes, f.CheckedListBox1.Items.Count)
+        End Using
+    End Sub
+
     ''' <summary>The supplier files of the tests, downloaded and pointed at as the window does.</summary>
     Private Sub FicherosProveedores()
         ServidorTechdata()
