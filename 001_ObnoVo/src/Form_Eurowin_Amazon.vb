@@ -232,8 +232,9 @@ Partial Public Class Form_Eurowin_Amazon
         Dim ruta As String
         If TabControl15.SelectedIndex = 2 Then
             ruta = TextBox13.Text
-            ' Appends a trailing backslash so the file names below join onto the folder.
-            If Not ruta.Substring(ruta.Length - 1, 1) = "\" Then
+            ' Appends a trailing backslash so the file names below join onto the folder; with no
+            ' folder they stay bare names.
+            If ruta <> "" AndAlso Not ruta.Substring(ruta.Length - 1, 1) = "\" Then
                 ruta = ruta & "\"
             End If
 

@@ -132,6 +132,16 @@ Public Class AmazonTests
     End Sub
 
     <Fact>
+    Public Sub PestanaTechdata_SinCarpetaNombraLosFicherosSolos()
+        Using f As New Form_Eurowin_Amazon
+            f.TextBox13.Text = ""
+            f.TabControl15.SelectedIndex = 2
+            Pulsar(f, "TabControl15_SelectedIndexChanged")
+            Assert.Equal("TD_ES_mapping.txt", f.TextBox_Mapping.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub PestanaERP_ListaLosAlmacenesCadaVezQueSeAbre()
         Conectar()
         Dim almacenes As Integer = CInt(myEU.getERPSingleValue("select count(*) from [" & Gestion & "].dbo.almacen"))
