@@ -355,7 +355,7 @@ Partial Public Class Form_Eurowin_Amazon
     Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged
 
         ' The task id is the text before the first space of the list item.
-        getFeedXML(ListBox1.SelectedItem.ToString.Split(" ")(0), False)
+        getFeedXML(Convert.ToString(ListBox1.SelectedItem).Split(" ")(0), False)
 
     End Sub
 
