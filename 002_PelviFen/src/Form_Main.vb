@@ -200,7 +200,7 @@ Public Class Form_Main
 
     ''' <summary>
     ''' Translates str from English into the language whose code is languageCode. It returns an
-    ''' empty string for blank input and for any failure, which is logged.
+    ''' empty string for blank input; a failure is logged and thrown on, so the callers write nothing.
     ''' </summary>
     Function AutoTranslate(ByVal str, ByVal languageCode) As String
         Dim nuevaCadena As String = ""
@@ -253,6 +253,7 @@ Public Class Form_Main
 
         Catch ex As Exception
             myLog("Error executing Auto translate: " & ex.ToString, True, True)
+            Throw
         End Try
 
         Return nuevaCadena

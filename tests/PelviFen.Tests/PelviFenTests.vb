@@ -110,6 +110,25 @@ Public Class PelviFenTests
     End Sub
 
     <Fact>
+    Public Sub UnaTraduccionFallidaDejaLaQueHabia()
+        Traduccion("familias", idioma, "ROPA", True)
+        Mostrar(f, "Marcas") : Mostrar(f, "Familias")
+        ' A language without its international code: the service refuses the request.
+        Dim abreviatura = Valor("select abreviatura from [MULTIII1].[dbo].[codigoInternacional] where codigo = @p0", idioma)
+        Leer("update [MULTIII1].[dbo].[codigoInternacional] set abreviatura = '' where codigo = @p0", idioma)
+        Try
+            ClicBase(f, "ROPA")
+            Using CerrarMensajes()
+                f.TraducirSeleccionToolStripMenuItem.PerformClick()
+            End Using
+        Finally
+            Leer("update [MULTIII1].[dbo].[codigoInternacional] set abreviatura = @p0 where codigo = @p1", abreviatura, idioma)
+        End Try
+
+        Assert.Equal("texto ROPA", Valor($"select traduc from {common.multi}.dbo.familias where idioma = @p0 and codigo = @p1", idioma, "ROPA"))
+    End Sub
+
+    <Fact>
     Public Sub InsertaLaFilaQueFalta()
         Dim codigo = Codigos(f.DataGridView1).Last()
         Traduccion("articulo", idioma, codigo, False)
