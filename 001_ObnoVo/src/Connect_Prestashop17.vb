@@ -162,7 +162,7 @@ Partial Public Class Connect_Prestashop17
         End Try
 
         myLog("se pone fechaimagen=20010101 donde no haya datos, para evitar nulls", True, True)
-        sqlstring = "update " & PrefijoTablasBBDD & "category set fechaimagen='20010101' where not date(fechaimagen)"
+        sqlstring = "update " & PrefijoTablasBBDD & "category set fechaimagen='20010101' where fechaimagen is null or not date(fechaimagen)"
         ' Unlike the steps above, this is outside any Try. A failure here reaches the caller.
         execeShop(sqlstring, 8)
     End Sub

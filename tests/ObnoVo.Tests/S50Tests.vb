@@ -575,6 +575,17 @@ Public Class S50Tests
     End Function
 
     <Fact>
+    Public Sub Tienda_AdaptarDatosDaFechaDeImagenALaCategoriaQueNoLaTiene()
+        ' Herramientas > Adaptar Datos Prestashop, once its question is answered Ok.
+        TiendaPropia()
+        myeShop.execeShop("update " & prefijoPropio & "category set fechaimagen=null where id_category=3")
+        modoConsola = False
+        myeShop.AdaptarDatosPrestashop()
+
+        Assert.Equal("20010101", ValorTienda("select date_format(fechaimagen,'%Y%m%d') from {p}category where id_category=3"))
+    End Sub
+
+    <Fact>
     Public Sub Precios_SubirOfertasPoneElPrecioDeLaTarifaDeLaTiendaEnLaWeb()
         TiendaPropia()
         For Each ajuste In {({"TarifaTienda", "02"}), ({"TarifaPVPR", "01"}), ({"SubirTarifas", "True"}), ({"TarifasExcluir", ""}), ({"TallaColorPrecio", "False"})}
