@@ -480,7 +480,7 @@ Public Class Connect_ERP_BBDD
             Case "sqlint32", "sqlint16", "int32", "int16", "system.uint32", "system.int32"
                 Return "int"
             Case "sqldecimal", "decimal", "system.decimal"
-                Return "decimal"
+                Return "decimal(38,10)"
             Case "datetime", "system.datetime"
                 Return "datetime"
             Case "sqlchars", "sqlstring", "system.string", "string"

@@ -782,6 +782,7 @@ Public Class S50Tests
         ' A text the shop shows changed, as Form1's text table keeps it.
         myEU.execERP("delete from [" & Comunes & "].dbo.EWPrestaShopTextos where NumTienda=" & Tienda_activa)
         myEU.execERP("insert into [" & Comunes & "].dbo.EWPrestaShopTextos (NumTienda,id,texto,nuevotexto) values (" & Tienda_activa & ",1,'cerámica','porcelana')")
+        Dim precioTienda As String = ValorTienda("select s.price from {p}product_shop s inner join {p}product p on p.id_product=s.id_product where p.reference='CAM001' limit 1")
         Try
             ' As the automatic run "todo" does.
             Inicializar_todo()
@@ -791,6 +792,8 @@ Public Class S50Tests
         End Try
 
         Assert.Equal("Taza porcelana", ValorTienda("select l.name from {p}product p inner join {p}product_lang l on p.id_product=l.id_product where p.reference='TAZ001' limit 1"))
+        ' The shop's products, read before the upload, go to the ERP with their prices whole (relacionarIDProductos).
+        Assert.Equal(CDec(precioTienda), CDec(ValorERP("select price from [" & Gestion & "].dbo.Temp_DtArticulos" & Tienda_activa & " where reference='CAM001'")))
         ' With sizes and colours, CAM001's combinations of the ERP (its colours read with their rgb numbers).
         Assert.Equal("CAM001·#·M·#·BLA|CAM001·#·M·#·NEG|CAM001·#·S·#·BLA|CAM001·#·S·#·NEG", ValorTienda("select group_concat(a.reference order by a.reference separator '|') from {p}product_attribute a join {p}product p on p.id_product=a.id_product where p.reference='CAM001'"))
     End Sub
