@@ -1524,10 +1524,12 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                         'vamos a ver si le quitan la caract.
                         RowsTallasColores2 = DtProductosFeatures.Select("id_feature=" & Trim(RsLibre.Item("feature_id")) & " and id_product=" & IdArticulo)
                         ' Without sharing, each product keeps its own value row, found through the
-                        ' product's link to the feature. Its main-language text is rewritten only
-                        ' when it differs.
+                        ' product's link to the feature; a product not linked yet gets a new value
+                        ' row and the link to it. Its main-language text is rewritten only when it
+                        ' differs.
                         If RowsTallasColores2.Count = 0 Then
-                            myeShop.updateFeatureValue(0, Trim(RsLibre.Item("feature_id")), IdArticulo)
+                            Nuevo_id_feature_value = myeShop.insertFeatureValue(Trim(RsLibre.Item("feature_id")), ValorCaracteristica, Imagen, 0, 1)
+                            myeShop.updateFeatureValue(Nuevo_id_feature_value, Trim(RsLibre.Item("feature_id")), IdArticulo)
                         Else
                             Nuevo_id_feature_value = RowsTallasColores2(0).Item("id_feature_value")
                             RowsTallasColores2(0).Item("existe") = 1

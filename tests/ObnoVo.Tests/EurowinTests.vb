@@ -426,6 +426,26 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
+    Public Sub Todo_SinCompartirCaracteristicasElCampoNuevoDeUnArticuloLlegaConSuValor()
+        GrupoEurowin()
+        Inicializar_todo()
+        TiendaPropia()
+        StockDeLaSemilla()
+        Configurar("TallasColores|True", "SubirSinStock|True", "SubirPreciosCero|False", "OpcPublicar|True", "EscandallosCero|True", "ImportarCaract|True", "ComparteCaract|False")
+        ImportarCategoriasPrestashop()
+        ' After the first upload the cup gets a guarantee (extra field 002), a feature the shop has
+        ' not linked to it yet, while its material (001) is already linked.
+        limpiar.Add(Sub() myERP.execERP("update [2025EW].dbo.multicam set valor='' where codigo='TAZ001' and campo='002'", 4))
+        Assert.True(myERP.execERP("delete from [2025EW].dbo.multicam where codigo='TAZ001' and campo='002'; insert into [2025EW].dbo.multicam (fichero,codigo,campo,valor) values ('ARTICULO','TAZ001','002','12')", 4))
+
+        ImportarCategoriasPrestashop()
+
+        Dim valor As Func(Of String, String) = Function(campo) myeShop.geteShopSingleValue("select t3.value from ew_product t1 join ew_feature_product t2 on t1.id_product=t2.id_product join ew_feature_value_lang t3 on t2.id_feature_value=t3.id_feature_value and t3.id_lang=1 where t1.reference='TAZ001' and t2.id_feature=" & campo).ToString
+        Assert.Equal("12", valor("1048048050"))
+        Assert.Equal("Cerámica", valor("1048048049"))
+    End Sub
+
+    <Fact>
     Public Sub Todo_ElLogoDeUnaMarcaNuevaNoVaAOtraMarca()
         GrupoEurowin()
         Inicializar_todo()
