@@ -1005,7 +1005,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                                 If modoConsola = False Then Form1.PictureBox1.Load(Trim(RutaImagen))
                                 FechaImagenActual = IO.File.GetLastWriteTime(RutaImagen)
                                 FechaParaSQL = Year(FechaImagenActual) & Microsoft.VisualBasic.Right("0" & Month(FechaImagenActual), 2) & Microsoft.VisualBasic.Right("0" & Microsoft.VisualBasic.Day(FechaImagenActual), 2) & Microsoft.VisualBasic.Right("0" & Microsoft.VisualBasic.Hour(FechaImagenActual), 2) & Microsoft.VisualBasic.Right("0" & Microsoft.VisualBasic.Minute(FechaImagenActual), 2) & Microsoft.VisualBasic.Right("0" & Microsoft.VisualBasic.Second(FechaImagenActual), 2)
-                                FechaImagenMysql = DrBusquedaIdCategoria(0)("fechaimagen")
+                                FechaImagenMysql = If(DrBusquedaIdCategoria.Length > 0, DrBusquedaIdCategoria(0)("fechaimagen"), Nothing)
                                 myEU.updateImagenCategoria(RutaImagen, IdCategoria)
 
 

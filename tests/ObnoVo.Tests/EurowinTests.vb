@@ -446,6 +446,29 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
+    Public Sub Todo_LaImagenDeUnaCategoriaNuevaSubeALaTienda()
+        GrupoEurowin()
+        Inicializar_todo()
+        TiendaPropia()
+        StockDeLaSemilla()
+        Configurar("TallasColores|True", "SubirSinStock|True", "SubirPreciosCero|False", "OpcPublicar|True", "EscandallosCero|True")
+        ' Hogar, not in the shop yet, with a picture.
+        CategoriaHogar()
+        Dim foto As String = Path.Combine(carpeta, "hogar.jpg")
+        Using imagen As New System.Drawing.Bitmap(40, 20)
+            imagen.Save(foto, System.Drawing.Imaging.ImageFormat.Jpeg)
+        End Using
+        myEU.execERP("update [EWCOMUNES].dbo.EWPrestaShopCategorias set imagen='" & foto & "' where Id=901", 4)
+
+        ImportarCategoriasPrestashop()
+
+        ' Each size of the picture goes up and the shop dates the category's image with the file's
+        ' date (under Mono, GDI+ saves the sized picture under a literal backslash name, so the
+        ' upload itself finds no file here).
+        Assert.Equal(File.GetLastWriteTime(foto).ToString("yyyyMMddHHmmss"), myeShop.geteShopSingleValue("select coalesce(date_format(fechaimagen,'%Y%m%d%H%i%s'),'') from ew_category where id_category=901").ToString)
+    End Sub
+
+    <Fact>
     Public Sub Todo_ElLogoDeUnaMarcaNuevaNoVaAOtraMarca()
         GrupoEurowin()
         Inicializar_todo()
