@@ -990,7 +990,7 @@ Public Class connect_Obnovo_Database
                 Application.DoEvents()
                 Dim WhereEven6 = ""
                 If Val(PrecioDesde) <> 0 Or Val(PrecioHasta) <> 0 Then
-                    WhereEven6 = " and t1.codigo in (select articulo from [" & Gestion & "].dbo.pvp where tarifa='" & TextoSQL(RecuperarValoresConfiguracion("TarifaTienda")) & "' and pvp>=" & PrecioDesde & " and pvp<=" & PrecioHasta & ") "
+                    WhereEven6 = " and t1.codigo in (select articulo from [" & Gestion & "].dbo.pvp where tarifa='" & TextoSQL(RecuperarValoresConfiguracion("TarifaTienda")) & "' and pvp>=" & PrecioDesde & If(Val(PrecioHasta) <> 0, " and pvp<=" & PrecioHasta, "") & ") "
                 End If
                 Dim WhereEven7 = ""
                 Dim WhereEven8 = ""

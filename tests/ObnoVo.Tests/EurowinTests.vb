@@ -651,6 +651,17 @@ Public Class EurowinTests
     End Sub
 
     <Fact>
+    Public Sub Categorias_ConSoloPrecioMinimoFiltraLosArticulosDesdeEsePrecio()
+        GrupoEurowin()
+        Configurar("TarifaTienda|01")
+        CategoriaHogar()
+        ' A minimum price of 6 and the maximum left at 0: on the shop's tariff the kit costs 9 and
+        ' the cup 5.
+        myEU.execERP("update [EWCOMUNES].dbo.EWPrestaShopCategorias set PrecioDesde=6 where Id=901", 4)
+        Assert.Equal("KIT001", ValorErp("select codigo from [2025EW].dbo.articulo t1 where 1=1 " & myEU.EncontrarFiltrados(901, 0)))
+    End Sub
+
+    <Fact>
     Public Sub Categorias_ConPreciosCeroLaListaDeArticulosSubeElArticuloSinPrecio()
         GrupoEurowin()
         Configurar("TarifaTienda|01", "AlmacenTienda|00", "SubirSinStock|True", "SubirPreciosCero|True", "NoSinImagen|False", "PorDefectoNoPublicar|False")
