@@ -971,7 +971,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
             DisplayAndLog_listbox4("****************************************")
             DisplayAndLog_listbox4("ERROR en la descarga de pedidos" & ex.ToString & vbCrLf & "Line number:" & st.GetFrame(0).GetFileLineNumber.ToString)
             DisplayAndLog_listbox4("****************************************")
-            If myCommand_ped_cab.Connection.State = ConnectionState.Open Then
+            If Not IsNothing(myCommand_ped_cab.Connection) AndAlso myCommand_ped_cab.Connection.State = ConnectionState.Open Then
                 myCommand_ped_cab.Connection.Close()
             End If
 

@@ -365,6 +365,11 @@ Public Class S50Tests
         Dim plantillaPuesta As Boolean = Not File.Exists(plantilla)
         If plantillaPuesta Then File.Copy(Path.Combine(Path.GetDirectoryName(New Uri(GetType(Form1).Assembly.CodeBase).LocalPath), "email.htm"), plantilla)
         Try
+            ' A shop database that refuses the connection ends the run with its error logged.
+            Dim clave As String = ContrasenaBBDD
+            ContrasenaBBDD = "otra"
+            miDescargaPedidos()
+            ContrasenaBBDD = clave
             miDescargaPedidos()
         Finally
             If plantillaPuesta Then File.Delete(plantilla)
