@@ -371,6 +371,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                 'con el id_order sacamos las lineas del pedido de la web
                 myData = myeShop.getOrderLines(myData_cabecera_ped("id_order").ToString)
                 Dim lastinsertedorder As String = ""
+                Dim lineaConError As Boolean = False
                 Do While myData.Read
                     Try
                         lastinsertedorder = myData("id_order").ToString
@@ -533,6 +534,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                                                                     cta_venta, familia, peso, fechaPedidoDia, ecotax, cost_ult1_ldv)
                             Catch ex As Exception
                                 myLog("Error Insertar_lineaPedido con escandallos ·COMBINATION·#· : " & ex.ToString, True, True)
+                                lineaConError = True
                             End Try
 
                         ElseIf Not Trim(myData("CodigoCombinacionMontaje").ToString) = "" Then
@@ -547,6 +549,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
                             Catch ex As Exception
                                 myLog("Error Insertar_lineaPedido con escandallos codigocombinacionmontaje : " & ex.ToString, True, True)
+                                lineaConError = True
                             End Try
 
                         ElseIf myeShop.isProductPack(Trim(myData("product_reference").ToString)) > 0 Then
@@ -566,6 +569,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                                                                     cta_venta, familia, peso, fechaPedidoDia, ecotax, cost_ult1_ldv)
                             Catch ex As Exception
                                 myLog("Error Insertar_lineaPedido con  pack_stock_type : " & ex.ToString, True, True)
+                                lineaConError = True
                             End Try
                         Else
 
@@ -581,6 +585,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                             Catch ex As Exception
 
                                 myLog("Error Insertar_lineaPedido: " & ex.ToString, True, True)
+                                lineaConError = True
                             End Try
 
                         End If
@@ -589,6 +594,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
                     Catch ex As Exception
                         myLog("Error descargando pedido: " & lastinsertedorder & " Linea " & Nlinea & " " & ex.ToString, True, True)
+                        lineaConError = True
                     End Try
 
                 Loop
@@ -808,8 +814,8 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                 'actualizamos en la linea del pedido la fecha de entrega del cliente obtenida de la web
                 myERP.getERP_actualizarEntregaLinea(campoletrapediveprestashop, FechaEntregacliente, empresaPedido, letra_pedidos, idoferta)
 
-                'actualizamos en prestahop el link para que sepa que el pedido ha sido importado
-                myeShop.updateOrderAsDownloaded(myData_cabecera_ped("id_order").ToString)
+                'actualizamos en prestahop el link para que sepa que el pedido ha sido importado, salvo si alguna linea no ha entrado: asi sigue pendiente de descargar
+                If Not lineaConError Then myeShop.updateOrderAsDownloaded(myData_cabecera_ped("id_order").ToString)
                 'actualizamos el log de pedidos bajados
                 strlastInsertedOrder = strlastInsertedOrder & "letra='" & letra_pedidos & "' - numero='" & idoferta & "'" & vbCrLf
 

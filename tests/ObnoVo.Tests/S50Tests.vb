@@ -415,6 +415,8 @@ Public Class S50Tests
         Next
         Conservar(Gestion, "articulo", "barras", "c_pedive", "d_pedive", "contado", "env_cli", "fpag")
         Conservar(Comunes, "art_tall")
+        ' Order 3 sells CAM002, an ERP article with a null family: its line cannot go in.
+        myERP.execERP("insert into [" & Gestion & "].dbo.articulo (codigo,nombre,tipo_iva,familia) values ('CAM002','Camiseta','03',null)")
         Dim numeros As String = "'" & Space(LongitudCodigoPedido - 1) & "1','" & Space(LongitudCodigoPedido - 1) & "2'"
         For Each tabla In {"c_pedive", "d_pedive", "contado"}
             myERP.execERP("delete from [" & Gestion & "].dbo." & tabla & " where empresa='01' and letra='WB' and numero in (" & numeros & ")")
@@ -440,6 +442,8 @@ Public Class S50Tests
         Assert.Equal({"1|CAM001|2", "1|PORTES|1", "2|ZAP001|2", "2|CAM001|1", "2|PORTES|1"},
                      FilasERP("select numero,articulo,convert(int,unidades) from [" & Gestion & "].dbo.d_pedive where empresa='01' and letra='WB' and numero in (" & numeros & ") and articulo<>'' order by numero,linia"))
         Assert.Equal("0", ValorTienda("select count(*) from {p}orders where id_order in (1,2) and fechasincronizacion_ew is null"))
+        ' Order 3 stays to download, its line missing.
+        Assert.Equal("1", ValorTienda("select count(*) from {p}orders where id_order=3 and fechasincronizacion_ew is null"))
     End Sub
 
     <Fact>
