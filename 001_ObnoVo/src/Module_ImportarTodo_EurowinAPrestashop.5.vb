@@ -484,9 +484,9 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
                                     If dtDtoFixed.Rows.Count > 0 Then
                                         For Each dr As DataRow In dtDtoFixed.Rows
-                                            If 1 - (1 - dr.Item("descu1") / 100) * (1 - dr.Item("descu2") / 100) = descuento_linea Then
-                                                dto2 = Str$(Val(dr.Item("descu2") / 100)).Replace(",", ".")
-                                                dto1 = Str$(Val(dr.Item("descu1") / 100)).Replace(",", ".")
+                                            If (1 - (1 - dr.Item("descu1") / 100) * (1 - dr.Item("descu2") / 100)) * 100 = descuento_linea Then
+                                                dto2 = Str$(Val(dr.Item("descu2"))).Replace(",", ".")
+                                                dto1 = Str$(Val(dr.Item("descu1"))).Replace(",", ".")
                                                 myLog(String.Format("Encontrado descuento general cliente equivalente a {0}. Dto1 ={1} Dto2 ={2}. Se aplica el descuento partido para que en la factura salga de acuerdo con el formato de S50", descuento_linea, dto1, dto2), True, True)
                                                 Exit For
                                             End If
@@ -502,9 +502,9 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
 
                                         If dtDtoFixedLin.Rows.Count > 0 Then
                                             For Each dr As DataRow In dtDtoFixedLin.Rows
-                                                If 1 - (1 - dr.Item("dto1") / 100) * (1 - dr.Item("dto2") / 100) = descuento_linea Then
-                                                    dto1 = Str$(Val(dr.Item("dto1") / 100)).Replace(",", ".")
-                                                    dto2 = Str$(Val(dr.Item("dto2") / 100)).Replace(",", ".")
+                                                If (1 - (1 - dr.Item("dto1") / 100) * (1 - dr.Item("dto2") / 100)) * 100 = descuento_linea Then
+                                                    dto1 = Str$(Val(dr.Item("dto1"))).Replace(",", ".")
+                                                    dto2 = Str$(Val(dr.Item("dto2"))).Replace(",", ".")
 
                                                     myLog(String.Format("Encontrado descuento linea cliente equivalente a {0}. Dto1 ={1} Dto2 ={2}. Se aplica el descuento partido para que en la factura salga de acuerdo con el formato de S50", descuento_linea, dto1, dto2), True, True)
                                                     Exit For

@@ -348,15 +348,17 @@ Public Class S50Tests
         For Each ajuste In {({"vendedorbase", "01"}), ({"almacenbase", "00"}), ({"LetraPedidos", "WB"}), ({"OperarioPedidos", "01"}), ({"AccionInsertarPortes", "1"}),
                             ({"ArtPortes", "PORTES"}), ({"Iva_defecto", "03"}), ({"DescargaPresup", "False"}), ({"ClientePedido", ""}), ({"AltaCliente", "False"}), ({"AsociarCliente", "False"}),
                             ({"DiasEntrega", "2"}), ({"NoEstados", "False"}), ({"EmailEnviar", "False"}), ({"EmailDescargaPed", "False"}), ({"DescargaCodigoAmazon", "False"}),
-                            ({"EmpresaDocumentos", "01"}), ({"TarifaTienda", "02"})}
+                            ({"EmpresaDocumentos", "01"}), ({"TarifaTienda", "02"}), ({"DesgloseDtoEnDto1yDto2", "True"})}
             Guardar(ajuste(0), ajuste(1))
         Next
-        Conservar(Gestion, "articulo", "barras", "c_pedive", "d_pedive", "contado", "env_cli", "fpag")
+        Conservar(Gestion, "articulo", "barras", "c_pedive", "d_pedive", "contado", "env_cli", "fpag", "clientes")
         Conservar(Comunes, "art_tall", "art_colo")
         Dim numero As String = Space(LongitudCodigoPedido - 1) & "1"
         For Each tabla In {"c_pedive", "d_pedive", "contado"}
             myERP.execERP("delete from [" & Gestion & "].dbo." & tabla & " where empresa='01' and letra='WB' and numero in ('" & numero & "','" & Space(LongitudCodigoPedido - 1) & "2')")
         Next
+        ' The cash customer's discounts 4% and 6.25% make the 10% of order 2's ZAP001 line.
+        myERP.execERP("update [" & Gestion & "].dbo.clientes set descu1=4, descu2=6.25 where codigo='4300000001'")
 
         ' As the automatic run "pedidos" does.
         Inicializar_todo()
@@ -399,6 +401,8 @@ Public Class S50Tests
         ' Order 2 sells ZAP001, which the ERP did not have: it is created with the default VAT.
         Assert.Equal("03", ValorERP("select tipo_iva from [" & Gestion & "].dbo.articulo where codigo='ZAP001'"))
         Assert.Equal("ZAP001", ValorERP("select top 1 articulo from [" & Gestion & "].dbo.d_pedive where empresa='01' and letra='WB' and numero='" & Space(LongitudCodigoPedido - 1) & "2' order by linia"))
+        ' Its 10% goes split as the customer's 4% and 6.25%.
+        Assert.Equal({"400|625"}, FilasERP("select convert(int,dto1*100),convert(int,dto2*100) from [" & Gestion & "].dbo.d_pedive where empresa='01' and letra='WB' and numero='" & Space(LongitudCodigoPedido - 1) & "2' and articulo='ZAP001'"))
         ' Order 3 sells CAM002 in size M and the ERP's colour AZU.
         Assert.Equal("CAM002|M|AZU", ValorERP("select top 1 rtrim(articulo)+'|'+rtrim(talla)+'|'+rtrim(color) from [" & Gestion & "].dbo.d_pedive where empresa='01' and letra='WB' and numero='" & Space(LongitudCodigoPedido - 1) & "3' order by linia"))
     End Sub
