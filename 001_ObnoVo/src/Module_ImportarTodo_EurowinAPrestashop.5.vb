@@ -888,6 +888,7 @@ Partial Module Module_ImportarTodo_EurowinAPrestashop
                         empresaAlbaran = data_ordersstate("empresa").ToString
                         invoicenum = data_ordersstate("numero").ToString
                         invoiceletter = data_ordersstate("letra").ToString
+                        EnvioEekomi = False
                         filaestadosprestashop = orderstatetable.Select("id_order=" & Trim(pedidostable.Rows(X).Item("id_order").ToString) & " and id_order_state=" & idestadoalbaranado)
                         If filaestadosprestashop.Count = 0 Then
                             DisplayAndLog_listbox4(Now() & " " & "Pedido Nº " & Trim(pedidostable.Rows(X).Item("id_order").ToString) & " albaranado, en preparación")

@@ -348,10 +348,12 @@ Public Class S50Tests
         For Each ajuste In {({"vendedorbase", "01"}), ({"almacenbase", "00"}), ({"LetraPedidos", "WB"}), ({"OperarioPedidos", "01"}), ({"AccionInsertarPortes", "1"}),
                             ({"ArtPortes", "PORTES"}), ({"Iva_defecto", "03"}), ({"DescargaPresup", "False"}), ({"ClientePedido", ""}), ({"AltaCliente", "False"}), ({"AsociarCliente", "False"}),
                             ({"DiasEntrega", "2"}), ({"NoEstados", "False"}), ({"EmailEnviar", "False"}), ({"EmailDescargaPed", "False"}), ({"DescargaCodigoAmazon", "False"}),
-                            ({"EmpresaDocumentos", "01"}), ({"TarifaTienda", "02"}), ({"DesgloseDtoEnDto1yDto2", "True"})}
+                            ({"EmpresaDocumentos", "01"}), ({"TarifaTienda", "02"}), ({"DesgloseDtoEnDto1yDto2", "True"}), ({"EkomiActEmail", "True"}), ({"EkomiDestEmail", "ekomi@example.com"})}
             Guardar(ajuste(0), ajuste(1))
         Next
-        Conservar(Gestion, "articulo", "barras", "c_pedive", "d_pedive", "contado", "env_cli", "fpag", "clientes")
+        ' The column the job adds to mark a delivery note as e-mailed, made before the copy so that it is kept.
+        myERP.guardarEmailEnviadoEnAlbaran(False, "", "", "")
+        Conservar(Gestion, "articulo", "barras", "c_pedive", "d_pedive", "contado", "env_cli", "fpag", "clientes", "c_albven")
         Conservar(Comunes, "art_tall", "art_colo")
         Dim numero As String = Space(LongitudCodigoPedido - 1) & "1"
         For Each tabla In {"c_pedive", "d_pedive", "contado"}
@@ -359,6 +361,10 @@ Public Class S50Tests
         Next
         ' The cash customer's discounts 4% and 6.25% make the 10% of order 2's ZAP001 line.
         myERP.execERP("update [" & Gestion & "].dbo.clientes set descu1=4, descu2=6.25 where codigo='4300000001'")
+        ' Order 1 has an invoiced delivery note, order 2 one not yet invoiced; the eKomi mail goes through the test host.
+        myERP.execERP("insert into [" & Gestion & "].dbo.c_albven (empresa,numero,letra,cliente,fecha,pedido,factura,fecha_fac) values ('01','8','SA','4300000001','20250310','1WB','F1','20250311')")
+        myERP.execERP("insert into [" & Gestion & "].dbo.c_albven (empresa,numero,letra,cliente,fecha,pedido,factura) values ('01','9','SA','4300000001','20250310','2WB','')")
+        Formularios.Form1.TextBox75.Text = "127.0.0.1" : Formularios.Form1.TextBox74.Text = "2525" : Formularios.Form1.TextBox73.Text = "tienda@example.com"
 
         ' As the automatic run "pedidos" does.
         Inicializar_todo()
@@ -403,6 +409,8 @@ Public Class S50Tests
         Assert.Equal("ZAP001", ValorERP("select top 1 articulo from [" & Gestion & "].dbo.d_pedive where empresa='01' and letra='WB' and numero='" & Space(LongitudCodigoPedido - 1) & "2' order by linia"))
         ' Its 10% goes split as the customer's 4% and 6.25%.
         Assert.Equal({"400|625"}, FilasERP("select convert(int,dto1*100),convert(int,dto2*100) from [" & Gestion & "].dbo.d_pedive where empresa='01' and letra='WB' and numero='" & Space(LongitudCodigoPedido - 1) & "2' and articulo='ZAP001'"))
+        ' Only the invoiced delivery note is marked as e-mailed to eKomi.
+        Assert.Equal({"8|1", "9|0"}, FilasERP("select ltrim(numero),convert(int,EmailEnviado) from [" & Gestion & "].dbo.c_albven where rtrim(pedido) in ('1WB','2WB') order by numero"))
         ' Order 3 sells CAM002 in size M and the ERP's colour AZU.
         Assert.Equal("CAM002|M|AZU", ValorERP("select top 1 rtrim(articulo)+'|'+rtrim(talla)+'|'+rtrim(color) from [" & Gestion & "].dbo.d_pedive where empresa='01' and letra='WB' and numero='" & Space(LongitudCodigoPedido - 1) & "3' order by linia"))
     End Sub
