@@ -393,6 +393,18 @@ Public Class Form1ConfigTests
     End Sub
 
     <Fact>
+    Public Sub Listados_ElCatalogoDeLaTiendaDaCadaProductoUnaVez()
+        Conservar(f.ComboBox63)
+        f.ComboBox63.SelectedIndex = 1
+        Pulsar("Button131_Click", f.Button131)
+        Dim instruccion As String = DtListados.Rows(DtListados.Rows.Count - 1)("instruccion").ToString
+        limpiar.Add(Sub() DtListados.Rows.RemoveAt(DtListados.Rows.Count - 1))
+
+        ' The shop has three languages: the product's and its categories' names in the default one.
+        Assert.Equal({"CAM001|Camiseta básica|Ropa/Camisetas"}, TiendaFilas("select codigo,nombre,familia from (" & instruccion & ") catalogo where codigo='CAM001'"))
+    End Sub
+
+    <Fact>
     Public Sub Idiomas_ElIdiomaDeLaTiendaPasaALaLineaYSeGuarda()
         Releer()
         Dim antes As DataRow = ErpTabla("select id_lang,name_lang from [#G#].dbo.idioma where codigo='002'").Rows(0)
