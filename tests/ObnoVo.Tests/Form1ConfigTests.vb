@@ -154,6 +154,14 @@ Public Class Form1ConfigTests
         Return tabla.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray.Select(Function(v) Convert.ToString(v, Globalization.CultureInfo.InvariantCulture)))).ToArray()
     End Function
 
+    ''' <summary>A statement on the shop's database.</summary>
+    Private Shared Sub Tienda(sql As String)
+        Using cn As New MySqlConnection(recuperarBBDDMysqlPrestashop(False)), cmd As New MySqlCommand(sql, cn)
+            cn.Open()
+            cmd.ExecuteNonQuery()
+        End Using
+    End Sub
+
     Private Shared Function Correo(para As String) As String
         Return Directory.GetFiles(Buzon, "*.eml").Select(Function(m) File.ReadAllText(m).Replace(vbCr, "")).Single(Function(t) t.Contains("To: " & para))
     End Function
@@ -393,7 +401,10 @@ Public Class Form1ConfigTests
     End Sub
 
     <Fact>
-    Public Sub Listados_ElCatalogoDeLaTiendaDaCadaProductoUnaVez()
+    Public Sub Listados_ElCatalogoDeLaTiendaDaCadaProductoUnaVezConSuPrecioDeOferta()
+        ' CAM001 (12.396694 without VAT) with 20 % off its own price (-1), as the shop's back office saves it.
+        Tienda("insert into ps_specific_price (id_product,id_group,id_customer,id_product_attribute,price,reduction,reduction_type,`from`,`to`) values (1,0,0,0,-1,0.2,'percentage','2030-01-01','2030-12-31')")
+        limpiar.Add(Sub() Tienda("delete from ps_specific_price where id_product=1 and `from`='2030-01-01'"))
         Conservar(f.ComboBox63)
         f.ComboBox63.SelectedIndex = 1
         Pulsar("Button131_Click", f.Button131)
@@ -401,7 +412,7 @@ Public Class Form1ConfigTests
         limpiar.Add(Sub() DtListados.Rows.RemoveAt(DtListados.Rows.Count - 1))
 
         ' The shop has three languages: the product's and its categories' names in the default one.
-        Assert.Equal({"CAM001|Camiseta básica|Ropa/Camisetas"}, TiendaFilas("select codigo,nombre,familia from (" & instruccion & ") catalogo where codigo='CAM001'"))
+        Assert.Equal({"CAM001|Camiseta básica|Ropa/Camisetas|9.917355"}, TiendaFilas("select codigo,nombre,familia,preciopromocionsiniva from (" & instruccion & ") catalogo where codigo='CAM001'"))
     End Sub
 
     <Fact>
