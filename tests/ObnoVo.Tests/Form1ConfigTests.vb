@@ -401,18 +401,28 @@ Public Class Form1ConfigTests
     End Sub
 
     <Fact>
-    Public Sub Listados_ElCatalogoDeLaTiendaDaCadaProductoUnaVezConSuPrecioDeOferta()
-        ' CAM001 (12.396694 without VAT) with 20 % off its own price (-1), as the shop's back office saves it.
+    Public Sub Listados_ElCatalogoDeLaTiendaDaCadaProductoUnaVezConSuPrecioDeOfertaYSuImagen()
+        ' The shop under another table prefix, ew_ (views of its ps_ tables), as TextBox3 gives it.
+        Dim tablas As String() = {"product", "product_lang", "category_lang", "category", "image", "configuration", "specific_price"}
+        For Each tabla In tablas
+            Tienda("create or replace view ew_" & tabla & " as select * from ps_" & tabla)
+        Next
+        limpiar.Add(Sub() Tienda("drop view if exists " & String.Join(",", tablas.Select(Function(t) "ew_" & t))))
+        ' CAM001 (12.396694 without VAT) with its cover image 9801 and 20 % off its own price (-1), as the shop's back office saves it.
+        Tienda("insert into ps_image (id_image,id_product,position,cover) values (9801,1,1,1)")
+        limpiar.Add(Sub() Tienda("delete from ps_image where id_image=9801"))
         Tienda("insert into ps_specific_price (id_product,id_group,id_customer,id_product_attribute,price,reduction,reduction_type,`from`,`to`) values (1,0,0,0,-1,0.2,'percentage','2030-01-01','2030-12-31')")
         limpiar.Add(Sub() Tienda("delete from ps_specific_price where id_product=1 and `from`='2030-01-01'"))
-        Conservar(f.ComboBox63)
+        Conservar(f.ComboBox63, f.TextBox3)
         f.ComboBox63.SelectedIndex = 1
+        f.TextBox3.Text = "ew_"
         Pulsar("Button131_Click", f.Button131)
         Dim instruccion As String = DtListados.Rows(DtListados.Rows.Count - 1)("instruccion").ToString
         limpiar.Add(Sub() DtListados.Rows.RemoveAt(DtListados.Rows.Count - 1))
 
         ' The shop has three languages: the product's and its categories' names in the default one.
-        Assert.Equal({"CAM001|Camiseta básica|Ropa/Camisetas|9.917355"}, TiendaFilas("select codigo,nombre,familia,preciopromocionsiniva from (" & instruccion & ") catalogo where codigo='CAM001'"))
+        Assert.Equal({"CAM001|Camiseta básica|Ropa/Camisetas|9.917355|http://www.127.0.0.1:8080/9801-thickbox_default/camiseta-basica.jpg"},
+                     TiendaFilas("select codigo,nombre,familia,preciopromocionsiniva,imagen from (" & instruccion & ") catalogo where codigo='CAM001'"))
     End Sub
 
     <Fact>
