@@ -77,7 +77,11 @@ Partial Public Class Form1
         Application.DoEvents()
 
         ' This is reached only when no level matched. It offers to place the product in the node
-        ' that is currently selected.
+        ' that is currently selected; with none selected it only says so.
+        If TreeView_CategoriasArticulos.SelectedNode Is Nothing Then
+            myLog_msgBox("No se ha encontrado ninguna categoría donde ubicar el artículo '" & Trim(ArticuloLocalizar) & "'.")
+            Exit Sub
+        End If
         If (myLog_msgBox("No se ha encontrado ninguna categoría donde ubicar el artículo '" & Trim(ArticuloLocalizar) & "'." & vbCrLf & "Deseas añadirlo a la categoría '" & TreeView_CategoriasArticulos.SelectedNode.Text.Trim() & "' seleccionada actualmente.", MsgBoxStyle.YesNo) = MsgBoxResult.Yes) Then
             ' The row goes into the local table and is also saved through myEU. AfterSelect is
             ' then re-run with Nothing as the event arguments to redraw the category's products.

@@ -213,6 +213,17 @@ Public Class Form1ProductTests
     End Sub
 
     <Fact>
+    Public Sub UbicarEnSuCategoria_SinCategoriaNiNodoEscogidoSoloAvisa()
+        ' A product in no category, and no node of the category tree chosen (none loaded yet).
+        ArticuloLocalizar = "F1P" & u
+        limpiar.Add(Sub() ArticuloLocalizar = "")
+
+        Pulsar("Button67_Click")
+
+        Assert.True(f.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub Marcas_LaMarcaEscogidaSeEditaConOtraImagenYSeGuarda()
         Dim codigo As String = "Z" & u.Substring(0, 3)
         Dim foto As String = Imagen("a.png", 3), otra As String = Imagen("b.png", 5)
