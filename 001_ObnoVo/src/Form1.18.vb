@@ -118,11 +118,12 @@ Partial Public Class Form1
                             Try
                                 ' The date is written with the value's default ToString, so its
                                 ' format follows the current culture. GetString is the fallback
-                                ' when that concatenation throws.
+                                ' when that concatenation throws. A null date is written as null.
                                 String_add = "'" & valor.GetValue(valor.GetOrdinal(NombreCampo)) & "'"
                             Catch ex As Exception
                                 String_add = "'" & valor.GetString(valor.GetOrdinal(NombreCampo)) & "'"
                             End Try
+                            If IsDBNull(valor(NombreCampo)) Then String_add = "null"
 
                         End If
                         If LCase(Tipodato) = "bit" Then

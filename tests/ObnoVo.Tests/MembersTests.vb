@@ -138,6 +138,24 @@ Public Class MembersTests
     End Sub
 
     <Fact>
+    Public Sub RecuperaBackup_UnaFechaNulaVuelveNula()
+        Conectar()
+        Dim tabla As String = "EwPruebaFecha" & Unico()
+        Assert.True(myEU.execERP("create table [COMUNES].dbo.[" & tabla & "] (Id integer not null, Fecha datetime null, NumTienda integer default 0 null); insert into [COMUNES].dbo.[" & tabla & "] (Id,Fecha,NumTienda) values (1,null,0)"))
+        limpiar.Add(Sub() myEU.execERP("drop table [COMUNES].dbo.[" & tabla & "]"))
+        Dim copia As String = Path.Combine(HostsDir, "temp", "backup" & Unico() & ".csv")
+        limpiar.Add(Sub() File.Delete(copia))
+
+        Using formulario As New Form1
+            formulario.Backup(copia, "'" & tabla & "'")
+            myEU.execERP("update [COMUNES].dbo.[" & tabla & "] set Fecha='20250101'")
+            formulario.RecuperaBackup(copia, {tabla})
+        End Using
+
+        Assert.Equal("1", myEU.getERPSingleValue("select count(*) from [COMUNES].dbo.[" & tabla & "] where Id=1 and Fecha is null").ToString)
+    End Sub
+
+    <Fact>
     Public Sub CrearEstructuras_DeMiddleDBOtraVezDaPreciosAUnArticuloNuevo()
         ' Conectar's run has already put NumTienda into the keys of the Obnovo tables.
         Conectar()
