@@ -229,6 +229,7 @@ Partial Public Module Module_CommonFunctions
                             For i = 0 To UBound(fieldData)
                                 csvData.Columns.Add("Column" & i.ToString)
                             Next
+                            csvData.Rows.Add(fieldData)
                         ElseIf linenum = skipxLines + 1 And header And csvData.Columns.Count = 0 Then
                             For i = 0 To UBound(fieldData)
                                 csvData.Columns.Add(fieldData(i))

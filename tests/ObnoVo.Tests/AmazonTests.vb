@@ -168,13 +168,17 @@ Public Class AmazonTests
     End Sub
 
     <Fact>
-    Public Sub CsvToDatatable_LaCabeceraEsLaLineaTrasLasSaltadas()
+    Public Sub CsvToDatatable_TrasLasLineasSaltadasLaCabeceraOLaPrimeraFila()
         Dim ruta As String = Path.Combine(carpeta, "tarifa.csv")
         File.WriteAllLines(ruta, {"Tarifa de pruebas", "CODIGO;PRECIO", "A1;1,50", "B2;2,00"})
 
         Dim tabla As DataTable = csvToDatatable(ruta, ";", True, 1)
-
         Assert.Equal({"CODIGO", "PRECIO"}, tabla.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToArray())
+        Assert.Equal({"A1|1,50", "B2|2,00"}, tabla.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
+
+        ' Without a header the first line read is already a row.
+        tabla = csvToDatatable(ruta, ";", False, 2)
+        Assert.Equal({"Column0", "Column1"}, tabla.Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToArray())
         Assert.Equal({"A1|1,50", "B2|2,00"}, tabla.Rows.Cast(Of DataRow).Select(Function(r) String.Join("|", r.ItemArray)).ToArray())
     End Sub
 
