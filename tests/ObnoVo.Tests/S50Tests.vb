@@ -348,7 +348,8 @@ Public Class S50Tests
         For Each ajuste In {({"vendedorbase", "01"}), ({"almacenbase", "00"}), ({"LetraPedidos", "WB"}), ({"OperarioPedidos", "01"}), ({"AccionInsertarPortes", "1"}),
                             ({"ArtPortes", "PORTES"}), ({"Iva_defecto", "03"}), ({"DescargaPresup", "False"}), ({"ClientePedido", ""}), ({"AltaCliente", "False"}), ({"AsociarCliente", "False"}),
                             ({"DiasEntrega", "2"}), ({"NoEstados", "False"}), ({"EmailEnviar", "False"}), ({"EmailDescargaPed", "False"}), ({"DescargaCodigoAmazon", "False"}),
-                            ({"EmpresaDocumentos", "01"}), ({"TarifaTienda", "02"}), ({"DesgloseDtoEnDto1yDto2", "True"}), ({"EkomiActEmail", "True"}), ({"EkomiDestEmail", "ekomi@example.com"})}
+                            ({"EmpresaDocumentos", "01"}), ({"TarifaTienda", "02"}), ({"DesgloseDtoEnDto1yDto2", "True"}), ({"EkomiActEmail", "True"}), ({"EkomiDestEmail", "ekomi@example.com"}),
+                            ({"EkomiEmailServer", "127.0.0.1"}), ({"EkomiEmailPuerto", "2525"}), ({"EkomiEmail", "tienda@example.com"}), ({"EmailSSL", "False"})}
             Guardar(ajuste(0), ajuste(1))
         Next
         ' The column the job adds to mark a delivery note as e-mailed, made before the copy so that it is kept.
@@ -364,7 +365,6 @@ Public Class S50Tests
         ' Order 1 has an invoiced delivery note, order 2 one not yet invoiced; the eKomi mail goes through the test host.
         myERP.execERP("insert into [" & Gestion & "].dbo.c_albven (empresa,numero,letra,cliente,fecha,pedido,factura,fecha_fac) values ('01','8','SA','4300000001','20250310','1WB','F1','20250311')")
         myERP.execERP("insert into [" & Gestion & "].dbo.c_albven (empresa,numero,letra,cliente,fecha,pedido,factura) values ('01','9','SA','4300000001','20250310','2WB','')")
-        Formularios.Form1.TextBox75.Text = "127.0.0.1" : Formularios.Form1.TextBox74.Text = "2525" : Formularios.Form1.TextBox73.Text = "tienda@example.com"
 
         ' As the automatic run "pedidos" does.
         Inicializar_todo()
