@@ -222,7 +222,7 @@ Partial Public Class Form1
         Application.DoEvents()
     End Sub
     Private Sub TextBox90_Click(sender As Object, e As EventArgs) Handles TextBox90.Click
-        myERP.getERP_almacenes()
+        myERP.getERP_almacenes().Close()
         Dim resultado As SqlDataReader
         resultado = myERP.getERP_almacenes()
         Form13.CheckedListBox1.Items.Clear()

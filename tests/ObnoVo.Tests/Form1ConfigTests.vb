@@ -655,6 +655,18 @@ Public Class Form1ConfigTests
     End Sub
 
     <Fact>
+    Public Sub Almacenes_LaListaDeLaTiendaSeLlenaCadaVezQueSeAbre()
+        Dim lista As CheckedListBox = Global.ObnoVo.My.MyProject.Forms.Form13.CheckedListBox1
+        limpiar.Add(Sub() Global.ObnoVo.My.MyProject.Forms.Form13.Hide())
+        ' More clicks than the ERP connection has slots for readers.
+        For i = 1 To 20
+            Pulsar("TextBox90_Click", f.TextBox90)
+        Next
+        Assert.Equal(CInt(Erp("select count(*) from [#G#].dbo.almacen")), lista.Items.Count)
+        Assert.NotEqual(0, lista.Items.Count)
+    End Sub
+
+    <Fact>
     Public Sub Icecat_LaFichaDescargadaPasaAlArticuloDelCodigo()
         Dim codigo As String = Articulo("8412345000027")
         PaginaIcecat()
