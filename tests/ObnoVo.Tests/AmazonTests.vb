@@ -62,6 +62,7 @@ Public Class AmazonTests
         GrupoActual = 0
         Tienda_activa = 0
         Gestion = Nothing
+        SoltarConectoresAnteriores()
         Assert.True(testERP())
         getGestion()
         Parametres.TarifaTienda = "01"

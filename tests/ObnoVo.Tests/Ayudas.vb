@@ -20,4 +20,17 @@ Friend Module Ayudas
             End Try
         Next
     End Sub
+
+    ''' <summary>
+    ''' Lets the SQL pool take back the connections of the ERP connectors earlier tests built. Each
+    ''' test builds a new connector (by testERP or itself), whose slots stay open until the runtime
+    ''' collects it; the pool (100 connections) reclaims them only then. The program builds one a
+    ''' connection, the tests one a test, and tests run without a full collection between them used
+    ''' the pool up.
+    ''' </summary>
+    Sub SoltarConectoresAnteriores()
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
+        GC.Collect()
+    End Sub
 End Module

@@ -67,6 +67,7 @@ Public Class EurowinTests
         Gestion = Nothing : Ejercicio = Nothing : Lotes = Nothing : MultiIdi = Nothing
         ValoresConfiguracion.Clear()
         modoConsola = True
+        SoltarConectoresAnteriores()
         Assert.True(testERP())
         Assert.IsType(Of Connect_Eurowin)(myERP)
         getGestion()

@@ -25,6 +25,7 @@ Public Class Form1ProductTests
         modoConsola = True
         Tienda_activa = 0
         Instancia = "127.0.0.1,14330" : Comunes = "COMUNES" : UsuarioSQL = "sa" : PwdSQL = "sa"
+        SoltarConectoresAnteriores()
         myERP = New Connect_s50(Instancia, Comunes, UsuarioSQL, PwdSQL, False)
         For Each par In {"SFTP|False", "CarpetaFtpECommerce|ftp://127.0.0.1:2121", "UsuarioFtpECommerce|shop", "PwdFtpECommerce|shop",
                          "mysqlcharset|", "id_shop|1", "id_shop_group|0", "BDMysql|prestashop", "EmpresaDocumentos|01"}

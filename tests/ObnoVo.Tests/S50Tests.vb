@@ -49,6 +49,7 @@ Public Class S50Tests
         modoConsola = True
         Licencia_json = json_decode("")
         Gestion = "" : Lotes = Nothing : MultiIdi = Nothing : Ejercicio = Nothing
+        SoltarConectoresAnteriores()
         Assert.True(testERP(), "testERP: no s50 group 0 (hosts.sh config) or no SQL Server stand-in")
         Assert.IsType(Of Connect_s50)(myERP)
         ' As Form1's inicio does: the group's SQL login gives Comunes and the connection the forms use.

@@ -56,6 +56,7 @@ Public Class ShopJobsTests
         GrupoActual = 0
         Tienda_activa = 0
         ValoresConfiguracion.Clear()
+        SoltarConectoresAnteriores()
         Assert.True(testERP())
         getGestion()
         Assert.True(testMysql())
